@@ -1,0 +1,4 @@
+Partial Class Form2
+    Inherits System.Windows.Forms.Form
+
+End Class
