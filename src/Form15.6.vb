@@ -7,7 +7,7 @@ Partial Friend Class Form15
     ''' index holds the 1-based grid row being worked on and is set back to zero at the end of each
     ''' click.
     ''' </summary>
-    Dim a As Short, index%, qty!, itemid$, price!
+    Dim a As Short
 
     Private Sub PrintDocument1_QueryPageSettings(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.QueryPageSettingsEventArgs) Handles PrintDocument1.QueryPageSettings
 
