@@ -100,7 +100,7 @@ Namespace Global.DSIPDCXLib
                                 bal += amount
                             Case "Sale"
                                 If amount > bal Then
-                                    out("Balance") = bal.ToString("0.00", CultureInfo.InvariantCulture)
+                                    out("Balance") = bal.ToString("0.00", CultureInfo.CurrentCulture)
                                     Return Response("Declined", "INSUFFICIENT FUNDS", tranCode, out)
                                 End If
                                 bal -= amount
@@ -110,13 +110,13 @@ Namespace Global.DSIPDCXLib
                         End Select
                         GiftBalances(merchant) = bal
                     End SyncLock
-                    out("Balance") = bal.ToString("0.00", CultureInfo.InvariantCulture)
+                    out("Balance") = bal.ToString("0.00", CultureInfo.CurrentCulture)
                 Case Else
                     Return Response("Error", "Unknown TranType " & tranType, tranCode, out)
             End Select
 
             If needsAmount Then
-                out("Purchase") = amount.ToString("0.00", CultureInfo.InvariantCulture)
+                out("Purchase") = amount.ToString("0.00", CultureInfo.CurrentCulture)
                 out("Authorize") = out("Purchase")
             End If
             out("AuthCode") = NewNumber(6)
@@ -143,7 +143,7 @@ Namespace Global.DSIPDCXLib
         ' A positive amount with at most two decimals.
         Private Shared Function ParseAmount(ByVal s As String, ByRef value As Decimal) As Boolean
             s = If(s, "").Trim()
-            If Not Decimal.TryParse(s, NumberStyles.AllowDecimalPoint, CultureInfo.InvariantCulture, value) Then Return False
+            If Not Decimal.TryParse(s, NumberStyles.AllowDecimalPoint Or NumberStyles.AllowThousands, CultureInfo.CurrentCulture, value) Then Return False
             Return value > 0 AndAlso Decimal.Round(value, 2) = value
         End Function
 

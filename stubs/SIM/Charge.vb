@@ -86,7 +86,7 @@ Namespace Global.SIM
                     If Not ParseAmount(Amount, amt) Then Return Decline("INVALID AMOUNT " & Amount)
                     If Action = 1 AndAlso Trim(Ticket) = "" Then Return Decline("INVALID TICKET")
                     _result = "CAPTURED"
-                    _responseText = If(Action = 1, "SALE ", "RETURN ") & amt.ToString("0.00", CultureInfo.InvariantCulture) & " APPROVED"
+                    _responseText = If(Action = 1, "SALE ", "RETURN ") & amt.ToString("0.00", CultureInfo.CurrentCulture) & " APPROVED"
                     _resultTroutD = CStr(Threading.Interlocked.Increment(_troutSeq)) & NewNumber(6)
                 Case 3
                     Dim t As Long
@@ -157,7 +157,7 @@ Namespace Global.SIM
 
         Private Shared Function ParseAmount(ByVal s As String, ByRef value As Decimal) As Boolean
             s = If(s, "").Trim()
-            If Not Decimal.TryParse(s, NumberStyles.AllowDecimalPoint, CultureInfo.InvariantCulture, value) Then Return False
+            If Not Decimal.TryParse(s, NumberStyles.AllowDecimalPoint Or NumberStyles.AllowThousands, CultureInfo.CurrentCulture, value) Then Return False
             Return value > 0 AndAlso Decimal.Round(value, 2) = value
         End Function
 
