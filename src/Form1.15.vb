@@ -464,7 +464,7 @@ Partial Class Form1
                     ' until the input is numeric. When CnclChck is set, ResultOf is forced to "0"
                     ' so that the loop can exit.
                     While IsNumeric(ResultOf) = False
-                        ResultOf = inputbox1(pricing1)
+                        ResultOf = inputbox1(pricing1, "")
                         If CnclChck = True Then
                             ResultOf = "0"
                         End If

@@ -194,13 +194,13 @@ Partial Friend Class Form20
                         ' Splits the clock date and both range limits into year, month and day so
                         ' the two chains below can compare them field by field.
                         m2 = Month(CDate(reader.Item("Date").ToString()))
-                        n2 = Day(CDate(reader.Item("Date").ToString()))
+                        n2 = DateAndTime.Day(CDate(reader.Item("Date").ToString()))
                         Dim i2 As Short = Year(CDate(reader.Item("Date").ToString()))
                         i = Month(d1)
-                        Dim m4 As Short = Day(d1)
+                        Dim m4 As Short = DateAndTime.Day(d1)
                         Dim j2 As Short = Year(d1)
                         Dim k1 As Short = Month(d2)
-                        Dim n4 As Short = Day(d2)
+                        Dim n4 As Short = DateAndTime.Day(d2)
                         Dim l1 As Short = Year(d2)
 
                         ' greater becomes True when the clock date is on or after d1. Years are

@@ -99,7 +99,7 @@ Friend Class XCHARGE
             ' For a split payment the amount comes from the first set flag among charge1, charge2
             ' and charge3, in that order. Timer1_Tick clears the flags in the same order after
             ' each approval, so the part chosen here is the part whose flag is cleared.
-            If Left(payment, 8) = "Multiple" Then
+            If Strings.Left(payment, 8) = "Multiple" Then
                 If charge1 Then
                     TextAmount.Text = Form50Text1
                 ElseIf charge2 Then
@@ -686,7 +686,7 @@ Friend Class XCHARGE
                     ' text contains any listed word anywhere, in key or value. Kept lines lose the
                     ' 8-character prefix and are joined with "~", so RECEIPT_ENTRYMETHOD=INSERTED
                     ' then RECEIPT_A=1 give "ENTRYMETHOD=INSERTED~A=1".
-                    If Left(Trim(UCase(InputData)), 8) = "RECEIPT_" Then
+                    If Strings.Left(Trim(UCase(InputData)), 8) = "RECEIPT_" Then
                         If Not (
                         LCase(LCase(InputData)).Contains("salestax") OrElse
                         LCase(LCase(InputData)).Contains("receiptnumber") OrElse
@@ -700,40 +700,40 @@ Friend Class XCHARGE
                         LCase(LCase(InputData)).Contains("verbiage")
                         ) Then
                             If Trim(EmvReceipt) = "" Then
-                                EmvReceipt = Right(Trim(InputData), Len(Trim(InputData)) - 8)
+                                EmvReceipt = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 8)
                             Else
-                                EmvReceipt &= "~" & Right(Trim(InputData), Len(Trim(InputData)) - 8)
+                                EmvReceipt &= "~" & Strings.Right(Trim(InputData), Len(Trim(InputData)) - 8)
                             End If
                         End If
                         ' An entry method of INSERTED, compared without case, sets EMV; only then
                         ' does a failed result print a receipt.
-                        If Left(Trim(UCase(InputData)), 20) = "RECEIPT_ENTRYMETHOD=" Then
-                            If UCase(Trim(Right(Trim(InputData), Len(Trim(InputData)) - 20))) = "INSERTED" Then
+                        If Strings.Left(Trim(UCase(InputData)), 20) = "RECEIPT_ENTRYMETHOD=" Then
+                            If UCase(Trim(Strings.Right(Trim(InputData), Len(Trim(InputData)) - 20))) = "INSERTED" Then
                                 EMV = True
                             End If
                         End If
-                    ElseIf Left(Trim(UCase(InputData)), 7) = "RESULT=" Then
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 7) = "RESULT=" Then
                         ' RESULT is upper-cased, so the success test compares with "SUCCESS"; the
                         ' approval code and other values keep their original case.
-                        ErrorMessage = Right(Trim(UCase(InputData)), Len(Trim(InputData)) - 7)
-                    ElseIf Left(Trim(UCase(InputData)), 13) = "APPROVALCODE=" Then
-                        Approval = Right(Trim(InputData), Len(Trim(InputData)) - 13)
-                    ElseIf Left(Trim(UCase(InputData)), 8) = "ACCOUNT=" Then
+                        ErrorMessage = Strings.Right(Trim(UCase(InputData)), Len(Trim(InputData)) - 7)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 13) = "APPROVALCODE=" Then
+                        Approval = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 13)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 8) = "ACCOUNT=" Then
                         ' Only the last four characters of the ACCOUNT= value are kept, so
                         ' "ACCOUNT=XXXX1234" gives "1234".
-                        Last4Digits = Right(Trim(InputData), 4)
-                    ElseIf Left(Trim(UCase(InputData)), 12) = "ACCOUNTTYPE=" Then
+                        Last4Digits = Strings.Right(Trim(InputData), 4)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 12) = "ACCOUNTTYPE=" Then
                         ' The ACCOUNT= test cannot catch these lines, because the eighth character
                         ' of ACCOUNTTYPE= is T, not =.
-                        AccountType = Right(Trim(InputData), Len(Trim(InputData)) - 12)
-                    ElseIf Left(Trim(UCase(InputData)), 5) = "TYPE=" Then
-                        TransactionType = Right(Trim(InputData), Len(Trim(InputData)) - 5)
-                    ElseIf Left(Trim(UCase(InputData)), 16) = "XCTRANSACTIONID=" Then
+                        AccountType = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 12)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 5) = "TYPE=" Then
+                        TransactionType = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 5)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 16) = "XCTRANSACTIONID=" Then
                         ' In this branch ErrorCode receives the XCTRANSACTIONID value, which is
                         ' logged in the ErrorCode column.
-                        ErrorCode = Right(Trim(InputData), Len(Trim(InputData)) - 16)
-                    ElseIf Left(Trim(UCase(InputData)), 15) = "APPROVEDAMOUNT=" Then
-                        ApprovedAmount = Right(Trim(InputData), Len(Trim(InputData)) - 15)
+                        ErrorCode = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 16)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 15) = "APPROVEDAMOUNT=" Then
+                        ApprovedAmount = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 15)
                     End If
                 Loop
                 ' The file is closed before any message box or later launch, since the next
@@ -784,7 +784,7 @@ Friend Class XCHARGE
                     ' Single payment: payment becomes text such as "CC:****1234 Approval:12345".
                     ' Val keeps only the leading number of the approval code, so "012345" gives
                     ' 12345 and "12AB" gives 12.
-                    If Left(payment, 8) <> "Multiple" Then
+                    If Strings.Left(payment, 8) <> "Multiple" Then
                         payment = "CC:" & "****" & Last4Digits & " Approval:" & Val(Approval)
                         ' The form is disposed before CustomerInfo or chargeit runs. The insert
                         ' below still works because it reads only fields and locals, not controls.
@@ -842,7 +842,7 @@ Friend Class XCHARGE
                 FileOpen(1, Application.StartupPath & "\XCResultFile.txt", OpenMode.Input)
                 Do Until EOF(1)
                     InputData = LineInput(1)
-                    If Left(Trim(UCase(InputData)), 8) = "RECEIPT_" Then
+                    If Strings.Left(Trim(UCase(InputData)), 8) = "RECEIPT_" Then
                         If Not (
                         LCase(LCase(InputData)).Contains("salestax") OrElse
                         LCase(LCase(InputData)).Contains("receiptnumber") OrElse
@@ -856,28 +856,28 @@ Friend Class XCHARGE
                         LCase(LCase(InputData)).Contains("verbiage")
                         ) Then
                             If Trim(EmvReceipt) = "" Then
-                                EmvReceipt = Right(Trim(InputData), Len(Trim(InputData)) - 8)
+                                EmvReceipt = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 8)
                             Else
-                                EmvReceipt &= "~" & Right(Trim(InputData), Len(Trim(InputData)) - 8)
+                                EmvReceipt &= "~" & Strings.Right(Trim(InputData), Len(Trim(InputData)) - 8)
                             End If
                         End If
-                        If Left(Trim(UCase(InputData)), 20) = "RECEIPT_ENTRYMETHOD=" Then
-                            If UCase(Trim(Right(Trim(InputData), Len(Trim(InputData)) - 20))) = "INSERTED" Then
+                        If Strings.Left(Trim(UCase(InputData)), 20) = "RECEIPT_ENTRYMETHOD=" Then
+                            If UCase(Trim(Strings.Right(Trim(InputData), Len(Trim(InputData)) - 20))) = "INSERTED" Then
                                 EMV = True
                             End If
                         End If
-                    ElseIf Left(Trim(UCase(InputData)), 7) = "RESULT=" Then
-                        ErrorMessage = Right(Trim(UCase(InputData)), Len(Trim(InputData)) - 7)
-                    ElseIf Left(Trim(UCase(InputData)), 13) = "APPROVALCODE=" Then
-                        Approval = Right(Trim(InputData), Len(Trim(InputData)) - 13)
-                    ElseIf Left(Trim(UCase(InputData)), 8) = "ACCOUNT=" Then
-                        Last4Digits = Right(Trim(InputData), 4)
-                    ElseIf Left(Trim(UCase(InputData)), 12) = "ACCOUNTTYPE=" Then
-                        AccountType = Right(Trim(InputData), Len(Trim(InputData)) - 12)
-                    ElseIf Left(Trim(UCase(InputData)), 5) = "TYPE=" Then
-                        TransactionType = Right(Trim(InputData), Len(Trim(InputData)) - 5)
-                    ElseIf Left(Trim(UCase(InputData)), 15) = "APPROVEDAMOUNT=" Then
-                        ApprovedAmount = Right(Trim(InputData), Len(Trim(InputData)) - 15)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 7) = "RESULT=" Then
+                        ErrorMessage = Strings.Right(Trim(UCase(InputData)), Len(Trim(InputData)) - 7)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 13) = "APPROVALCODE=" Then
+                        Approval = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 13)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 8) = "ACCOUNT=" Then
+                        Last4Digits = Strings.Right(Trim(InputData), 4)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 12) = "ACCOUNTTYPE=" Then
+                        AccountType = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 12)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 5) = "TYPE=" Then
+                        TransactionType = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 5)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 15) = "APPROVEDAMOUNT=" Then
+                        ApprovedAmount = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 15)
                     End If
                 Loop
                 FileClose(1)
@@ -914,7 +914,7 @@ Friend Class XCHARGE
                         Me.Dispose()
                         Exit Sub
                     End If
-                    If Left(payment, 8) <> "Multiple" Then
+                    If Strings.Left(payment, 8) <> "Multiple" Then
                         payment = "CC:" & "****" & Last4Digits & " Approval:" & Val(Approval)
                         Me.Dispose()
                         CustomerInfo()
@@ -962,14 +962,14 @@ Friend Class XCHARGE
                 FileOpen(1, Application.StartupPath & "\XCResultFile.txt", OpenMode.Input)
                 Do Until EOF(1)
                     InputData = LineInput(1)
-                    If Left(Trim(UCase(InputData)), 7) = "RESULT=" Then
-                        ErrorCode = Right(Trim(UCase(InputData)), Len(Trim(InputData)) - 7)
-                    ElseIf Left(Trim(UCase(InputData)), 13) = "APPROVALCODE=" Then
-                        Approval = Right(Trim(InputData), Len(Trim(InputData)) - 13)
-                    ElseIf Left(Trim(UCase(InputData)), 8) = "ACCOUNT=" Then
-                        Last4Digits = Right(Trim(InputData), 4)
-                    ElseIf Left(Trim(UCase(InputData)), 12) = "ACCOUNTTYPE=" Then
-                        AccountType = Right(Trim(InputData), Len(Trim(InputData)) - 12)
+                    If Strings.Left(Trim(UCase(InputData)), 7) = "RESULT=" Then
+                        ErrorCode = Strings.Right(Trim(UCase(InputData)), Len(Trim(InputData)) - 7)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 13) = "APPROVALCODE=" Then
+                        Approval = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 13)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 8) = "ACCOUNT=" Then
+                        Last4Digits = Strings.Right(Trim(InputData), 4)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 12) = "ACCOUNTTYPE=" Then
+                        AccountType = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 12)
                     End If
                 Loop
                 FileClose(1)
@@ -1002,14 +1002,14 @@ Friend Class XCHARGE
                 FileOpen(1, Application.StartupPath & "\XCResultFile.txt", OpenMode.Input)
                 Do Until EOF(1)
                     InputData = LineInput(1)
-                    If Left(Trim(UCase(InputData)), 7) = "RESULT=" Then
-                        ErrorCode = Right(Trim(UCase(InputData)), Len(Trim(InputData)) - 7)
-                    ElseIf Left(Trim(UCase(InputData)), 13) = "APPROVALCODE=" Then
-                        Approval = Right(Trim(InputData), Len(Trim(InputData)) - 13)
-                    ElseIf Left(Trim(UCase(InputData)), 8) = "ACCOUNT=" Then
-                        Last4Digits = Right(Trim(InputData), 4)
-                    ElseIf Left(Trim(UCase(InputData)), 12) = "ACCOUNTTYPE=" Then
-                        AccountType = Right(Trim(InputData), Len(Trim(InputData)) - 12)
+                    If Strings.Left(Trim(UCase(InputData)), 7) = "RESULT=" Then
+                        ErrorCode = Strings.Right(Trim(UCase(InputData)), Len(Trim(InputData)) - 7)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 13) = "APPROVALCODE=" Then
+                        Approval = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 13)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 8) = "ACCOUNT=" Then
+                        Last4Digits = Strings.Right(Trim(InputData), 4)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 12) = "ACCOUNTTYPE=" Then
+                        AccountType = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 12)
                     End If
                 Loop
                 FileClose(1)
@@ -1041,12 +1041,12 @@ Friend Class XCHARGE
                 FileOpen(1, Application.StartupPath & "\XCResultFile.txt", OpenMode.Input)
                 Do Until EOF(1)
                     InputData = LineInput(1)
-                    If Left(Trim(UCase(InputData)), 7) = "RESULT=" Then
-                        ErrorMessage = Right(Trim(UCase(InputData)), Len(Trim(InputData)) - 7)
-                    ElseIf Left(Trim(UCase(InputData)), 16) = "XCTRANSACTIONID=" Then
-                        ErrorCode = Right(Trim(InputData), Len(Trim(InputData)) - 16)
-                    ElseIf Left(Trim(UCase(InputData)), 8) = "ACCOUNT=" Then
-                        Last4Digits = Right(Trim(InputData), 4)
+                    If Strings.Left(Trim(UCase(InputData)), 7) = "RESULT=" Then
+                        ErrorMessage = Strings.Right(Trim(UCase(InputData)), Len(Trim(InputData)) - 7)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 16) = "XCTRANSACTIONID=" Then
+                        ErrorCode = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 16)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 8) = "ACCOUNT=" Then
+                        Last4Digits = Strings.Right(Trim(InputData), 4)
                     End If
                 Loop
                 FileClose(1)
@@ -1074,16 +1074,16 @@ Friend Class XCHARGE
                 FileOpen(1, Application.StartupPath & "\XCResultFile.txt", OpenMode.Input)
                 Do Until EOF(1)
                     InputData = LineInput(1)
-                    If Left(Trim(UCase(InputData)), 7) = "RESULT=" Then
-                        ErrorMessage = Right(Trim(UCase(InputData)), Len(Trim(InputData)) - 7)
-                    ElseIf Left(Trim(UCase(InputData)), 16) = "XCTRANSACTIONID=" Then
-                        ErrorCode = Right(Trim(InputData), Len(Trim(InputData)) - 16)
-                    ElseIf Left(Trim(UCase(InputData)), 8) = "ACCOUNT=" Then
-                        Last4Digits = Right(Trim(InputData), 4)
-                    ElseIf Left(Trim(UCase(InputData)), 5) = "TYPE=" Then
-                        TransactionType = Right(Trim(InputData), Len(Trim(InputData)) - 5)
-                    ElseIf Left(Trim(UCase(InputData)), 15) = "APPROVEDAMOUNT=" Then
-                        ApprovedAmount = Right(Trim(InputData), Len(Trim(InputData)) - 15)
+                    If Strings.Left(Trim(UCase(InputData)), 7) = "RESULT=" Then
+                        ErrorMessage = Strings.Right(Trim(UCase(InputData)), Len(Trim(InputData)) - 7)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 16) = "XCTRANSACTIONID=" Then
+                        ErrorCode = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 16)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 8) = "ACCOUNT=" Then
+                        Last4Digits = Strings.Right(Trim(InputData), 4)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 5) = "TYPE=" Then
+                        TransactionType = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 5)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 15) = "APPROVEDAMOUNT=" Then
+                        ApprovedAmount = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 15)
                     End If
                 Loop
                 FileClose(1)
@@ -1119,7 +1119,7 @@ Friend Class XCHARGE
                         Exit Sub
                     End If
 
-                    If Left(payment, 8) <> "Multiple" Then
+                    If Strings.Left(payment, 8) <> "Multiple" Then
                         ' Here Val takes the numeric start of the gift transaction ID held in
                         ' ErrorCode.
                         payment = "CC:" & "****" & Last4Digits & " Approval:" & Val(ErrorCode)
@@ -1166,12 +1166,12 @@ Friend Class XCHARGE
                 FileOpen(1, Application.StartupPath & "\XCResultFile.txt", OpenMode.Input)
                 Do Until EOF(1)
                     InputData = LineInput(1)
-                    If Left(Trim(UCase(InputData)), 7) = "RESULT=" Then
-                        ErrorMessage = Right(Trim(UCase(InputData)), Len(Trim(InputData)) - 7)
-                    ElseIf Left(Trim(UCase(InputData)), 16) = "XCTRANSACTIONID=" Then
-                        Approval = Right(Trim(InputData), Len(Trim(InputData)) - 16)
-                    ElseIf Left(Trim(UCase(InputData)), 5) = "TYPE=" Then
-                        AccountType = Right(Trim(InputData), Len(Trim(InputData)) - 5)
+                    If Strings.Left(Trim(UCase(InputData)), 7) = "RESULT=" Then
+                        ErrorMessage = Strings.Right(Trim(UCase(InputData)), Len(Trim(InputData)) - 7)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 16) = "XCTRANSACTIONID=" Then
+                        Approval = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 16)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 5) = "TYPE=" Then
+                        AccountType = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 5)
                     End If
                 Loop
                 FileClose(1)
@@ -1204,14 +1204,14 @@ Friend Class XCHARGE
                 FileOpen(1, Application.StartupPath & "\XCResultFile.txt", OpenMode.Input)
                 Do Until EOF(1)
                     InputData = LineInput(1)
-                    If Left(Trim(UCase(InputData)), 7) = "RESULT=" Then
-                        ErrorCode = Right(Trim(UCase(InputData)), Len(Trim(InputData)) - 7)
-                    ElseIf Left(Trim(UCase(InputData)), 16) = "XCTRANSACTIONID=" Then
-                        Approval = Right(Trim(InputData), Len(Trim(InputData)) - 16)
-                    ElseIf Left(Trim(UCase(InputData)), 5) = "TYPE=" Then
-                        AccountType = Right(Trim(InputData), Len(Trim(InputData)) - 5)
-                    ElseIf Left(Trim(UCase(InputData)), 8) = "ACCOUNT=" Then
-                        Last4Digits = Right(Trim(InputData), 4)
+                    If Strings.Left(Trim(UCase(InputData)), 7) = "RESULT=" Then
+                        ErrorCode = Strings.Right(Trim(UCase(InputData)), Len(Trim(InputData)) - 7)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 16) = "XCTRANSACTIONID=" Then
+                        Approval = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 16)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 5) = "TYPE=" Then
+                        AccountType = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 5)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 8) = "ACCOUNT=" Then
+                        Last4Digits = Strings.Right(Trim(InputData), 4)
                     End If
                 Loop
                 FileClose(1)
@@ -1242,7 +1242,7 @@ Friend Class XCHARGE
                 FileOpen(1, Application.StartupPath & "\XCResultFile.txt", OpenMode.Input)
                 Do Until EOF(1)
                     InputData = LineInput(1)
-                    If Left(Trim(UCase(InputData)), 8) = "RECEIPT_" Then
+                    If Strings.Left(Trim(UCase(InputData)), 8) = "RECEIPT_" Then
                         If Not (
                         LCase(LCase(InputData)).Contains("salestax") OrElse
                         LCase(LCase(InputData)).Contains("receiptnumber") OrElse
@@ -1256,28 +1256,28 @@ Friend Class XCHARGE
                         LCase(LCase(InputData)).Contains("verbiage")
                         ) Then
                             If Trim(EmvReceipt) = "" Then
-                                EmvReceipt = Right(Trim(InputData), Len(Trim(InputData)) - 8)
+                                EmvReceipt = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 8)
                             Else
-                                EmvReceipt &= "~" & Right(Trim(InputData), Len(Trim(InputData)) - 8)
+                                EmvReceipt &= "~" & Strings.Right(Trim(InputData), Len(Trim(InputData)) - 8)
                             End If
                         End If
-                        If Left(Trim(UCase(InputData)), 20) = "RECEIPT_ENTRYMETHOD=" Then
-                            If UCase(Trim(Right(Trim(InputData), Len(Trim(InputData)) - 20))) = "INSERTED" Then
+                        If Strings.Left(Trim(UCase(InputData)), 20) = "RECEIPT_ENTRYMETHOD=" Then
+                            If UCase(Trim(Strings.Right(Trim(InputData), Len(Trim(InputData)) - 20))) = "INSERTED" Then
                                 EMV = True
                             End If
                         End If
-                    ElseIf Left(Trim(UCase(InputData)), 7) = "RESULT=" Then
-                        ErrorMessage = Right(Trim(UCase(InputData)), Len(Trim(InputData)) - 7)
-                    ElseIf Left(Trim(UCase(InputData)), 13) = "APPROVALCODE=" Then
-                        Approval = Right(Trim(InputData), Len(Trim(InputData)) - 13)
-                    ElseIf Left(Trim(UCase(InputData)), 8) = "ACCOUNT=" Then
-                        Last4Digits = Right(Trim(InputData), 4)
-                    ElseIf Left(Trim(UCase(InputData)), 12) = "ACCOUNTTYPE=" Then
-                        AccountType = Right(Trim(InputData), Len(Trim(InputData)) - 12)
-                    ElseIf Left(Trim(UCase(InputData)), 5) = "TYPE=" Then
-                        TransactionType = Right(Trim(InputData), Len(Trim(InputData)) - 5)
-                    ElseIf Left(Trim(UCase(InputData)), 16) = "XCTRANSACTIONID=" Then
-                        XcTransactionId = Right(Trim(InputData), Len(Trim(InputData)) - 16)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 7) = "RESULT=" Then
+                        ErrorMessage = Strings.Right(Trim(UCase(InputData)), Len(Trim(InputData)) - 7)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 13) = "APPROVALCODE=" Then
+                        Approval = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 13)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 8) = "ACCOUNT=" Then
+                        Last4Digits = Strings.Right(Trim(InputData), 4)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 12) = "ACCOUNTTYPE=" Then
+                        AccountType = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 12)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 5) = "TYPE=" Then
+                        TransactionType = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 5)
+                    ElseIf Strings.Left(Trim(UCase(InputData)), 16) = "XCTRANSACTIONID=" Then
+                        XcTransactionId = Strings.Right(Trim(InputData), Len(Trim(InputData)) - 16)
                     End If
                 Loop
                 FileClose(1)
@@ -1419,7 +1419,7 @@ Friend Class XCHARGE
                 Detail = Trim(ItemLineArray(PosInline)).Split("="c)
                 ' The key is title-cased, so "ENTRYMETHOD" prints as "Entrymethod:", and the value
                 ' is right-aligned against the usable width.
-                tmpString = UCase(Left(Detail(0), 1)) & LCase(Right(Detail(0), Len(Detail(0)) - 1)) & ":"
+                tmpString = UCase(Strings.Left(Detail(0), 1)) & LCase(Strings.Right(Detail(0), Len(Detail(0)) - 1)) & ":"
                 e.Graphics.DrawString(tmpString, Fnt, System.Drawing.Brushes.Black, 0, YPoint)
                 XPoint = PageWidth - PageWidth * hpm / 100
                 XPoint = (XPoint - e.Graphics.MeasureString(Detail(1), Fnt).Width)
