@@ -49,17 +49,3 @@ Partial Class Form53
     Sub InitializeComponent()
     End Sub
 End Class
-Partial Class Form22
-    Sub InitializeComponent()
-    End Sub
-End Class
-Partial Class Form64
-    Sub InitializeComponent()
-    End Sub
-End Class
-Partial Class MerchantWARE
-    Sub JustClose()
-    End Sub
-    Sub InitializeComponent()
-    End Sub
-End Class

@@ -1,0 +1,18 @@
+' PLACEHOLDER, not part of the program: declarations that let the build reach the method bodies
+' until the real members land. The developer who writes a member below removes it from here;
+' the file goes when it is empty.
+
+Partial Class Form22
+    Sub InitializeComponent()
+    End Sub
+End Class
+Partial Class Form64
+    Sub InitializeComponent()
+    End Sub
+End Class
+Partial Class MerchantWARE
+    Sub JustClose()
+    End Sub
+    Sub InitializeComponent()
+    End Sub
+End Class
