@@ -159,9 +159,10 @@ Namespace Global.Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
         ''' <summary>The document the last EndDoc printed (its pages keep what was laid out).</summary>
         Public ReadOnly Property LastDocument As PrinterDocument
 
-        ''' <summary>Ends the document and prints it on this printer through a PrintDocument.</summary>
+        ''' <summary>Ends the document and prints it on this printer through a PrintDocument (nothing
+        ''' when nothing was laid out).</summary>
         Public Sub EndDoc()
-            If _page.Count > 0 OrElse _doc.Pages.Count = 0 Then _doc.Pages.Add(_page)
+            If _page.Count > 0 Then _doc.Pages.Add(_page)
             Dim doc As PrinterDocument = _doc
             _doc = New PrinterDocument()
             _page = New List(Of PrinterItem)
@@ -170,7 +171,7 @@ Namespace Global.Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
             doc.OffsetX = _marginX
             doc.OffsetY = _marginY
             _LastDocument = doc
-            If _device = "" Then Exit Sub
+            If doc.Pages.Count = 0 OrElse _device = "" Then Exit Sub
             doc.PrinterSettings.PrinterName = _device
             If Not doc.PrinterSettings.IsValid Then Exit Sub
             doc.Print()
