@@ -7,66 +7,10 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace Global.GARMEREL.net.merchantware.ps1
+Namespace net.merchantware.ps1
     
     Partial Public Class TXRetail31
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
-        
-        ''' <summary>
-        ''' Holds the completion callback for background EBT food-stamp refunds. It stays Nothing
-        ''' until the first IssueSwipedEBTFoodStampRefundAsync call binds it to
-        ''' OnIssueSwipedEBTFoodStampRefundOperationCompleted, and every later refund call on this
-        ''' instance reuses that one delegate.
-        ''' </summary>
-        Private IssueSwipedEBTFoodStampRefundOperationCompleted As System.Threading.SendOrPostCallback
-        
-        ''' <summary>
-        ''' Completion callback for background EBT food-stamp sales. It is bound on first use by
-        ''' IssueSwipedEBTFoodStampSaleAsync and then reused for the life of the instance.
-        ''' </summary>
-        Private IssueSwipedEBTFoodStampSaleOperationCompleted As System.Threading.SendOrPostCallback
-        
-        ''' <summary>
-        ''' Completion callback for background Level 2 sales. It is created the first time
-        ''' IssueSwipedLevel2SaleAsync runs, so it is Nothing before any asynchronous Level 2 call.
-        ''' </summary>
-        Private IssueSwipedLevel2SaleOperationCompleted As System.Threading.SendOrPostCallback
-        
-        ''' <summary>
-        ''' Completion callback for background pre-authorisations. It is bound lazily by
-        ''' IssueSwipedPreAuthAsync to OnIssueSwipedPreAuthOperationCompleted.
-        ''' </summary>
-        Private IssueSwipedPreAuthOperationCompleted As System.Threading.SendOrPostCallback
-        
-        ''' <summary>
-        ''' Completion callback for background swiped sales. It is bound lazily by
-        ''' IssueSwipedSaleAsync to OnIssueSwipedSaleOperationCompleted.
-        ''' </summary>
-        Private IssueSwipedSaleOperationCompleted As System.Threading.SendOrPostCallback
-        
-        ''' <summary>
-        ''' Completion callback for background voids. It is bound lazily by IssueVoidAsync to
-        ''' OnIssueVoidOperationCompleted.
-        ''' </summary>
-        Private IssueVoidOperationCompleted As System.Threading.SendOrPostCallback
-        
-        '''<remarks/>
-        Public Event IssueSwipedEBTFoodStampRefundCompleted As IssueSwipedEBTFoodStampRefundCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event IssueSwipedEBTFoodStampSaleCompleted As IssueSwipedEBTFoodStampSaleCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event IssueSwipedLevel2SaleCompleted As IssueSwipedLevel2SaleCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event IssueSwipedPreAuthCompleted As IssueSwipedPreAuthCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event IssueSwipedSaleCompleted As IssueSwipedSaleCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event IssueVoidCompleted As IssueVoidCompletedEventHandler
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://merchantwarehouse.com/MerchantWARE/Client3_1/TransactionRetail/IssueSwipedEB"& _ 
