@@ -800,7 +800,7 @@ Partial Friend Class Form1
     ''' "2.333" to Setup. Both commands share one connection opened once.
     ''' </summary>
     Private Sub ExecuteUpgradeDB2333()
-        Dim cn = New SQLiteConnection("Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD")
+        Dim cn = New SQLiteConnection("Data Source=" & dbpath & ";Password=rm321")
         Dim cm As SQLiteCommand = New SQLiteCommand("CREATE TABLE CCTransactionLog (DT datetime default current_timestamp, Integration nvarchar(50) DEFAULT 'none', MerchantID nvarchar(50) DEFAULT 'none',UserID nvarchar(50) DEFAULT 'none', Amount nvarchar(50) DEFAULT 'none', Invoice nvarchar(50) DEFAULT 'none', Employee nvarchar(50) DEFAULT 'none', Last4Digits nvarchar(50) DEFAULT 'none', Approval nvarchar(50) DEFAULT 'none', ErrorCode nvarchar(50) DEFAULT 'none', ErrorMessage nvarchar(50) DEFAULT 'none' )", cn)
         ' No WHERE clause, so every Setup row gets the new dbver.
         Dim cmupgrade As SQLiteCommand = New SQLiteCommand("UPDATE " & "Setup" & " SET dbver = @dbver", cn)
@@ -825,7 +825,7 @@ Partial Friend Class Form1
     ''' Same upgrade applied to rm.db3 in the application's startup folder instead of dbpath.
     ''' </summary>
     Private Sub ExecuteUpgradeDB2333Local()
-        Dim cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\rm.db3" & ";Password=YOUR_DB_PASSWORD")
+        Dim cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\rm.db3" & ";Password=rm321")
         Dim cm As SQLiteCommand = New SQLiteCommand("CREATE TABLE CCTransactionLog (DT datetime default current_timestamp, Integration nvarchar(50) DEFAULT 'none', MerchantID nvarchar(50) DEFAULT 'none',UserID nvarchar(50) DEFAULT 'none', Amount nvarchar(50) DEFAULT 'none', Invoice nvarchar(50) DEFAULT 'none', Employee nvarchar(50) DEFAULT 'none', Last4Digits nvarchar(50) DEFAULT 'none', Approval nvarchar(50) DEFAULT 'none', ErrorCode nvarchar(50) DEFAULT 'none', ErrorMessage nvarchar(50) DEFAULT 'none' )", cn)
         Dim cmupgrade As SQLiteCommand = New SQLiteCommand("UPDATE " & "Setup" & " SET dbver = @dbver", cn)
 

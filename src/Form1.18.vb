@@ -334,7 +334,7 @@ Partial Class Form1
     Private Sub ExecuteUpgradeDB2335()
         ' Works on whichever database dbpath names; ExecuteUpgradeDB2335Local repeats the same
         ' steps against RM.db3 beside the executable.
-        Dim ConnSTRING As String = "Data Source=" & dbpath & ";Password=DB_PASSWORD"
+        Dim ConnSTRING As String = "Data Source=" & dbpath & ";Password=rm321"
         Dim Conn As SQLiteConnection = New SQLiteConnection(ConnSTRING)
 
         ' Renaming keeps the old rows under SetupOld so the INSERT ... SELECT below can read them
@@ -404,7 +404,7 @@ Partial Class Form1
     Private Sub ExecuteUpgradeDB2335Local()
         ' Application.StartupPath has no trailing separator, so the backslash before RM.db3 is
         ' needed.
-        Dim ConnSTRING As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD"
+        Dim ConnSTRING As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321"
         Dim Conn As SQLiteConnection = New SQLiteConnection(ConnSTRING)
 
         Dim rrrr As New SQLiteCommand("ALTER TABLE Setup RENAME TO SetupOld", Conn)
@@ -459,7 +459,7 @@ Partial Class Form1
     ''' empty Catch.
     ''' </summary>
     Private Sub ExecuteUpgradeDB2336()
-        Dim ConnSTRING As String = "Data Source=" & dbpath & ";Password=DB_PASSWORD"
+        Dim ConnSTRING As String = "Data Source=" & dbpath & ";Password=rm321"
         Dim Conn As SQLiteConnection = New SQLiteConnection(ConnSTRING)
 
         Dim rrrr As New SQLiteCommand("ALTER TABLE Employee RENAME TO EmployeeOld", Conn)

@@ -20,7 +20,7 @@ Partial Class Form1
     ''' </summary>
     Private Sub ExecuteUpgradeDB2336Local()
 
-        Dim constr As String = "Data Source=" + Application.StartupPath + "\RM.db3;Password=<db-password>"
+        Dim constr As String = "Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321"
         Dim conn As New SQLiteConnection(constr)
 
         ' The four Employee steps depend on this order: the rename frees the name Employee, the
@@ -90,7 +90,7 @@ Partial Class Form1
     ''' </summary>
     Private Sub ExecuteUpgradeDB2337()
 
-        Dim constr As String = "Data Source=" + dbpath + ";Password=<db-password>"
+        Dim constr As String = "Data Source=" + dbpath + ";Password=rm321"
         Dim conn As New SQLiteConnection(constr)
 
         Dim cmd5 As New SQLiteCommand("ALTER TABLE Cross RENAME TO CrossOld", conn)
@@ -257,7 +257,7 @@ Partial Class Form1
     ''' </summary>
     Private Sub ExecuteUpgradeDB2337Local()
 
-        Dim constr As String = "Data Source=" + Application.StartupPath + "\RM.db3;Password=<db-password>"
+        Dim constr As String = "Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321"
         Dim conn As New SQLiteConnection(constr)
 
         Dim cmd5 As New SQLiteCommand("ALTER TABLE Cross RENAME TO CrossOld", conn)

@@ -470,7 +470,7 @@ Partial Friend Class Form1
     Private Sub ExecuteUpgradeDB2338()
         ' The connection opens the file at dbpath with its password, not the database chosen by
         ' the Open routines.
-        Dim SqlConnection1 As New SQLiteConnection("Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD")
+        Dim SqlConnection1 As New SQLiteConnection("Data Source=" & dbpath & ";Password=rm321")
         ' Dropping the table discards any rows already in accountingtemp. The table is rebuilt
         ' empty.
         Dim command As New SQLite.SQLiteCommand("DROP TABLE accountingtemp", SqlConnection1)
@@ -516,7 +516,7 @@ Partial Friend Class Form1
     Private Sub ExecuteUpgradeDB2338Local()
         ' The path is built from Application.StartupPath, so the result depends only on where the
         ' program is installed.
-        Dim SqlConnection1 As New SQLiteConnection("Data Source=" & System.Windows.Forms.Application.StartupPath + "\RM.db3;Password=YOUR_DB_PASSWORD")
+        Dim SqlConnection1 As New SQLiteConnection("Data Source=" & System.Windows.Forms.Application.StartupPath + "\RM.db3;Password=rm321")
         Dim command As New SQLite.SQLiteCommand("DROP TABLE accountingtemp", SqlConnection1)
         Dim command1 As New SQLite.SQLiteCommand("CREATE TABLE accountingtemp (checkID text NULL DEFAULT 'none', " _
                                & "date datetime NULL DEFAULT CURRENT_TIMESTAMP, " _

@@ -25,7 +25,7 @@ Partial Friend Class Form1
         Dim cn1 As SQLite.SQLiteConnection
         ' The file path comes from the dbpath field. The Password option must match the one the
         ' database file uses, or the Open call below fails.
-        cn1 = New SQLite.SQLiteConnection("Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD")
+        cn1 = New SQLite.SQLiteConnection("Data Source=" & dbpath & ";Password=rm321")
         ' rd reads setup2 only. rd2 is reused in turn for MainSubMenuButtons, the setup3/4/5 join
         ' and the setup query, and each of those readers is closed before rd2 is assigned again.
         Dim rd, rd2 As SQLite.SQLiteDataReader

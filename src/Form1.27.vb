@@ -30,7 +30,7 @@ Partial Friend Class Form1
         ' Connection to rm.db3 in the application's startup folder. It is opened once and shared
         ' by every command and reader below. Inserts run on it while a reader on the same
         ' connection is still open.
-        Dim cn As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\rm.db3;Password=DB_PASSWORD")
+        Dim cn As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\rm.db3;Password=rm321")
         Dim dr, dr2, dr3, dr4 As SQLite.SQLiteDataReader
         ' a8 turns True when a layout row belongs to the menu "Sub Menu 1". It is cleared the
         ' first time a sub-menu row whose first label is "Sub Menu 1" is copied. Both branches of

@@ -21,7 +21,7 @@ Partial Class Form1
     Private Sub ExecuteUpgradeDB2352Local()
         ' The file location is fixed to the application's startup folder, so this method ignores
         ' dbpath entirely.
-        Dim mcon As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD")
+        Dim mcon As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         ' The AutomatedSales tables declare no key, so nothing stops two rows with the same
         ' SaleName.
         Dim createAutomatedSales As New SQLite.SQLiteCommand("CREATE TABLE AutomatedSales (SaleName text NOT NULL DEFAULT 'none', BuyQty real NOT NULL DEFAULT '0', GetPercentageOff  real NOT NULL DEFAULT '0')", mcon)
@@ -130,7 +130,7 @@ Partial Class Form1
     Private Sub ExecuteUpgradeDB2353()
         ' The file path comes from dbpath, set elsewhere in the form. It is joined into the
         ' connection string as is.
-        Dim mcon As New SQLite.SQLiteConnection("Data Source=" & dbpath & ";Password=DB_PASSWORD")
+        Dim mcon As New SQLite.SQLiteConnection("Data Source=" & dbpath & ";Password=rm321")
         Dim renameSetupTable As New SQLite.SQLiteCommand("ALTER TABLE Setup6 RENAME TO Setup6Old", mcon)
         ' Adds WaiterCopy and CompressReceipt to Setup6, both defaulting to 1 in this method.
         Dim createNewSetup As New SQLite.SQLiteCommand("CREATE TABLE Setup6 (DateFormat text NOT NULL DEFAULT 'none',  PostTaxInsertion logical NOT NULL DEFAULT 0,  ReceiptFontName text NOT NULL DEFAULT 'none',  ReceiptFontSize real NOT NULL DEFAULT '0',  ReceiptLogo logical NOT NULL DEFAULT 0,  ReceiptBarcode logical NOT NULL DEFAULT 0,  ReceiptCustomerName logical NOT NULL DEFAULT 0,  ReceiptCustomerAddress logical NOT NULL DEFAULT 0,  ReceiptCustomerPhone logical NOT NULL DEFAULT 0,  WaiterCopy logical NOT NULL DEFAULT 1,  KitchenBarFontName text NOT NULL DEFAULT 'none',  KitchenBarFontSize real NOT NULL DEFAULT '0',  CompressReceipt logical NOT NULL DEFAULT 1)", mcon)
@@ -211,7 +211,7 @@ Partial Class Form1
     ''' Setup6 here gives CompressReceipt a default of 0 instead of 1.
     ''' </summary>
     Private Sub ExecuteUpgradeDB2353Local()
-        Dim mcon As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD")
+        Dim mcon As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         Dim renameSetupTable As New SQLite.SQLiteCommand("ALTER TABLE Setup6 RENAME TO Setup6Old", mcon)
         ' CompressReceipt defaults to 0 here, so rows copied by this method get 0 where the dbpath
         ' variant gives 1.
@@ -280,7 +280,7 @@ Partial Class Form1
     ''' existing table is rebuilt.
     ''' </summary>
     Private Sub ExecuteUpgradeDB2358()
-        Dim mcon As New SQLite.SQLiteConnection("Data Source=" & dbpath & ";Password=DB_PASSWORD")
+        Dim mcon As New SQLite.SQLiteConnection("Data Source=" & dbpath & ";Password=rm321")
         ' Email is UNIQUE, so a second row with an email already present is rejected. Rows with a
         ' NULL Email are not limited by this, since SQLite treats NULLs as distinct.
         ' NumberOfInvoices starts at 0 when it is not given.
@@ -310,7 +310,7 @@ Partial Class Form1
     ''' folder.
     ''' </summary>
     Private Sub ExecuteUpgradeDB2358Local()
-        Dim mcon As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD")
+        Dim mcon As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         Dim createKYC As New SQLite.SQLiteCommand("CREATE TABLE KYC (FirstName VARCHAR(100),LastName VARCHAR(100),CreatedDate DATE,ReportedDate DATE,BusinessName VARCHAR(150),Email VARCHAR(150) UNIQUE,PhoneNumber VARCHAR(20),NumberOfInvoices INT DEFAULT 0,FirstInvoiceDate DATE,LastInvoiceDate DATE)", mcon)
         Dim updateVer As New SQLite.SQLiteCommand("UPDATE Setup SET dbver = @dbver, pass = '0'", mcon)
         updateVer.Parameters.AddWithValue("@dbver", "2.3581")

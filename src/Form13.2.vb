@@ -58,7 +58,7 @@ Partial Friend Class Form13
                             incase = incase + ",@reg" & q
                         End If
                     Next q
-                    SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD_PLACEHOLDER"
+                    SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
                     ' DateAndTime joins the first ten characters of Date with Time from character
                     ' 12 onward, giving the same shape as the bounds. BETWEEN is inclusive at both
                     ' ends. Ordering by DateAndTime puts List1 and List3 in time order.
@@ -141,7 +141,7 @@ Partial Friend Class Form13
                         ' Each invoice gets its own connection and line-item query. Tax2Total
                         ' collects this invoice's total, while Qc and Rc collect its tax1 and
                         ' tax2, all reset here.
-                        Tax2Total = 0 : Qc = 0 : Rc = 0 : SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD_PLACEHOLDER" : myconnect = New SQLite.SQLiteConnection(SQLConnectionString) : Command = New SQLite.SQLiteCommand("SELECT invoice.[Date] as invoice_date, [cross].lineID as line_id, [cross].price as cross_price, [cross].tax as cross_tax, [cross].tax2 as cross_tax2, [cross].invoiceID as cross_invoiceid FROM invoice,[cross] WHERE invoice.invoiceid=[cross].invoiceid and [cross].invoiceid= @invoiceID order by invoice.[Date]", myconnect)
+                        Tax2Total = 0 : Qc = 0 : Rc = 0 : SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321" : myconnect = New SQLite.SQLiteConnection(SQLConnectionString) : Command = New SQLite.SQLiteCommand("SELECT invoice.[Date] as invoice_date, [cross].lineID as line_id, [cross].price as cross_price, [cross].tax as cross_tax, [cross].tax2 as cross_tax2, [cross].invoiceID as cross_invoiceid FROM invoice,[cross] WHERE invoice.invoiceid=[cross].invoiceid and [cross].invoiceid= @invoiceID order by invoice.[Date]", myconnect)
                         Command.Parameters.AddWithValue("@invoiceID", GetItemString(List1, j)) : myconnect.Open() : myreader = Command.ExecuteReader
                         Do While myreader.Read()
                             ' The invoice total is rounded to Decimals1 places after every line,
@@ -422,7 +422,7 @@ Partial Friend Class Form13
                     Next a
                     ' Refunds are filtered by date alone. ToShortDateString drops the times chosen
                     ' in the pickers.
-                    SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD_PLACEHOLDER" : myconnect = New SQLite.SQLiteConnection(SQLConnectionString) : Command = New SQLite.SQLiteCommand("SELECT * FROM refunds WHERE Date BETWEEN @dt1 and @dt2 order by Date", myconnect) : Command.Parameters.AddWithValue("@dt1", CDate(ReportsDateFrom.ToShortDateString)) : Command.Parameters.AddWithValue("@dt2", CDate(ReportsDateTo.ToShortDateString)) : myconnect.Open() : Kp = 0 : myreader = Command.ExecuteReader
+                    SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321" : myconnect = New SQLite.SQLiteConnection(SQLConnectionString) : Command = New SQLite.SQLiteCommand("SELECT * FROM refunds WHERE Date BETWEEN @dt1 and @dt2 order by Date", myconnect) : Command.Parameters.AddWithValue("@dt1", CDate(ReportsDateFrom.ToShortDateString)) : Command.Parameters.AddWithValue("@dt2", CDate(ReportsDateTo.ToShortDateString)) : myconnect.Open() : Kp = 0 : myreader = Command.ExecuteReader
                     Do While myreader.Read()
                         IsListed = False
                         ' Each refund is checked against the listed invoices by id; the loop stops

@@ -248,7 +248,7 @@ Partial Friend Class Form13
 		
 		' Replaces the shared connection string and query with ones for the invoice database, so
 		' later code that reads these shared values sees the register query.
-		SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+		SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
 		' GROUP BY makes each register appear once, in sorted order.
 		SqlCommandString = "SELECT Register FROM Invoice GROUP BY Register ORDER BY Register"
 		

@@ -109,7 +109,7 @@ Partial Class Form15
                     End If
                     'determine how many records
                     Dim records As Integer
-                    SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+                    SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
                     ' Reads every line of the original invoice, whose number is in Text1, with
                     ' each item's description, ordered by lineid.
                     SqlCommandString = "select [cross].lineid as LineID,[cross].itemid as ItemID,inventory.itemdescription as Description,[cross].qty as Qty,[cross].price as Price,[cross].tax as Tax,[cross].tax2 as Tax2 from invoice,[cross],customer,inventory where invoice.invoiceid=[cross].invoiceid and customer.customerid=[cross].customerid and inventory.itemid=[cross].itemid and invoice.invoiceid = @invoiceid order by [cross].lineid "
@@ -140,7 +140,7 @@ Partial Class Form15
                     Dim total(ab - 1) As Single
                     Dim taxxx(ab - 1) As Single
                     Dim tax2x(ab - 1) As Single
-                    SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+                    SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
                     ' Same query as before, with the supply column added so it can be copied onto
                     ' the refund lines.
                     SqlCommandString = "select [cross].supply as Supply,[cross].lineid as LineID,[cross].itemid as ItemID,inventory.itemdescription as Description,[cross].qty as Qty,[cross].price as Price,[cross].tax as Tax,[cross].tax2 as Tax2 from invoice,[cross],customer,inventory where invoice.invoiceid=[cross].invoiceid and customer.customerid=[cross].customerid and inventory.itemid=[cross].itemid and invoice.invoiceid = @invoiceid order by [cross].lineid "

@@ -105,7 +105,7 @@ Partial Friend Class Form15
 
                 ' The connection string is replaced with the invoice database. The later Open*
                 ' helpers are called before each table is used again.
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
                 SqlCommandString = ("select [cross].lineid as LineID,[cross].itemid as ItemID,inventory.itemdescription as Description,[cross].qty as Qty,[cross].price as Price,[cross].tax as Tax,[cross].tax2 as Tax2 from invoice,[cross],customer,inventory where invoice.invoiceid=[cross].invoiceid and customer.customerid=[cross].customerid and inventory.itemid=[cross].itemid and invoice.invoiceid = @invoiceid order by [cross].lineid ")
                 con1 = New SQLiteConnection(SQLConnectionString)
                 cmd1 = New SQLiteCommand(SqlCommandString, con1)
@@ -139,7 +139,7 @@ Partial Friend Class Form15
                 ReDim taxGT(m - 1)
                 ReDim tax2GT(m - 1)
 
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
                 ' This is the same join with the supply column added. It is ordered by lineid
                 ' so that index j lines up across all the arrays.
                 SqlCommandString = ("select [cross].supply as Supply,[cross].lineid as LineID,[cross].itemid as ItemID,inventory.itemdescription as Description,[cross].qty as Qty,[cross].price as Price,[cross].tax as Tax,[cross].tax2 as Tax2 from invoice,[cross],customer,inventory where invoice.invoiceid=[cross].invoiceid and customer.customerid=[cross].customerid and inventory.itemid=[cross].itemid and invoice.invoiceid = @invoiceid order by [cross].lineid ")

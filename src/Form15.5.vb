@@ -235,7 +235,7 @@ Partial Friend Class Form15
 
         '=======================================DATABASE CONNECTION COMMANDS=================================================================
 
-        SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+        SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
         ' The query joins the cross rows with invoice, customer and inventory, so a cross row
         ' whose customer or item has no matching row is left off the receipt. Rows come back
         ' ordered by lineid.
@@ -268,7 +268,7 @@ Partial Friend Class Form15
         ' prints the current row, then moves forward to test for the end.
         Do While Not endoffile
 
-            SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+            SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
             SqlCommandString = "select [cross].lineid as LineID,[cross].itemid as ItemID,inventory.itemdescription as Description,[cross].qty as Qty,[cross].price as Price,[cross].tax as Tax,[cross].tax2 as Tax2 from invoice,[cross],customer,inventory where invoice.invoiceid=[cross].invoiceid and customer.customerid=[cross].customerid and inventory.itemid=[cross].itemid and invoice.invoiceid = @invoiceid order by [cross].lineid "
 
 

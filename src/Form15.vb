@@ -167,7 +167,7 @@ Partial Friend Class Form15
                         .List3.BeginUpdate()
                         .List7.BeginUpdate()
                         .List8.BeginUpdate()
-                        SQLConnectionString = "Data Source=" & dbpath & ";Password=<database-password>"
+                        SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
                         SqlCommandString = "select [cross].lineid as LineID,[cross].itemid as ItemID,inventory.itemdescription as Description,[cross].qty as Qty,[cross].price as Price,[cross].tax as Tax,[cross].tax2 as Tax2 from invoice,[cross],customer,inventory where invoice.invoiceid=[cross].invoiceid and customer.customerid=[cross].customerid and inventory.itemid=[cross].itemid and invoice.invoiceid = @invoiceid order by [cross].lineid "
                         sqlconnection1 = New SQLiteConnection(SQLConnectionString)
                         command = New SQLiteCommand(SqlCommandString, sqlconnection1)
@@ -185,7 +185,7 @@ Partial Friend Class Form15
 
 
                         QtyTotal = 0
-                        SQLConnectionString = "Data Source=" & dbpath & ";Password=<database-password>"
+                        SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
                         ' The invoice lines are ordered by lineid and loaded into BindingSource1,
                         ' which the paging loop and the tax grouping both walk.
                         SqlCommandString = "select [cross].lineid as LineID,[cross].itemid as ItemID,inventory.itemdescription as Description,[cross].qty as Qty,[cross].price as Price,[cross].tax as Tax,[cross].tax2 as Tax2 from invoice,[cross],customer,inventory where invoice.invoiceid=[cross].invoiceid and customer.customerid=[cross].customerid and inventory.itemid=[cross].itemid and invoice.invoiceid = @invoiceid order by [cross].lineid "

@@ -32,7 +32,7 @@ Partial Friend Class Form16
         CenterForm(Me)
         ' SQLConnectionString is shared, so later queries elsewhere also connect with these
         ' settings.
-        SQLConnectionString = "Data Source=" & dbpath & ";" & "Password=" & "YOUR_DB_PASSWORD"
+        SQLConnectionString = "Data Source=" & dbpath & ";" & "Password=" & "rm321"
         SqlCommandString = "select * from employee "
         Dim mycn As New  _
         SQLiteConnection(SQLConnectionString)

@@ -858,7 +858,7 @@ Partial Friend Class Form2
             If Trim(Text1.Text) <> "" Then
 
                 'Search the databasefolder after the table name
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
 
                 Dim cn As New SQLiteConnection(SQLConnectionString)
                 'Fill the array with the values of the database

@@ -555,7 +555,7 @@ Partial Friend Class Form20
 
             ' These assignments replace the shared connection and command strings, so any code
             ' that reads them afterwards sees this join.
-            SqlConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+            SqlConnectionString = "Data Source=" & dbpath & ";Password=rm321"
             SqlCommandString = "select employee.empfn, employee.empln, employee.commision, [cross].itemid, [cross].price, [cross].qty, invoice.[Date], inventory.comm from invoice,[cross],inventory,employee where invoice.invoiceid=[cross].invoiceid and [cross].itemid=inventory.itemid and invoice.salesperson=employee.empnumber order by invoice.[Date]"
             mycon = New SQLiteConnection(SqlConnectionString)
             mycmd1 = New SQLiteCommand(SqlCommandString, mycon)

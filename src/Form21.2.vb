@@ -41,7 +41,7 @@ Partial Friend Class Form21
             If Trim(Text14.Text) <> "" Then
                 ' This assignment also sets the shared SQLConnectionString that Text2_Leave later
                 ' uses to open its own connection.
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=<db-password>"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
                 Dim Sql As String
                 Dim Cnn As New SQLiteConnection(SQLConnectionString)
                 Dim reader As SQLiteDataReader
@@ -104,7 +104,7 @@ Partial Friend Class Form21
         If AutoComplete Then
             AutoComplete = False
             If Trim(Text15.Text) <> "" Then
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=<db-password>"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
                 Dim Sql As String
                 Dim Cnn As New SQLiteConnection(SQLConnectionString)
                 Dim reader As SQLiteDataReader
@@ -170,7 +170,7 @@ Partial Friend Class Form21
         If AutoComplete Then
             AutoComplete = False
             If Trim(Text2.Text) <> "" Then
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=<db-password>"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
                 Dim Sql As String
                 Dim Cnn As New SQLiteConnection(SQLConnectionString)
                 Dim reader As SQLiteDataReader
@@ -454,7 +454,7 @@ Partial Friend Class Form21
         If AutoComplete Then
             AutoComplete = False
             If Trim(Text3.Text) <> "" Then
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=<db-password>"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
                 Dim Sql As String
                 Dim Cnn As New SQLiteConnection(SQLConnectionString)
                 Dim reader As SQLiteDataReader

@@ -165,7 +165,7 @@ Partial Friend Class Form21
                 Dim SPos, StrLn, TxSel As Short
 
                 ' The shared connection string is rebuilt from dbpath before every lookup.
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
 
 
                 Dim DBConnect As New SQLiteConnection(SQLConnectionString)

@@ -186,7 +186,7 @@ Partial Class Form22
 
         ' Overwrites the shared connection and command strings, so any later code reading
         ' SqlCommandString gets this appointments query.
-        SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+        SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
         ' Joins each appointment to its employee and keeps only bookings on @date1. Ordering by
         ' FromTime1 and then employee means earlier bookings reach a cell first, and overlapping
         ' ones are appended after them.
@@ -388,7 +388,7 @@ Partial Class Form22
         Dim UseA As Boolean
         Dim column As DataGridViewColumn
 
-        SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+        SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
         ' This query has no date filter, so bookings outside d1 to d2 are read and then skipped by
         ' the day loop.
         SqlCommandString = "select appointments.FromTime, appointments.FromTime1," & _

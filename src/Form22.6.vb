@@ -440,7 +440,7 @@ Partial Friend Class Form22
             AutoComplete = False
             If Trim(Text4.Text) <> "" Then
                 ' The connection string is rebuilt from dbpath before every lookup.
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
                 Dim conn As SQLiteConnection
                 conn = New SQLiteConnection(SQLConnectionString)
                 Dim cmd As New SQLiteCommand("SELECT * FROM Customer WHERE (FName || ' ' || Lname) LIKE @Text4 " & _
@@ -580,7 +580,7 @@ Partial Friend Class Form22
         If AutoComplete = True Then
             AutoComplete = False
             If Trim(Text6.Text) <> "" Then
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
                 Dim conn As SQLiteConnection
                 conn = New SQLiteConnection(SQLConnectionString)
                 Dim cmd As New SQLiteCommand("SELECT * FROM Customer WHERE home LIKE @Text6 " & _

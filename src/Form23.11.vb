@@ -11,7 +11,7 @@ Partial Friend Class Form23
     Private Sub invoiceACCDB()
         ' Application.StartupPath ties the source file to the executable's folder rather than the
         ' current working directory.
-        Dim accessConn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;")
+        Dim accessConn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim sqliteConn As SQLiteConnection
         Dim reader As OleDbDataReader
         Dim readerCmd As New OleDbCommand("SELECT * FROM invoice", accessConn)
@@ -25,7 +25,7 @@ Partial Friend Class Form23
 
         ' The Password keyword makes System.Data.SQLite open RM.db3 as an encrypted database, so
         ' it must match the key the file was created with.
-        sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD_PLACEHOLDER")
+        sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteConn.Open()
 
         ' On an empty source table the loop body never runs, k stays unchanged, and the delete and
@@ -76,7 +76,7 @@ Partial Friend Class Form23
     ''' clears the source and continues with supplierID.
     ''' </summary>
     Private Sub inventoryACCDB()
-        Dim accessConn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;")
+        Dim accessConn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim sqliteConn As SQLiteConnection
         Dim reader As OleDbDataReader
         Dim readerCmd As New OleDbCommand("SELECT * FROM inventory", accessConn)
@@ -85,7 +85,7 @@ Partial Friend Class Form23
         accessConn.Open()
         reader = readerCmd.ExecuteReader()
 
-        sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD_PLACEHOLDER")
+        sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteConn.Open()
         While reader.Read() = True
             ' Values are bound by parameter name, not by position. Each @name in VALUES must have
@@ -129,7 +129,7 @@ Partial Friend Class Form23
     ''' Copies supplier rows into RM.db3, clears the source and continues with markupACCDB.
     ''' </summary>
     Private Sub supplierACCDB()
-        Dim accessConn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;")
+        Dim accessConn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim sqliteConn As SQLiteConnection
         Dim reader As OleDbDataReader
         ' SELECT * reads every column, but only the four named in the INSERT reach RM.db3. Because
@@ -140,7 +140,7 @@ Partial Friend Class Form23
         accessConn.Open()
         reader = readerCmd.ExecuteReader()
 
-        sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD_PLACEHOLDER")
+        sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteConn.Open()
         While reader.Read() = True
             ' supplierid comes last in the column list, but binding by name keeps each value in
@@ -170,7 +170,7 @@ Partial Friend Class Form23
     ''' continues with customerACCDB.
     ''' </summary>
     Private Sub markupACCDB()
-        Dim accessConn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;")
+        Dim accessConn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim sqliteConn As SQLiteConnection
         Dim reader As OleDbDataReader
         Dim readerCmd As New OleDbCommand("SELECT * FROM Markup", accessConn)
@@ -179,7 +179,7 @@ Partial Friend Class Form23
         accessConn.Open()
         reader = readerCmd.ExecuteReader()
 
-        sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD_PLACEHOLDER")
+        sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteConn.Open()
         While reader.Read() = True
             ' Class is the same field inventory rows carry, so both tables keep the same class
@@ -208,7 +208,7 @@ Partial Friend Class Form23
     ''' empties the target table.
     ''' </summary>
     Private Sub customerACCDB()
-        Dim accessConn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;")
+        Dim accessConn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim sqliteConn As SQLiteConnection
         Dim reader As OleDbDataReader
         Dim readerCmd As New OleDbCommand("SELECT * FROM Customer", accessConn)
@@ -220,7 +220,7 @@ Partial Friend Class Form23
         accessConn.Open()
         reader = readerCmd.ExecuteReader()
 
-        sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD_PLACEHOLDER")
+        sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteConn.Open()
         ' Clears the SQLite Customer table so the result holds only what rm.pos supplies. For
         ' example, if RM.db3 already held 3 customers and rm.pos holds 50, the table ends with 50
@@ -274,7 +274,7 @@ Partial Friend Class Form23
     ''' continues with appointmentsACCDB.
     ''' </summary>
     Private Sub crossACCDB()
-        Dim accessConn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;")
+        Dim accessConn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim sqliteConn As SQLiteConnection
         Dim reader As OleDbDataReader
         ' Cross is bracketed in both databases because CROSS is an SQL keyword (as in CROSS JOIN).
@@ -284,7 +284,7 @@ Partial Friend Class Form23
         accessConn.Open()
         reader = readerCmd.ExecuteReader()
 
-        sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD_PLACEHOLDER")
+        sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteConn.Open()
         While reader.Read() = True
             ' invoiceid, itemid and customerid are copied as stored, with no check that the
@@ -316,7 +316,7 @@ Partial Friend Class Form23
     ''' Copies appointment rows into RM.db3, clears the source and continues with employeeACCDB.
     ''' </summary>
     Private Sub appointmentsACCDB()
-        Dim accessConn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;")
+        Dim accessConn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim sqliteConn As SQLiteConnection
         Dim reader As OleDbDataReader
         Dim readerCmd As New OleDbCommand("SELECT * FROM Appointments", accessConn)
@@ -325,7 +325,7 @@ Partial Friend Class Form23
         accessConn.Open()
         reader = readerCmd.ExecuteReader()
 
-        sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD_PLACEHOLDER")
+        sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteConn.Open()
         While reader.Read() = True
             ' Date needs brackets as a column name. FromTime, FromTime1 and ToTime are copied as
@@ -360,7 +360,7 @@ Partial Friend Class Form23
     ''' timeclockACCDB.
     ''' </summary>
     Private Sub employeeACCDB()
-        Dim accessConn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;")
+        Dim accessConn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim sqliteConn As SQLiteConnection
         Dim reader As OleDbDataReader
         Dim readerCmd As New OleDbCommand("SELECT * FROM Employee", accessConn)
@@ -369,7 +369,7 @@ Partial Friend Class Form23
         accessConn.Open()
         reader = readerCmd.ExecuteReader()
 
-        sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD_PLACEHOLDER")
+        sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteConn.Open()
         While reader.Read() = True
             ' Each column appears three times: in the column list, in VALUES and in an

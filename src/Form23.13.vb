@@ -10,7 +10,7 @@ Partial Friend Class Form23
 
         ' Both database files are looked up in the executable's own folder, so they must sit
         ' beside the program when it runs.
-        Dim connection As New System.Data.OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;")
+        Dim connection As New System.Data.OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim cmd As New System.Data.OleDb.OleDbCommand("SELECT * FROM setup2", connection)
         Dim ReaderX As System.Data.OleDb.OleDbDataReader
         ' Prepared now but only run after the insert loop has finished, so the Access rows are
@@ -24,7 +24,7 @@ Partial Friend Class Form23
         ReaderX = cmd.ExecuteReader
 
 
-        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         connection2.Open()
         ' Clearing the SQLite table before inserting means a rerun replaces setup2 instead of
         ' adding a second set of rows beside the first.
@@ -115,7 +115,7 @@ Partial Friend Class Form23
     Private Sub setup3ACCDB()
 
 
-        Dim connection As New System.Data.OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;")
+        Dim connection As New System.Data.OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim cmd As New System.Data.OleDb.OleDbCommand("SELECT * FROM setup3", connection)
         Dim ReaderX As System.Data.OleDb.OleDbDataReader
         ' As in every method here, this runs only after the whole table has been copied.
@@ -126,7 +126,7 @@ Partial Friend Class Form23
         ReaderX = cmd.ExecuteReader
 
 
-        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         connection2.Open()
         ' Clears the SQLite setup3 table first, so only the rows copied now remain in it.
         Dim cmd2 = New SQLite.SQLiteCommand("DELETE FROM setup3", connection2)
@@ -185,7 +185,7 @@ Partial Friend Class Form23
     Private Sub setup4ACCDB()
 
 
-        Dim connection As New System.Data.OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;")
+        Dim connection As New System.Data.OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim cmd As New System.Data.OleDb.OleDbCommand("SELECT * FROM setup4", connection)
         Dim ReaderX As System.Data.OleDb.OleDbDataReader
         Dim Deletecmd As New System.Data.OleDb.OleDbCommand("DELETE FROM setup4", connection)
@@ -195,7 +195,7 @@ Partial Friend Class Form23
         ReaderX = cmd.ExecuteReader
 
 
-        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         connection2.Open()
         ' A rerun leaves only this run's rows in the SQLite setup4 table.
         Dim cmd2 = New SQLite.SQLiteCommand("DELETE FROM setup4", connection2)
@@ -260,7 +260,7 @@ Partial Friend Class Form23
     Private Sub setup5ACCDB()
 
 
-        Dim connection As New System.Data.OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;")
+        Dim connection As New System.Data.OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim cmd As New System.Data.OleDb.OleDbCommand("SELECT * FROM setup5", connection)
         Dim ReaderX As System.Data.OleDb.OleDbDataReader
         Dim Deletecmd As New System.Data.OleDb.OleDbCommand("DELETE FROM setup5", connection)
@@ -270,7 +270,7 @@ Partial Friend Class Form23
         ReaderX = cmd.ExecuteReader
 
 
-        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         connection2.Open()
         ' The SQLite setup5 table is emptied before the copy.
         Dim cmd2 = New SQLite.SQLiteCommand("DELETE FROM setup5", connection2)
@@ -321,7 +321,7 @@ Partial Friend Class Form23
     Private Sub setup6ACCDB()
 
 
-        Dim connection As New System.Data.OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;")
+        Dim connection As New System.Data.OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim cmd As New System.Data.OleDb.OleDbCommand("SELECT * FROM setup6", connection)
         Dim ReaderX As System.Data.OleDb.OleDbDataReader
         Dim Deletecmd As New System.Data.OleDb.OleDbCommand("DELETE FROM setup6", connection)
@@ -331,7 +331,7 @@ Partial Friend Class Form23
         ReaderX = cmd.ExecuteReader
 
 
-        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         connection2.Open()
         ' Emptied first so the target ends up with only the rows read from Access.
         Dim cmd2 = New SQLite.SQLiteCommand("DELETE FROM setup6", connection2)
@@ -383,7 +383,7 @@ Partial Friend Class Form23
     Private Sub waitlistACCDB()
 
 
-        Dim connection As New System.Data.OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;")
+        Dim connection As New System.Data.OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim cmd As New System.Data.OleDb.OleDbCommand("SELECT * FROM waitlist", connection)
         Dim ReaderX As System.Data.OleDb.OleDbDataReader
         Dim Deletecmd As New System.Data.OleDb.OleDbCommand("DELETE FROM waitlist", connection)
@@ -395,7 +395,7 @@ Partial Friend Class Form23
 
         ' No DELETE is run on this connection, so rows that RM.db3 already holds in waitlist are
         ' kept.
-        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         connection2.Open()
 
 

@@ -11,7 +11,7 @@ Partial Class Form23
     Private Sub floorACCDB()
         ' Connects to rm.pos through the ACE OLE DB provider, with the file path built from the
         ' startup folder.
-        Dim access As New cod.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "\rm.pos;Jet OLEDB:Database Password=<password>;")
+        Dim access As New cod.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim sqlite As SQL.SQLiteConnection
         Dim oledbcmd As New cod.OleDbCommand("SELECT * FROM floor", access)
         Dim sqlitecmd As SQL.SQLiteCommand
@@ -28,7 +28,7 @@ Partial Class Form23
 
         ' Each method opens its own connection to RM.db3 and closes it before chaining on, so no
         ' SQLite connection is carried from one table to the next.
-        sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=<password>")
+        sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         sqlite.Open()
 
         ' Clears the destination before any rows arrive. Without this step, running the copy again
@@ -146,7 +146,7 @@ Partial Class Form23
     ''' SQLite table, so the copied rows are added to any rows already there.
     ''' </summary>
     Private Sub modifierbuttonsACCDB()
-        Dim access As New cod.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "\rm.pos;Jet OLEDB:Database Password=<password>;")
+        Dim access As New cod.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim sqlite As SQL.SQLiteConnection
         Dim oledbcmd As New cod.OleDbCommand("SELECT * FROM modifierbuttons", access)
         Dim delete As New cod.OleDbCommand("DELETE FROM modifierbuttons", access)
@@ -156,7 +156,7 @@ Partial Class Form23
         Dim reader As cod.OleDbDataReader
         reader = oledbcmd.ExecuteReader
 
-        sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=<password>")
+        sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         sqlite.Open()
 
         Do While reader.Read = True
@@ -197,7 +197,7 @@ Partial Class Form23
     ''' Copies modifiers, two columns per row, adding to the SQLite table without clearing it first.
     ''' </summary>
     Private Sub modifiersACCDB()
-        Dim access As New cod.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "\rm.pos;Jet OLEDB:Database Password=<password>;")
+        Dim access As New cod.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim sqlite As SQL.SQLiteConnection
         Dim oledbcmd As New cod.OleDbCommand("SELECT * FROM modifiers", access)
         Dim delete As New cod.OleDbCommand("DELETE FROM modifiers", access)
@@ -207,7 +207,7 @@ Partial Class Form23
         Dim reader As cod.OleDbDataReader
         reader = oledbcmd.ExecuteReader
 
-        sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=<password>")
+        sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         sqlite.Open()
 
         Do While reader.Read = True
@@ -238,7 +238,7 @@ Partial Class Form23
     ''' again replaces the copied rows instead of adding to them.
     ''' </summary>
     Private Sub submenubuttonsACCDB()
-        Dim access As New cod.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "\rm.pos;Jet OLEDB:Database Password=<password>;")
+        Dim access As New cod.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim sqlite As SQL.SQLiteConnection
         Dim oledbcmd As New cod.OleDbCommand("SELECT * FROM submenubuttons", access)
         Dim sqlitecmd As SQL.SQLiteCommand
@@ -249,7 +249,7 @@ Partial Class Form23
         Dim reader As cod.OleDbDataReader
         reader = oledbcmd.ExecuteReader
 
-        sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=<password>")
+        sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         sqlite.Open()
 
         ' The destination is cleared before the Access reader is read, so if the loop later
@@ -289,7 +289,7 @@ Partial Class Form23
     ''' Copies the ChargeItPro rows into SQLite, adding to any rows already there.
     ''' </summary>
     Private Sub ChargeItProACCDB()
-        Dim access As New cod.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "\rm.pos;Jet OLEDB:Database Password=<password>;")
+        Dim access As New cod.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim sqlite As SQL.SQLiteConnection
         Dim oledbcmd As New cod.OleDbCommand("SELECT * FROM ChargeItPro", access)
         Dim delete As New cod.OleDbCommand("DELETE FROM ChargeItPro", access)
@@ -299,7 +299,7 @@ Partial Class Form23
         Dim reader As cod.OleDbDataReader
         reader = oledbcmd.ExecuteReader
 
-        sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=<password>")
+        sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         sqlite.Open()
 
         Do While reader.Read = True
@@ -333,7 +333,7 @@ Partial Class Form23
     ''' together with one other field.
     ''' </summary>
     Private Sub CouponClassACCDB()
-        Dim access As New cod.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "\rm.pos;Jet OLEDB:Database Password=<password>;")
+        Dim access As New cod.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim sqlite As SQL.SQLiteConnection
         Dim oledbcmd As New cod.OleDbCommand("SELECT * FROM CouponClass", access)
         Dim delete As New cod.OleDbCommand("DELETE FROM CouponClass", access)
@@ -343,7 +343,7 @@ Partial Class Form23
         Dim reader As cod.OleDbDataReader
         reader = oledbcmd.ExecuteReader
 
-        sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=<password>")
+        sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         sqlite.Open()
 
         Do While reader.Read = True
@@ -376,7 +376,7 @@ Partial Class Form23
     ''' </summary>
     Private Sub CouponDateACCDB()
 
-        Dim access As New cod.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "\rm.pos;Jet OLEDB:Database Password=<password>;")
+        Dim access As New cod.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim sqlite As SQL.SQLiteConnection
         Dim oledbcmd As New cod.OleDbCommand("SELECT * FROM CouponDate", access)
         Dim delete As New cod.OleDbCommand("DELETE FROM CouponDate", access)
@@ -386,7 +386,7 @@ Partial Class Form23
         Dim reader As cod.OleDbDataReader
         reader = oledbcmd.ExecuteReader
 
-        sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=<password>")
+        sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         sqlite.Open()
 
         Do While reader.Read = True
@@ -415,7 +415,7 @@ Partial Class Form23
     ''' Copies CouponDay, pairing each cpncode with a CpnDay value.
     ''' </summary>
     Private Sub CouponDayACCDB()
-        Dim access As New cod.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "\rm.pos;Jet OLEDB:Database Password=<password>;")
+        Dim access As New cod.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim sqlite As SQL.SQLiteConnection
         Dim oledbcmd As New cod.OleDbCommand("SELECT * FROM CouponDay", access)
         Dim delete As New cod.OleDbCommand("DELETE FROM CouponDay", access)
@@ -425,7 +425,7 @@ Partial Class Form23
         Dim reader As cod.OleDbDataReader
         reader = oledbcmd.ExecuteReader
 
-        sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=<password>")
+        sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         sqlite.Open()
 
         Do While reader.Read = True
@@ -455,7 +455,7 @@ Partial Class Form23
     ''' with the other locals here but assigned the same way as in the methods above.
     ''' </summary>
     Private Sub CouponItemACCDB()
-        Dim access As New cod.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "\rm.pos;Jet OLEDB:Database Password=<password>;")
+        Dim access As New cod.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim sqlite As SQL.SQLiteConnection
         Dim oledbcmd As New cod.OleDbCommand("SELECT * FROM CouponItem", access)
         Dim delete As New cod.OleDbCommand("DELETE FROM CouponItem", access)
@@ -465,7 +465,7 @@ Partial Class Form23
 
         reader = oledbcmd.ExecuteReader
 
-        sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=<password>")
+        sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         sqlite.Open()
 
         Do While reader.Read = True

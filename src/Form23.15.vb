@@ -22,7 +22,7 @@ Partial Friend Class Form23
     ''' first, so rows already there are kept and the copied rows are added after them.
     ''' </summary>
     Private Sub CouponLinesACCDB()
-        Dim myaccessconn4 As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=DB_PASSWORD;")
+        Dim myaccessconn4 As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim sqliteconn As SQLiteConnection
         Dim dr As OleDbDataReader
         Dim mycmd As OleDbCommand = New OleDbCommand("SELECT * FROM CouponLines", myaccessconn4)
@@ -32,7 +32,7 @@ Partial Friend Class Form23
         ' The reader stays open for the whole copy and is closed only after the Access DELETE
         ' below has run on the same connection.
         dr = mycmd.ExecuteReader()
-        sqliteconn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD")
+        sqliteconn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteconn.Open()
 
         While dr.Read
@@ -83,7 +83,7 @@ Partial Friend Class Form23
     ''' emptied first. A rerun therefore replaces the coupons instead of adding duplicate rows.
     ''' </summary>
     Private Sub CouponsACCDB()
-        Dim myaccessconn4 As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=DB_PASSWORD;")
+        Dim myaccessconn4 As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim sqliteconn As SQLiteConnection
         Dim dr As OleDbDataReader
         Dim mycmd As OleDbCommand = New OleDbCommand("SELECT * FROM Coupons", myaccessconn4)
@@ -92,7 +92,7 @@ Partial Friend Class Form23
 
         myaccessconn4.Open()
         dr = mycmd.ExecuteReader()
-        sqliteconn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD")
+        sqliteconn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteconn.Open()
         'Clean the Coupons table before pasting the contents
         sqliteman = New SQLiteCommand("DELETE FROM Coupons", sqliteconn)
@@ -132,7 +132,7 @@ Partial Friend Class Form23
     ''' table without clearing it, then empties the Access table.
     ''' </summary>
     Private Sub CouponTimeACCDB()
-        Dim myaccessconn4 As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=DB_PASSWORD;")
+        Dim myaccessconn4 As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim sqliteconn As SQLiteConnection
         Dim dr As OleDbDataReader
         Dim mycmd As OleDbCommand = New OleDbCommand("SELECT * FROM CouponTime", myaccessconn4)
@@ -140,7 +140,7 @@ Partial Friend Class Form23
 
         myaccessconn4.Open()
         dr = mycmd.ExecuteReader()
-        sqliteconn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD")
+        sqliteconn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteconn.Open()
 
         While dr.Read
@@ -171,7 +171,7 @@ Partial Friend Class Form23
     ''' upgrade routines, reports completion and restarts the application.
     ''' </summary>
     Private Sub AppointmentsSetupACCDB()
-        Dim myaccessconn4 As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=DB_PASSWORD;")
+        Dim myaccessconn4 As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=rm321;")
         Dim sqliteconn As SQLiteConnection
         Dim dr As OleDbDataReader
         Dim mycmd As OleDbCommand = New OleDbCommand("SELECT * FROM AppointmentsSetup", myaccessconn4)
@@ -180,7 +180,7 @@ Partial Friend Class Form23
 
         myaccessconn4.Open()
         dr = mycmd.ExecuteReader()
-        sqliteconn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD")
+        sqliteconn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteconn.Open()
         'Clean the AppointmentsSetup table before pasting the contents
         sqliteman = New SQLiteCommand("DELETE FROM AppointmentsSetup", sqliteconn)

@@ -11,7 +11,7 @@ Partial Class Form23
     ''' </summary>
     Private Sub UpgradeToNewButtons()
 
-        Dim cn As New SQLite.SQLiteConnection("Data Source=" & dbpath & ";Password=DB_PASSWORD_PLACEHOLDER")
+        Dim cn As New SQLite.SQLiteConnection("Data Source=" & dbpath & ";Password=rm321")
 
         ' dr is used twice: first for the Setup2 rows, then for the Setup3/4/5 join. dr9 serves
         ' the two sub-menu source tables, dr8 the single setup row read for printer flags, and dr7

@@ -4,7 +4,7 @@ Partial Class Form23
 
     Private Sub UpgradeSupplyPricesInCrossTable()
 
-        Dim cn As New SQLiteConnection("Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD")
+        Dim cn As New SQLiteConnection("Data Source=" & dbpath & ";Password=rm321")
         ' Only cross rows with Supply = 0 and a matching Inventory ItemID change; without EXISTS,
         ' unmatched zero rows would get NULL from the subquery.
         Dim cm As New SQLiteCommand("UPDATE [cross] SET Supply = (SELECT SupplyPrice FROM Inventory WHERE Inventory.ItemID = [cross].ItemID) WHERE EXISTS (SELECT SupplyPrice FROM Inventory WHERE Inventory.ItemID = [cross].ItemID) and Supply =0", cn)

@@ -22,14 +22,14 @@ Partial Friend Class Form23
 
 		' The SQLite file is found through Application.StartupPath, so RM.db3 must sit beside the
 		' running executable. The connection stays open through the whole insert loop.
-		cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+		cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
 		Dim cmd1 As New SQLiteCommand("SELECT * FROM Markup", cn)
 		cn.Open()
 		dr1 = cmd1.ExecuteReader()
 
 		' DSN-less ODBC string: the relative Dbq file name rm229.mdb is looked up in DefaultDir
 		' C:\POS, so the source location is fixed whatever folder the program runs from.
-		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
+		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 		'Open the Access Database..........
 
 		rs1.Open(strcn)
@@ -96,7 +96,7 @@ Partial Friend Class Form23
 		Dim table As DataTable
 		Dim recordSet As New ADODB.Recordset
 
-		cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+		cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
 		Dim cmd1 As New SQLiteCommand("SELECT * FROM Setup", cn)
 		cn.Open()
 		dr1 = cmd1.ExecuteReader()
@@ -110,7 +110,7 @@ Partial Friend Class Form23
 		cmd1 = New SQLiteCommand("DELETE FROM Setup", cn)
 		cmd1.ExecuteNonQuery()
 
-		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
+		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 		'Open the Access Database..........
 
 		rs1.Open(strcn)
@@ -207,12 +207,12 @@ Partial Friend Class Form23
 		Dim table As DataTable
 		Dim recordSet As New ADODB.Recordset
 
-		cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+		cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
 		Dim cmd1 As New SQLiteCommand("SELECT * FROM Supplier", cn)
 		cn.Open()
 		dr1 = cmd1.ExecuteReader()
 
-		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
+		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 		'Open the Access Database..........
 
 		rs1.Open(strcn)
@@ -285,7 +285,7 @@ Partial Friend Class Form23
 		Dim table As DataTable
 		Dim recordSet As New ADODB.Recordset
 
-		cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+		cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
 		Dim cmd1 As New SQLiteCommand("SELECT * FROM setup2", cn)
 		cn.Open()
 		dr1 = cmd1.ExecuteReader()
@@ -294,7 +294,7 @@ Partial Friend Class Form23
 		cmd1 = New SQLiteCommand("DELETE FROM Setup2", cn)
 		cmd1.ExecuteNonQuery()
 
-		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
+		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 		'Open the Access Database..........
 
 		rs1.Open(strcn)
@@ -383,12 +383,12 @@ Partial Friend Class Form23
 		Dim table As DataTable
 		Dim recordSet As New ADODB.Recordset
 
-		cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+		cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
 		Dim cmd1 As New SQLiteCommand("SELECT * FROM waitlist", cn)
 		cn.Open()
 		dr1 = cmd1.ExecuteReader()
 
-		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
+		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 		'Open the Access Database..........
 
 		rs1.Open(strcn)

@@ -32,14 +32,14 @@ Partial Friend Class Form23
         ' located from the fixed folder in the ODBC string below, so the two can sit in different
         ' places.
         myConnection = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;" &
-             "Password=DB_PASSWORD")
+             "Password=rm321")
         Dim sc As New SQLiteCommand("SELECT * FROM modifierbuttons", myConnection)
         myConnection.Open()
         reader = sc.ExecuteReader()
 
         ' The Access file is reached through the ODBC Access driver; Dbq gives the file name and
         ' DefaultDir the folder it is looked up in.
-        str = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=DB_PASSWORD;"
+        str = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         adocn.Open(str)
         ' Execute returns a forward-only ADO recordset holding the whole old table, which Fill
         ' then turns into a DataTable.
@@ -117,12 +117,12 @@ Partial Friend Class Form23
         Dim reader As SQLiteDataReader
         Dim rs As New ADODB.Recordset
         myConnection = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;" &
-             "Password=DB_PASSWORD")
+             "Password=rm321")
         Dim sc As New SQLiteCommand("SELECT * FROM modifiers", myConnection)
         myConnection.Open()
         reader = sc.ExecuteReader()
 
-        str = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=DB_PASSWORD;"
+        str = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         adocn.Open(str)
         rs = adocn.Execute("SELECT * FROM modifiers")
 
@@ -177,7 +177,7 @@ Partial Friend Class Form23
         Dim reader As SQLiteDataReader
         Dim rs As New ADODB.Recordset
         myConnection = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;" &
-             "Password=DB_PASSWORD")
+             "Password=rm321")
         Dim sc As New SQLiteCommand("SELECT * FROM submenubuttons", myConnection)
         myConnection.Open()
         reader = sc.ExecuteReader()
@@ -187,7 +187,7 @@ Partial Friend Class Form23
         sc = New SQLiteCommand("DELETE FROM submenubuttons", myConnection)
         sc.ExecuteNonQuery()
 
-        str = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=DB_PASSWORD;"
+        str = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         adocn.Open(str)
         rs = adocn.Execute("SELECT * FROM submenubuttons")
 
@@ -249,12 +249,12 @@ Partial Friend Class Form23
         Dim reader As SQLiteDataReader
         Dim rs As New ADODB.Recordset
         myConnection = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;" &
-             "Password=DB_PASSWORD")
+             "Password=rm321")
         Dim sc As New SQLiteCommand("SELECT * FROM XCHARGE", myConnection)
         myConnection.Open()
         reader = sc.ExecuteReader()
 
-        str = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=DB_PASSWORD;"
+        str = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         adocn.Open(str)
         rs = adocn.Execute("SELECT * FROM XCHARGE")
 
@@ -311,12 +311,12 @@ Partial Friend Class Form23
         Dim reader As SQLiteDataReader
         Dim rs As New ADODB.Recordset
         myConnection = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;" &
-             "Password=DB_PASSWORD")
+             "Password=rm321")
         Dim sc As New SQLiteCommand("SELECT * FROM Employee", myConnection)
         myConnection.Open()
         reader = sc.ExecuteReader()
 
-        str = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=DB_PASSWORD;"
+        str = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         adocn.Open(str)
         rs = adocn.Execute("SELECT * FROM Employee")
 
@@ -406,12 +406,12 @@ Partial Friend Class Form23
         Dim reader As SQLiteDataReader
         Dim rs As New ADODB.Recordset
         myConnection = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;" &
-             "Password=DB_PASSWORD")
+             "Password=rm321")
         Dim sc As New SQLiteCommand("SELECT * FROM timeclock", myConnection)
         myConnection.Open()
         reader = sc.ExecuteReader()
 
-        str = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=DB_PASSWORD;"
+        str = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         adocn.Open(str)
         rs = adocn.Execute("SELECT * FROM timeclock")
 

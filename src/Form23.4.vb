@@ -28,7 +28,7 @@ Partial Friend Class Form23
         rs = New ADODB.Recordset
         ' RM.db3 is looked for in the program's startup folder, so the target database sits beside
         ' the executable. Every table method builds this same string.
-        dbcon = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=YOUR_DB_PASSWORD")
+        dbcon = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
 
         Dim MyCommand As System.Data.SQLite.SQLiteCommand = New System.Data.SQLite.SQLiteCommand("SELECT * FROM floor", dbcon)
         dbcon.Open()
@@ -42,7 +42,7 @@ Partial Friend Class Form23
 
         ' The Access file is named without a folder, and C:\POS is passed as the driver's default
         ' directory.
-        temppass = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
+        temppass = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 
         cn.Open(temppass, "", "", -1)
         rs = cn.Execute("SELECT * FROM floor")
@@ -183,13 +183,13 @@ Partial Friend Class Form23
         Dim rs As ADODB.Recordset
         Dim dt As DataTable
         rs = New ADODB.Recordset
-        dbcon = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=YOUR_DB_PASSWORD")
+        dbcon = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
 
         Dim MyCommand As System.Data.SQLite.SQLiteCommand = New System.Data.SQLite.SQLiteCommand("SELECT * FROM accounting", dbcon)
         dbcon.Open()
         lreader = MyCommand.ExecuteReader()
 
-        temppass = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
+        temppass = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 
         cn.Open(temppass, "", "", -1)
         rs = cn.Execute("SELECT * FROM accounting")
@@ -263,7 +263,7 @@ Partial Friend Class Form23
         Dim rs As ADODB.Recordset
         Dim dt As DataTable
         rs = New ADODB.Recordset
-        dbcon = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=YOUR_DB_PASSWORD")
+        dbcon = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
 
         Dim MyCommand As System.Data.SQLite.SQLiteCommand = New System.Data.SQLite.SQLiteCommand("SELECT * FROM cashbalance", dbcon)
         dbcon.Open()
@@ -273,7 +273,7 @@ Partial Friend Class Form23
         MyCommand = New System.Data.SQLite.SQLiteCommand("DELETE FROM cashbalance", dbcon)
         MyCommand.ExecuteNonQuery()
 
-        temppass = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
+        temppass = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 
         cn.Open(temppass, "", "", -1)
         rs = cn.Execute("SELECT * FROM cashbalance")
@@ -352,7 +352,7 @@ Partial Friend Class Form23
         Dim rs As ADODB.Recordset
         Dim dt As DataTable
         rs = New ADODB.Recordset
-        dbcon = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=YOUR_DB_PASSWORD")
+        dbcon = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
 
         Dim MyCommand As System.Data.SQLite.SQLiteCommand = New System.Data.SQLite.SQLiteCommand("SELECT * FROM mainsubmenubuttons", dbcon)
         dbcon.Open()
@@ -362,7 +362,7 @@ Partial Friend Class Form23
         MyCommand = New System.Data.SQLite.SQLiteCommand("DELETE FROM mainsubmenubuttons", dbcon)
         MyCommand.ExecuteNonQuery()
 
-        temppass = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
+        temppass = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 
         cn.Open(temppass, "", "", -1)
         rs = cn.Execute("SELECT * FROM mainsubmenubuttons")

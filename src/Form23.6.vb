@@ -33,7 +33,7 @@ Partial Friend Class Form23
         ' Target database in the application folder, the same file every method in these chains
         ' writes to. Each method opens and closes its own connection, so none depends on another's
         ' being open.
-        con1 = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+        con1 = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         Dim SQLiteCom As New System.Data.SQLite.SQLiteCommand("SELECT * FROM MerchantWare", con1)
         con1.Open()
 
@@ -41,7 +41,7 @@ Partial Friend Class Form23
 
         ' ODBC connection string for the Access driver. The database file is found through the
         ' given default directory, not through the application folder.
-        src = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
+        src = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         Access.Open(src)
         ' Execute returns an ADO Recordset of the source rows, which is consumed only by the
         ' adapter below.
@@ -107,7 +107,7 @@ Partial Friend Class Form23
     ''' </summary>
     Private Sub SetupSDF()
         'Retrieve data
-        Dim con As New SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim con As New SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False")
         ' The SELECT and DELETE share one source connection, and the DELETE runs only after the
         ' loop has read and inserted every row.
         Dim SQLiteCom As New SqlServerCe.SqlCeCommand("SELECT * FROM Setup", con)
@@ -116,7 +116,7 @@ Partial Friend Class Form23
         con.Open()
         SDFReader = SQLiteCom.ExecuteReader
         'insert data
-        Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+        Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         ' The existing SQLite Setup table is read first to save its dbver. The delete below clears
         ' that table, and the inserted rows then take their dbver from here instead of from the
         ' source.
@@ -205,14 +205,14 @@ Partial Friend Class Form23
     ''' </summary>
     Private Sub invoiceSDF()
         'Retrieve data
-        Dim con As New SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim con As New SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False")
         Dim SQLiteCom As New SqlServerCe.SqlCeCommand("SELECT * FROM invoice", con)
         Dim SQLDelete As New SqlServerCe.SqlCeCommand("DELETE FROM invoice", con)
         Dim SDFReader As SqlServerCe.SqlCeDataReader
         con.Open()
         SDFReader = SQLiteCom.ExecuteReader
         'insert data
-        Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+        Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
         ' Rows are read and inserted one at a time while the source reader stays open. No
         ' transaction is opened, so SQLite commits each insert separately.
@@ -251,14 +251,14 @@ Partial Friend Class Form23
     ''' </summary>
     Private Sub inventorySDF()
         'Retrieve data
-        Dim con As New SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim con As New SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False")
         Dim SQLiteCom As New SqlServerCe.SqlCeCommand("SELECT * FROM inventory", con)
         Dim SQLDelete As New SqlServerCe.SqlCeCommand("DELETE FROM inventory", con)
         Dim SDFReader As SqlServerCe.SqlCeDataReader
         con.Open()
         SDFReader = SQLiteCom.ExecuteReader
         'insert data
-        Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+        Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
         While SDFReader.Read()
             ' The fourteen columns are copied one to one under the same names. If a column is
@@ -300,14 +300,14 @@ Partial Friend Class Form23
     ''' </summary>
     Private Sub supplierSDF()
         'Retrieve data
-        Dim con As New SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim con As New SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False")
         Dim SQLiteCom As New SqlServerCe.SqlCeCommand("SELECT * FROM supplier", con)
         Dim SQLDelete As New SqlServerCe.SqlCeCommand("DELETE FROM supplier", con)
         Dim SDFReader As SqlServerCe.SqlCeDataReader
         con.Open()
         SDFReader = SQLiteCom.ExecuteReader
         'insert data
-        Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+        Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
         While SDFReader.Read()
             Using cmdInsertRow As New System.Data.SQLite.SQLiteCommand("INSERT INTO supplier (supplierweb,supplierservice,Comments,supplierid) VALUES (@supplierweb, @supplierservice, @Comments, @supplierid)", connection)
@@ -337,14 +337,14 @@ Partial Friend Class Form23
     ''' </summary>
     Private Sub markupSDF()
         'Retrieve data
-        Dim con As New SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim con As New SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False")
         Dim SQLiteCom As New SqlServerCe.SqlCeCommand("SELECT * FROM Markup", con)
         Dim SQLDelete As New SqlServerCe.SqlCeCommand("DELETE FROM Markup", con)
         Dim SDFReader As SqlServerCe.SqlCeDataReader
         con.Open()
         SDFReader = SQLiteCom.ExecuteReader
         'insert data
-        Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+        Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
         While SDFReader.Read()
             Using cmdInsertRow As New System.Data.SQLite.SQLiteCommand("INSERT INTO Markup (Class,tax,tax2) VALUES (@Class, @tax, @tax2)", connection)
@@ -373,14 +373,14 @@ Partial Friend Class Form23
     ''' </summary>
     Private Sub customerSDF()
         'Retrieve data
-        Dim con As New SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim con As New SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False")
         Dim SQLiteCom As New SqlServerCe.SqlCeCommand("SELECT * FROM Customer", con)
         Dim SQLDelete As New SqlServerCe.SqlCeCommand("DELETE FROM Customer", con)
         Dim SDFReader As SqlServerCe.SqlCeDataReader
         con.Open()
         SDFReader = SQLiteCom.ExecuteReader
         'insert data
-        Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+        Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
         ' Runs before any insert, so customers already in SQLite are replaced rather than mixed
         ' with the copied ones.

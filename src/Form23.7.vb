@@ -10,7 +10,7 @@ Partial Class Form23
     Private Sub crossSDF()
         ' Both files are found next to the executable through Application.StartupPath, so the copy
         ' works on whichever rm.sdf and RM.db3 sit in the program folder.
-        Dim SQLCE As New System.Data.SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath + "\rm.sdf;Encrypt Database=True;Password=PLACEHOLDER_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim SQLCE As New System.Data.SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath + "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False")
         Dim SQLITE As System.Data.SQLite.SQLiteConnection
         ' Cross is bracketed because CROSS is an SQL keyword. The same bracketing protects the
         ' Date column in later inserts.
@@ -23,7 +23,7 @@ Partial Class Form23
         ' The forward-only reader streams rows one at a time instead of loading the table into
         ' memory. It stays open through the loop and the source delete.
         reader3 = cmd3.ExecuteReader
-        SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=PLACEHOLDER_PASSWORD")
+        SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         SQLITE.Open()
         ' An empty source table skips the loop entirely. Nothing is inserted and k is unchanged,
         ' and the delete below still runs and affects no rows.
@@ -72,14 +72,14 @@ Partial Class Form23
     ''' are copied row by row before the source is emptied and the employee step begins.
     ''' </summary>
     Private Sub appointmentsSDF()
-        Dim SQLCE As New System.Data.SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath + "\rm.sdf;Encrypt Database=True;Password=PLACEHOLDER_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim SQLCE As New System.Data.SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath + "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False")
         Dim SQLITE As System.Data.SQLite.SQLiteConnection
         Dim cmd3 As New System.Data.SqlServerCe.SqlCeCommand("SELECT * FROM Appointments", SQLCE)
         Dim cmd4 As New System.Data.SqlServerCe.SqlCeCommand("DELETE FROM Appointments", SQLCE)
         Dim reader3 As System.Data.SqlServerCe.SqlCeDataReader
         SQLCE.Open()
         reader3 = cmd3.ExecuteReader
-        SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=PLACEHOLDER_PASSWORD")
+        SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         SQLITE.Open()
         While reader3.Read
             ' Only Date needs brackets in this column list. The @Date parameter name and the
@@ -111,14 +111,14 @@ Partial Class Form23
     ''' each read by name from the source row.
     ''' </summary>
     Private Sub employeeSDF()
-        Dim SQLCE As New System.Data.SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath + "\rm.sdf;Encrypt Database=True;Password=PLACEHOLDER_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim SQLCE As New System.Data.SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath + "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False")
         Dim SQLITE As System.Data.SQLite.SQLiteConnection
         Dim cmd3 As New System.Data.SqlServerCe.SqlCeCommand("SELECT * FROM Employee", SQLCE)
         Dim cmd4 As New System.Data.SqlServerCe.SqlCeCommand("DELETE FROM Employee", SQLCE)
         Dim reader3 As System.Data.SqlServerCe.SqlCeDataReader
         SQLCE.Open()
         reader3 = cmd3.ExecuteReader
-        SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=PLACEHOLDER_PASSWORD")
+        SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         SQLITE.Open()
         While reader3.Read
             ' The column list, the VALUES list and the AddWithValue calls below must all name the
@@ -182,14 +182,14 @@ Partial Class Form23
     ''' field for field into the same column names.
     ''' </summary>
     Private Sub timeclockSDF()
-        Dim SQLCE As New System.Data.SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath + "\rm.sdf;Encrypt Database=True;Password=PLACEHOLDER_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim SQLCE As New System.Data.SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath + "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False")
         Dim SQLITE As System.Data.SQLite.SQLiteConnection
         Dim cmd3 As New System.Data.SqlServerCe.SqlCeCommand("SELECT * FROM timeclock", SQLCE)
         Dim cmd4 As New System.Data.SqlServerCe.SqlCeCommand("DELETE FROM timeclock", SQLCE)
         Dim reader3 As System.Data.SqlServerCe.SqlCeDataReader
         SQLCE.Open()
         reader3 = cmd3.ExecuteReader
-        SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=PLACEHOLDER_PASSWORD")
+        SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         SQLITE.Open()
         While reader3.Read
             ' Source NULLs in unused in/out pairs arrive as DBNull and are written as NULL, so
@@ -221,14 +221,14 @@ Partial Class Form23
     ''' cleared values. It then empties the source and moves to the cash balance step.
     ''' </summary>
     Private Sub accountingSDF()
-        Dim SQLCE As New System.Data.SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath + "\rm.sdf;Encrypt Database=True;Password=PLACEHOLDER_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim SQLCE As New System.Data.SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath + "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False")
         Dim SQLITE As System.Data.SQLite.SQLiteConnection
         Dim cmd3 As New System.Data.SqlServerCe.SqlCeCommand("SELECT * FROM accounting", SQLCE)
         Dim cmd4 As New System.Data.SqlServerCe.SqlCeCommand("DELETE FROM accounting", SQLCE)
         Dim reader3 As System.Data.SqlServerCe.SqlCeDataReader
         SQLCE.Open()
         reader3 = cmd3.ExecuteReader
-        SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=PLACEHOLDER_PASSWORD")
+        SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         SQLITE.Open()
         While reader3.Read
             ' Values are bound as parameters rather than concatenated into the SQL, so text in
@@ -261,7 +261,7 @@ Partial Class Form23
     ''' destination table. As a result, RM.db3 ends up holding only the rows read in this pass.
     ''' </summary>
     Private Sub cashbalanceSDF()
-        Dim SQLCE As New System.Data.SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath + "\rm.sdf;Encrypt Database=True;Password=PLACEHOLDER_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim SQLCE As New System.Data.SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath + "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False")
         Dim SQLITE As System.Data.SQLite.SQLiteConnection
         Dim cmd3 As New System.Data.SqlServerCe.SqlCeCommand("SELECT * FROM cashbalance", SQLCE)
         ' cmd2 is used once, for the destination delete below, and runs on the SQLite connection
@@ -271,7 +271,7 @@ Partial Class Form23
         Dim reader3 As System.Data.SqlServerCe.SqlCeDataReader
         SQLCE.Open()
         reader3 = cmd3.ExecuteReader
-        SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=PLACEHOLDER_PASSWORD")
+        SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         SQLITE.Open()
 
         ' Clearing the destination before the loop means a rerun replaces these rows instead of
@@ -322,7 +322,7 @@ Partial Class Form23
     ''' as cashbalance. It then hands on to the card-payment settings step.
     ''' </summary>
     Private Sub mainsubmenubuttonsSDF()
-        Dim SQLCE As New System.Data.SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath + "\rm.sdf;Encrypt Database=True;Password=PLACEHOLDER_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim SQLCE As New System.Data.SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath + "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False")
         Dim SQLITE As System.Data.SQLite.SQLiteConnection
         Dim cmd3 As New System.Data.SqlServerCe.SqlCeCommand("SELECT * FROM mainsubmenubuttons", SQLCE)
         Dim cmd2 As System.Data.SQLite.SQLiteCommand
@@ -330,7 +330,7 @@ Partial Class Form23
         Dim reader3 As System.Data.SqlServerCe.SqlCeDataReader
         SQLCE.Open()
         reader3 = cmd3.ExecuteReader
-        SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=PLACEHOLDER_PASSWORD")
+        SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         SQLITE.Open()
         ' Runs before any insert, so the destination never mixes earlier button rows with the ones
         ' copied here.
@@ -364,14 +364,14 @@ Partial Class Form23
     ''' and calls the next step.
     ''' </summary>
     Private Sub MerchantWareSDF()
-        Dim SQLCE As New System.Data.SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath + "\rm.sdf;Encrypt Database=True;Password=PLACEHOLDER_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim SQLCE As New System.Data.SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath + "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False")
         Dim SQLITE As System.Data.SQLite.SQLiteConnection
         Dim cmd3 As New System.Data.SqlServerCe.SqlCeCommand("SELECT * FROM MerchantWare", SQLCE)
         Dim cmd4 As New System.Data.SqlServerCe.SqlCeCommand("DELETE FROM MerchantWare", SQLCE)
         Dim reader3 As System.Data.SqlServerCe.SqlCeDataReader
         SQLCE.Open()
         reader3 = cmd3.ExecuteReader
-        SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=PLACEHOLDER_PASSWORD")
+        SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         SQLITE.Open()
         While reader3.Read
             ' The destination column is Key1 while the source column read below is Key. This is

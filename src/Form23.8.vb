@@ -11,7 +11,7 @@ Partial Friend Class Form23
         ' The source is the encrypted SQL Server Compact file in the executable's folder. The same
         ' string is rebuilt in every step rather than shared, so a change to the file name or
         ' options has to be repeated in each method.
-        Dim sdfConnectionString As String = "Data Source=" & Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=DB_PASSWORD_PLACEHOLDER;File Mode=shared read;Persist Security Info=False"
+        Dim sdfConnectionString As String = "Data Source=" & Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False"
         Dim sdfConnection As New SqlServerCe.SqlCeConnection(sdfConnectionString)
 
         Dim sqlcommand As New SqlServerCe.SqlCeCommand("SELECT * FROM PCCharge", sdfConnection)
@@ -28,7 +28,7 @@ Partial Friend Class Form23
 
         ' The target is RM.db3 in the same folder as the executable. It is opened once and shared
         ' by every insert of this step.
-        Dim sqliteconnectionString As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD_PLACEHOLDER"
+        Dim sqliteconnectionString As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321"
         Dim sqliteConnection As New SQLite.SQLiteConnection(sqliteconnectionString)
         sqliteConnection.Open()
 
@@ -89,7 +89,7 @@ Partial Friend Class Form23
     ''' not emptied beforehand, so rows are appended.
     ''' </summary>
     Private Sub refundsSDF()
-        Dim sdfConnectionString As String = "Data Source=" & Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=DB_PASSWORD_PLACEHOLDER;File Mode=shared read;Persist Security Info=False"
+        Dim sdfConnectionString As String = "Data Source=" & Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False"
         Dim sdfConnection As New SqlServerCe.SqlCeConnection(sdfConnectionString)
 
         Dim sqlcommand As New SqlServerCe.SqlCeCommand("SELECT * FROM Refunds", sdfConnection)
@@ -100,7 +100,7 @@ Partial Friend Class Form23
 
 
 
-        Dim sqliteconnectionString As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD_PLACEHOLDER"
+        Dim sqliteconnectionString As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321"
         Dim sqliteConnection As New SQLite.SQLiteConnection(sqliteconnectionString)
         sqliteConnection.Open()
 
@@ -141,7 +141,7 @@ Partial Friend Class Form23
     ''' emptying it first.
     ''' </summary>
     Private Sub XCHARGESDF()
-        Dim sdfConnectionString As String = "Data Source=" & Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=DB_PASSWORD_PLACEHOLDER;File Mode=shared read;Persist Security Info=False"
+        Dim sdfConnectionString As String = "Data Source=" & Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False"
         Dim sdfConnection As New SqlServerCe.SqlCeConnection(sdfConnectionString)
 
         Dim sqlcommand As New SqlServerCe.SqlCeCommand("SELECT * FROM XCHARGE", sdfConnection)
@@ -152,7 +152,7 @@ Partial Friend Class Form23
 
 
 
-        Dim sqliteconnectionString As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD_PLACEHOLDER"
+        Dim sqliteconnectionString As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321"
         Dim sqliteConnection As New SQLite.SQLiteConnection(sqliteconnectionString)
         sqliteConnection.Open()
 
@@ -190,7 +190,7 @@ Partial Friend Class Form23
     ''' Button values. It then clears setup2 in rm.sdf and calls setup3SDF.
     ''' </summary>
     Private Sub setup2SDF()
-        Dim sdfConnectionString As String = "Data Source=" & Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=DB_PASSWORD_PLACEHOLDER;File Mode=shared read;Persist Security Info=False"
+        Dim sdfConnectionString As String = "Data Source=" & Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False"
         Dim sdfConnection As New SqlServerCe.SqlCeConnection(sdfConnectionString)
 
         Dim sqlcommand As New SqlServerCe.SqlCeCommand("SELECT * FROM setup2", sdfConnection)
@@ -201,7 +201,7 @@ Partial Friend Class Form23
 
 
 
-        Dim sqliteconnectionString As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD_PLACEHOLDER"
+        Dim sqliteconnectionString As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321"
         Dim sqliteConnection As New SQLite.SQLiteConnection(sqliteconnectionString)
         sqliteConnection.Open()
 
@@ -280,7 +280,7 @@ Partial Friend Class Form23
     ''' menu, a page and bp1 through bp16. It then calls setup4SDF.
     ''' </summary>
     Private Sub setup3SDF()
-        Dim sdfConnectionString As String = "Data Source=" & Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=DB_PASSWORD_PLACEHOLDER;File Mode=shared read;Persist Security Info=False"
+        Dim sdfConnectionString As String = "Data Source=" & Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False"
         Dim sdfConnection As New SqlServerCe.SqlCeConnection(sdfConnectionString)
 
         Dim sqlcommand As New SqlServerCe.SqlCeCommand("SELECT * FROM setup3", sdfConnection)
@@ -291,7 +291,7 @@ Partial Friend Class Form23
 
 
 
-        Dim sqliteconnectionString As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD_PLACEHOLDER"
+        Dim sqliteconnectionString As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321"
         Dim sqliteConnection As New SQLite.SQLiteConnection(sqliteconnectionString)
         sqliteConnection.Open()
 
@@ -350,7 +350,7 @@ Partial Friend Class Form23
     ''' calls setup5SDF.
     ''' </summary>
     Private Sub setup4SDF()
-        Dim sdfConnectionString As String = "Data Source=" & Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=DB_PASSWORD_PLACEHOLDER;File Mode=shared read;Persist Security Info=False"
+        Dim sdfConnectionString As String = "Data Source=" & Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False"
         Dim sdfConnection As New SqlServerCe.SqlCeConnection(sdfConnectionString)
 
         Dim sqlcommand As New SqlServerCe.SqlCeCommand("SELECT * FROM setup4", sdfConnection)
@@ -361,7 +361,7 @@ Partial Friend Class Form23
 
 
 
-        Dim sqliteconnectionString As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD_PLACEHOLDER"
+        Dim sqliteconnectionString As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321"
         Dim sqliteConnection As New SQLite.SQLiteConnection(sqliteconnectionString)
         sqliteConnection.Open()
 
@@ -430,7 +430,7 @@ Partial Friend Class Form23
     ''' It clears setup5 in rm.sdf and then hands control to setup6SDF.
     ''' </summary>
     Private Sub setup5SDF()
-        Dim sdfConnectionString As String = "Data Source=" & Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=DB_PASSWORD_PLACEHOLDER;File Mode=shared read;Persist Security Info=False"
+        Dim sdfConnectionString As String = "Data Source=" & Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False"
         Dim sdfConnection As New SqlServerCe.SqlCeConnection(sdfConnectionString)
 
         Dim sqlcommand As New SqlServerCe.SqlCeCommand("SELECT * FROM setup5", sdfConnection)
@@ -441,7 +441,7 @@ Partial Friend Class Form23
 
 
 
-        Dim sqliteconnectionString As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=DB_PASSWORD_PLACEHOLDER"
+        Dim sqliteconnectionString As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321"
         Dim sqliteConnection As New SQLite.SQLiteConnection(sqliteconnectionString)
         sqliteConnection.Open()
 

@@ -16,7 +16,7 @@ Partial Friend Class Form23
         ' Info=False, the password is not kept in the connection's ConnectionString once the
         ' connection is open.
         Dim SCEcn As New SqlCeConnection("Data Source=" & Application.StartupPath & "\rm.sdf;Encrypt Database=True;" & _
-                                         "Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+                                         "Password=rm321;File Mode=shared read;Persist Security Info=False")
         Dim SQLcn As SQLiteConnection
         Dim command As SqlCeCommand
         Dim reader As SqlCeDataReader
@@ -35,7 +35,7 @@ Partial Friend Class Form23
 
         ' The target database also lives beside the executable. This one open SQLite connection
         ' serves both the clearing DELETE and every INSERT.
-        SQLcn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+        SQLcn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         SQLcn.Open()
         ' Emptying the target first means a repeated run replaces setup6 in RM.db3 instead of
         ' adding a second copy of each row.
@@ -95,7 +95,7 @@ Partial Friend Class Form23
     Private Sub waitlistSDF()
 
         Dim SCEcn As New SqlCeConnection("Data Source=" & Application.StartupPath & "\rm.sdf;Encrypt Database=True;" & _
-                                         "Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+                                         "Password=rm321;File Mode=shared read;Persist Security Info=False")
         Dim SQLcn As SQLiteConnection
         Dim command As SqlCeCommand
         Dim reader As SqlCeDataReader
@@ -107,7 +107,7 @@ Partial Friend Class Form23
         reader = command.ExecuteReader()
 
 
-        SQLcn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+        SQLcn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         SQLcn.Open()
 
         ' Each row read here becomes one INSERT. An empty source table skips the loop and leaves k
@@ -147,7 +147,7 @@ Partial Friend Class Form23
     Private Sub floorSDF()
 
         Dim SCEcn As New SqlCeConnection("Data Source=" & Application.StartupPath & "\rm.sdf;Encrypt Database=True;" & _
-                                         "Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+                                         "Password=rm321;File Mode=shared read;Persist Security Info=False")
         Dim SQLcn As SQLiteConnection
         Dim command As SqlCeCommand
         Dim reader As SqlCeDataReader
@@ -160,7 +160,7 @@ Partial Friend Class Form23
         reader = command.ExecuteReader()
 
 
-        SQLcn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+        SQLcn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         SQLcn.Open()
         ' As in setup6SDF, the target is emptied before copying, so afterwards it holds only rows
         ' from rm.sdf.
@@ -266,7 +266,7 @@ Partial Friend Class Form23
     Private Sub modifierbuttonsSDF()
 
         Dim SCEcn As New SqlCeConnection("Data Source=" & Application.StartupPath & "\rm.sdf;Encrypt Database=True;" & _
-                                         "Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+                                         "Password=rm321;File Mode=shared read;Persist Security Info=False")
         Dim SQLcn As SQLiteConnection
         Dim command As SqlCeCommand
         Dim reader As SqlCeDataReader
@@ -278,7 +278,7 @@ Partial Friend Class Form23
         reader = command.ExecuteReader()
 
 
-        SQLcn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+        SQLcn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         SQLcn.Open()
 
         While reader.Read()
@@ -317,7 +317,7 @@ Partial Friend Class Form23
     Private Sub modifiersSDF()
 
         Dim SCEcn As New SqlCeConnection("Data Source=" & Application.StartupPath & "\rm.sdf;Encrypt Database=True;" & _
-                                         "Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+                                         "Password=rm321;File Mode=shared read;Persist Security Info=False")
         Dim SQLcn As SQLiteConnection
         Dim command As SqlCeCommand
         Dim reader As SqlCeDataReader
@@ -329,7 +329,7 @@ Partial Friend Class Form23
         reader = command.ExecuteReader()
 
 
-        SQLcn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+        SQLcn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         SQLcn.Open()
 
         While reader.Read()
@@ -361,7 +361,7 @@ Partial Friend Class Form23
     Private Sub submenubuttonsSDF()
 
         Dim SCEcn As New SqlCeConnection("Data Source=" & Application.StartupPath & "\rm.sdf;Encrypt Database=True;" & _
-                                         "Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+                                         "Password=rm321;File Mode=shared read;Persist Security Info=False")
         Dim SQLcn As SQLiteConnection
         Dim command As SqlCeCommand
         Dim reader As SqlCeDataReader
@@ -374,7 +374,7 @@ Partial Friend Class Form23
         reader = command.ExecuteReader()
 
 
-        SQLcn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+        SQLcn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         SQLcn.Open()
         command2 = New SQLiteCommand("DELETE FROM submenubuttons", SQLcn)
         command2.ExecuteNonQuery()
@@ -416,7 +416,7 @@ Partial Friend Class Form23
     Private Sub ChargeItProSDF()
 
         Dim SCEcn As New SqlCeConnection("Data Source=" & Application.StartupPath & "\rm.sdf;Encrypt Database=True;" & _
-                                         "Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+                                         "Password=rm321;File Mode=shared read;Persist Security Info=False")
         Dim SQLcn As SQLiteConnection
         Dim command As SqlCeCommand
         Dim reader As SqlCeDataReader
@@ -428,7 +428,7 @@ Partial Friend Class Form23
         reader = command.ExecuteReader()
 
 
-        SQLcn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=YOUR_DB_PASSWORD")
+        SQLcn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         SQLcn.Open()
 
         While reader.Read()

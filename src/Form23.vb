@@ -141,13 +141,13 @@ Partial Class Form23
         Dim command As New ADODB.Command
         Dim myrecordset As New ADODB.Recordset
         ' The target is RM.db3 in the application folder.
-        Dim cn As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=<db-password>")
+        Dim cn As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         Dim cmd As New SQLite.SQLiteCommand("SELECT * FROM [Cross]", cn)
         cn.Open()
         Dim reader As SQLite.SQLiteDataReader = cmd.ExecuteReader
         ' Dbq gives only the file name, so the ODBC Access driver resolves it against DefaultDir
         ' and opens C:\POS\rm229.mdb.
-        Dim pp = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=<db-password>;"
+        Dim pp = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         connection.Open(pp)
         myrecordset = connection.Execute("SELECT * FROM [Cross]")
         Dim dt As New DataTable
@@ -200,11 +200,11 @@ Partial Class Form23
         Dim connection As New ADODB.Connection
         Dim command As New ADODB.Command
         Dim myrecordset As New ADODB.Recordset
-        Dim cn As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=<db-password>")
+        Dim cn As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         Dim cmd As New SQLite.SQLiteCommand("SELECT * FROM Customer", cn)
         cn.Open()
         Dim reader As SQLite.SQLiteDataReader = cmd.ExecuteReader
-        Dim pp = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=<db-password>;"
+        Dim pp = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         connection.Open(pp)
         myrecordset = connection.Execute("SELECT * FROM Customer")
         Dim dt As New DataTable
@@ -264,11 +264,11 @@ Partial Class Form23
         Dim connection As New ADODB.Connection
         Dim command As New ADODB.Command
         Dim myrecordset As New ADODB.Recordset
-        Dim cn As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=<db-password>")
+        Dim cn As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         Dim cmd As New SQLite.SQLiteCommand("SELECT * FROM Inventory", cn)
         cn.Open()
         Dim reader As SQLite.SQLiteDataReader = cmd.ExecuteReader
-        Dim pp = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=<db-password>;"
+        Dim pp = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         connection.Open(pp)
         myrecordset = connection.Execute("SELECT * FROM Inventory")
         Dim dt As New DataTable
@@ -318,11 +318,11 @@ Partial Class Form23
         Dim connection As New ADODB.Connection
         Dim command As New ADODB.Command
         Dim myrecordset As New ADODB.Recordset
-        Dim cn As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=<db-password>")
+        Dim cn As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         Dim cmd As New SQLite.SQLiteCommand("SELECT * FROM invoice", cn)
         cn.Open()
         Dim reader As SQLite.SQLiteDataReader = cmd.ExecuteReader
-        Dim pp = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=<db-password>;"
+        Dim pp = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         connection.Open(pp)
         myrecordset = connection.Execute("SELECT * FROM invoice")
         Dim dt As New DataTable

@@ -80,7 +80,7 @@ Partial Friend Class Form4
 
         ' The connection string is kept in the shared SQLConnectionString and points at the
         ' database file whose path is in dbpath.
-        SQLConnectionString = ("Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD")
+        SQLConnectionString = ("Data Source=" & dbpath & ";Password=rm321")
         Dim cn As New SQLiteConnection(SQLConnectionString)
 
         ' SalePrice is worked out in the query, not stored: SupplyPrice 10 with Markup 25 gives 10
@@ -719,7 +719,7 @@ Partial Friend Class Form4
 
         ' Each filter opens its own connection, loads a new table and binds it in place of the old
         ' one, so the grid, printing and export all follow the filter last chosen.
-        SQLConnectionString = ("Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD")
+        SQLConnectionString = ("Data Source=" & dbpath & ";Password=rm321")
         Dim cn As New SQLiteConnection(SQLConnectionString)
 
         ' Stock must be above zero here; the out-of-stock filter uses stock <= 0, so every item
@@ -776,7 +776,7 @@ Partial Friend Class Form4
         ImgOpt2.Visible = False
         ImgUnOpt2.Visible = True
 
-        SQLConnectionString = ("Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD")
+        SQLConnectionString = ("Data Source=" & dbpath & ";Password=rm321")
         Dim cn As New SQLiteConnection(SQLConnectionString)
 
         ' stock <= 0 takes in items that are oversold (negative) as well as those at exactly zero.
@@ -823,7 +823,7 @@ Partial Friend Class Form4
         ImgOpt3.Visible = False
         ImgUnOpt3.Visible = True
 
-        SQLConnectionString = ("Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD")
+        SQLConnectionString = ("Data Source=" & dbpath & ";Password=rm321")
         Dim cn As New SQLiteConnection(SQLConnectionString)
 
         ' With no stock condition, this list holds every item that the two stock filters hold

@@ -246,7 +246,7 @@ Partial Friend Class Form5
 
             If Trim(Text1.Text) <> "" Then
 
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
                 Dim cn As New SQLiteConnection(SQLConnectionString)
                 ' LIKE with the typed text followed by % is a prefix match, which SQLite compares
                 ' without regard to case for ASCII letters. BUSINESS and none are excluded so that

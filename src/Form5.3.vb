@@ -21,7 +21,7 @@ Partial Friend Class Form5
                 ' The connection string is rebuilt from dbpath on every lookup and kept in the
                 ' shared SQLConnectionString, which Text2_Leave later reads without building its
                 ' own.
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
                 Dim iTitle, iLen, iStart As Short
                 Dim SQLConnection1 As New System.Data.SQLite.SQLiteConnection(SQLConnectionString)
                 Dim command1 As New System.Data.SQLite.SQLiteCommand("SELECT * FROM Customer WHERE State LIKE @Text13 ORDER BY State", SQLConnection1)
@@ -93,7 +93,7 @@ EventExitSub:
         If AutoComplete Then
             AutoComplete = False
             If Trim(Text14.Text) <> "" Then
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
                 Dim iTitle, iLen, iStart As Short
                 Dim SQLConnection1 As New System.Data.SQLite.SQLiteConnection(SQLConnectionString)
                 Dim command1 As New System.Data.SQLite.SQLiteCommand("SELECT * FROM Customer WHERE zip LIKE @Text14 ORDER BY zip", SQLConnection1)
@@ -153,7 +153,7 @@ EventExitSub:
         If AutoComplete Then
             AutoComplete = False
             If Trim(Text15.Text) <> "" Then
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
                 Dim iTitle, iLen, iStart As Short
                 Dim SQLConnection1 As New System.Data.SQLite.SQLiteConnection(SQLConnectionString)
                 Dim command1 As New System.Data.SQLite.SQLiteCommand("SELECT * FROM Customer WHERE country LIKE @Text15 ORDER BY country", SQLConnection1)
@@ -221,7 +221,7 @@ EventExitSub:
         If AutoComplete Then
             AutoComplete = False
             If Trim(Text2.Text) <> "" Then
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
                 Dim iTitle, iLen, iStart As Short
                 Dim SQLConnection1 As New System.Data.SQLite.SQLiteConnection(SQLConnectionString)
                 Dim command1 As New System.Data.SQLite.SQLiteCommand("SELECT * FROM Customer WHERE Lname LIKE @Text2 and LName <> @none ORDER BY Lname", SQLConnection1)

@@ -19,7 +19,7 @@ Partial Friend Class Form5
 
                 ' Rebuilds the shared connection string, which the Leave handlers reuse as it
                 ' stands.
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
 
                 Dim sqlConnection1 As New SQLiteConnection(SQLConnectionString)
                 Dim cmd As New SQLiteCommand("SELECT * FROM Customer WHERE home LIKE @Text3 ORDER BY home", sqlConnection1)
@@ -200,7 +200,7 @@ Partial Friend Class Form5
             AutoComplete = False
             If Trim(Text5.Text) <> "" Then
 
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
 
                 Dim sqlConnection1 As New SQLiteConnection(SQLConnectionString)
                 Dim cmd As New SQLiteCommand("SELECT * FROM Customer WHERE cell LIKE @Text5 ORDER BY cell", sqlConnection1)
@@ -355,7 +355,7 @@ Partial Friend Class Form5
         If AutoComplete = True Then
             AutoComplete = False
             If Trim(Text7.Text) <> "" Then
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
 
                 Dim sqlConnection1 As New SQLiteConnection(SQLConnectionString)
                 Dim cmd As New SQLiteCommand("SELECT * FROM Customer WHERE [Work] LIKE @Text7 ORDER BY work", sqlConnection1)

@@ -91,7 +91,7 @@ Partial Friend Class Form5
             If Trim(Text8.Text) <> "" Then
                 ' The shared connection string is rebuilt here from dbpath, and Text7_Leave's
                 ' later query uses the same value.
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
 
                 Dim thisConnection As New SQLiteConnection(SQLConnectionString)
                 ' The prefix match is ordered by city, so the suggestion is the alphabetically

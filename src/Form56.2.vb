@@ -559,7 +559,7 @@ Partial Friend Class Form56
         If AutoComplete = True Then
             AutoComplete = False
             If Trim(Text1.Text) <> "" Then
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=DB_PASSWORD_PLACEHOLDER"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
                 Dim dbconn As SQLite.SQLiteConnection
                 Dim dbmyreader As SQLite.SQLiteDataReader
                 Dim MyCommand As SQLite.SQLiteCommand

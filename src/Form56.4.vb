@@ -234,7 +234,7 @@ Partial Friend Class Form56
             If Trim(Text3.Text) <> "" Then
 
                 ' The connection string is rebuilt from dbpath on every completion query.
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
                 'Open a connection
                 Dim cnnDB As New SQLite.SQLiteConnection(SQLConnectionString)
                 ' The typed text followed by '%' matches every home number that starts with it,

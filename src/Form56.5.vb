@@ -20,7 +20,7 @@ Partial Friend Class Form56
 			' recurse.
 			AutoComplete = False
 			If Trim(Text5.Text) <> "" Then
-				SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+				SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
 				Dim e, Start, Length As Short
 				Dim SQLcon As New SQLiteConnection(SQLConnectionString)
 				Dim SQLcmd As New SQLiteCommand("SELECT * FROM Customer WHERE cell LIKE @Text5 ORDER BY cell", SQLcon)
@@ -198,7 +198,7 @@ Partial Friend Class Form56
 			
 			AutoComplete = False
 			If Trim(Text7.Text) <> "" Then
-				SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+				SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
 				Dim e, Start, Length As Short
 				Dim SQLcon As New SQLiteConnection(SQLConnectionString)
 				Dim SQLcmd As New SQLiteCommand("SELECT * FROM Customer WHERE [Work] LIKE @Text7 ORDER BY work", SQLcon)
@@ -352,7 +352,7 @@ Partial Friend Class Form56
 			
 			AutoComplete = False
 			If Trim(Text8.Text) <> "" Then
-				SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+				SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
 				Dim e, Start, Length As Short
 				Dim SQLcon As New SQLiteConnection(SQLConnectionString)
 				Dim SQLcmd As New SQLiteCommand("SELECT * FROM Customer WHERE city LIKE @Text8 ORDER BY city", SQLcon)

@@ -27,7 +27,7 @@ Friend Class Form61
             salesperson = ""
             EmpFN = ""
             EmpLN = ""
-            Dim cn As New SQLiteConnection("Data Source=" & dbpath & ";Password=DB_PASSWORD")
+            Dim cn As New SQLiteConnection("Data Source=" & dbpath & ";Password=rm321")
             Dim cmd2 As New SQLiteCommand("SELECT * FROM Employee WHERE EmpPass = @EmpPass", cn)
             cmd2.Parameters.AddWithValue("@EmpPass", LogIn)
             cn.Open()
@@ -81,7 +81,7 @@ Friend Class Form61
 
     End Sub
     Private Sub Managerpass()
-        Dim cn As New SQLiteConnection("Data Source=" & dbpath & ";Password=DB_PASSWORD")
+        Dim cn As New SQLiteConnection("Data Source=" & dbpath & ";Password=rm321")
         'Grab value
         Dim cmd115 As New SQLiteCommand("SELECT COUNT(*) FROM Employee WHERE EmpPass <> @EmpPass", cn)
         cmd115.Parameters.AddWithValue("@EmpPass", "none")

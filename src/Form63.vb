@@ -145,7 +145,7 @@ Friend Class Form63
     Private Sub TableRefresh()
         ' TableRefresh sets the connection and query strings that the Delete handler reuses when
         ' it reloads the rows.
-        SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
+        SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
         SqlCommandString = "select * from waitlist "
         Dim sqlconnection1 As New SQLiteConnection(SQLConnectionString)
         Dim command0 As New SQLiteCommand(SqlCommandString, sqlconnection1)

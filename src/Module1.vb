@@ -532,22 +532,22 @@ Module Module1
     ''' opens nothing.
     ''' </summary>
     Public Sub OpenWaitList()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM WaitList"
         TableString = "WaitList"
     End Sub
     Public Sub OpenReports()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM Reports"
         TableString = "Reports"
     End Sub
     Public Sub OpenCCTransactionLog()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM CCTransactionLog"
         TableString = "CCTransactionLog"
     End Sub
     Public Sub OpenDeletedOrders()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM DeletedOrders"
         TableString = "DeletedOrders"
     End Sub
@@ -557,38 +557,38 @@ Module Module1
     ''' the application folder, not in the database at dbpath.
     ''' </summary>
     Public Sub OpenMerchantWare()
-        SQLConnectionString = "Data Source=" + Application.StartupPath + "\RM.db3;Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321"
         SqlCommandString = "SELECT * FROM MerchantWare"
         TableString = "MerchantWare"
     End Sub
 
     Public Sub OpenMercuryPay()
-        SQLConnectionString = "Data Source=" + Application.StartupPath + "\RM.db3;Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321"
         SqlCommandString = "SELECT * FROM MercuryPay"
         TableString = "MercuryPay"
     End Sub
     Public Sub OpenMercuryPay2()
-        SQLConnectionString = "Data Source=" + Application.StartupPath + "\RM.db3;Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321"
         SqlCommandString = "SELECT * FROM MercuryPay2"
         TableString = "MercuryPay2"
     End Sub
     Public Sub OpenXCharge()
-        SQLConnectionString = "Data Source=" + Application.StartupPath + "\RM.db3;Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321"
         SqlCommandString = "SELECT * FROM XCharge"
         TableString = "XCharge"
     End Sub
     Public Sub OpenPCCharge()
-        SQLConnectionString = "Data Source=" + Application.StartupPath + "\RM.db3;Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321"
         SqlCommandString = "SELECT * FROM PCCharge"
         TableString = "PCCharge"
     End Sub
     Public Sub OpenChargeItPro()
-        SQLConnectionString = "Data Source=" + Application.StartupPath + "\RM.db3;Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321"
         SqlCommandString = "SELECT * FROM ChargeItPro"
         TableString = "ChargeItPro"
     End Sub
     Public Sub OpenCashBalance()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM CashBalance"
         TableString = "CashBalance"
     End Sub
@@ -597,7 +597,7 @@ Module Module1
     ''' while OpenSetupNT opens the Setup at dbpath that holds the invnum and CustNum counters.
     ''' </summary>
     Public Sub OpenSetup()
-        SQLConnectionString = "Data Source=" + Application.StartupPath + "\RM.db3;Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321"
         SqlCommandString = "SELECT * FROM Setup"
         TableString = "Setup"
     End Sub
@@ -605,112 +605,112 @@ Module Module1
     ''' Setup at dbpath. CustomerInfo and ReceiptHeaderNoKick read their counters from here.
     ''' </summary>
     Public Sub OpenSetupNT()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM Setup"
         TableString = "Setup"
     End Sub
     Public Sub OpenSetup3()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM Setup3"
         TableString = "Setup3"
     End Sub
     Public Sub OpenSetup5()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM Setup5"
         TableString = "Setup5"
     End Sub
     Public Sub OpenFloor()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM Floor"
         TableString = "Floor"
     End Sub
     Public Sub OpenModifiers()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM Modifiers"
         TableString = "Modifiers"
     End Sub
     Public Sub OpenSetup6()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM Setup6"
         TableString = "Setup6"
     End Sub
     Public Sub OpenSetup4()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM Setup4"
         TableString = "Setup4"
     End Sub
     Public Sub OpenSetup2()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM Setup2"
         TableString = "Setup2"
     End Sub
     Public Sub OpenQuickButtons()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM QuickButtons"
         TableString = "QuickButtons"
     End Sub
     Public Sub OpenQuickSubMenuButtons()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM QuickSubMenuButtons"
         TableString = "QuickSubMenuButtons"
     End Sub
     Public Sub OpenSubMenuButtons()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM SubMenuButtons"
         TableString = "SubMenuButtons"
     End Sub
     Public Sub OpenMainSubMenuButtons()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM MainSubMenuButtons"
         TableString = "MainSubMenuButtons"
     End Sub
     Public Sub OpenCouponClass()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM CouponClass"
         TableString = "CouponClass"
     End Sub
     Public Sub OpenCouponDate()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM CouponDate"
         TableString = "CouponDate"
     End Sub
     Public Sub OpenCouponDay()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM CouponDay"
         TableString = "CouponDay"
     End Sub
     Public Sub OpenCouponItem()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM CouponItem"
         TableString = "CouponItem"
     End Sub
     Public Sub OpenCouponTime()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM CouponTime"
         TableString = "CouponTime"
     End Sub
     Public Sub OpenAutomatedSales()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM AutomatedSales"
         TableString = "AutomatedSales"
     End Sub
     Public Sub OpenAutomatedSalesDate()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM AutomatedSalesDate"
         TableString = "AutomatedSalesDate"
     End Sub
     Public Sub OpenAutomatedSalesTime()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM AutomatedSalesTime"
         TableString = "AutomatedSalesTime"
     End Sub
     Public Sub OpenAutomatedSalesDay()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM AutomatedSalesDay"
         TableString = "AutomatedSalesDay"
     End Sub
     Public Sub OpenAppointmentsSetup()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM AppointmentsSetup"
         TableString = "AppointmentsSetup"
     End Sub
@@ -1156,41 +1156,41 @@ L0:
     End Sub
     Public Sub OpenRefunds()
 
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM Refunds"
         TableString = "Refunds"
 
     End Sub
     Public Sub OpenInventory()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM Inventory"
         TableString = "Inventory"
 
     End Sub
     Public Sub OpenRecipeDeductions()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM RecipeDeductions"
         TableString = "RecipeDeductions"
 
     End Sub
     Public Sub OpenMarkup()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM Markup"
         TableString = "Markup"
 
     End Sub
     Public Sub OpenSupplier()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM Supplier"
         TableString = "Supplier"
     End Sub
     Public Sub OpenemailSetup()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM emailSetup"
         TableString = "emailSetup"
     End Sub
     Public Sub OpenEmployee()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM Employee"
         TableString = "Employee"
 
@@ -1201,43 +1201,43 @@ L0:
     ''' stored table orders is at dbpath.
     ''' </summary>
     Public Sub OpenSalesGrid()
-        SQLConnectionString = "Data Source=" + Application.StartupPath + "\RM.db3;Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321"
         SqlCommandString = "SELECT * FROM SalesGrid"
         TableString = "SalesGrid"
     End Sub
     Public Sub OpenTableGrid()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM TableGrid"
         TableString = "TableGrid"
     End Sub
     Public Sub OpenCustomer()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM Customer"
         TableString = "Customer"
     End Sub
     Public Sub OpenKYC()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM KYC"
         TableString = "KYC"
     End Sub
     Public Sub OpenAccounting()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM Accounting"
         TableString = "Accounting"
     End Sub
     Public Sub OpenAccountingTemp()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM AccountingTemp"
         TableString = "AccountingTemp"
     End Sub
     Public Sub OpenCoupons()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM Coupons"
         TableString = "Coupons"
 
     End Sub
     Public Sub OpenCouponLines()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM CouponLines"
         TableString = "CouponLines"
 
@@ -1247,25 +1247,25 @@ L0:
     ''' TableString therefore still parses.
     ''' </summary>
     Public Sub OpenCross()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM [cross]"
         TableString = "[Cross]"
 
     End Sub
     Public Sub OpenAppointments()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM Appointments"
         TableString = "Appointments"
     End Sub
 
     Public Sub OpenTimeClock()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM TimeClock"
         TableString = "TimeClock"
     End Sub
 
     Public Sub OpenInvoice()
-        SQLConnectionString = "Data Source=" + dbpath + ";Password=DB_PASSWORD"
+        SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321"
         SqlCommandString = "SELECT * FROM Invoice"
         TableString = "Invoice"
     End Sub
