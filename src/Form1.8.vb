@@ -375,8 +375,8 @@ Partial Friend Class Form1
         'This section will retrieve all of the data needed for the software from setup tables, do the proper checkups and prepare all the retrieved data for use in the software.
 
         OpenSetup()
-        ' OpenSetup supplies the connection string and the query used here. If Open fails with
-        ' Err.Number 5, the last 14 characters are cut off the string, the database is opened
+        ' OpenSetup supplies the connection string and the query used here. If Open or the first
+        ' read fails with Err.Number 5, the last 14 characters are cut off the string, the database is opened
         ' without them, and ChangePassword sets a fixed password. The string then gets back a
         ' 14-character password clause and the connection reopens. SQLConnectionString is global,
         ' so every later open uses the rewritten string.
@@ -384,6 +384,7 @@ Partial Friend Class Form1
         cmd = New SQLite.SQLiteCommand(SqlCommandString, conn)
         Try
             conn.Open()
+            cmd.ExecuteScalar() ' a wrong key shows only at the first read
         Catch ex As Exception
             If Err.Number = 5 Then
                 SQLConnectionString = Microsoft.VisualBasic.Left(SQLConnectionString, Len(SQLConnectionString) - 14)
@@ -640,6 +641,7 @@ Partial Friend Class Form1
         conn4 = New SQLite.SQLiteConnection(SQLConnectionString)
         Try
             conn4.Open()
+            cmd4 = New SQLite.SQLiteCommand(SqlCommandString, conn4) : cmd4.ExecuteScalar() ' a wrong key shows only at the first read
         Catch ex As Exception
             If Err.Number = 5 Then
                 SQLConnectionString = Microsoft.VisualBasic.Left(SQLConnectionString, Len(SQLConnectionString) - 14)
