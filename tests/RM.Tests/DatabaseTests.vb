@@ -1,0 +1,99 @@
+Imports System.Reflection
+
+''' <summary>
+''' The database the program starts on: src/RM.schema.sql, run through sqlite3 as the build does,
+''' then Form1's own upgrade ladder and RepairDatabase.
+''' </summary>
+Public Class DatabaseTests
+
+    Private Shared ReadOnly DbFile As String = Path.Combine(Application.StartupPath, "RM.db3")
+
+    ''' <summary>Makes a plain RM.db3 beside the program from the schema file, with sqlite3.</summary>
+    Private Shared Sub MakeDatabaseFromSchema()
+        Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Do Until File.Exists(Path.Combine(dir.FullName, "src", "RM.schema.sql"))
+            dir = dir.Parent
+        Loop
+        SQLiteConnection.ClearAllPools()
+        File.Delete(DbFile)
+        Dim start As New ProcessStartInfo("sqlite3", "-bail """ & DbFile & """") With {.UseShellExecute = False, .RedirectStandardInput = True}
+        Using sqlite3 As Process = Process.Start(start)
+            sqlite3.StandardInput.Write(File.ReadAllText(Path.Combine(dir.FullName, "src", "RM.schema.sql")))
+            sqlite3.StandardInput.Close()
+            sqlite3.WaitForExit()
+            Assert.Equal(0, sqlite3.ExitCode)
+        End Using
+        RM.Module1.dbpath = Application.StartupPath & "\RM.db3"
+    End Sub
+
+    Private Shared Function Columns(cn As SQLiteConnection) As Dictionary(Of String, String)
+        Dim result As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+        Dim tables As New List(Of String)
+        Using rd = New SQLiteCommand("SELECT name FROM sqlite_master WHERE type = 'table' AND name <> 'sqlite_sequence'", cn).ExecuteReader()
+            While rd.Read() : tables.Add(rd.GetString(0)) : End While
+        End Using
+        For Each t In tables
+            Dim cols As New List(Of String)
+            Using rd = New SQLiteCommand("PRAGMA table_info([" & t & "])", cn).ExecuteReader()
+                While rd.Read() : cols.Add(rd("name").ToString().ToLowerInvariant()) : End While
+            End Using
+            result(t) = String.Join(",", cols)
+        Next
+        Return result
+    End Function
+
+    ''' <summary>
+    ''' Runs code that may show message boxes; each box is closed and its caption returned.
+    ''' </summary>
+    Private Shared Function DialogsShownBy(work As Action) As List(Of String)
+        Dim shown As New List(Of String)
+        Using watch As New Timer With {.Interval = 200}
+            AddHandler watch.Tick, Sub()
+                                       For Each f As Form In New ArrayList(Application.OpenForms)
+                                           If f.Modal Then shown.Add(f.Text) : f.Close()
+                                       Next
+                                   End Sub
+            watch.Start()
+            work()
+        End Using
+        Return shown
+    End Function
+
+    ''' <summary>
+    ''' A database older than every upgrade step, on the shipped schema: Form1's ladder, step by
+    ''' step as Form1_Load runs it, then RepairDatabase, must show no box and leave every table
+    ''' with the schema's columns, its first rows kept and dbver at the ladder's last step.
+    ''' </summary>
+    <Fact>
+    Public Sub SchemaFile_UpgradeLadderAndRepair_BringItBackToItself()
+        MakeDatabaseFromSchema()
+        Dim schema As Dictionary(Of String, String)
+        ' The first start encrypts the plain file (Form1_Load); the ladder's connections carry the key.
+        Using cn As New SQLiteConnection("Data Source=" & DbFile)
+            cn.Open()
+            schema = Columns(cn)
+            Call New SQLiteCommand("UPDATE Setup SET dbver = '2.33'", cn).ExecuteNonQuery()
+            cn.ChangePassword("rm321")
+        End Using
+
+        Dim main As New RM.Form1()
+        Dim steps = {"2333", "2335", "2336", "2337", "2338", "2341", "2342", "2344", "2347", "23481", "23483", "2349", "235", "2352", "2353", "2358"}
+        Dim shown = DialogsShownBy(Sub()
+                                       For Each s In steps
+                                           GetType(RM.Form1).GetMethod("ExecuteUpgradeDB" & s, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main, Nothing)
+                                       Next
+                                       main.RepairDatabase()
+                                   End Sub)
+
+        Assert.Empty(shown)
+        Using cn As New SQLiteConnection("Data Source=" & DbFile & ";Password=rm321")
+            cn.Open()
+            Assert.Equal(schema, Columns(cn))
+            Assert.Equal("2.3581", New SQLiteCommand("SELECT dbver FROM Setup", cn).ExecuteScalar())
+            Assert.Equal("Your Company's Name Goes Here", New SQLiteCommand("SELECT CompanyName FROM Setup", cn).ExecuteScalar())
+            Assert.Equal("Arial", New SQLiteCommand("SELECT ReceiptFontName FROM Setup6", cn).ExecuteScalar())
+            Assert.Equal(1L, New SQLiteCommand("SELECT COUNT(*) FROM Customer WHERE CustomerID = 0", cn).ExecuteScalar())
+        End Using
+    End Sub
+
+End Class
