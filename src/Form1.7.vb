@@ -311,7 +311,7 @@ Partial Friend Class Form1
     ''' to a new timestamped backup. RestoreData also calls it, so all of this happens before any
     ''' restore.
     ''' </summary>
-    Sub ext_Click() Handles ext.Click
+    Sub ext_Click()
 
         Call CloseAllFormsBut1()
         Call OpenSetup()

@@ -253,7 +253,7 @@ Partial Friend Class Form23
 		MsgBox("Table 4 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 		markup()
 	End Sub
-	Private Sub Form23_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub Form23_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		CenterForm(Me)
 	End Sub
 	''' <summary>
