@@ -149,6 +149,22 @@ Partial Friend Class Form1
 			WindowState = System.Windows.Forms.FormWindowState.Normal
 		End If
 	End Sub
+	''' <summary>
+	''' The middle window image: Image5 shows it pressed, as Image4 does for Image1, then the window
+	''' is maximized, or restored when it already is.
+	''' </summary>
+	Private Sub Image2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Image2.Click
+		Image2.Visible = False
+		Image5.Visible = True
+		Pause(0.1)
+		Image2.Visible = True
+		Image5.Visible = False
+		If WindowState = FormWindowState.Maximized Then
+			WindowState = System.Windows.Forms.FormWindowState.Normal
+		Else
+			WindowState = System.Windows.Forms.FormWindowState.Maximized
+		End If
+	End Sub
 	Private Sub Image3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Image3.Click
         Image3.Visible = False
 		Image6.Visible = True

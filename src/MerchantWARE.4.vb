@@ -353,4 +353,12 @@ Partial Public Class MerchantWARE
         ' partial-approval exits return before this line.
         Ticks1 += 1
     End Sub
+
+    ''' <summary>
+    ''' Closes the form once a card is approved (Timer1_Tick, through MethodInvoker), disposing it as
+    ''' the other approved paths do (wb_DocumentCompleted), so the next sale starts a new one.
+    ''' </summary>
+    Private Sub JustClose()
+        Me.Dispose()
+    End Sub
 End Class
