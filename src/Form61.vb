@@ -124,6 +124,7 @@ Friend Class Form61
                 Else
                     password = PassInputBox1("Please enter a Manager or Employee Password:", "")
                 End If
+                CnclChck = False 'a cancelled login is a wrong password; the flag must not reach the next prompt
                 result = False
                 arreeurr2(tmpints) = myr("Managerpass")
                 LogIn = password

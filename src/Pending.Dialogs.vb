@@ -2,28 +2,6 @@
 ' until the real members land. The developer who writes a member below removes it from here;
 ' the file goes when it is empty.
 
-Class Form43
-    Inherits Form
-    Friend WithEvents Label1 As New Label
-    Friend WithEvents Text1 As New TextBox
-End Class
-Class PassInputForm
-    Inherits Form
-    Friend WithEvents Label1 As New Label
-    Friend WithEvents Text1 As New TextBox
-End Class
-Class CashCollection
-    Inherits Form
-    Friend WithEvents Label1 As New Label
-    Friend WithEvents Text1 As New TextBox
-End Class
-Class Form44
-    Inherits Form
-    Friend WithEvents Label1 As New Label
-    Friend WithEvents Button9 As New Button
-    Friend WithEvents Button7 As New Button
-    Friend WithEvents Image3 As New PictureBox
-End Class
 Class Form40
     Inherits Form
 End Class
