@@ -137,6 +137,10 @@ Partial Friend Class Form53
     ''' </summary>
     Dim CompressedReceipt As Boolean
     ''' <summary>
+    ''' The List3 top index Timer1_Tick copied last onto List1 and List2.
+    ''' </summary>
+    Dim x As Integer
+    ''' <summary>
     ''' Starting at DateTime.MinValue means that subtracting this field from the current time gives
     ''' a span far larger than any realistic interval, so the first comparison against it always
     ''' exceeds any threshold of seconds or minutes.
