@@ -213,9 +213,9 @@ Partial Class Form13
         '
         Me.Label22.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Label22.ForeColor = System.Drawing.Color.Blue
-        Me.Label22.Location = New System.Drawing.Point(250, 259)
+        Me.Label22.Location = New System.Drawing.Point(200, 259)
         Me.Label22.Name = "Label22"
-        Me.Label22.Size = New System.Drawing.Size(150, 17)
+        Me.Label22.Size = New System.Drawing.Size(200, 17)
         Me.Label22.Text = "Refunds from past sales:"
         Me.Label22.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -230,9 +230,9 @@ Partial Class Form13
         '
         'CapCash
         '
-        Me.CapCash.Location = New System.Drawing.Point(250, 283)
+        Me.CapCash.Location = New System.Drawing.Point(200, 283)
         Me.CapCash.Name = "CapCash"
-        Me.CapCash.Size = New System.Drawing.Size(150, 17)
+        Me.CapCash.Size = New System.Drawing.Size(200, 17)
         Me.CapCash.Text = "CASH:"
         Me.CapCash.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -247,9 +247,9 @@ Partial Class Form13
         '
         'Label15
         '
-        Me.Label15.Location = New System.Drawing.Point(250, 307)
+        Me.Label15.Location = New System.Drawing.Point(200, 307)
         Me.Label15.Name = "Label15"
-        Me.Label15.Size = New System.Drawing.Size(150, 17)
+        Me.Label15.Size = New System.Drawing.Size(200, 17)
         Me.Label15.Text = "CHARGES:"
         Me.Label15.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -264,9 +264,9 @@ Partial Class Form13
         '
         'Label16
         '
-        Me.Label16.Location = New System.Drawing.Point(250, 331)
+        Me.Label16.Location = New System.Drawing.Point(200, 331)
         Me.Label16.Name = "Label16"
-        Me.Label16.Size = New System.Drawing.Size(150, 17)
+        Me.Label16.Size = New System.Drawing.Size(200, 17)
         Me.Label16.Text = "CHECKS:"
         Me.Label16.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -283,9 +283,9 @@ Partial Class Form13
         '
         Me.Label17.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Label17.ForeColor = System.Drawing.Color.Blue
-        Me.Label17.Location = New System.Drawing.Point(250, 379)
+        Me.Label17.Location = New System.Drawing.Point(200, 379)
         Me.Label17.Name = "Label17"
-        Me.Label17.Size = New System.Drawing.Size(150, 17)
+        Me.Label17.Size = New System.Drawing.Size(200, 17)
         Me.Label17.Text = "Taxed total:"
         Me.Label17.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -302,9 +302,9 @@ Partial Class Form13
         '
         Me.Label19.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Label19.ForeColor = System.Drawing.Color.Blue
-        Me.Label19.Location = New System.Drawing.Point(250, 403)
+        Me.Label19.Location = New System.Drawing.Point(200, 403)
         Me.Label19.Name = "Label19"
-        Me.Label19.Size = New System.Drawing.Size(150, 17)
+        Me.Label19.Size = New System.Drawing.Size(200, 17)
         Me.Label19.Text = "Untaxed total:"
         Me.Label19.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -319,9 +319,9 @@ Partial Class Form13
         '
         'Label8
         '
-        Me.Label8.Location = New System.Drawing.Point(250, 427)
+        Me.Label8.Location = New System.Drawing.Point(200, 427)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(150, 17)
+        Me.Label8.Size = New System.Drawing.Size(200, 17)
         Me.Label8.Text = "Tax collected"
         Me.Label8.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -345,9 +345,9 @@ Partial Class Form13
         '
         'Label12
         '
-        Me.Label12.Location = New System.Drawing.Point(250, 451)
+        Me.Label12.Location = New System.Drawing.Point(200, 451)
         Me.Label12.Name = "Label12"
-        Me.Label12.Size = New System.Drawing.Size(150, 17)
+        Me.Label12.Size = New System.Drawing.Size(200, 17)
         Me.Label12.Text = "Tax 2 collected"
         Me.Label12.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -371,9 +371,9 @@ Partial Class Form13
         '
         'Label7
         '
-        Me.Label7.Location = New System.Drawing.Point(250, 475)
+        Me.Label7.Location = New System.Drawing.Point(200, 475)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(150, 17)
+        Me.Label7.Size = New System.Drawing.Size(200, 17)
         Me.Label7.Text = "Grand Total :"
         '
         'Text2
@@ -506,8 +506,6 @@ Partial Class Form13
         '
         'Form13
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(900, 580)
         Me.Controls.Add(Me.MonthView1)

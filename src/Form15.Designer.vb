@@ -131,6 +131,8 @@ Partial Class Form15
         '
         'ImgOpt1
         '
+        Me.ImgOpt1.BackColor = System.Drawing.Color.FromArgb(CType(CType(40, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(160, Byte), Integer))
+        Me.ImgOpt1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgOpt1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgOpt1.Image = CType(form1Resources.GetObject("ImgOpt1.Image"), System.Drawing.Image)
         Me.ImgOpt1.Location = New System.Drawing.Point(8, 18)
@@ -139,6 +141,8 @@ Partial Class Form15
         '
         'ImgUnOpt1
         '
+        Me.ImgUnOpt1.BackColor = System.Drawing.Color.White
+        Me.ImgUnOpt1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgUnOpt1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgUnOpt1.Image = CType(form1Resources.GetObject("ImgUnOpt1.Image"), System.Drawing.Image)
         Me.ImgUnOpt1.Location = New System.Drawing.Point(8, 18)
@@ -155,6 +159,8 @@ Partial Class Form15
         '
         'ImgOpt2
         '
+        Me.ImgOpt2.BackColor = System.Drawing.Color.FromArgb(CType(CType(40, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(160, Byte), Integer))
+        Me.ImgOpt2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgOpt2.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgOpt2.Image = CType(form1Resources.GetObject("ImgOpt1.Image"), System.Drawing.Image)
         Me.ImgOpt2.Location = New System.Drawing.Point(150, 18)
@@ -164,6 +170,8 @@ Partial Class Form15
         '
         'ImgUnOpt2
         '
+        Me.ImgUnOpt2.BackColor = System.Drawing.Color.White
+        Me.ImgUnOpt2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgUnOpt2.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgUnOpt2.Image = CType(form1Resources.GetObject("ImgUnOpt1.Image"), System.Drawing.Image)
         Me.ImgUnOpt2.Location = New System.Drawing.Point(150, 18)
@@ -179,6 +187,8 @@ Partial Class Form15
         '
         'ImgOpt3
         '
+        Me.ImgOpt3.BackColor = System.Drawing.Color.FromArgb(CType(CType(40, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(160, Byte), Integer))
+        Me.ImgOpt3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgOpt3.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgOpt3.Image = CType(form1Resources.GetObject("ImgOpt1.Image"), System.Drawing.Image)
         Me.ImgOpt3.Location = New System.Drawing.Point(8, 46)
@@ -188,6 +198,8 @@ Partial Class Form15
         '
         'ImgUnOpt3
         '
+        Me.ImgUnOpt3.BackColor = System.Drawing.Color.White
+        Me.ImgUnOpt3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgUnOpt3.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgUnOpt3.Image = CType(form1Resources.GetObject("ImgUnOpt1.Image"), System.Drawing.Image)
         Me.ImgUnOpt3.Location = New System.Drawing.Point(8, 46)
@@ -203,6 +215,8 @@ Partial Class Form15
         '
         'ImgOpt4
         '
+        Me.ImgOpt4.BackColor = System.Drawing.Color.FromArgb(CType(CType(40, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(160, Byte), Integer))
+        Me.ImgOpt4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgOpt4.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgOpt4.Image = CType(form1Resources.GetObject("ImgOpt1.Image"), System.Drawing.Image)
         Me.ImgOpt4.Location = New System.Drawing.Point(150, 46)
@@ -212,6 +226,8 @@ Partial Class Form15
         '
         'ImgUnOpt4
         '
+        Me.ImgUnOpt4.BackColor = System.Drawing.Color.White
+        Me.ImgUnOpt4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgUnOpt4.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgUnOpt4.Image = CType(form1Resources.GetObject("ImgUnOpt1.Image"), System.Drawing.Image)
         Me.ImgUnOpt4.Location = New System.Drawing.Point(150, 46)
@@ -466,10 +482,8 @@ Partial Class Form15
         '
         'Form15
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(800, 580)
+        Me.ClientSize = New System.Drawing.Size(800, 610)
         Me.ControlBox = False
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.Text1)

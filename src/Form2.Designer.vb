@@ -336,6 +336,8 @@ Partial Class Form2
         '
         'ImgChk1
         '
+        Me.ImgChk1.BackColor = System.Drawing.Color.FromArgb(CType(CType(40, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(160, Byte), Integer))
+        Me.ImgChk1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgChk1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgChk1.Image = CType(form1Resources.GetObject("ImgChk3.Image"), System.Drawing.Image)
         Me.ImgChk1.Location = New System.Drawing.Point(340, 10)
@@ -345,6 +347,8 @@ Partial Class Form2
         '
         'ImgUnChk1
         '
+        Me.ImgUnChk1.BackColor = System.Drawing.Color.White
+        Me.ImgUnChk1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgUnChk1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgUnChk1.Image = CType(form1Resources.GetObject("ImgUnChk3.Image"), System.Drawing.Image)
         Me.ImgUnChk1.Location = New System.Drawing.Point(340, 10)
@@ -392,6 +396,8 @@ Partial Class Form2
         '
         'ImgChk2
         '
+        Me.ImgChk2.BackColor = System.Drawing.Color.FromArgb(CType(CType(40, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(160, Byte), Integer))
+        Me.ImgChk2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgChk2.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgChk2.Image = CType(form1Resources.GetObject("ImgChk3.Image"), System.Drawing.Image)
         Me.ImgChk2.Location = New System.Drawing.Point(340, 96)
@@ -401,6 +407,8 @@ Partial Class Form2
         '
         'ImgUnChk2
         '
+        Me.ImgUnChk2.BackColor = System.Drawing.Color.White
+        Me.ImgUnChk2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgUnChk2.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgUnChk2.Image = CType(form1Resources.GetObject("ImgUnChk3.Image"), System.Drawing.Image)
         Me.ImgUnChk2.Location = New System.Drawing.Point(340, 96)
@@ -433,6 +441,8 @@ Partial Class Form2
         '
         'ImgChk4
         '
+        Me.ImgChk4.BackColor = System.Drawing.Color.FromArgb(CType(CType(40, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(160, Byte), Integer))
+        Me.ImgChk4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgChk4.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgChk4.Image = CType(form1Resources.GetObject("ImgChk3.Image"), System.Drawing.Image)
         Me.ImgChk4.Location = New System.Drawing.Point(340, 154)
@@ -442,6 +452,8 @@ Partial Class Form2
         '
         'ImgUnChk4
         '
+        Me.ImgUnChk4.BackColor = System.Drawing.Color.White
+        Me.ImgUnChk4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgUnChk4.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgUnChk4.Image = CType(form1Resources.GetObject("ImgUnChk3.Image"), System.Drawing.Image)
         Me.ImgUnChk4.Location = New System.Drawing.Point(340, 154)
@@ -464,6 +476,8 @@ Partial Class Form2
         '
         'ImgChk7
         '
+        Me.ImgChk7.BackColor = System.Drawing.Color.FromArgb(CType(CType(40, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(160, Byte), Integer))
+        Me.ImgChk7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgChk7.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgChk7.Image = CType(form1Resources.GetObject("ImgChk3.Image"), System.Drawing.Image)
         Me.ImgChk7.Location = New System.Drawing.Point(340, 212)
@@ -479,6 +493,8 @@ Partial Class Form2
         '
         'ImgChk5
         '
+        Me.ImgChk5.BackColor = System.Drawing.Color.FromArgb(CType(CType(40, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(160, Byte), Integer))
+        Me.ImgChk5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgChk5.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgChk5.Image = CType(form1Resources.GetObject("ImgChk3.Image"), System.Drawing.Image)
         Me.ImgChk5.Location = New System.Drawing.Point(340, 240)
@@ -488,6 +504,8 @@ Partial Class Form2
         '
         'ImgUnChk5
         '
+        Me.ImgUnChk5.BackColor = System.Drawing.Color.White
+        Me.ImgUnChk5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgUnChk5.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgUnChk5.Image = CType(form1Resources.GetObject("ImgUnChk3.Image"), System.Drawing.Image)
         Me.ImgUnChk5.Location = New System.Drawing.Point(340, 240)
@@ -503,6 +521,8 @@ Partial Class Form2
         '
         'ImgChk6
         '
+        Me.ImgChk6.BackColor = System.Drawing.Color.FromArgb(CType(CType(40, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(160, Byte), Integer))
+        Me.ImgChk6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgChk6.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgChk6.Image = CType(form1Resources.GetObject("ImgChk3.Image"), System.Drawing.Image)
         Me.ImgChk6.Location = New System.Drawing.Point(340, 268)
@@ -512,6 +532,8 @@ Partial Class Form2
         '
         'ImgUnChk6
         '
+        Me.ImgUnChk6.BackColor = System.Drawing.Color.White
+        Me.ImgUnChk6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgUnChk6.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgUnChk6.Image = CType(form1Resources.GetObject("ImgUnChk3.Image"), System.Drawing.Image)
         Me.ImgUnChk6.Location = New System.Drawing.Point(340, 268)
@@ -904,10 +926,8 @@ Partial Class Form2
         '
         'Form2
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(1000, 480)
+        Me.ClientSize = New System.Drawing.Size(1000, 510)
         Me.ControlBox = False
         Me.Controls.Add(Me.MonthView1)
         Me.Controls.Add(Me.CapItemID)

@@ -96,6 +96,8 @@ Partial Class Form21
         '
         'ImgOpt1
         '
+        Me.ImgOpt1.BackColor = System.Drawing.Color.FromArgb(CType(CType(40, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(160, Byte), Integer))
+        Me.ImgOpt1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgOpt1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgOpt1.Image = CType(form1Resources.GetObject("ImgOpt1.Image"), System.Drawing.Image)
         Me.ImgOpt1.Location = New System.Drawing.Point(96, 10)
@@ -104,6 +106,8 @@ Partial Class Form21
         '
         'ImgUnOpt1
         '
+        Me.ImgUnOpt1.BackColor = System.Drawing.Color.White
+        Me.ImgUnOpt1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgUnOpt1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgUnOpt1.Image = CType(form1Resources.GetObject("ImgUnOpt1.Image"), System.Drawing.Image)
         Me.ImgUnOpt1.Location = New System.Drawing.Point(96, 10)
@@ -120,6 +124,8 @@ Partial Class Form21
         '
         'ImgOpt2
         '
+        Me.ImgOpt2.BackColor = System.Drawing.Color.FromArgb(CType(CType(40, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(160, Byte), Integer))
+        Me.ImgOpt2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgOpt2.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgOpt2.Image = CType(form1Resources.GetObject("ImgOpt1.Image"), System.Drawing.Image)
         Me.ImgOpt2.Location = New System.Drawing.Point(200, 10)
@@ -129,6 +135,8 @@ Partial Class Form21
         '
         'ImgUnOpt2
         '
+        Me.ImgUnOpt2.BackColor = System.Drawing.Color.White
+        Me.ImgUnOpt2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgUnOpt2.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgUnOpt2.Image = CType(form1Resources.GetObject("ImgUnOpt1.Image"), System.Drawing.Image)
         Me.ImgUnOpt2.Location = New System.Drawing.Point(200, 10)
@@ -401,6 +409,8 @@ Partial Class Form21
         '
         'ImgChk1
         '
+        Me.ImgChk1.BackColor = System.Drawing.Color.FromArgb(CType(CType(40, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(160, Byte), Integer))
+        Me.ImgChk1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgChk1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgChk1.Image = CType(form1Resources.GetObject("ImgChk3.Image"), System.Drawing.Image)
         Me.ImgChk1.Location = New System.Drawing.Point(96, 354)
@@ -410,6 +420,8 @@ Partial Class Form21
         '
         'ImgUnChk1
         '
+        Me.ImgUnChk1.BackColor = System.Drawing.Color.White
+        Me.ImgUnChk1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgUnChk1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgUnChk1.Image = CType(form1Resources.GetObject("ImgUnChk3.Image"), System.Drawing.Image)
         Me.ImgUnChk1.Location = New System.Drawing.Point(96, 354)
@@ -501,7 +513,7 @@ Partial Class Form21
         Me.Button5.Name = "Button5"
         Me.Button5.Size = New System.Drawing.Size(95, 26)
         Me.Button5.TabIndex = 22
-        Me.Button5.Text = "Add e-mail"
+        Me.Button5.Text = "Add"
         Me.Button5.UseVisualStyleBackColor = False
         '
         'Button6
@@ -516,7 +528,7 @@ Partial Class Form21
         Me.Button6.Name = "Button6"
         Me.Button6.Size = New System.Drawing.Size(95, 26)
         Me.Button6.TabIndex = 23
-        Me.Button6.Text = "Remove e-mail"
+        Me.Button6.Text = "Remove"
         Me.Button6.UseVisualStyleBackColor = False
         '
         'Button9
@@ -663,10 +675,8 @@ Partial Class Form21
         '
         'Form21
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(790, 462)
+        Me.ClientSize = New System.Drawing.Size(790, 490)
         Me.ControlBox = False
         Me.Controls.Add(Me.ImgOpt1)
         Me.Controls.Add(Me.ImgUnOpt1)

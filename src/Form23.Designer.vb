@@ -66,10 +66,8 @@ Partial Class Form23
         '
         'Form23
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(440, 150)
+        Me.ClientSize = New System.Drawing.Size(440, 176)
         Me.ControlBox = False
         Me.Controls.Add(Me.Label11)
         Me.Controls.Add(Me.Button25)

@@ -91,6 +91,8 @@ Partial Class Form5
         '
         'ImgOpt1
         '
+        Me.ImgOpt1.BackColor = System.Drawing.Color.FromArgb(CType(CType(40, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(160, Byte), Integer))
+        Me.ImgOpt1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgOpt1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgOpt1.Image = CType(form1Resources.GetObject("ImgOpt1.Image"), System.Drawing.Image)
         Me.ImgOpt1.Location = New System.Drawing.Point(96, 10)
@@ -99,6 +101,8 @@ Partial Class Form5
         '
         'ImgUnOpt1
         '
+        Me.ImgUnOpt1.BackColor = System.Drawing.Color.White
+        Me.ImgUnOpt1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgUnOpt1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgUnOpt1.Image = CType(form1Resources.GetObject("ImgUnOpt1.Image"), System.Drawing.Image)
         Me.ImgUnOpt1.Location = New System.Drawing.Point(96, 10)
@@ -115,6 +119,8 @@ Partial Class Form5
         '
         'ImgOpt2
         '
+        Me.ImgOpt2.BackColor = System.Drawing.Color.FromArgb(CType(CType(40, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(160, Byte), Integer))
+        Me.ImgOpt2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgOpt2.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgOpt2.Image = CType(form1Resources.GetObject("ImgOpt1.Image"), System.Drawing.Image)
         Me.ImgOpt2.Location = New System.Drawing.Point(200, 10)
@@ -124,6 +130,8 @@ Partial Class Form5
         '
         'ImgUnOpt2
         '
+        Me.ImgUnOpt2.BackColor = System.Drawing.Color.White
+        Me.ImgUnOpt2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgUnOpt2.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgUnOpt2.Image = CType(form1Resources.GetObject("ImgUnOpt1.Image"), System.Drawing.Image)
         Me.ImgUnOpt2.Location = New System.Drawing.Point(200, 10)
@@ -396,6 +404,8 @@ Partial Class Form5
         '
         'ImgChk1
         '
+        Me.ImgChk1.BackColor = System.Drawing.Color.FromArgb(CType(CType(40, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(160, Byte), Integer))
+        Me.ImgChk1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgChk1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgChk1.Image = CType(form1Resources.GetObject("ImgChk3.Image"), System.Drawing.Image)
         Me.ImgChk1.Location = New System.Drawing.Point(96, 354)
@@ -405,6 +415,8 @@ Partial Class Form5
         '
         'ImgUnChk1
         '
+        Me.ImgUnChk1.BackColor = System.Drawing.Color.White
+        Me.ImgUnChk1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgUnChk1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgUnChk1.Image = CType(form1Resources.GetObject("ImgUnChk3.Image"), System.Drawing.Image)
         Me.ImgUnChk1.Location = New System.Drawing.Point(96, 354)
@@ -496,7 +508,7 @@ Partial Class Form5
         Me.Button9.Name = "Button9"
         Me.Button9.Size = New System.Drawing.Size(95, 26)
         Me.Button9.TabIndex = 22
-        Me.Button9.Text = "Add e-mail"
+        Me.Button9.Text = "Add"
         Me.Button9.UseVisualStyleBackColor = False
         '
         'Button6
@@ -511,7 +523,7 @@ Partial Class Form5
         Me.Button6.Name = "Button6"
         Me.Button6.Size = New System.Drawing.Size(95, 26)
         Me.Button6.TabIndex = 23
-        Me.Button6.Text = "Remove e-mail"
+        Me.Button6.Text = "Remove"
         Me.Button6.UseVisualStyleBackColor = False
         '
         'Button19
@@ -593,10 +605,8 @@ Partial Class Form5
         '
         'Form5
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(790, 462)
+        Me.ClientSize = New System.Drawing.Size(790, 490)
         Me.ControlBox = False
         Me.Controls.Add(Me.ImgOpt1)
         Me.Controls.Add(Me.ImgUnOpt1)

@@ -83,6 +83,8 @@ Partial Class Form56
         '
         'ImgOpt1
         '
+        Me.ImgOpt1.BackColor = System.Drawing.Color.FromArgb(CType(CType(40, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(160, Byte), Integer))
+        Me.ImgOpt1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgOpt1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgOpt1.Image = CType(form1Resources.GetObject("ImgOpt1.Image"), System.Drawing.Image)
         Me.ImgOpt1.Location = New System.Drawing.Point(96, 10)
@@ -91,6 +93,8 @@ Partial Class Form56
         '
         'ImgUnOpt1
         '
+        Me.ImgUnOpt1.BackColor = System.Drawing.Color.White
+        Me.ImgUnOpt1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgUnOpt1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgUnOpt1.Image = CType(form1Resources.GetObject("ImgUnOpt1.Image"), System.Drawing.Image)
         Me.ImgUnOpt1.Location = New System.Drawing.Point(96, 10)
@@ -107,6 +111,8 @@ Partial Class Form56
         '
         'ImgOpt2
         '
+        Me.ImgOpt2.BackColor = System.Drawing.Color.FromArgb(CType(CType(40, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(160, Byte), Integer))
+        Me.ImgOpt2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgOpt2.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgOpt2.Image = CType(form1Resources.GetObject("ImgOpt1.Image"), System.Drawing.Image)
         Me.ImgOpt2.Location = New System.Drawing.Point(200, 10)
@@ -116,6 +122,8 @@ Partial Class Form56
         '
         'ImgUnOpt2
         '
+        Me.ImgUnOpt2.BackColor = System.Drawing.Color.White
+        Me.ImgUnOpt2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgUnOpt2.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgUnOpt2.Image = CType(form1Resources.GetObject("ImgUnOpt1.Image"), System.Drawing.Image)
         Me.ImgUnOpt2.Location = New System.Drawing.Point(200, 10)
@@ -388,6 +396,8 @@ Partial Class Form56
         '
         'ImgChk1
         '
+        Me.ImgChk1.BackColor = System.Drawing.Color.FromArgb(CType(CType(40, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(160, Byte), Integer))
+        Me.ImgChk1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgChk1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgChk1.Image = CType(form1Resources.GetObject("ImgChk3.Image"), System.Drawing.Image)
         Me.ImgChk1.Location = New System.Drawing.Point(96, 354)
@@ -397,6 +407,8 @@ Partial Class Form56
         '
         'ImgUnChk1
         '
+        Me.ImgUnChk1.BackColor = System.Drawing.Color.White
+        Me.ImgUnChk1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgUnChk1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ImgUnChk1.Image = CType(form1Resources.GetObject("ImgUnChk3.Image"), System.Drawing.Image)
         Me.ImgUnChk1.Location = New System.Drawing.Point(96, 354)
@@ -445,7 +457,7 @@ Partial Class Form56
         Me.Button5.Name = "Button5"
         Me.Button5.Size = New System.Drawing.Size(95, 26)
         Me.Button5.TabIndex = 18
-        Me.Button5.Text = "Add e-mail"
+        Me.Button5.Text = "Add"
         Me.Button5.UseVisualStyleBackColor = False
         '
         'Button6
@@ -460,7 +472,7 @@ Partial Class Form56
         Me.Button6.Name = "Button6"
         Me.Button6.Size = New System.Drawing.Size(95, 26)
         Me.Button6.TabIndex = 19
-        Me.Button6.Text = "Remove e-mail"
+        Me.Button6.Text = "Remove"
         Me.Button6.UseVisualStyleBackColor = False
         '
         'Button19
@@ -512,8 +524,6 @@ Partial Class Form56
         '
         'Form56
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(790, 420)
         Me.Controls.Add(Me.ImgOpt1)
