@@ -9,7 +9,7 @@ Partial Friend Class Form11
     Private Sub Form11_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Me.Visible Then
             If DEMO Then
-                Label2.Text = "Version " & Application.ProductVersion & vbCrLf & vbCrLf & "This copy is not activated and runs as a trial of 60 sales." & vbCrLf & "To activate it, enter the registration key issued for your company name: " & Trim(CompanyName1)
+                Label2.Text = "Version " & Application.ProductVersion & vbCrLf & vbCrLf & "This copy is not activated and runs as a trial of 60 sales. To activate it, enter the registration key issued for: " & Trim(CompanyName1)
             Else
                 Label2.Text = "Version " & Application.ProductVersion & vbCrLf & vbCrLf & "Licensed to: " & Trim(CompanyName1)
             End If

@@ -83,7 +83,7 @@ Partial Class GeneralWindow
         Me.Button7.ForeColor = System.Drawing.Color.White
         Me.Button7.Location = New System.Drawing.Point(520, 240)
         Me.Button7.Name = "Button7"
-        Me.Button7.Size = New System.Drawing.Size(71, 60)
+        Me.Button7.Size = New System.Drawing.Size(100, 40)
         Me.Button7.TabIndex = 5
         Me.Button7.Text = "OK"
         '
@@ -102,7 +102,7 @@ Partial Class GeneralWindow
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label1)
         Me.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "GeneralWindow"
