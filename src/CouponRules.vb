@@ -69,7 +69,8 @@ Partial Friend Class CouponRules
         For Each kind As String In New String() {"Class", "Date", "Day", "Item", "Time"}
             Dim col As String = OpenRule(kind)
             If sql <> "" Then sql = sql & " UNION ALL "
-            sql = sql & "SELECT '" & kind & "' AS RuleKind, " & col & " AS Rule, rowid AS RowKey FROM " & TableString & " WHERE upper(cpncode) = @cpncode"
+            ' CAST keeps DataTable.Load from taking rowid, which repeats across the five tables, as a key.
+            sql = sql & "SELECT '" & kind & "' AS RuleKind, " & col & " AS Rule, CAST(rowid AS integer) AS RowKey FROM " & TableString & " WHERE upper(cpncode) = @cpncode"
         Next
         Dim cn As New SQLiteConnection(SQLConnectionString)
         Dim cmd As New SQLiteCommand(sql, cn)

@@ -34,7 +34,7 @@ Partial Class CustomerImport
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(12, 12)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(536, 90)
+        Me.Label1.Size = New System.Drawing.Size(536, 120)
         Me.Label1.TabIndex = 1
         Me.Label1.Text = ""
         '
@@ -43,7 +43,7 @@ Partial Class CustomerImport
         Me.Label2.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
         Me.Label2.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label2.Location = New System.Drawing.Point(12, 110)
+        Me.Label2.Location = New System.Drawing.Point(12, 140)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(536, 20)
         Me.Label2.TabIndex = 2
@@ -57,11 +57,11 @@ Partial Class CustomerImport
         Me.Button1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button1.ForeColor = System.Drawing.Color.White
-        Me.Button1.Location = New System.Drawing.Point(12, 134)
+        Me.Button1.Location = New System.Drawing.Point(12, 164)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(71, 60)
         Me.Button1.TabIndex = 3
-        Me.Button1.Text = "Import from Excel"
+        Me.Button1.Text = "Import Workbook"
         Me.Button1.UseVisualStyleBackColor = False
         '
         'Button17
@@ -72,7 +72,7 @@ Partial Class CustomerImport
         Me.Button17.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button17.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button17.ForeColor = System.Drawing.Color.White
-        Me.Button17.Location = New System.Drawing.Point(477, 134)
+        Me.Button17.Location = New System.Drawing.Point(477, 164)
         Me.Button17.Name = "Button17"
         Me.Button17.Size = New System.Drawing.Size(71, 60)
         Me.Button17.TabIndex = 4
@@ -89,7 +89,7 @@ Partial Class CustomerImport
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(560, 200)
+        Me.ClientSize = New System.Drawing.Size(560, 245)
         Me.ControlBox = False
         Me.Controls.Add(Me.Button17)
         Me.Controls.Add(Me.Button1)

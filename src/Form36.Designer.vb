@@ -109,7 +109,7 @@ Partial Class Form36
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(71, 60)
         Me.Button1.TabIndex = 7
-        Me.Button1.Text = "Pay Chosen Lines"
+        Me.Button1.Text = "Pay Lines"
         Me.Button1.UseVisualStyleBackColor = False
         '
         'Button17
@@ -132,7 +132,7 @@ Partial Class Form36
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(520, 470)
+        Me.ClientSize = New System.Drawing.Size(520, 495)
         Me.ControlBox = False
         Me.Controls.Add(Me.Button17)
         Me.Controls.Add(Me.Button1)

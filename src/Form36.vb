@@ -19,12 +19,17 @@ Partial Friend Class Form36
 
     Private Sub Form36_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Call CenterForm(Me)
+        RefreshLines()
     End Sub
 
     ''' <summary>
-    ''' Reloads the lines each time the form comes forward, as Form53 may have given it another table.
+    ''' Form53 may give the open form another table: its lines are then read again.
     ''' </summary>
-    Private Sub Form36_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub Text3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Text3.TextChanged
+        If Me.Visible Then RefreshLines()
+    End Sub
+
+    Private Sub RefreshLines()
         Call OpenTableGrid()
         Dim cn As New SQLiteConnection(SQLConnectionString)
         Dim cmd As New SQLiteCommand("SELECT IdentityColumn, itemno, qty, ItemID FROM " & TableString & " WHERE tablename = @tablename ORDER BY itemno", cn)
@@ -41,7 +46,7 @@ Partial Friend Class Form36
         DataGridView1.Columns.Item("itemno").HeaderText = "Line"
         DataGridView1.Columns.Item("qty").HeaderText = "Qty"
         DataGridView1.Columns.Item("ItemID").HeaderText = "Item"
-        DataGridView1.Columns.Item("ItemID").Width = 300
+        DataGridView1.Columns.Item("ItemID").Width = 200
         DataGridView1.ClearSelection()
     End Sub
 

@@ -39,7 +39,7 @@ Partial Class SMS
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(130, 20)
         Me.Label1.TabIndex = 1
-        Me.Label1.Text = "Cell phone number:"
+        Me.Label1.Text = "Cell number:"
         '
         'Text1
         '
@@ -123,7 +123,7 @@ Partial Class SMS
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(460, 250)
+        Me.ClientSize = New System.Drawing.Size(460, 265)
         Me.ControlBox = False
         Me.Controls.Add(Me.Button17)
         Me.Controls.Add(Me.Button1)
