@@ -26,19 +26,21 @@ Public Class DatabaseTests
         RM.Module1.dbpath = Application.StartupPath & "\RM.db3"
     End Sub
 
-    Private Shared Function Columns(cn As SQLiteConnection) As Dictionary(Of String, String)
-        Dim result As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
-        Dim tables As New List(Of String)
+    ''' <summary>Every table as "name: column type notnull default pk, ..." in lower case, sorted.</summary>
+    Private Shared Function Tables(cn As SQLiteConnection) As List(Of String)
+        Dim names As New List(Of String)
         Using rd = New SQLiteCommand("SELECT name FROM sqlite_master WHERE type = 'table' AND name <> 'sqlite_sequence'", cn).ExecuteReader()
-            While rd.Read() : tables.Add(rd.GetString(0)) : End While
+            While rd.Read() : names.Add(rd.GetString(0)) : End While
         End Using
-        For Each t In tables
+        Dim result As New List(Of String)
+        For Each t In names
             Dim cols As New List(Of String)
             Using rd = New SQLiteCommand("PRAGMA table_info([" & t & "])", cn).ExecuteReader()
-                While rd.Read() : cols.Add(rd("name").ToString().ToLowerInvariant()) : End While
+                While rd.Read() : cols.Add(String.Join(" ", rd("name"), rd("type"), rd("notnull"), rd("dflt_value"), rd("pk"))) : End While
             End Using
-            result(t) = String.Join(",", cols)
+            result.Add((t & ": " & String.Join(", ", cols)).ToLowerInvariant())
         Next
+        result.Sort()
         Return result
     End Function
 
@@ -67,11 +69,11 @@ Public Class DatabaseTests
     <Fact>
     Public Sub SchemaFile_UpgradeLadderAndRepair_BringItBackToItself()
         MakeDatabaseFromSchema()
-        Dim schema As Dictionary(Of String, String)
+        Dim schema As List(Of String)
         ' The first start encrypts the plain file (Form1_Load); the ladder's connections carry the key.
         Using cn As New SQLiteConnection("Data Source=" & DbFile)
             cn.Open()
-            schema = Columns(cn)
+            schema = Tables(cn)
             Call New SQLiteCommand("UPDATE Setup SET dbver = '2.33'", cn).ExecuteNonQuery()
             cn.ChangePassword("rm321")
         End Using
@@ -88,7 +90,7 @@ Public Class DatabaseTests
         Assert.Empty(shown)
         Using cn As New SQLiteConnection("Data Source=" & DbFile & ";Password=rm321")
             cn.Open()
-            Assert.Equal(schema, Columns(cn))
+            Assert.Equal(schema, Tables(cn))
             Assert.Equal("2.3581", New SQLiteCommand("SELECT dbver FROM Setup", cn).ExecuteScalar())
             Assert.Equal("Your Company's Name Goes Here", New SQLiteCommand("SELECT CompanyName FROM Setup", cn).ExecuteScalar())
             Assert.Equal("Arial", New SQLiteCommand("SELECT ReceiptFontName FROM Setup6", cn).ExecuteScalar())
