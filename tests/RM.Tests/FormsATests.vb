@@ -1,0 +1,217 @@
+Imports System.Reflection
+
+''' <summary>
+''' Form2, Form5, Form13, Form15, Form21, Form23 and Form56: each opens from where the program
+''' opens it and its Load runs; Form15's Find and Form21's customer jobs do their work.
+''' </summary>
+Public Class FormsATests
+
+    Private Shared ReadOnly DbFile As String = Path.Combine(Application.StartupPath, "RM.db3")
+
+    ''' <summary>
+    ''' A fresh RM.db3 from src/RM.schema.sql, encrypted as the first start leaves it, the manager
+    ''' logged in, and no form of an earlier test left open.
+    ''' </summary>
+    Private Shared Sub FreshStart(ParamArray sql() As String)
+        For Each f As Form In New ArrayList(Application.OpenForms)
+            f.Close()
+        Next
+        Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Do Until File.Exists(Path.Combine(dir.FullName, "src", "RM.schema.sql"))
+            dir = dir.Parent
+        Loop
+        SQLiteConnection.ClearAllPools()
+        File.Delete(DbFile)
+        Using cn As New SQLiteConnection("Data Source=" & DbFile)
+            cn.Open()
+            Call New SQLiteCommand(File.ReadAllText(Path.Combine(dir.FullName, "src", "RM.schema.sql")), cn).ExecuteNonQuery()
+            For Each s In sql
+                Call New SQLiteCommand(s, cn).ExecuteNonQuery()
+            Next
+            cn.ChangePassword("rm321")
+        End Using
+        RM.Module1.dbpath = Application.StartupPath & "\RM.db3"
+        RM.Module1.LogIn = Scalar("SELECT ManagerPass FROM Setup").ToString()
+    End Sub
+
+    Private Shared Function Scalar(sql As String) As Object
+        Using cn As New SQLiteConnection("Data Source=" & DbFile & ";Password=rm321")
+            cn.Open()
+            Return New SQLiteCommand(sql, cn).ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Function Centered(f As Form) As Boolean
+        Dim screenSize = Screen.PrimaryScreen.Bounds.Size
+        Return Math.Abs(f.Left - (screenSize.Width - f.Width) \ 2) <= 1 And Math.Abs(f.Top - (screenSize.Height - f.Height) \ 2) <= 1
+    End Function
+
+    <Fact>
+    Public Sub Form2_EditInventory_LoadFillsTheClassesAndDate()
+        FreshStart()
+        RM.My.MyProject.Forms.Form1.FInv_Click(Nothing, EventArgs.Empty)
+        Dim f = RM.My.MyProject.Forms.Form2
+        Assert.True(f.Visible)
+        Assert.Equal(CStr(Today), f.Text4.Text)
+        Assert.Equal(CLng(Scalar("SELECT COUNT(*) FROM Markup")), CLng(f.Combo1.Items.Count))
+    End Sub
+
+    <Fact>
+    Public Sub Form5_CustomerInfoAtTheSale_LoadFillsTheCarriers()
+        FreshStart("UPDATE Setup SET custinfo = 1")
+        Dim carriers As Integer = -1
+        Using watch As New Timer With {.Interval = 200}
+            AddHandler watch.Tick, Sub()
+                                       Dim f = RM.My.MyProject.Forms.Form5
+                                       If f.Visible Then carriers = f.ComboBox1.Items.Count : f.Close()
+                                   End Sub
+            watch.Start()
+            RM.Module1.CustomerInfo()
+        End Using
+        Assert.Equal(58, carriers)
+    End Sub
+
+    <Fact>
+    Public Sub Form13_CloseRegisterReport_LoadListsTheRegisters()
+        FreshStart("INSERT INTO Invoice (invoiceid, [Date], [Time], salesperson, register, locationorsource, payment) VALUES (1, '2024-01-02 00:00:00', '0001-01-01 10:00:00', 'none', 'R7', 'NY', 'Cash')")
+        RM.My.MyProject.Forms.Form1.mr_Click(Nothing, EventArgs.Empty)
+        Dim f = RM.My.MyProject.Forms.Form13
+        Assert.True(f.Visible)
+        Assert.Contains("R7", f.ListBox1.Items.Cast(Of Object).Select(Function(i) i.ToString()))
+        Assert.StartsWith("Today's date: ", f.Label2.Text)
+    End Sub
+
+    Private Shared ReadOnly Sale As String() = {
+        "INSERT INTO Invoice (invoiceid, [Date], [Time], salesperson, register, locationorsource, payment) VALUES (5, '2024-03-04 00:00:00', '0001-01-01 13:14:15', '1', 'R1', 'NY', 'Cash')",
+        "INSERT INTO Customer (customerid, FName, Lname, mi, Address, city, State, Zip, Country, home, Cell, [Work], Email, birthdate, Picture, Comments, comment2, comment3, specialssent, Carrier) VALUES (9, 'ANN', 'LEE', 'none', 'none', 'none', 'none', 'none', 'none', '555-0101', 'none', 'none', 'none', 'none', 'none', 'none', 'none', 'none', 0, 'none')",
+        "INSERT INTO Inventory (ItemID, ItemDescription, Class) VALUES ('A1', 'Apple', 'FOOD'), ('B2', 'Bread', 'FOOD')",
+        "INSERT INTO [Cross] (InvoiceID, LineID, ItemID, CustomerID, Supply, Price, Qty, Tax, Tax2) VALUES (5, 1, 'A1', 9, 1, 2.5, 1, 0, 0), (5, 2, 'B2', 9, 1, 3, 2, 0, 0)"}
+
+    ''' <summary>
+    ''' Reprint past invoices: Find loads the typed invoice's row and its lines, LineID first and in
+    ''' line order, which the print, refund and split code rely on.
+    ''' </summary>
+    <Fact>
+    Public Sub Form15_FindByNumber_LoadsTheInvoiceAndItsLines()
+        FreshStart(Sale)
+        RM.My.MyProject.Forms.Form1.pi_Click(Nothing, EventArgs.Empty)
+        Dim f = RM.My.MyProject.Forms.Form15
+        Assert.True(f.Visible And Centered(f))
+        f.Text1.Text = "5"
+        f.Button25_Click(Nothing, EventArgs.Empty)
+        Assert.Equal({"5", "9", "R1", "Cash", "1"}, {f.Text12.Text, f.Text4.Text, f.Text11.Text, f.Text6.Text, f.Text9.Text})
+        Assert.Equal(CDate("2024-03-04"), CDate(f.Text13.Text))
+        Assert.Equal(2, f.DataGridView1.RowCount)
+        Assert.Equal("LineID", f.DataGridView1.Columns(0).Name)
+        Assert.Equal({"1", "2"}, {f.DataGridView1.Item(0, 0).Value.ToString(), f.DataGridView1.Item(0, 1).Value.ToString()})
+    End Sub
+
+    ''' <summary>
+    ''' A card slip reprint (CreditReprint) runs Find on the hidden form with creprint set: Find
+    ''' loads the invoice and prints it at once, which clears creprint and keeps the form open.
+    ''' </summary>
+    <Fact>
+    Public Sub Form15_FindForACardSlipReprint_PrintsAtOnce()
+        FreshStart(Sale.Concat({"UPDATE Setup SET printeroff = 1"}).ToArray())
+        Dim f = RM.My.MyProject.Forms.Form15
+        f.Hide()
+        f.Text1.Text = "5"
+        RM.Module1.creprint = True
+        f.Button25_Click(Nothing, EventArgs.Empty)
+        Assert.False(RM.Module1.creprint)
+        Assert.Equal(2, f.DataGridView1.RowCount)
+        Assert.False(f.IsDisposed)
+    End Sub
+
+    ''' <summary>
+    ''' Lookup past invoices, searching by customer name: the grid lists that customer's invoices.
+    ''' </summary>
+    <Fact>
+    Public Sub Form15_FindByCustomerName_ListsTheirInvoices()
+        FreshStart(Sale)
+        RM.My.MyProject.Forms.Form1.lpi_Click(Nothing, EventArgs.Empty)
+        Dim f = RM.My.MyProject.Forms.Form15
+        GetType(RM.Form15).GetMethod("ImgUnOpt2_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {Nothing, EventArgs.Empty})
+        f.Text1.Text = "lee"
+        f.Button25_Click(Nothing, EventArgs.Empty)
+        Assert.Equal(1, f.DataGridView1.RowCount)
+        Assert.Equal("5", f.DataGridView1.Item("InvoiceID", 0).Value.ToString())
+        Assert.Equal("", f.Text12.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Customer search/add: Add (as Form22 registers a caller) stores a new customer under the next
+    ''' CustNum; after Clear All, leaving the home phone finds that customer again.
+    ''' </summary>
+    <Fact>
+    Public Sub Form21_AddThenFindByHomePhone()
+        FreshStart()
+        RM.My.MyProject.Forms.Form1.ci_Click(Nothing, EventArgs.Empty)
+        Dim f = RM.My.MyProject.Forms.Form21
+        Assert.True(f.Visible)
+        Dim newId = CLng(Scalar("SELECT CustNum FROM Setup")) + 1
+        f.Text1.Text = "Bob"
+        f.Text2.Text = "Ray"
+        f.Text3.Text = "555-0199"
+        f.Button20_Click(Nothing, EventArgs.Empty)
+        Assert.Equal(newId, CLng(Scalar("SELECT customerid FROM Customer WHERE home = '555-0199' AND FName = 'Bob' AND Lname = 'Ray'")))
+        Assert.Equal(newId, CLng(Scalar("SELECT CustNum FROM Setup")))
+        Dim clearAll = GetType(RM.Form21).GetMethod("Button17_Click", BindingFlags.Instance Or BindingFlags.NonPublic)
+        clearAll.Invoke(f, {Nothing, EventArgs.Empty})
+        Assert.Equal("", f.Text4.Text)
+        f.Text3.Text = "555-0199"
+        f.Text3_Leave(Nothing, EventArgs.Empty)
+        Assert.Equal({CStr(newId), "Bob", "Ray"}, {f.Text4.Text, f.Text1.Text, f.Text2.Text})
+        Assert.True(f.Button19.Visible And Not f.Button20.Visible)
+    End Sub
+
+    ''' <summary>
+    ''' Form21's person/business option pair swaps the layout as Form5's and Form56's do.
+    ''' </summary>
+    <Fact>
+    Public Sub Form21_BusinessAndPersonOptions_SwapTheNameFields()
+        FreshStart()
+        RM.My.MyProject.Forms.Form1.ci_Click(Nothing, EventArgs.Empty)
+        Dim f = RM.My.MyProject.Forms.Form21
+        Dim click = Sub(name As String) GetType(RM.Form21).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {Nothing, EventArgs.Empty})
+        click("ImgUnOpt2_Click")
+        Assert.Equal({"BUSINESS", "Business"}, {f.Text1.Text, f.Label2.Text})
+        Assert.True(f.ImgOpt2.Visible And f.ImgUnOpt1.Visible And Not f.Text1.Visible And Not f.Text12.Visible)
+        click("ImgUnOpt1_Click")
+        Assert.Equal({"", "Last Name:"}, {f.Text1.Text, f.Label2.Text})
+        Assert.True(f.ImgOpt1.Visible And f.ImgUnOpt2.Visible And f.Text1.Visible And f.Text16.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub Form23_UpgradeFrom232_LoadCentersIt()
+        FreshStart()
+        GetType(RM.Form1).GetMethod("FromVer232ToolStripMenuItem_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(RM.My.MyProject.Forms.Form1, {Nothing, EventArgs.Empty})
+        Dim f = RM.My.MyProject.Forms.Form23
+        Assert.True(f.Visible And Centered(f))
+    End Sub
+
+    ''' <summary>Form55 hands a pickup or delivery order to Form56 this way.</summary>
+    <Fact>
+    Public Sub Form56_FromPickupOrDelivery_LoadCentersIt()
+        FreshStart(Sale)
+        Dim f = RM.My.MyProject.Forms.Form56
+        f.Show()
+        f.DeliveryOrPickup = "PICKUP"
+        f.Text3.Text = "555-0101"
+        f.Text3_Leave(Nothing, EventArgs.Empty)
+        Assert.True(Centered(f))
+        Assert.Equal("9", f.Text4.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Exit (or the window image) runs the close-and-backup routine once per click: one handler.
+    ''' </summary>
+    <Fact>
+    Public Sub Form1_Exit_IsHandledOnce()
+        Dim ext = RM.My.MyProject.Forms.Form1.ext
+        Dim key = GetType(ToolStripItem).GetFields(BindingFlags.NonPublic Or BindingFlags.Static).First(Function(fi) fi.Name = "EventClick" Or fi.Name = "ClickEvent").GetValue(Nothing)
+        Dim events = CType(GetType(System.ComponentModel.Component).GetProperty("Events", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(ext), System.ComponentModel.EventHandlerList)
+        Assert.Single(events(key).GetInvocationList())
+    End Sub
+
+End Class
