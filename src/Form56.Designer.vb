@@ -483,7 +483,7 @@ Partial Class Form56
         Me.Button19.FlatAppearance.BorderSize = 0
         Me.Button19.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button19.ForeColor = System.Drawing.Color.White
-        Me.Button19.Location = New System.Drawing.Point(10, 350)
+        Me.Button19.Location = New System.Drawing.Point(10, 388)
         Me.Button19.Name = "Button19"
         Me.Button19.Size = New System.Drawing.Size(71, 60)
         Me.Button19.TabIndex = 20
@@ -498,7 +498,7 @@ Partial Class Form56
         Me.Button18.FlatAppearance.BorderSize = 0
         Me.Button18.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button18.ForeColor = System.Drawing.Color.White
-        Me.Button18.Location = New System.Drawing.Point(10, 350)
+        Me.Button18.Location = New System.Drawing.Point(10, 388)
         Me.Button18.Name = "Button18"
         Me.Button18.Size = New System.Drawing.Size(71, 60)
         Me.Button18.TabIndex = 21
@@ -514,7 +514,7 @@ Partial Class Form56
         Me.Button17.FlatAppearance.BorderSize = 0
         Me.Button17.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button17.ForeColor = System.Drawing.Color.White
-        Me.Button17.Location = New System.Drawing.Point(87, 350)
+        Me.Button17.Location = New System.Drawing.Point(87, 388)
         Me.Button17.Name = "Button17"
         Me.Button17.Size = New System.Drawing.Size(71, 60)
         Me.Button17.TabIndex = 22
@@ -525,7 +525,7 @@ Partial Class Form56
         'Form56
         '
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(790, 420)
+        Me.ClientSize = New System.Drawing.Size(790, 460)
         Me.Controls.Add(Me.ImgOpt1)
         Me.Controls.Add(Me.ImgUnOpt1)
         Me.Controls.Add(Me.CapPerson)
