@@ -902,7 +902,7 @@ Partial Class Form2
         Me.Button22.Name = "Button22"
         Me.Button22.Size = New System.Drawing.Size(71, 60)
         Me.Button22.TabIndex = 41
-        Me.Button22.Text = "More"
+        Me.Button22.Text = "Find Item"
         Me.Button22.UseVisualStyleBackColor = False
         '
         'Button1
