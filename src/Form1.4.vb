@@ -303,14 +303,14 @@ Trim(DRV("tax2")) = Trim(array2(p, 1)) Then
         DataGridView1.Columns("Description").DisplayIndex = 1
         DataGridView1.Columns("Qty").DisplayIndex = 2
         DataGridView1.Columns("ItemID").DisplayIndex = 3
-        DataGridView1.Columns("Price").DisplayIndex = 4
+        DataGridView1.Columns("price").DisplayIndex = 4
         DataGridView1.Columns("tax").DisplayIndex = 5
         DataGridView1.Columns("tax2").DisplayIndex = 6
-        DataGridView1.Columns("Price").HeaderText = "Price"
+        DataGridView1.Columns("price").HeaderText = "Price"
         DataGridView1.Columns("ItemNo").Width = 48
         DataGridView1.Columns("Description").Width = 405
         DataGridView1.Columns("ItemID").Width = 172
-        DataGridView1.Columns("Price").Width = 109
+        DataGridView1.Columns("price").Width = 109
         DataGridView1.Columns("Qty").Width = 56
 
         DataGridView1.Columns("tax").Visible = False
@@ -323,9 +323,9 @@ Trim(DRV("tax2")) = Trim(array2(p, 1)) Then
         ' The price column format follows Decimals1 only for 2 or 3. Any other value leaves the
         ' grid's default format.
         If Decimals1 = 2 Then
-            DataGridView1.Columns("Price").DefaultCellStyle.Format = "N2"
+            DataGridView1.Columns("price").DefaultCellStyle.Format = "N2"
         ElseIf Decimals1 = 3 Then
-            DataGridView1.Columns("Price").DefaultCellStyle.Format = "N3"
+            DataGridView1.Columns("price").DefaultCellStyle.Format = "N3"
         End If
     End Sub
 
