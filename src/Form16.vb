@@ -51,20 +51,20 @@ Partial Friend Class Form16
         mycn.Close()
         ' A column lookup by name returns Nothing when the column is absent, so each line fails if
         ' the table lacks that pass column.
-        DataGridView1.Columns("pass1").Visible = False
-        DataGridView1.Columns("pass2").Visible = False
-        DataGridView1.Columns("pass3").Visible = False
-        DataGridView1.Columns("pass4").Visible = False
-        DataGridView1.Columns("pass5").Visible = False
-        DataGridView1.Columns("pass6").Visible = False
-        DataGridView1.Columns("pass7").Visible = False
-        DataGridView1.Columns("pass8").Visible = False
-        DataGridView1.Columns("pass9").Visible = False
-        DataGridView1.Columns("pass10").Visible = False
-        DataGridView1.Columns("pass11").Visible = False
-        DataGridView1.Columns("pass12").Visible = False
-        DataGridView1.Columns("pass13").Visible = False
-        DataGridView1.Columns("pass14").Visible = False
+        DataGridView1.Columns("Pass1").Visible = False
+        DataGridView1.Columns("Pass2").Visible = False
+        DataGridView1.Columns("Pass3").Visible = False
+        DataGridView1.Columns("Pass4").Visible = False
+        DataGridView1.Columns("Pass5").Visible = False
+        DataGridView1.Columns("Pass6").Visible = False
+        DataGridView1.Columns("Pass7").Visible = False
+        DataGridView1.Columns("Pass8").Visible = False
+        DataGridView1.Columns("Pass9").Visible = False
+        DataGridView1.Columns("Pass10").Visible = False
+        DataGridView1.Columns("Pass11").Visible = False
+        DataGridView1.Columns("Pass12").Visible = False
+        DataGridView1.Columns("Pass13").Visible = False
+        DataGridView1.Columns("Pass14").Visible = False
         ' Leaves no row highlighted when the form opens.
         DataGridView1.ClearSelection()
     End Sub
