@@ -122,13 +122,13 @@ Partial Friend Class Form4
 
         ' The header text is what printing and export use as the column title, so this rename
         ' carries over to both.
-        DataGridView1.Columns.Item("Comm").HeaderText = "Commission"
+        DataGridView1.Columns.Item("comm").HeaderText = "Commission"
 
         ' Hidden columns are also left out of the print width total, the print layout arrays and
         ' the spreadsheet, because those loops skip columns and cells that aren't visible.
         DataGridView1.Columns.Item("Lsa").Visible = False
-        DataGridView1.Columns.Item("Lsan").Visible = False
-        DataGridView1.Columns.Item("Dtq").Visible = False
+        DataGridView1.Columns.Item("lsan").Visible = False
+        DataGridView1.Columns.Item("dtq").Visible = False
         ' Clears the selection the grid makes on binding, so no row starts highlighted.
         DataGridView1.ClearSelection()
     End Sub
@@ -748,11 +748,11 @@ Partial Friend Class Form4
             DataGridView1.Columns.Item("SalePrice").DefaultCellStyle.Format = "N3"
         End If
 
-        DataGridView1.Columns.Item("Comm").HeaderText = "Commission"
+        DataGridView1.Columns.Item("comm").HeaderText = "Commission"
 
         DataGridView1.Columns.Item("Lsa").Visible = False
-        DataGridView1.Columns.Item("Lsan").Visible = False
-        DataGridView1.Columns.Item("Dtq").Visible = False
+        DataGridView1.Columns.Item("lsan").Visible = False
+        DataGridView1.Columns.Item("dtq").Visible = False
         DataGridView1.ClearSelection()
     End Sub
 
@@ -802,11 +802,11 @@ Partial Friend Class Form4
             DataGridView1.Columns.Item("SalePrice").DefaultCellStyle.Format = "N3"
         End If
 
-        DataGridView1.Columns.Item("Comm").HeaderText = "Commission"
+        DataGridView1.Columns.Item("comm").HeaderText = "Commission"
 
         DataGridView1.Columns.Item("Lsa").Visible = False
-        DataGridView1.Columns.Item("Lsan").Visible = False
-        DataGridView1.Columns.Item("Dtq").Visible = False
+        DataGridView1.Columns.Item("lsan").Visible = False
+        DataGridView1.Columns.Item("dtq").Visible = False
         DataGridView1.ClearSelection()
     End Sub
 
@@ -852,11 +852,11 @@ Partial Friend Class Form4
             DataGridView1.Columns.Item("SalePrice").DefaultCellStyle.Format = "N3"
         End If
 
-        DataGridView1.Columns.Item("Comm").HeaderText = "Commission"
+        DataGridView1.Columns.Item("comm").HeaderText = "Commission"
 
         DataGridView1.Columns.Item("Lsa").Visible = False
-        DataGridView1.Columns.Item("Lsan").Visible = False
-        DataGridView1.Columns.Item("Dtq").Visible = False
+        DataGridView1.Columns.Item("lsan").Visible = False
+        DataGridView1.Columns.Item("dtq").Visible = False
         ' Leaves no row selected after the reload, the same as on opening.
         DataGridView1.ClearSelection()
     End Sub
