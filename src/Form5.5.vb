@@ -183,6 +183,7 @@ Partial Friend Class Form5
         customerid = "0"
         ' The form is disposed before FinishSale is called, so the handler's remaining work must
         ' not touch this form's controls.
+        Close() 'ends ShowDialog first: a form disposed inside it leaves Form1 disabled on Mono
         Me.Dispose()
 
         FinishSale()

@@ -90,6 +90,7 @@ Partial Friend Class Form5
         customerid = Text4.Text
         ' The shared variables are already assigned at this point, so FinishSale runs after the
         ' form is disposed with the values copied above.
+        Close() 'ends ShowDialog first: a form disposed inside it leaves Form1 disabled on Mono
         Dispose()
         FinishSale()
     End Sub
