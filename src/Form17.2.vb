@@ -114,7 +114,7 @@ Partial Friend Class Form17
     ''' <summary>
     ''' Add: saves the boxes as a new employee; a number in use already is refused.
     ''' </summary>
-    Public Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
+    Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
         Button20.Top = Button20.Top + 1
         Pause(0.04)
         Button20.Top = Button20.Top - 1
@@ -142,7 +142,7 @@ Partial Friend Class Form17
     ''' <summary>
     ''' Update: saves the edits to the loaded employee.
     ''' </summary>
-    Public Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
+    Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
         Button19.Top = Button19.Top + 1
         Pause(0.04)
         Button19.Top = Button19.Top - 1
@@ -164,7 +164,7 @@ Partial Friend Class Form17
     ''' <summary>
     ''' Delete: removes the loaded employee after a yes.
     ''' </summary>
-    Public Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
+    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
         Button18.Top = Button18.Top + 1
         Pause(0.04)
         Button18.Top = Button18.Top - 1
@@ -183,7 +183,7 @@ Partial Friend Class Form17
     ''' <summary>
     ''' Clear All: empties the form for the next employee.
     ''' </summary>
-    Public Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
+    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
         Button17.Top = Button17.Top + 1
         Pause(0.04)
         Button17.Top = Button17.Top - 1

@@ -12,7 +12,7 @@ Public Class FormsATests
     ''' A fresh RM.db3 from src/RM.schema.sql, encrypted as the first start leaves it, the manager
     ''' logged in, and no form of an earlier test left open.
     ''' </summary>
-    Private Shared Sub FreshStart(ParamArray sql() As String)
+    Friend Shared Sub FreshStart(ParamArray sql() As String)
         For Each f As Form In New ArrayList(Application.OpenForms)
             f.Close()
         Next
@@ -34,7 +34,7 @@ Public Class FormsATests
         RM.Module1.LogIn = Scalar("SELECT ManagerPass FROM Setup").ToString()
     End Sub
 
-    Private Shared Function Scalar(sql As String) As Object
+    Friend Shared Function Scalar(sql As String) As Object
         Using cn As New SQLiteConnection("Data Source=" & DbFile & ";Password=rm321")
             cn.Open()
             Return New SQLiteCommand(sql, cn).ExecuteScalar()

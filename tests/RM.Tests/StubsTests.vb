@@ -8,12 +8,12 @@ Imports Excel = Microsoft.Office.Interop.Excel
 Public Class StubsTests
 
     ''' <summary>Runs a form's event handler as its control's event would.</summary>
-    Private Shared Sub Raise(target As Object, handler As String)
+    Friend Shared Sub Raise(target As Object, handler As String)
         target.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, {Nothing, EventArgs.Empty})
     End Sub
 
     ''' <summary>Runs code that may show message boxes; each box is closed and its caption returned.</summary>
-    Private Shared Function DialogsShownBy(work As Action) As List(Of String)
+    Friend Shared Function DialogsShownBy(work As Action) As List(Of String)
         Dim shown As New List(Of String)
         Using watch As New Timer With {.Interval = 200}
             AddHandler watch.Tick, Sub()
