@@ -513,7 +513,7 @@ Partial Class Form22
         '
         Me.DataGridView1.Location = New System.Drawing.Point(268, 8)
         Me.DataGridView1.Name = "DataGridView1"
-        Me.DataGridView1.Size = New System.Drawing.Size(736, 600)
+        Me.DataGridView1.Size = New System.Drawing.Size(736, 584)
         Me.DataGridView1.TabIndex = 13
         Me.DataGridView1.AllowUserToAddRows = False
         Me.DataGridView1.AllowUserToDeleteRows = False
@@ -529,7 +529,7 @@ Partial Class Form22
         Me.Button17.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button17.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button17.ForeColor = System.Drawing.Color.White
-        Me.Button17.Location = New System.Drawing.Point(268, 616)
+        Me.Button17.Location = New System.Drawing.Point(268, 600)
         Me.Button17.Name = "Button17"
         Me.Button17.Size = New System.Drawing.Size(71, 60)
         Me.Button17.TabIndex = 14
@@ -545,7 +545,7 @@ Partial Class Form22
         Me.Button21.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button21.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button21.ForeColor = System.Drawing.Color.White
-        Me.Button21.Location = New System.Drawing.Point(343, 616)
+        Me.Button21.Location = New System.Drawing.Point(341, 600)
         Me.Button21.Name = "Button21"
         Me.Button21.Size = New System.Drawing.Size(71, 60)
         Me.Button21.TabIndex = 15
@@ -561,7 +561,7 @@ Partial Class Form22
         Me.Button20.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button20.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button20.ForeColor = System.Drawing.Color.White
-        Me.Button20.Location = New System.Drawing.Point(418, 616)
+        Me.Button20.Location = New System.Drawing.Point(414, 600)
         Me.Button20.Name = "Button20"
         Me.Button20.Size = New System.Drawing.Size(71, 60)
         Me.Button20.TabIndex = 16
@@ -577,7 +577,7 @@ Partial Class Form22
         Me.Button18.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button18.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button18.ForeColor = System.Drawing.Color.White
-        Me.Button18.Location = New System.Drawing.Point(493, 616)
+        Me.Button18.Location = New System.Drawing.Point(487, 600)
         Me.Button18.Name = "Button18"
         Me.Button18.Size = New System.Drawing.Size(71, 60)
         Me.Button18.TabIndex = 17
@@ -593,7 +593,7 @@ Partial Class Form22
         Me.Button22.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button22.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button22.ForeColor = System.Drawing.Color.White
-        Me.Button22.Location = New System.Drawing.Point(568, 616)
+        Me.Button22.Location = New System.Drawing.Point(560, 600)
         Me.Button22.Name = "Button22"
         Me.Button22.Size = New System.Drawing.Size(71, 60)
         Me.Button22.TabIndex = 18
@@ -609,7 +609,7 @@ Partial Class Form22
         Me.Button19.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button19.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button19.ForeColor = System.Drawing.Color.White
-        Me.Button19.Location = New System.Drawing.Point(643, 616)
+        Me.Button19.Location = New System.Drawing.Point(633, 600)
         Me.Button19.Name = "Button19"
         Me.Button19.Size = New System.Drawing.Size(71, 60)
         Me.Button19.TabIndex = 19
@@ -625,7 +625,7 @@ Partial Class Form22
         Me.Button3.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button3.ForeColor = System.Drawing.Color.White
-        Me.Button3.Location = New System.Drawing.Point(718, 616)
+        Me.Button3.Location = New System.Drawing.Point(706, 600)
         Me.Button3.Name = "Button3"
         Me.Button3.Size = New System.Drawing.Size(71, 60)
         Me.Button3.TabIndex = 20
@@ -641,7 +641,7 @@ Partial Class Form22
         Me.Button1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button1.ForeColor = System.Drawing.Color.White
-        Me.Button1.Location = New System.Drawing.Point(793, 616)
+        Me.Button1.Location = New System.Drawing.Point(779, 600)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(71, 60)
         Me.Button1.TabIndex = 21
@@ -657,7 +657,7 @@ Partial Class Form22
         Me.Button2.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button2.ForeColor = System.Drawing.Color.White
-        Me.Button2.Location = New System.Drawing.Point(868, 616)
+        Me.Button2.Location = New System.Drawing.Point(852, 600)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(71, 60)
         Me.Button2.TabIndex = 22
@@ -673,7 +673,7 @@ Partial Class Form22
         Me.Button23.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button23.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button23.ForeColor = System.Drawing.Color.White
-        Me.Button23.Location = New System.Drawing.Point(943, 616)
+        Me.Button23.Location = New System.Drawing.Point(925, 600)
         Me.Button23.Name = "Button23"
         Me.Button23.Size = New System.Drawing.Size(71, 60)
         Me.Button23.TabIndex = 23
@@ -685,7 +685,7 @@ Partial Class Form22
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(1012, 684)
+        Me.ClientSize = New System.Drawing.Size(1012, 692)
         Me.ControlBox = False
         Me.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle

@@ -661,7 +661,7 @@ Partial Class Form64
         '
         Me.PictureBox5.Location = New System.Drawing.Point(8, 502)
         Me.PictureBox5.Name = "PictureBox5"
-        Me.PictureBox5.Size = New System.Drawing.Size(400, 100)
+        Me.PictureBox5.Size = New System.Drawing.Size(400, 84)
         Me.PictureBox5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         '
         'Frame4
@@ -679,7 +679,7 @@ Partial Class Form64
         Me.Frame4.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
         Me.Frame4.Location = New System.Drawing.Point(416, 32)
         Me.Frame4.Name = "Frame4"
-        Me.Frame4.Size = New System.Drawing.Size(286, 150)
+        Me.Frame4.Size = New System.Drawing.Size(286, 176)
         Me.Frame4.TabIndex = 3
         Me.Frame4.Text = "Output"
         '
@@ -774,7 +774,7 @@ Partial Class Form64
         Me.GroupBox1.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
         Me.GroupBox1.Location = New System.Drawing.Point(710, 32)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(294, 150)
+        Me.GroupBox1.Size = New System.Drawing.Size(294, 176)
         Me.GroupBox1.TabIndex = 4
         Me.GroupBox1.Text = "Mailing Labels"
         '
@@ -817,7 +817,7 @@ Partial Class Form64
         '
         'ComboBox1
         '
-        Me.ComboBox1.Location = New System.Drawing.Point(10, 112)
+        Me.ComboBox1.Location = New System.Drawing.Point(10, 144)
         Me.ComboBox1.Name = "ComboBox1"
         Me.ComboBox1.Size = New System.Drawing.Size(274, 22)
         Me.ComboBox1.TabIndex = 2
@@ -825,7 +825,7 @@ Partial Class Form64
         '
         'Text11
         '
-        Me.Text11.Location = New System.Drawing.Point(10, 112)
+        Me.Text11.Location = New System.Drawing.Point(10, 144)
         Me.Text11.Name = "Text11"
         Me.Text11.Size = New System.Drawing.Size(274, 20)
         Me.Text11.TabIndex = 3
@@ -841,15 +841,15 @@ Partial Class Form64
         'Label25
         '
         Me.Label25.AutoSize = True
-        Me.Label25.Location = New System.Drawing.Point(416, 190)
+        Me.Label25.Location = New System.Drawing.Point(416, 216)
         Me.Label25.Name = "Label25"
         Me.Label25.Text = "Mailing list:"
         '
         'Text12
         '
-        Me.Text12.Location = New System.Drawing.Point(416, 206)
+        Me.Text12.Location = New System.Drawing.Point(416, 232)
         Me.Text12.Name = "Text12"
-        Me.Text12.Size = New System.Drawing.Size(588, 396)
+        Me.Text12.Size = New System.Drawing.Size(588, 354)
         Me.Text12.TabIndex = 5
         Me.Text12.Multiline = True
         Me.Text12.ReadOnly = True
@@ -865,7 +865,7 @@ Partial Class Form64
         Me.Button17.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button17.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button17.ForeColor = System.Drawing.Color.White
-        Me.Button17.Location = New System.Drawing.Point(416, 612)
+        Me.Button17.Location = New System.Drawing.Point(416, 596)
         Me.Button17.Name = "Button17"
         Me.Button17.Size = New System.Drawing.Size(71, 60)
         Me.Button17.TabIndex = 6
@@ -881,7 +881,7 @@ Partial Class Form64
         Me.Button1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button1.ForeColor = System.Drawing.Color.White
-        Me.Button1.Location = New System.Drawing.Point(491, 612)
+        Me.Button1.Location = New System.Drawing.Point(491, 596)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(71, 60)
         Me.Button1.TabIndex = 7
@@ -897,7 +897,7 @@ Partial Class Form64
         Me.Button19.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button19.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button19.ForeColor = System.Drawing.Color.White
-        Me.Button19.Location = New System.Drawing.Point(566, 612)
+        Me.Button19.Location = New System.Drawing.Point(566, 596)
         Me.Button19.Name = "Button19"
         Me.Button19.Size = New System.Drawing.Size(71, 60)
         Me.Button19.TabIndex = 8
@@ -913,7 +913,7 @@ Partial Class Form64
         Me.Button18.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button18.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button18.ForeColor = System.Drawing.Color.White
-        Me.Button18.Location = New System.Drawing.Point(641, 612)
+        Me.Button18.Location = New System.Drawing.Point(641, 596)
         Me.Button18.Name = "Button18"
         Me.Button18.Size = New System.Drawing.Size(71, 60)
         Me.Button18.TabIndex = 9
@@ -929,7 +929,7 @@ Partial Class Form64
         Me.Button2.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button2.ForeColor = System.Drawing.Color.White
-        Me.Button2.Location = New System.Drawing.Point(716, 612)
+        Me.Button2.Location = New System.Drawing.Point(716, 596)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(71, 60)
         Me.Button2.TabIndex = 10
@@ -945,7 +945,7 @@ Partial Class Form64
         Me.Button20.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button20.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button20.ForeColor = System.Drawing.Color.White
-        Me.Button20.Location = New System.Drawing.Point(791, 612)
+        Me.Button20.Location = New System.Drawing.Point(791, 596)
         Me.Button20.Name = "Button20"
         Me.Button20.Size = New System.Drawing.Size(71, 60)
         Me.Button20.TabIndex = 11
@@ -957,7 +957,7 @@ Partial Class Form64
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(1012, 680)
+        Me.ClientSize = New System.Drawing.Size(1012, 690)
         Me.ControlBox = False
         Me.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle

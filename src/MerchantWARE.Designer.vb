@@ -109,7 +109,7 @@ Partial Class MerchantWARE
         Me.Frame1.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
         Me.Frame1.Location = New System.Drawing.Point(0, 0)
         Me.Frame1.Name = "Frame1"
-        Me.Frame1.Size = New System.Drawing.Size(856, 170)
+        Me.Frame1.Size = New System.Drawing.Size(866, 170)
         Me.Frame1.TabIndex = 0
         '
         'Label1
@@ -509,7 +509,7 @@ Partial Class MerchantWARE
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(856, 170)
+        Me.ClientSize = New System.Drawing.Size(870, 170)
         Me.ControlBox = False
         Me.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
