@@ -41,10 +41,27 @@ Partial Friend Class SMS
         MsgBox("SMS sent successfully!", 64, "Information")
     End Sub
 
+    ' The SMTP account of emailSetup, read by SMSMessage.
+    Private server As String, port As String, username As String, password As String, ssl As Boolean
+
     ''' <summary>
-    ''' Sends Text2 to the number in Text1 (its digits) at the gateway chosen in Combo1.
+    ''' Sends the message SMSMessage makes through the SMTP account saved in emailSetup.
     ''' </summary>
     Friend Sub SendSMS()
+        Dim mail As MailMessage = SMSMessage()
+        Dim SmtpServer As New SmtpClient(server)
+        SmtpServer.Port = Val(port)
+        SmtpServer.EnableSsl = ssl
+        SmtpServer.UseDefaultCredentials = False
+        SmtpServer.Credentials = New System.Net.NetworkCredential(username, password)
+        SmtpServer.Send(mail)
+    End Sub
+
+    ''' <summary>
+    ''' The e-mail for Text2 to the number in Text1 (its digits) at the gateway chosen in Combo1,
+    ''' from the address saved in emailSetup.
+    ''' </summary>
+    Friend Function SMSMessage() As MailMessage
         Dim number As String = ""
         For Each ch As Char In Text1.Text
             If Char.IsDigit(ch) Then number = number & ch
@@ -53,8 +70,8 @@ Partial Friend Class SMS
         If gateway <> "" And Strings.Left(gateway, 1) <> "@" Then gateway = "@" & gateway
         If number = "" Or gateway = "" Then Throw New Exception("Please enter the cell phone number and choose its carrier!")
 
-        Dim email As String = "none", server As String = "none", port As String = "", username As String = "", password As String = ""
-        Dim ssl As Boolean
+        Dim email As String = "none"
+        server = "none"
         Call OpenemailSetup()
         Dim cn As New SQLiteConnection(SQLConnectionString)
         Dim cmd As New SQLiteCommand(SqlCommandString, cn)
@@ -77,11 +94,6 @@ Partial Friend Class SMS
         mail.To.Add(number & gateway)
         mail.Subject = ""
         mail.Body = Text2.Text
-        Dim SmtpServer As New SmtpClient(server)
-        SmtpServer.Port = Val(port)
-        SmtpServer.EnableSsl = ssl
-        SmtpServer.UseDefaultCredentials = False
-        SmtpServer.Credentials = New System.Net.NetworkCredential(username, password)
-        SmtpServer.Send(mail)
-    End Sub
+        Return mail
+    End Function
 End Class
