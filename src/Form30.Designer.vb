@@ -52,7 +52,7 @@ Partial Class Form30
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(150, 20)
         Me.Label1.TabIndex = 2
-        Me.Label1.Text = "Item ID or description:"
+        Me.Label1.Text = "Item ID or name:"
         '
         'Text1
         '
