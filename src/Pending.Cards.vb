@@ -2,12 +2,6 @@
 ' until the real members land. The developer who writes a member below removes it from here;
 ' the file goes when it is empty.
 
-Class ChangeProcessor
-    Inherits Form
-    Friend WithEvents Button1 As New Button
-    Friend WithEvents Button17 As New Button
-    Friend WithEvents Button18 As New Button
-End Class
 Class ChargeItPro
     Inherits Form
     Friend WithEvents TextAmount As New TextBox
@@ -40,15 +34,4 @@ Class MercuryPay2
     Friend WithEvents Button19 As New Button
     Friend WithEvents Button21 As New Button
     Friend WithEvents Button22 As New Button
-End Class
-Class PayPalPayment
-    Inherits Form
-End Class
-Class XMLHelper
-    Shared Function BuildXMLRequest(ByVal fields As Dictionary(Of String, Object), ByVal root As String) As Object
-        Return Nothing
-    End Function
-    Shared Function ParseXMLResponse(ByVal xml As String) As Dictionary(Of String, String)
-        Return Nothing
-    End Function
 End Class
