@@ -679,7 +679,7 @@ Partial Class Form64
         Me.Frame4.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
         Me.Frame4.Location = New System.Drawing.Point(416, 32)
         Me.Frame4.Name = "Frame4"
-        Me.Frame4.Size = New System.Drawing.Size(286, 176)
+        Me.Frame4.Size = New System.Drawing.Size(286, 150)
         Me.Frame4.TabIndex = 3
         Me.Frame4.Text = "Output"
         '
@@ -774,7 +774,7 @@ Partial Class Form64
         Me.GroupBox1.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
         Me.GroupBox1.Location = New System.Drawing.Point(710, 32)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(294, 176)
+        Me.GroupBox1.Size = New System.Drawing.Size(294, 150)
         Me.GroupBox1.TabIndex = 4
         Me.GroupBox1.Text = "Mailing Labels"
         '
@@ -817,7 +817,7 @@ Partial Class Form64
         '
         'ComboBox1
         '
-        Me.ComboBox1.Location = New System.Drawing.Point(10, 144)
+        Me.ComboBox1.Location = New System.Drawing.Point(10, 116)
         Me.ComboBox1.Name = "ComboBox1"
         Me.ComboBox1.Size = New System.Drawing.Size(274, 22)
         Me.ComboBox1.TabIndex = 2
@@ -825,7 +825,7 @@ Partial Class Form64
         '
         'Text11
         '
-        Me.Text11.Location = New System.Drawing.Point(10, 144)
+        Me.Text11.Location = New System.Drawing.Point(10, 116)
         Me.Text11.Name = "Text11"
         Me.Text11.Size = New System.Drawing.Size(274, 20)
         Me.Text11.TabIndex = 3
@@ -841,15 +841,15 @@ Partial Class Form64
         'Label25
         '
         Me.Label25.AutoSize = True
-        Me.Label25.Location = New System.Drawing.Point(416, 216)
+        Me.Label25.Location = New System.Drawing.Point(416, 190)
         Me.Label25.Name = "Label25"
         Me.Label25.Text = "Mailing list:"
         '
         'Text12
         '
-        Me.Text12.Location = New System.Drawing.Point(416, 232)
+        Me.Text12.Location = New System.Drawing.Point(416, 206)
         Me.Text12.Name = "Text12"
-        Me.Text12.Size = New System.Drawing.Size(588, 354)
+        Me.Text12.Size = New System.Drawing.Size(588, 380)
         Me.Text12.TabIndex = 5
         Me.Text12.Multiline = True
         Me.Text12.ReadOnly = True
