@@ -15,9 +15,12 @@ Partial Class Form22
         Button1.Top = Button1.Top - 1
 
         TimeFrom = inputbox1("Please enter the earliest time of the schedule (e.g. 9:00 AM):", GridStartTime)
-        If CnclChck Then Exit Sub
-        TimeTo = inputbox1("Please enter the latest time of the schedule (e.g. 5:00 PM):", GridEndTime)
-        If CnclChck Then Exit Sub
+        If Not CnclChck Then TimeTo = inputbox1("Please enter the latest time of the schedule (e.g. 5:00 PM):", GridEndTime)
+        If CnclChck Then
+            ' Cleared here so the next prompt starts uncancelled.
+            CnclChck = False
+            Exit Sub
+        End If
         If Not IsDate(TimeFrom) OrElse Not IsDate(TimeTo) OrElse CDate(TimeFrom) >= CDate(TimeTo) Then
             MsgBox("Please enter two valid times, the first one earlier than the second.", vbCritical, "Error")
             Exit Sub

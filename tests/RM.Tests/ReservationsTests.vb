@@ -66,6 +66,30 @@ Public Class ReservationsTests
     End Sub
 
     ''' <summary>
+    ''' "Working Hours" asks for the first and the last time of the day (Form43); they are kept in
+    ''' AppointmentsSetup and the day grid runs between them.
+    ''' </summary>
+    <Fact>
+    Public Sub WorkingHours_AreKeptAndTheDayGridRunsBetweenThem()
+        Dim f = OpenFromMenu()
+        Dim answers As New Queue(Of String)({"8:00 AM", "12:00 PM"})
+        Using watch As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler watch.Tick, Sub()
+                                       For Each box In Application.OpenForms.OfType(Of RM.Form43)().ToList()
+                                           box.Text1.Text = answers.Dequeue()
+                                           box.Button1.PerformClick()
+                                       Next
+                                   End Sub
+            watch.Start()
+            f.Button1.PerformClick()
+        End Using
+        Assert.Equal("8:00 AM", FormsCTestData.Scalar("SELECT TimeFrom FROM AppointmentsSetup"))
+        Assert.Equal("12:00 PM", FormsCTestData.Scalar("SELECT TimeTo FROM AppointmentsSetup"))
+        Assert.Equal(17, f.DataGridView1.Rows.Count)
+        Assert.Equal("8:00 AM", f.DataGridView1.Rows(0).HeaderCell.Value)
+    End Sub
+
+    ''' <summary>
     ''' Button19 sets up the column arrays and prints; a machine without a printer refuses the
     ''' job, so the pages are then asked for here as the print job would.
     ''' </summary>
