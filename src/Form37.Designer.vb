@@ -331,9 +331,9 @@ Partial Class Form37
         'Label3
         '
         Me.Label3.Font = New System.Drawing.Font("Tahoma", 9!, System.Drawing.FontStyle.Bold)
-        Me.Label3.Location = New System.Drawing.Point(8, 381)
+        Me.Label3.Location = New System.Drawing.Point(0, 381)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(100, 17)
+        Me.Label3.Size = New System.Drawing.Size(108, 17)
         Me.Label3.Text = "Button Text:"
         Me.Label3.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -349,9 +349,9 @@ Partial Class Form37
         'Label4
         '
         Me.Label4.Font = New System.Drawing.Font("Tahoma", 9!, System.Drawing.FontStyle.Bold)
-        Me.Label4.Location = New System.Drawing.Point(8, 413)
+        Me.Label4.Location = New System.Drawing.Point(0, 413)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(100, 17)
+        Me.Label4.Size = New System.Drawing.Size(108, 17)
         Me.Label4.Text = "Button Picture:"
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -2226,8 +2226,11 @@ Partial Class Form37
         'Form37
         '
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(1016, 446)
+        'The caption and border are set before ClientSize: Mono sizes the window for the caption it has then
         Me.ControlBox = False
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.Text = "Quick Menu Buttons"
+        Me.ClientSize = New System.Drawing.Size(1016, 446)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.Text1)
         Me.Controls.Add(Me.Label4)
@@ -2421,10 +2424,8 @@ Partial Class Form37
         Me.Controls.Add(Me.ImgCom73)
         Me.Controls.Add(Me.PictureBox1)
         Me.Controls.Add(Me.PictureBox2)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Name = "Form37"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Quick Menu Buttons"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -1964,8 +1964,11 @@ Partial Class Form53
         'Form53
         '
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(1016, 620)
+        'The caption and border are set before ClientSize: Mono sizes the window for the caption it has then
         Me.ControlBox = False
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.Text = "Table Order"
+        Me.ClientSize = New System.Drawing.Size(1016, 620)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Text1)
         Me.Controls.Add(Me.Label9)
@@ -2008,10 +2011,8 @@ Partial Class Form53
         Me.Controls.Add(Me.PictureBox1)
         Me.Controls.Add(Me.PictureBox2)
         Me.Controls.Add(Me.PictureBox5)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Name = "Form53"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Table Order"
         Me.Frame4.ResumeLayout(False)
         Me.Frame5.ResumeLayout(False)
         Me.Frame3.ResumeLayout(False)
