@@ -3,6 +3,7 @@ Imports System.Reflection
 ' The start and sale dialogs (login, cash tender, registration) driven as a user would: a timer
 ' answers each modal dialog the program opens while the program's own routine waits on it.
 Public Class DialogsTests
+    Implements IDisposable
 
     Private WithEvents Clock As New Timer With {.Interval = 100}
     Private ReadOnly Answers As New Queue(Of Func(Of Form, Boolean))
@@ -58,6 +59,11 @@ Public Class DialogsTests
                         End Function)
     End Sub
 
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Clock.Dispose()
+        RM.Module1.CnclChck = False
+    End Sub
+
     Private Shared Sub Exec(connection As String, ParamArray sql() As String)
         Using cn As New SQLiteConnection(connection)
             cn.Open()
@@ -104,7 +110,6 @@ Public Class DialogsTests
         managerpass.Invoke(login, Nothing)
         Assert.False(CBool(result.GetValue(login)))
         Assert.False(RM.Module1.CnclChck)
-        Clock.Stop()
         login.Dispose()
     End Sub
 
@@ -121,8 +126,6 @@ Public Class DialogsTests
         Type(Of RM.CashCollection)(Nothing)
         Assert.Equal("", RM.Module1.CashCollectionBox("Please collect: 12.50, and enter the collected amount below :", "12.50"))
         Assert.True(RM.Module1.CnclChck)
-        Clock.Stop()
-        RM.Module1.CnclChck = False
     End Sub
 
     <Fact>
@@ -151,7 +154,6 @@ Public Class DialogsTests
         Assert.Equal(0, Answers.Count)
         Assert.Equal(3, Seen.Count)
         Assert.Equal("MsgBox:Registration", Seen.Last())
-        Clock.Stop()
 
         Assert.Equal(stored, Scalar(RM.Module1.SQLConnectionString, "SELECT pass FROM Setup LIMIT 1"))
         Assert.True(RM.Module1.DEMO)
