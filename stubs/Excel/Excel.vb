@@ -1,7 +1,9 @@
 ' Stand-in for Microsoft.Office.Interop.Excel and the Excel program (a host program that can't be
 ' had here). CreateObject("Excel.Application") makes the Application below: it keeps the workbook
-' the program fills (cells, borders, formats, charts) in memory and shows no window.
+' the program fills (cells, borders, formats, charts) in memory and shows no window. Workbooks.Open
+' and Workbook.SaveAs read and write the sheets' cell values as .xlsx files through ClosedXML.
 Imports System.Collections.Generic
+Imports ClosedXML.Excel
 Imports System.Runtime.InteropServices
 Imports System.Text.RegularExpressions
 
@@ -119,11 +121,24 @@ Namespace Global.Microsoft.Office.Interop.Excel
         End Sub
 
         Public Function Add() As Workbook
-            Dim wb As New Workbook()
+            Return Opened(New Workbook())
+        End Function
+
+        Public Function Open(ByVal Filename As String) As Workbook
+            Return Opened(New Workbook(Filename))
+        End Function
+
+        Private Function Opened(ByVal wb As Workbook) As Workbook
+            wb.Books = Me
             Items.Add(wb)
             _app.ActiveWorkbook = wb
             Return wb
         End Function
+
+        Friend Sub Closed(ByVal wb As Workbook)
+            Items.Remove(wb)
+            If _app.ActiveWorkbook Is wb Then _app.ActiveWorkbook = If(Items.Count > 0, Items(Items.Count - 1), Nothing)
+        End Sub
 
         Public ReadOnly Property Count As Integer
             Get
@@ -133,24 +148,76 @@ Namespace Global.Microsoft.Office.Interop.Excel
     End Class
 
     Public Class Workbook
-        Public ReadOnly Worksheets As New List(Of Worksheet)
+        Private ReadOnly SheetList As New List(Of Worksheet)
         Public ReadOnly Property Charts As New Charts(Me)
         Public Property ActiveChart As Chart
+        Friend Books As Workbooks
+        Private _file As String
 
         Public Sub New()
             For i As Integer = 1 To 3
-                Worksheets.Add(New Worksheet("Sheet" & i))
+                SheetList.Add(New Worksheet("Sheet" & i))
             Next
         End Sub
 
-        Public ReadOnly Property Sheets(ByVal Name As String) As Worksheet
-            Get
-                For Each ws In Worksheets
-                    If String.Equals(ws.Name, Name, StringComparison.OrdinalIgnoreCase) Then Return ws
+        ''' <summary>The sheets of an .xlsx file with their cells' values.</summary>
+        Friend Sub New(ByVal Filename As String)
+            Using book As New XLWorkbook(Filename)
+                For Each ws In book.Worksheets
+                    Dim sheet As New Worksheet(ws.Name)
+                    For Each c In ws.CellsUsed()
+                        Dim v As XLCellValue = c.Value
+                        Dim o As Object = v.ToString()
+                        If v.IsNumber OrElse v.IsTimeSpan Then o = v.GetUnifiedNumber()
+                        If v.IsText Then o = v.GetText()
+                        If v.IsBoolean Then o = v.GetBoolean()
+                        If v.IsDateTime Then o = v.GetDateTime()
+                        sheet.Cells(c.Address.RowNumber, c.Address.ColumnNumber).Value = o
+                    Next
+                    SheetList.Add(sheet)
                 Next
-                Throw New COMException("Subscript out of range: no sheet " & Name)
+            End Using
+            _file = Filename
+        End Sub
+
+        ''' <summary>A sheet by its name, or by its place counting from 1.</summary>
+        Public ReadOnly Property Sheets(ByVal Index As Object) As Worksheet
+            Get
+                For i As Integer = 0 To SheetList.Count - 1
+                    If TypeOf Index Is String Then
+                        If String.Equals(SheetList(i).Name, Index, StringComparison.OrdinalIgnoreCase) Then Return SheetList(i)
+                    ElseIf CInt(Index) = i + 1 Then
+                        Return SheetList(i)
+                    End If
+                Next
+                Throw New COMException("Subscript out of range: no sheet " & Index)
             End Get
         End Property
+
+        Public ReadOnly Property Worksheets(ByVal Index As Object) As Worksheet
+            Get
+                Return Sheets(Index)
+            End Get
+        End Property
+
+        ''' <summary>Writes every sheet's cell values to an .xlsx file.</summary>
+        Public Sub SaveAs(ByVal Filename As String)
+            Using book As New XLWorkbook()
+                For Each sheet In SheetList
+                    Dim ws = book.Worksheets.Add(sheet.Name)
+                    For Each kv In sheet.Values
+                        If "" & kv.Value.Value <> "" Then ws.Cell(kv.Key.Item1, kv.Key.Item2).Value = XLCellValue.FromObject(kv.Value.Value)
+                    Next
+                Next
+                book.SaveAs(Filename)
+            End Using
+            _file = Filename
+        End Sub
+
+        Public Sub Close(Optional ByVal SaveChanges As Object = False)
+            If CBool(SaveChanges) AndAlso _file IsNot Nothing Then SaveAs(_file)
+            Books.Closed(Me)
+        End Sub
     End Class
 
     Public Class Worksheet
@@ -238,7 +305,7 @@ Namespace Global.Microsoft.Office.Interop.Excel
         Public ReadOnly Column As Integer
         Public ReadOnly LastRow As Integer
         Public ReadOnly LastColumn As Integer
-        Private _formula As Object = ""
+        Private _formula As Object
 
         Friend Sub New(ByVal sheet As Worksheet, ByVal r1 As Integer, ByVal c1 As Integer, ByVal r2 As Integer, ByVal c2 As Integer)
             _sheet = sheet
@@ -248,9 +315,10 @@ Namespace Global.Microsoft.Office.Interop.Excel
             Interior = New Interior()
         End Sub
 
+        ''' <summary>The cell's content; "" for an empty cell, whose Value is Nothing.</summary>
         Public Property Formula As Object
             Get
-                Return _formula
+                Return If(_formula, "")
             End Get
             Set(ByVal value As Object)
                 _formula = value
