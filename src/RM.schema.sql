@@ -427,16 +427,16 @@ CREATE TABLE TableGrid (
   waiter text NOT NULL DEFAULT 'none'
 );
 
--- Empty in/out slots read as '' (Form26, Form20).
+-- Empty in/out slots read as '' (Form26, Form20); Form26's Update writes a slot left blank as NULL.
 CREATE TABLE TimeClock (
   empnumber text NOT NULL DEFAULT 'none',
   Date datetime NOT NULL DEFAULT CURRENT_TIMESTAMP,
-  in1 text NOT NULL DEFAULT '',
-  out1 text NOT NULL DEFAULT '',
-  in2 text NOT NULL DEFAULT '',
-  out2 text NOT NULL DEFAULT '',
-  in3 text NOT NULL DEFAULT '',
-  out3 text NOT NULL DEFAULT ''
+  in1 text NULL DEFAULT '',
+  out1 text NULL DEFAULT '',
+  in2 text NULL DEFAULT '',
+  out2 text NULL DEFAULT '',
+  in3 text NULL DEFAULT '',
+  out3 text NULL DEFAULT ''
 );
 
 -- Column order matters: Form63 reads column 0 as the date and column 1 as the time.
