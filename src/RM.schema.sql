@@ -439,6 +439,16 @@ CREATE TABLE TimeClock (
   out3 text NULL DEFAULT ''
 );
 
+-- Kept report choices of Form25 (Customized Reports), read through OpenReports.
+CREATE TABLE Reports (
+  ReportName text NOT NULL DEFAULT 'none',
+  GroupBy text NOT NULL DEFAULT 'Sale Line',
+  SalesPerson text NOT NULL DEFAULT 'All',
+  Register text NOT NULL DEFAULT 'All',
+  Class text NOT NULL DEFAULT 'All',
+  PRIMARY KEY('ReportName')
+);
+
 -- Column order matters: Form63 reads column 0 as the date and column 1 as the time.
 CREATE TABLE WaitList (
   Date1 datetime NOT NULL DEFAULT CURRENT_TIMESTAMP,
