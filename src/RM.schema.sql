@@ -778,4 +778,6 @@ INSERT INTO Customer (CustomerID) VALUES (0);
 INSERT INTO emailSetup (email) VALUES ('none');
 INSERT INTO Floor DEFAULT VALUES;
 INSERT INTO AppointmentsSetup DEFAULT VALUES;
-INSERT INTO CashBalance DEFAULT VALUES;
+-- The face values Form58 counts the drawer in: the ladder's defaults hold the bills and the dollar
+-- coin; the cents go in here.
+INSERT INTO CashBalance (coin1, coin2, coin3, coin4, coin5) VALUES ('0.01', '0.05', '0.10', '0.25', '0.50');
