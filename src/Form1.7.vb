@@ -457,10 +457,10 @@ Partial Friend Class Form1
             Dim stFileName As String
             Dim stFullDatabasePath As String
             Dim stFileNameBackup As String
-            stFileName = "rm.db3"
-            ' Drops the last six characters, the length of "rm.db3", and then appends "rm.db3"
-            ' again, so the file copied is always named rm.db3 in the folder of databasepath. For
-            ' example, "D:\data\rm.db3" gives "D:\data\".
+            stFileName = Microsoft.VisualBasic.Right(stDatabaseFilePath, 6)
+            ' The last six characters, the length of "rm.db3", are the file name as databasepath
+            ' spells it, so the file copied is the database even where names are case-sensitive.
+            ' For example, "D:\data\RM.db3" gives "D:\data\" and "RM.db3".
             stFullDatabasePath = Microsoft.VisualBasic.Left(stDatabaseFilePath, Len(stDatabaseFilePath) - Len(stFileName))
             ' The date part and the time part come from two separate reads of Now.
             stFileNameBackup = "RM_Backup_" & System.DateTime.Now.ToString("yyyyMMdd") & "_" & System.DateTime.Now.ToString("HHmmss") & ".db3"
