@@ -1,0 +1,41 @@
+''' <summary>
+''' Prints a report grid on the reports printer (ReportsPrintSet) as fixed-width text, the way
+''' Form28 prints its report: the title, the column headers, then one line per row. Each column is
+''' as wide as its longest text, at most 24 characters.
+''' </summary>
+Module GridReports
+
+    Public Sub PrintGrid(ByVal Title As String, ByVal Grid As DataGridView)
+        Dim cols As New List(Of DataGridViewColumn)
+        Dim widths As New List(Of Integer)
+        For Each col As DataGridViewColumn In Grid.Columns
+            If col.Visible Then
+                Dim w As Integer = Len(col.HeaderText)
+                For Each rw As DataGridViewRow In Grid.Rows
+                    w = Math.Max(w, Len(rw.Cells(col.Index).FormattedValue.ToString))
+                Next
+                cols.Add(col)
+                widths.Add(Math.Min(w, 24))
+            End If
+        Next
+
+        ReportsPrintSet()
+        SharePrinter.Printer.Print(Title)
+        SharePrinter.Printer.Print("")
+        SharePrinter.Printer.Print(GridLine(cols, widths, Nothing))
+        For Each rw As DataGridViewRow In Grid.Rows
+            SharePrinter.Printer.Print(GridLine(cols, widths, rw))
+        Next
+        SharePrinter.Printer.EndDoc()
+    End Sub
+
+    Private Function GridLine(ByVal cols As List(Of DataGridViewColumn), ByVal widths As List(Of Integer), ByVal rw As DataGridViewRow) As String
+        Dim line As String = ""
+        For i As Integer = 0 To cols.Count - 1
+            Dim cell As String
+            If rw Is Nothing Then cell = cols(i).HeaderText Else cell = rw.Cells(cols(i).Index).FormattedValue.ToString
+            line = line & Microsoft.VisualBasic.Left(cell, widths(i)).PadRight(widths(i)) & " "
+        Next
+        GridLine = RTrim(line)
+    End Function
+End Module
