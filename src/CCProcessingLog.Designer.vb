@@ -54,7 +54,7 @@ Partial Class CCProcessingLog
         Me.Button9.Visible = False
         Me.Button9.Location = New System.Drawing.Point(12, 432)
         Me.Button9.Name = "Button9"
-        Me.Button9.Size = New System.Drawing.Size(90, 60)
+        Me.Button9.Size = New System.Drawing.Size(120, 60)
         Me.Button9.TabIndex = 1
         Me.Button9.Text = "Post-Authorization"
         Me.Button9.UseVisualStyleBackColor = False
@@ -109,7 +109,7 @@ Partial Class CCProcessingLog
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(792, 497)
+        Me.ClientSize = New System.Drawing.Size(792, 527)
         Me.ControlBox = False
         Me.Controls.Add(Me.Button21)
         Me.Controls.Add(Me.Button20)

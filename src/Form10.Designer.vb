@@ -36,7 +36,7 @@ Partial Class Form10
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(12, 14)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(190, 18)
+        Me.Label1.Size = New System.Drawing.Size(190, 22)
         Me.Label1.TabIndex = 0
         Me.Label1.Text = "New manager password:"
         '
@@ -56,7 +56,7 @@ Partial Class Form10
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(12, 44)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(190, 18)
+        Me.Label2.Size = New System.Drawing.Size(190, 22)
         Me.Label2.TabIndex = 2
         Me.Label2.Text = "Confirm the password:"
         '
@@ -116,7 +116,7 @@ Partial Class Form10
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(420, 220)
+        Me.ClientSize = New System.Drawing.Size(420, 250)
         Me.ControlBox = False
         Me.Controls.Add(Me.Button17)
         Me.Controls.Add(Me.Button19)

@@ -42,7 +42,7 @@ Partial Class Form12
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(12, 14)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(50, 18)
+        Me.Label1.Size = New System.Drawing.Size(50, 22)
         Me.Label1.TabIndex = 0
         Me.Label1.Text = "From:"
         '
@@ -62,7 +62,7 @@ Partial Class Form12
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(210, 14)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(35, 18)
+        Me.Label2.Size = New System.Drawing.Size(35, 22)
         Me.Label2.TabIndex = 2
         Me.Label2.Text = "To:"
         '
@@ -93,9 +93,9 @@ Partial Class Form12
         Me.Label3.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
         Me.Label3.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label3.Location = New System.Drawing.Point(12, 420)
+        Me.Label3.Location = New System.Drawing.Point(170, 452)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(596, 18)
+        Me.Label3.Size = New System.Drawing.Size(280, 22)
         Me.Label3.TabIndex = 5
         '
         'Button1
@@ -163,7 +163,7 @@ Partial Class Form12
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(620, 500)
+        Me.ClientSize = New System.Drawing.Size(620, 530)
         Me.ControlBox = False
         Me.Controls.Add(Me.Button17)
         Me.Controls.Add(Me.Button3)

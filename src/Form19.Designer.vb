@@ -34,7 +34,7 @@ Partial Class Form19
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(12, 14)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(390, 18)
+        Me.Label1.Size = New System.Drawing.Size(390, 22)
         Me.Label1.TabIndex = 0
         Me.Label1.Text = "Enter your employee number, then punch in or out:"
         '
@@ -54,9 +54,9 @@ Partial Class Form19
         Me.Button1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button1.ForeColor = System.Drawing.Color.White
-        Me.Button1.Location = New System.Drawing.Point(180, 26)
+        Me.Button1.Location = New System.Drawing.Point(180, 38)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(90, 50)
+        Me.Button1.Size = New System.Drawing.Size(110, 32)
         Me.Button1.TabIndex = 2
         Me.Button1.Text = "Punch In / Out"
         Me.Button1.UseVisualStyleBackColor = False
@@ -91,7 +91,7 @@ Partial Class Form19
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(420, 200)
+        Me.ClientSize = New System.Drawing.Size(420, 230)
         Me.AcceptButton = Me.Button1
         Me.ControlBox = False
         Me.Controls.Add(Me.Button17)

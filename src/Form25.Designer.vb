@@ -52,7 +52,7 @@ Partial Class Form25
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(12, 14)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(70, 18)
+        Me.Label1.Size = New System.Drawing.Size(70, 22)
         Me.Label1.TabIndex = 0
         Me.Label1.Text = "Report:"
         '
@@ -71,7 +71,7 @@ Partial Class Form25
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(300, 14)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(50, 18)
+        Me.Label2.Size = New System.Drawing.Size(50, 22)
         Me.Label2.TabIndex = 2
         Me.Label2.Text = "From:"
         '
@@ -91,7 +91,7 @@ Partial Class Form25
         Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label3.Location = New System.Drawing.Point(495, 14)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(35, 18)
+        Me.Label3.Size = New System.Drawing.Size(35, 22)
         Me.Label3.TabIndex = 4
         Me.Label3.Text = "To:"
         '
@@ -111,7 +111,7 @@ Partial Class Form25
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label4.Location = New System.Drawing.Point(12, 44)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(70, 18)
+        Me.Label4.Size = New System.Drawing.Size(70, 22)
         Me.Label4.TabIndex = 6
         Me.Label4.Text = "Group by:"
         '
@@ -131,7 +131,7 @@ Partial Class Form25
         Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label5.Location = New System.Drawing.Point(215, 44)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(80, 18)
+        Me.Label5.Size = New System.Drawing.Size(80, 22)
         Me.Label5.TabIndex = 8
         Me.Label5.Text = "Employee:"
         '
@@ -151,7 +151,7 @@ Partial Class Form25
         Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label6.Location = New System.Drawing.Point(415, 44)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(70, 18)
+        Me.Label6.Size = New System.Drawing.Size(70, 22)
         Me.Label6.TabIndex = 10
         Me.Label6.Text = "Register:"
         '
@@ -171,7 +171,7 @@ Partial Class Form25
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label7.Location = New System.Drawing.Point(585, 44)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(50, 18)
+        Me.Label7.Size = New System.Drawing.Size(50, 22)
         Me.Label7.TabIndex = 12
         Me.Label7.Text = "Class:"
         '
@@ -204,7 +204,7 @@ Partial Class Form25
         Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label8.Location = New System.Drawing.Point(12, 460)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(430, 18)
+        Me.Label8.Size = New System.Drawing.Size(430, 22)
         Me.Label8.TabIndex = 15
         '
         'Button1
@@ -272,7 +272,7 @@ Partial Class Form25
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(792, 540)
+        Me.ClientSize = New System.Drawing.Size(792, 570)
         Me.ControlBox = False
         Me.Controls.Add(Me.Button17)
         Me.Controls.Add(Me.Button3)

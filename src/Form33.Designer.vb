@@ -54,7 +54,7 @@ Partial Class Form33
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(12, 14)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(70, 18)
+        Me.Label1.Size = New System.Drawing.Size(70, 22)
         Me.Label1.TabIndex = 0
         Me.Label1.Text = "Account:"
         '
@@ -74,9 +74,9 @@ Partial Class Form33
         Me.Button1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button1.ForeColor = System.Drawing.Color.White
-        Me.Button1.Location = New System.Drawing.Point(315, 11)
+        Me.Button1.Location = New System.Drawing.Point(315, 9)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(90, 24)
+        Me.Button1.Size = New System.Drawing.Size(110, 28)
         Me.Button1.TabIndex = 2
         Me.Button1.Text = "Open Account"
         Me.Button1.UseVisualStyleBackColor = False
@@ -86,9 +86,9 @@ Partial Class Form33
         Me.Label8.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
         Me.Label8.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label8.Location = New System.Drawing.Point(420, 14)
+        Me.Label8.Location = New System.Drawing.Point(440, 14)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(360, 18)
+        Me.Label8.Size = New System.Drawing.Size(340, 22)
         Me.Label8.TabIndex = 3
         '
         'DataGridView1
@@ -111,7 +111,7 @@ Partial Class Form33
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(12, 386)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(80, 18)
+        Me.Label2.Size = New System.Drawing.Size(80, 22)
         Me.Label2.TabIndex = 5
         Me.Label2.Text = "Date:"
         '
@@ -131,7 +131,7 @@ Partial Class Form33
         Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label3.Location = New System.Drawing.Point(240, 386)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(70, 18)
+        Me.Label3.Size = New System.Drawing.Size(70, 22)
         Me.Label3.TabIndex = 7
         Me.Label3.Text = "Check #:"
         '
@@ -150,7 +150,7 @@ Partial Class Form33
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label4.Location = New System.Drawing.Point(425, 386)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(60, 18)
+        Me.Label4.Size = New System.Drawing.Size(60, 22)
         Me.Label4.TabIndex = 9
         Me.Label4.Text = "Payee:"
         '
@@ -169,7 +169,7 @@ Partial Class Form33
         Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label5.Location = New System.Drawing.Point(12, 416)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(80, 18)
+        Me.Label5.Size = New System.Drawing.Size(80, 22)
         Me.Label5.TabIndex = 11
         Me.Label5.Text = "Category:"
         '
@@ -188,7 +188,7 @@ Partial Class Form33
         Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label6.Location = New System.Drawing.Point(240, 416)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(90, 18)
+        Me.Label6.Size = New System.Drawing.Size(90, 22)
         Me.Label6.TabIndex = 13
         Me.Label6.Text = "Description:"
         '
@@ -207,7 +207,7 @@ Partial Class Form33
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label7.Location = New System.Drawing.Point(12, 446)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(80, 18)
+        Me.Label7.Size = New System.Drawing.Size(80, 22)
         Me.Label7.TabIndex = 15
         Me.Label7.Text = "Amount:"
         '
@@ -294,7 +294,7 @@ Partial Class Form33
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(792, 560)
+        Me.ClientSize = New System.Drawing.Size(792, 590)
         Me.ControlBox = False
         Me.Controls.Add(Me.Button17)
         Me.Controls.Add(Me.Button3)

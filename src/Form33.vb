@@ -73,6 +73,11 @@ Partial Friend Class Form33
         For Each col As String In New String() {"withdrawal", "deposit", "balance"}
             DataGridView1.Columns.Item(col).DefaultCellStyle.Format = "N" & Decimals1
         Next
+        For Each col As DataGridViewColumn In DataGridView1.Columns
+            col.HeaderText = StrConv(col.HeaderText, VbStrConv.ProperCase)
+        Next
+        DataGridView1.Columns.Item("checkID").HeaderText = "Check #"
+        DataGridView1.Columns.Item("date").DefaultCellStyle.Format = "d"
         DataGridView1.ClearSelection()
         Label8.Text = "Balance: " & sign & " " & FormatNumber(balance, Decimals1)
     End Sub

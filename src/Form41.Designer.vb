@@ -47,7 +47,7 @@ Partial Class Form41
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(12, 14)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(200, 18)
+        Me.Label1.Size = New System.Drawing.Size(200, 22)
         Me.Label1.TabIndex = 0
         Me.Label1.Text = "Country:"
         '
@@ -66,7 +66,7 @@ Partial Class Form41
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(12, 44)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(200, 18)
+        Me.Label2.Size = New System.Drawing.Size(200, 22)
         Me.Label2.TabIndex = 2
         Me.Label2.Text = "Currency:"
         '
@@ -85,7 +85,7 @@ Partial Class Form41
         Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label3.Location = New System.Drawing.Point(12, 74)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(200, 18)
+        Me.Label3.Size = New System.Drawing.Size(200, 22)
         Me.Label3.TabIndex = 4
         Me.Label3.Text = "Currency sign:"
         '
@@ -104,7 +104,7 @@ Partial Class Form41
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label4.Location = New System.Drawing.Point(12, 104)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(200, 18)
+        Me.Label4.Size = New System.Drawing.Size(200, 22)
         Me.Label4.TabIndex = 6
         Me.Label4.Text = "Decimals:"
         '
@@ -124,7 +124,7 @@ Partial Class Form41
         Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label5.Location = New System.Drawing.Point(12, 134)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(200, 18)
+        Me.Label5.Size = New System.Drawing.Size(200, 22)
         Me.Label5.TabIndex = 8
         Me.Label5.Text = "Date format:"
         '
@@ -143,7 +143,7 @@ Partial Class Form41
         Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label6.Location = New System.Drawing.Point(12, 164)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(200, 18)
+        Me.Label6.Size = New System.Drawing.Size(200, 22)
         Me.Label6.TabIndex = 10
         Me.Label6.Text = "Name of tax 1:"
         '
@@ -162,9 +162,9 @@ Partial Class Form41
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label7.Location = New System.Drawing.Point(12, 194)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(200, 18)
+        Me.Label7.Size = New System.Drawing.Size(200, 22)
         Me.Label7.TabIndex = 12
-        Me.Label7.Text = "Name of tax 2 (none: no tax 2):"
+        Me.Label7.Text = "Name of tax 2 (or none):"
         '
         'Text5
         '
@@ -233,7 +233,7 @@ Partial Class Form41
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(560, 360)
+        Me.ClientSize = New System.Drawing.Size(560, 390)
         Me.ControlBox = False
         Me.Controls.Add(Me.Button17)
         Me.Controls.Add(Me.Button19)

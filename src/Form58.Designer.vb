@@ -58,7 +58,7 @@ Partial Class Form58
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(12, 504)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(436, 18)
+        Me.Label2.Size = New System.Drawing.Size(436, 22)
         Me.Label2.TabIndex = 2
         '
         'Button1
@@ -111,7 +111,7 @@ Partial Class Form58
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(460, 600)
+        Me.ClientSize = New System.Drawing.Size(460, 630)
         Me.ControlBox = False
         Me.Controls.Add(Me.Button17)
         Me.Controls.Add(Me.Button19)

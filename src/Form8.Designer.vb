@@ -47,7 +47,7 @@ Partial Class Form8
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(12, 14)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(200, 18)
+        Me.Label1.Size = New System.Drawing.Size(200, 22)
         Me.Label1.TabIndex = 0
         Me.Label1.Text = "Register #:"
         '
@@ -66,7 +66,7 @@ Partial Class Form8
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(12, 44)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(200, 18)
+        Me.Label2.Size = New System.Drawing.Size(200, 22)
         Me.Label2.TabIndex = 2
         Me.Label2.Text = "Location:"
         '
@@ -85,7 +85,7 @@ Partial Class Form8
         Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label3.Location = New System.Drawing.Point(12, 74)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(200, 18)
+        Me.Label3.Size = New System.Drawing.Size(200, 22)
         Me.Label3.TabIndex = 4
         Me.Label3.Text = "Database path (RM.db3):"
         '
@@ -105,9 +105,9 @@ Partial Class Form8
         Me.Button1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button1.ForeColor = System.Drawing.Color.White
-        Me.Button1.Location = New System.Drawing.Point(475, 71)
+        Me.Button1.Location = New System.Drawing.Point(475, 69)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(71, 24)
+        Me.Button1.Size = New System.Drawing.Size(71, 28)
         Me.Button1.TabIndex = 6
         Me.Button1.Text = "Browse"
         Me.Button1.UseVisualStyleBackColor = False
@@ -119,7 +119,7 @@ Partial Class Form8
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label4.Location = New System.Drawing.Point(12, 104)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(200, 18)
+        Me.Label4.Size = New System.Drawing.Size(200, 22)
         Me.Label4.TabIndex = 7
         Me.Label4.Text = "Backup folder:"
         '
@@ -139,9 +139,9 @@ Partial Class Form8
         Me.Button2.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button2.ForeColor = System.Drawing.Color.White
-        Me.Button2.Location = New System.Drawing.Point(475, 101)
+        Me.Button2.Location = New System.Drawing.Point(475, 99)
         Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(71, 24)
+        Me.Button2.Size = New System.Drawing.Size(71, 28)
         Me.Button2.TabIndex = 9
         Me.Button2.Text = "Browse"
         Me.Button2.UseVisualStyleBackColor = False
@@ -153,7 +153,7 @@ Partial Class Form8
         Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label5.Location = New System.Drawing.Point(12, 134)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(200, 18)
+        Me.Label5.Size = New System.Drawing.Size(200, 22)
         Me.Label5.TabIndex = 10
         Me.Label5.Text = "Receipt logo (picture):"
         '
@@ -173,9 +173,9 @@ Partial Class Form8
         Me.Button3.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button3.ForeColor = System.Drawing.Color.White
-        Me.Button3.Location = New System.Drawing.Point(475, 131)
+        Me.Button3.Location = New System.Drawing.Point(475, 129)
         Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(71, 24)
+        Me.Button3.Size = New System.Drawing.Size(71, 28)
         Me.Button3.TabIndex = 12
         Me.Button3.Text = "Browse"
         Me.Button3.UseVisualStyleBackColor = False
@@ -251,7 +251,7 @@ Partial Class Form8
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(560, 330)
+        Me.ClientSize = New System.Drawing.Size(560, 360)
         Me.ControlBox = False
         Me.Controls.Add(Me.Button17)
         Me.Controls.Add(Me.Button19)

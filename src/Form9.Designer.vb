@@ -43,7 +43,7 @@ Partial Class Form9
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(12, 14)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(170, 18)
+        Me.Label1.Size = New System.Drawing.Size(170, 22)
         Me.Label1.TabIndex = 0
         Me.Label1.Text = "Company name:"
         '
@@ -62,7 +62,7 @@ Partial Class Form9
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(12, 44)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(170, 18)
+        Me.Label2.Size = New System.Drawing.Size(170, 22)
         Me.Label2.TabIndex = 2
         Me.Label2.Text = "Phone:"
         '
@@ -81,7 +81,7 @@ Partial Class Form9
         Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label3.Location = New System.Drawing.Point(12, 74)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(170, 18)
+        Me.Label3.Size = New System.Drawing.Size(170, 22)
         Me.Label3.TabIndex = 4
         Me.Label3.Text = "Address:"
         '
@@ -100,7 +100,7 @@ Partial Class Form9
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label4.Location = New System.Drawing.Point(12, 114)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(170, 18)
+        Me.Label4.Size = New System.Drawing.Size(170, 22)
         Me.Label4.TabIndex = 6
         Me.Label4.Text = "Receipt message 1:"
         '
@@ -119,7 +119,7 @@ Partial Class Form9
         Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label5.Location = New System.Drawing.Point(12, 144)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(170, 18)
+        Me.Label5.Size = New System.Drawing.Size(170, 22)
         Me.Label5.TabIndex = 8
         Me.Label5.Text = "Receipt message 2:"
         '
@@ -138,7 +138,7 @@ Partial Class Form9
         Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label6.Location = New System.Drawing.Point(12, 174)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(170, 18)
+        Me.Label6.Size = New System.Drawing.Size(170, 22)
         Me.Label6.TabIndex = 10
         Me.Label6.Text = "Receipt message 3:"
         '
@@ -185,7 +185,7 @@ Partial Class Form9
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(560, 290)
+        Me.ClientSize = New System.Drawing.Size(560, 320)
         Me.ControlBox = False
         Me.Controls.Add(Me.Button17)
         Me.Controls.Add(Me.Button19)
