@@ -87,7 +87,7 @@ Me.PictureBox5.Visible = False
 'Form61
 '
 Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
-Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(173, Byte), Integer), CType(CType(239, Byte), Integer))
 Me.BackgroundImage = CType(resources.GetObject("$this.BackgroundImage"), System.Drawing.Image)
 Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None

@@ -1243,7 +1243,7 @@ Partial Class Sales
 		Me.ImgUnChk4.TabIndex = 55
 		Me.ImgUnChk4.TabStop = False
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
-		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 		Me.BackColor = System.Drawing.Color.FromArgb(CType(229, Byte), CType(236, Byte), CType(244, Byte))
 		Me.ClientSize = New System.Drawing.Size(768, 598)
 		Me.ControlBox = False
