@@ -97,6 +97,7 @@ Partial Public Class MerchantWARE
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If Disposing AndAlso DisposeAfterDialog(Me) Then Return
         ' The Try/Finally makes MyBase.Dispose run even if disposing the component container
         ' throws an exception.
         Try

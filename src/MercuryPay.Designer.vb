@@ -5,6 +5,7 @@ Partial Class MercuryPay
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If Disposing AndAlso DisposeAfterDialog(Me) Then Return
         Try
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()

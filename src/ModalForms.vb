@@ -1,0 +1,23 @@
+''' <summary>
+''' Under Mono a modal form that disposes itself from one of its own handlers, when that handler
+''' then lets messages run (Pause, DoEvents, a message box), never leaves ShowDialog: the dialog
+''' loop waits for a message the nested loop has already taken. The card processor forms close
+''' themselves that way on every approval, so their Dispose first hides such a form (which ends its
+''' dialog loop) and disposes it once ShowDialog has returned.
+''' </summary>
+Module ModalForms
+
+    Function DisposeAfterDialog(ByVal f As Form) As Boolean
+        If Not (f.Modal AndAlso f.Visible) Then Return False
+        f.Hide()
+        Dim later As EventHandler = Nothing
+        later = Sub(sender As Object, e As EventArgs)
+                    If f.Modal Then Return
+                    RemoveHandler Application.Idle, later
+                    f.Dispose()
+                End Sub
+        AddHandler Application.Idle, later
+        Return True
+    End Function
+
+End Module
