@@ -152,7 +152,7 @@ Partial Public Class MerchantWARE
     ''' </summary>
     Private Sub TextAmount_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextAmount.TextChanged
         'formats the amount into 10010 and not 100,10
-        TextAmount.Text = Replace(TextAmount.Text, ",", "")
+        If TextAmount.Text.Contains(",") Then TextAmount.Text = Replace(TextAmount.Text, ",", "")
     End Sub
 
     ''' <summary>

@@ -1063,12 +1063,11 @@ Public Class MercuryPay
     End Sub
 
     ''' <summary>
-    ''' Strips commas so the amount sent and logged has no group separators. Assigning Text raises
-    ''' TextChanged again, but that second pass finds no commas and assigns the same text, so it
-    ''' stops there.
+    ''' Strips commas so the amount sent and logged has no group separators. Only text with a comma
+    ''' is assigned: Mono raises TextChanged again even for the same empty text.
     ''' </summary>
     Private Sub TextAmount_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TextAmount.TextChanged
-        TextAmount.Text = Replace(TextAmount.Text, ",", "")
+        If TextAmount.Text.Contains(",") Then TextAmount.Text = Replace(TextAmount.Text, ",", "")
     End Sub
 
     ''' <summary>

@@ -461,11 +461,11 @@ Friend Class XCHARGE
     End Sub
     ''' <summary>
     ''' Strips thousands separators so the amount sent on /AMOUNT and later converted with CSng has
-    ''' no commas; "1,234.50" becomes "1234.50". Any repeated call caused by the assignment finds no
-    ''' comma left, so it changes nothing.
+    ''' no commas; "1,234.50" becomes "1234.50". Only text with a comma is assigned (Mono raises
+    ''' TextChanged again even for the same empty text).
     ''' </summary>
     Private Sub TextAmount_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextAmount.TextChanged
-        TextAmount.Text = Replace(TextAmount.Text, ",", "")
+        If TextAmount.Text.Contains(",") Then TextAmount.Text = Replace(TextAmount.Text, ",", "")
     End Sub
     ''' <summary>
     ''' Gift card value load (GiftIssue). Gift launches omit /MID and add /HIDEMAINMENU and

@@ -169,4 +169,117 @@ Public Class CardTests
         Assert.Equal({"X-Charge|MID7|shop1|15.00|42|Ann|1111|SUCCESS"}, Rows("SELECT Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, ErrorMessage FROM CCTransactionLog"))
     End Sub
 
+    ''' <summary>Presses the button once the processor has answered (the log has its row).</summary>
+    Private Sub PressWhenLogged(Of T As Form)(button As String)
+        Answers.Enqueue(Function(f)
+                            If Not TypeOf f Is T OrElse Rows("SELECT 1 FROM CCTransactionLog").Count = 0 Then Return False
+                            Seen.Add(GetType(T).Name & "." & button)
+                            Dim b As Button = f.GetType().GetField("_" & button, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
+                            f.BeginInvoke(New Action(AddressOf b.PerformClick))
+                            Return True
+                        End Function)
+    End Sub
+
+    <Fact>
+    Public Sub XCharge_DeclinedRequest_LeavesNoInvoice()
+        ' An account without its password: the client declines the request.
+        NewCardSale("X-Charge", "INSERT INTO XCharge (UserID, password, MerchantID, xcpath) VALUES ('shop1', '', 'MID7', '" & Application.StartupPath & "/XCharge.exe')")
+        Press(Of RM.XCHARGE)("Button17")
+        PressWhenLogged(Of RM.XCHARGE)("Button22")
+        Tender()
+        Assert.Equal({"XCHARGE.Button17", "XCHARGE.Button22"}, Seen)
+        Assert.Empty(Rows("SELECT * FROM Invoice"))
+        Assert.Equal({"X-Charge|DECLINED"}, Rows("SELECT Integration, ErrorMessage FROM CCTransactionLog"))
+    End Sub
+
+    <Fact>
+    Public Sub Mercury_CardSaleFromTender_WritesTheInvoiceAndTheLog()
+        NewCardSale("Mercury", "INSERT INTO MercuryPay (UserID, Password, MerchantID, SecureDevice, PADType, COMPort, NETePayHost, GIFTePayHost) VALUES ('shop1', 'pw1', 'MID7', 'EMV_VX805', 'VX805', '1', 'localhost', 'localhost')")
+        Press(Of RM.MercuryPay)("Button17")
+        Tender()
+        Assert.Equal("MercuryPay.Button17", Seen(0))
+        Dim invoice = Rows("SELECT invoiceid, payment FROM Invoice")
+        Assert.Single(invoice)
+        Assert.Matches("^42\|CC:\*\*\*\*1111 Auth:\d{6} Ref#:42 Rec#:\d+$", invoice(0))
+        Assert.Equal({"MercuryPay|MID7|shop1|15.00|42|Ann|1111|Approved"}, Rows("SELECT Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, ErrorCode FROM CCTransactionLog"))
+    End Sub
+
+    ''' <summary>
+    ''' PCCharge charges only once its integration fee is paid (CheckMID): without a valid key the
+    ''' sale goes no further than the notice and PayPalPayment, which answers unpaid.
+    ''' </summary>
+    <Fact>
+    Public Sub PCCharge_UnpaidIntegration_ChargesNothing()
+        NewCardSale("PCCharge", "INSERT INTO PCCharge (UserID, password, IPaddress, port, processor, MerchantNum, swipetimeout, usbdevice, activated) VALUES ('shop1', 'pw1', '127.0.0.1', '31419', 'FDC', '4455667788', '120', 'USB Card Reader (stand-in)', '')")
+        Press(Of RM.PCCharge)("Button17")
+        Dim unpaid As String = Nothing
+        Answers.Enqueue(Function(f)
+                            If Not TypeOf f Is RM.PayPalPayment Then Return False
+                            unpaid = f.Controls("Label1").Text
+                            f.Close()
+                            Return True
+                        End Function)
+        Press(Of RM.PCCharge)("Button22")
+        Tender()
+        Assert.StartsWith("PCCharge integration fee: UNPAID", unpaid)
+        Assert.Contains("MsgBox:Information:You need to pay the integration fee," & vbNewLine & "before you can use the PCCharge integration to this software!", Seen)
+        Assert.Empty(Rows("SELECT * FROM Invoice"))
+        Assert.Empty(Rows("SELECT * FROM CCTransactionLog"))
+    End Sub
+
+    <Fact>
+    Public Sub ChargeItPro_CardSaleFromTender_WritesTheInvoiceAndTheLog()
+        NewCardSale("ChargeItPro", "INSERT INTO ChargeItPro (UserID, password, Setup) VALUES ('shop1', 'pw1', '127.0.0.1')")
+        Press(Of RM.ChargeItPro)("Button17")
+        Tender()
+        Assert.Equal("ChargeItPro.Button17", Seen(0))
+        Dim invoice = Rows("SELECT invoiceid, payment FROM Invoice")
+        Assert.Single(invoice)
+        Assert.Matches("^42\|CC:\*\*\*\*1111 Approval:\d{6} UniqueTransID:CIP\d{16}$", invoice(0))
+        Assert.Equal({"ChargeItPro|shop1|15.00|42|Ann|1111|APPROVED"}, Rows("SELECT Integration, UserID, Amount, Invoice, Employee, Last4Digits, ErrorCode FROM CCTransactionLog"))
+    End Sub
+
+    <Fact>
+    Public Sub Mercury2_CardSaleFromTender_WritesTheInvoiceAndTheLog()
+        NewCardSale("Mercury2", "INSERT INTO MercuryPay2 (TerminalID, TerminalSerial, ApiKey, ApiPassword) VALUES ('T100', 'SN555', 'key1', 'pw1')")
+        Press(Of RM.MercuryPay2)("Button17")
+        Tender()
+        Assert.Equal("MercuryPay2.Button17", Seen(0))
+        Dim invoice = Rows("SELECT invoiceid, payment FROM Invoice")
+        Assert.Single(invoice)
+        Assert.Matches("^42\|CC:\*\*\*\*1111 Auth:\d{6} Ref#:\d{16}$", invoice(0))
+        Assert.Equal({"MercuryPay2|T100|SN555|15.00|42|Ann|1111|Approved"}, Rows("SELECT Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, ErrorCode FROM CCTransactionLog"))
+    End Sub
+
+    ''' <summary>MerchantWARE's terminal path (Genius): the request goes to CayGen beside the program.</summary>
+    <Fact>
+    Public Sub MerchantWare_TerminalSaleFromTender_WritesTheInvoiceAndTheLog()
+        NewCardSale("MerchantWARE", "INSERT INTO MerchantWare (SiteID, AccountName, ForcedDuplicates, Key1, Genius, IPAddress, TerminalID) VALUES ('SITE9', 'Shop', 0, 'KEY9', 1, '127.0.0.1', 'none')")
+        Press(Of RM.MerchantWARE)("Button19")
+        Tender()
+        Assert.Equal("MerchantWARE.Button19", Seen(0))
+        Dim invoice = Rows("SELECT invoiceid, payment FROM Invoice")
+        Assert.Single(invoice)
+        Assert.Matches("^42\|CC:\*\*\*\*1111 AuthCode:\d{6} RefNum:\d{10}$", invoice(0))
+        Assert.Single(Rows("SELECT * FROM CCTransactionLog"))
+    End Sub
+
+    ''' <summary>Setup > Credit Card Processing Setup: the choice is kept in Setup and in CCProcessing.</summary>
+    <Fact>
+    Public Sub ChangeProcessor_FromTheSetupMenu_SavesTheChoice()
+        NewCardSale("none")
+        Dim main = RM.My.MyProject.Forms.Form1
+        GetType(RM.Form1).GetMethod("CreditCardProcessingSetupToolStripMenuItem_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main, {Nothing, EventArgs.Empty})
+        Dim f = RM.My.MyProject.Forms.ChangeProcessor
+        Assert.True(f.Button1.Visible)
+        Assert.False(f.Button17.Visible Or f.Button18.Visible)
+        f.Combo1.SelectedItem = "Mercury2"
+        Deadline = Date.Now.AddSeconds(30)
+        Clock.Start()
+        f.Button1.PerformClick()
+        Clock.Stop()
+        Assert.Equal("Mercury2", RM.Module1.CCProcessing)
+        Assert.Equal({"Mercury2"}, Rows("SELECT CCProcessing FROM Setup"))
+    End Sub
+
 End Class
