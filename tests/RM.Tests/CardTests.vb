@@ -8,6 +8,7 @@ Imports System.Reflection
 ''' request leaves no invoice.
 ''' </summary>
 Public Class CardTests
+    Implements IDisposable
 
     Private Shared ReadOnly DbFile As String = Path.Combine(Application.StartupPath, "RM.db3")
     Private Shared ReadOnly Db As String = "Data Source=" & DbFile & ";Password=rm321"
@@ -15,6 +16,14 @@ Public Class CardTests
     Private ReadOnly Answers As New Queue(Of Func(Of Form, Boolean))
     Private ReadOnly Seen As New List(Of String)
     Private Deadline As Date
+
+    ' Disposed controls are finalized while the display is still there (Mono's finalizers of
+    ' double-buffered controls fail once the runner unloads the domain).
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Clock.Dispose()
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+    End Sub
 
     ' Each tick offers the visible forms to the oldest queued answer; message boxes nobody asked
     ' for are noted and closed.
