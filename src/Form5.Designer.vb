@@ -5,6 +5,7 @@ Partial Class Form5
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal Disposing As Boolean)
+        If Disposing AndAlso DisposeAfterDialog(Me) Then Return
         If Disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If

@@ -7,6 +7,7 @@
 	End Sub
 	'Form overrides dispose to clean up the component list.
 	<System.Diagnostics.DebuggerNonUserCode()> Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
+		If Disposing AndAlso DisposeAfterDialog(Me) Then Return
 		If Disposing Then
 			If Not components Is Nothing Then
 				components.Dispose()

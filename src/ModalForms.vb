@@ -1,15 +1,16 @@
 ''' <summary>
-''' Under Mono a modal form that disposes itself from one of its own handlers, when that handler
-''' then lets messages run (Pause, DoEvents, a message box), never leaves ShowDialog: the dialog
-''' loop waits for a message the nested loop has already taken. The card processor forms close
-''' themselves that way on every approval, so their Dispose first hides such a form (which ends its
-''' dialog loop) and disposes it once ShowDialog has returned.
+''' Under Mono a modal form that disposes itself from one of its own handlers leaves the other forms
+''' disabled, and when that handler then lets messages run (Pause, DoEvents, a message box), it never
+''' leaves ShowDialog: the dialog loop waits for a message the nested loop has already taken. The
+''' log-in, the customer form after a sale and the card processing forms close themselves that way,
+''' so their Dispose first closes such a form (which ends its dialog loop and enables the others)
+''' and disposes it once ShowDialog has returned.
 ''' </summary>
 Module ModalForms
 
     Function DisposeAfterDialog(ByVal f As Form) As Boolean
         If Not (f.Modal AndAlso f.Visible) Then Return False
-        f.Hide()
+        f.Close()
         Dim later As EventHandler = Nothing
         later = Sub(sender As Object, e As EventArgs)
                     If f.Modal Then Return

@@ -187,23 +187,6 @@ Namespace My
             ' ignore input until the user clicks OK.
             MessageBox.Show(sMessage, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Sub
-
-        ''' <summary>
-        ''' Mono leaves the other forms disabled when a modal dialog disposes itself inside
-        ''' ShowDialog, as the log-in and the card processing forms do (Me.Dispose()). Whenever the
-        ''' program is idle with no modal dialog open, no form stays disabled.
-        ''' </summary>
-        Private Sub MyApplication_Startup(sender As Object, e As StartupEventArgs) Handles Me.Startup
-            AddHandler System.Windows.Forms.Application.Idle, AddressOf EnableFormsAfterModalDialog
-        End Sub
-
-        Private Sub EnableFormsAfterModalDialog(sender As Object, e As EventArgs)
-            Dim openForms = System.Windows.Forms.Application.OpenForms.Cast(Of Form)().ToList()
-            If openForms.Any(Function(f) f.Modal) Then Exit Sub
-            For Each f In openForms.Where(Function(x) Not x.Enabled)
-                f.Enabled = True
-            Next
-        End Sub
     End Class
 
 End Namespace
