@@ -89,9 +89,10 @@ Partial Friend Class Form5
         ' customerid column.
         customerid = Text4.Text
         ' The shared variables are already assigned at this point, so FinishSale runs after the
-        ' form is disposed with the values copied above.
-        Dispose()
+        ' form is closed with the values copied above; it is disposed after the sale.
+        Close()
         FinishSale()
+        Dispose()
     End Sub
 
     ''' <summary>
