@@ -306,10 +306,10 @@ Partial Friend Class Form1
 
     ''' <summary>
     ''' Runs on exit and closes the other forms first. It then reads the backup and database paths
-    ''' from the setup row, runs Button7's handler and closes this form. After that it returns every
+    ''' from the setup row, runs Button7's handler and hides this form. After that it returns every
     ''' item in the sales grid table to inventory stock, trims old backups and copies the database
-    ''' to a new timestamped backup. RestoreData also calls it, so all of this happens before any
-    ''' restore.
+    ''' to a new timestamped backup, then closes this form. RestoreData also calls it, so all of
+    ''' this happens before any restore.
     ''' </summary>
     Sub ext_Click()
 
@@ -352,8 +352,9 @@ Partial Friend Class Form1
 
         Call Button7_Click(Button7, New System.EventArgs())
 
-        ' The stock return, pruning and copy below still run after Close is called.
-        Close()
+        ' The form is hidden here and closed at the end: under Mono no message box shows and the
+        ' program does not end once the main form is closed before the backup's messages.
+        Hide()
 
         'Delete All From Sales Temporary
         Dim fin As Boolean = False
@@ -457,10 +458,11 @@ Partial Friend Class Form1
             Dim stFileName As String
             Dim stFullDatabasePath As String
             Dim stFileNameBackup As String
-            stFileName = "rm.db3"
-            ' Drops the last six characters, the length of "rm.db3", and then appends "rm.db3"
-            ' again, so the file copied is always named rm.db3 in the folder of databasepath. For
-            ' example, "D:\data\rm.db3" gives "D:\data\".
+            stFileName = "RM.db3"
+            ' Drops the last six characters, the length of "RM.db3", and then appends "RM.db3"
+            ' again, so the file copied is always named RM.db3 (as the program names it; file
+            ' names are case-sensitive here) in the folder of databasepath. For example,
+            ' "D:\data\RM.db3" gives "D:\data\".
             stFullDatabasePath = Microsoft.VisualBasic.Left(stDatabaseFilePath, Len(stDatabaseFilePath) - Len(stFileName))
             ' The date part and the time part come from two separate reads of Now.
             stFileNameBackup = "RM_Backup_" & System.DateTime.Now.ToString("yyyyMMdd") & "_" & System.DateTime.Now.ToString("HHmmss") & ".db3"
@@ -475,6 +477,7 @@ Partial Friend Class Form1
         Else
             MsgBox("Your assigned backup destination path is invalid!" & vbCrLf & "The backup was not performed!", MsgBoxStyle.Critical, "Backup Error")
         End If
+        Close()
 
     End Sub
 
