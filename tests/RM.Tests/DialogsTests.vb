@@ -5,9 +5,9 @@ Imports System.Reflection
 Public Class DialogsTests
     Implements IDisposable
 
-    Private WithEvents Clock As New Timer With {.Interval = 100}
-    Private ReadOnly Answers As New Queue(Of Func(Of Form, Boolean))
-    Private ReadOnly Seen As New List(Of String)
+    Friend WithEvents Clock As New Timer With {.Interval = 100}
+    Friend ReadOnly Answers As New Queue(Of Func(Of Form, Boolean))
+    Friend ReadOnly Seen As New List(Of String)
 
     ' Each tick hands the oldest pending answer to the visible dialogs until one takes it; a dialog
     ' no answer was queued for is noted and closed, so a wrong path fails instead of hanging.
@@ -26,7 +26,7 @@ Public Class DialogsTests
     End Sub
 
     ' Types into Text1 of an input dialog of type T and presses OK, or Cancel when text is Nothing.
-    Private Sub Type(Of T As Form)(text As String)
+    Friend Sub Type(Of T As Form)(text As String)
         Answers.Enqueue(Function(f)
                             If Not TypeOf f Is T Then Return False
                             Dim box As TextBox = f.Controls("Text1"), label As Label = f.Controls("Label1")
@@ -41,16 +41,18 @@ Public Class DialogsTests
                         End Function)
     End Sub
 
-    Private Sub Press(Of T As Form)(button As String)
+    ' Presses the button once this tick has returned, so a button that opens another dialog
+    ' (the log-in's password box, the sale's change message) can be answered in turn.
+    Friend Sub Press(Of T As Form)(button As String)
         Answers.Enqueue(Function(f)
                             If Not TypeOf f Is T Then Return False
-                            CType(f.Controls(button), Button).PerformClick()
+                            f.BeginInvoke(New Action(AddressOf CType(f.Controls(button), Button).PerformClick))
                             Return True
                         End Function)
     End Sub
 
     ' Closes the next message box and notes its title.
-    Private Sub CloseMessage()
+    Friend Sub CloseMessage()
         Answers.Enqueue(Function(f)
                             If f.GetType().Name <> "MessageBoxForm" Then Return False
                             Seen.Add("MsgBox:" & f.Text)
