@@ -1,0 +1,294 @@
+Imports System.Reflection
+
+''' <summary>
+''' Card sales through each processor, started as the TENDER button starts them: Form1's
+''' Button10 → MoneyCollection → the processor form named by CCProcessing. A timer presses the
+''' processor form's sale button as the clerk would; the processor's stand-in answers. The sale
+''' must end in an Invoice row carrying the card payment and a CCTransactionLog row; a declined
+''' request leaves no invoice.
+''' </summary>
+Public Class CardTests
+    Implements IDisposable
+
+    Private Shared ReadOnly DbFile As String = Path.Combine(Application.StartupPath, "RM.db3")
+    Private Shared ReadOnly Db As String = "Data Source=" & DbFile & ";Password=rm321"
+    Private WithEvents Clock As New Timer With {.Interval = 150}
+    Private ReadOnly Answers As New Queue(Of Func(Of Form, Boolean))
+    Private ReadOnly Seen As New List(Of String)
+    Private Deadline As Date
+
+    ' Disposed controls are finalized while the display is still there (Mono's finalizers of
+    ' double-buffered controls fail once the runner unloads the domain).
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Clock.Dispose()
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+    End Sub
+
+    ' Each tick offers the visible forms to the oldest queued answer; message boxes nobody asked
+    ' for are noted and closed.
+    Private Sub Clock_Tick(sender As Object, e As EventArgs) Handles Clock.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Visible Then Continue For
+            If Date.Now > Deadline AndAlso f.Modal Then
+                Seen.Add("Left open:" & f.GetType().Name)
+                f.Close()
+                Continue For
+            End If
+            If Answers.Count > 0 AndAlso Answers.Peek()(f) Then
+                Answers.Dequeue()
+                Return
+            End If
+            If f.GetType().Name = "MessageBoxForm" Then
+                Seen.Add("MsgBox:" & f.Text & ":" & CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
+                f.Close()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Presses a button of the form of type T once it is shown.</summary>
+    Private Sub Press(Of T As Form)(button As String, Optional setup As Action(Of T) = Nothing)
+        Answers.Enqueue(Function(f)
+                            If Not TypeOf f Is T Then Return False
+                            If setup IsNot Nothing Then setup(CType(f, T))
+                            Seen.Add(GetType(T).Name & "." & button)
+                            Dim b As Button = f.GetType().GetField("_" & button, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
+                            f.BeginInvoke(New Action(AddressOf b.PerformClick))
+                            Return True
+                        End Function)
+    End Sub
+
+    ''' <summary>Types into Text1 of an input dialog of type T and presses its OK (Button1).</summary>
+    Private Sub Type(Of T As Form)(text As String)
+        Answers.Enqueue(Function(f)
+                            If Not TypeOf f Is T Then Return False
+                            CType(f.Controls("Text1"), TextBox).Text = text
+                            f.BeginInvoke(New Action(AddressOf CType(f.Controls("Button1"), Button).PerformClick))
+                            Return True
+                        End Function)
+    End Sub
+
+    Private Shared Sub Exec(ParamArray sql() As String)
+        Using cn As New SQLiteConnection(Db)
+            cn.Open()
+            For Each s In sql
+                Call New SQLiteCommand(s, cn).ExecuteNonQuery()
+            Next
+        End Using
+    End Sub
+
+    Private Shared Function Rows(sql As String) As List(Of String)
+        Dim result As New List(Of String)
+        Using cn As New SQLiteConnection(Db)
+            cn.Open()
+            Using rd = New SQLiteCommand(sql, cn).ExecuteReader()
+                While rd.Read()
+                    Dim cells As New List(Of String)
+                    For i = 0 To rd.FieldCount - 1
+                        cells.Add(rd(i).ToString())
+                    Next
+                    result.Add(String.Join("|", cells))
+                End While
+            End Using
+        End Using
+        Return result
+    End Function
+
+    ''' <summary>
+    ''' A fresh RM.db3 from the schema (encrypted as the first start leaves it), the processor
+    ''' chosen in Setup, one line on the sale ticket and "Charge" picked on the sale screen.
+    ''' </summary>
+    Private Sub NewCardSale(processor As String, ParamArray settings() As String)
+        Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Do Until File.Exists(Path.Combine(dir.FullName, "src", "RM.schema.sql"))
+            dir = dir.Parent
+        Loop
+        SQLiteConnection.ClearAllPools()
+        File.Delete(DbFile)
+        Dim start As New ProcessStartInfo("sqlite3", "-bail """ & DbFile & """") With {.UseShellExecute = False, .RedirectStandardInput = True}
+        Using sqlite3 As Process = Process.Start(start)
+            sqlite3.StandardInput.Write(File.ReadAllText(Path.Combine(dir.FullName, "src", "RM.schema.sql")))
+            sqlite3.StandardInput.Close()
+            sqlite3.WaitForExit()
+        End Using
+        Using cn As New SQLiteConnection("Data Source=" & DbFile)
+            cn.Open()
+            cn.ChangePassword("rm321")
+        End Using
+        RM.Module1.dbpath = Application.StartupPath & "\RM.db3"
+        Exec("UPDATE Setup SET CCProcessing = '" & processor & "', CustInfo = 0, InvNum = 41",
+             "INSERT INTO SalesGrid (Description, ItemID, Qty, price) VALUES ('Coffee', 'A1', 1, 15)")
+        Exec(settings)
+        StartSaleScreen()
+        RM.Module1.CCProcessing = processor
+        RM.Module1.Decimals1 = 2
+        RM.Module1.printeroff = True
+        RM.Module1.PolePORT = "none"
+        RM.Module1.drawer = "none"
+        RM.Module1.salesperson = "Ann"
+        RM.Module1.MultiPayAmnts = ""
+    End Sub
+
+    ''' <summary>
+    ''' The sale screen as the program starts it (Form1_Load: the trial notice, "activate now?",
+    ''' the log-in with the manager password), once for all the tests here.
+    ''' </summary>
+    Private Sub StartSaleScreen()
+        Dim main = RM.My.MyProject.Forms.Form1
+        If main.Visible Then Return
+        Press(Of RM.Form11)("Button2")
+        Press(Of RM.Form44)("Button7")
+        Press(Of RM.Form61)("Button3")
+        Type(Of RM.PassInputForm)("123")
+        Deadline = Date.Now.AddSeconds(60)
+        Clock.Start()
+        main.Show()
+        Do While Answers.Count > 0 AndAlso Date.Now < Deadline
+            Application.DoEvents()
+        Loop
+        Clock.Stop()
+        Seen.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' The TENDER button with "Charge" chosen on the sale screen; returns when the processor form
+    ''' MoneyCollection opened has closed.
+    ''' </summary>
+    Private Sub Tender()
+        Dim main = RM.My.MyProject.Forms.Form1
+        main.Text5.Text = "15.00"
+        main.ImgOpt1.Visible = False
+        main.ImgOpt2.Visible = True
+        main.ImgOpt3.Visible = False
+        Deadline = Date.Now.AddSeconds(30)
+        Clock.Start()
+        GetType(RM.Form1).GetMethod("Button10_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main, {Nothing, EventArgs.Empty})
+        Clock.Stop()
+        ' The closed processor form is disposed when the program's loop is next idle.
+        Application.RaiseIdle(EventArgs.Empty)
+    End Sub
+
+    <Fact>
+    Public Sub XCharge_CardSaleFromTender_WritesTheInvoiceAndTheLog()
+        NewCardSale("X-Charge", "INSERT INTO XCharge (UserID, password, MerchantID, xcpath) VALUES ('shop1', 'pw1', 'MID7', '" & Application.StartupPath & "/XCharge.exe')")
+        Press(Of RM.XCHARGE)("Button17")
+        Tender()
+        Assert.Equal("XCHARGE.Button17", Seen(0))
+        Assert.Equal({"42|CC:****1111 Approval:"}, Rows("SELECT invoiceid, substr(payment, 1, 21) FROM Invoice"))
+        Assert.Equal({"X-Charge|MID7|shop1|15.00|42|Ann|1111|SUCCESS"}, Rows("SELECT Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, ErrorMessage FROM CCTransactionLog"))
+    End Sub
+
+    ''' <summary>Presses the button once the processor has answered (the log has its row).</summary>
+    Private Sub PressWhenLogged(Of T As Form)(button As String)
+        Answers.Enqueue(Function(f)
+                            If Not TypeOf f Is T OrElse Rows("SELECT 1 FROM CCTransactionLog").Count = 0 Then Return False
+                            Seen.Add(GetType(T).Name & "." & button)
+                            Dim b As Button = f.GetType().GetField("_" & button, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
+                            f.BeginInvoke(New Action(AddressOf b.PerformClick))
+                            Return True
+                        End Function)
+    End Sub
+
+    <Fact>
+    Public Sub XCharge_DeclinedRequest_LeavesNoInvoice()
+        ' An account without its password: the client declines the request.
+        NewCardSale("X-Charge", "INSERT INTO XCharge (UserID, password, MerchantID, xcpath) VALUES ('shop1', '', 'MID7', '" & Application.StartupPath & "/XCharge.exe')")
+        Press(Of RM.XCHARGE)("Button17")
+        PressWhenLogged(Of RM.XCHARGE)("Button22")
+        Tender()
+        Assert.Equal({"XCHARGE.Button17", "XCHARGE.Button22"}, Seen)
+        Assert.Empty(Rows("SELECT * FROM Invoice"))
+        Assert.Equal({"X-Charge|DECLINED"}, Rows("SELECT Integration, ErrorMessage FROM CCTransactionLog"))
+    End Sub
+
+    <Fact>
+    Public Sub Mercury_CardSaleFromTender_WritesTheInvoiceAndTheLog()
+        NewCardSale("Mercury", "INSERT INTO MercuryPay (UserID, Password, MerchantID, SecureDevice, PADType, COMPort, NETePayHost, GIFTePayHost) VALUES ('shop1', 'pw1', 'MID7', 'EMV_VX805', 'VX805', '1', 'localhost', 'localhost')")
+        Press(Of RM.MercuryPay)("Button17")
+        Tender()
+        Assert.Equal("MercuryPay.Button17", Seen(0))
+        Dim invoice = Rows("SELECT invoiceid, payment FROM Invoice")
+        Assert.Single(invoice)
+        Assert.Matches("^42\|CC:\*\*\*\*1111 Auth:\d{6} Ref#:42 Rec#:\d+$", invoice(0))
+        Assert.Equal({"MercuryPay|MID7|shop1|15.00|42|Ann|1111|Approved"}, Rows("SELECT Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, ErrorCode FROM CCTransactionLog"))
+    End Sub
+
+    ''' <summary>
+    ''' PCCharge charges only once its integration fee is paid (CheckMID): without a valid key the
+    ''' sale goes no further than the notice and PayPalPayment, which answers unpaid.
+    ''' </summary>
+    <Fact>
+    Public Sub PCCharge_UnpaidIntegration_ChargesNothing()
+        NewCardSale("PCCharge", "INSERT INTO PCCharge (UserID, password, IPaddress, port, processor, MerchantNum, swipetimeout, usbdevice, activated) VALUES ('shop1', 'pw1', '127.0.0.1', '31419', 'FDC', '4455667788', '120', 'USB Card Reader (stand-in)', '')")
+        Press(Of RM.PCCharge)("Button17")
+        Dim unpaid As String = Nothing
+        Answers.Enqueue(Function(f)
+                            If Not TypeOf f Is RM.PayPalPayment Then Return False
+                            unpaid = f.Controls("Label1").Text
+                            f.Close()
+                            Return True
+                        End Function)
+        Press(Of RM.PCCharge)("Button22")
+        Tender()
+        Assert.StartsWith("PCCharge integration fee: UNPAID", unpaid)
+        Assert.Contains("MsgBox:Information:You need to pay the integration fee," & vbNewLine & "before you can use the PCCharge integration to this software!", Seen)
+        Assert.Empty(Rows("SELECT * FROM Invoice"))
+        Assert.Empty(Rows("SELECT * FROM CCTransactionLog"))
+    End Sub
+
+    <Fact>
+    Public Sub ChargeItPro_CardSaleFromTender_WritesTheInvoiceAndTheLog()
+        NewCardSale("ChargeItPro", "INSERT INTO ChargeItPro (UserID, password, Setup) VALUES ('shop1', 'pw1', '127.0.0.1')")
+        Press(Of RM.ChargeItPro)("Button17")
+        Tender()
+        Assert.Equal("ChargeItPro.Button17", Seen(0))
+        Dim invoice = Rows("SELECT invoiceid, payment FROM Invoice")
+        Assert.Single(invoice)
+        Assert.Matches("^42\|CC:\*\*\*\*1111 Approval:\d{6} UniqueTransID:CIP\d{16}$", invoice(0))
+        Assert.Equal({"ChargeItPro|shop1|15.00|42|Ann|1111|APPROVED"}, Rows("SELECT Integration, UserID, Amount, Invoice, Employee, Last4Digits, ErrorCode FROM CCTransactionLog"))
+    End Sub
+
+    <Fact>
+    Public Sub Mercury2_CardSaleFromTender_WritesTheInvoiceAndTheLog()
+        NewCardSale("Mercury2", "INSERT INTO MercuryPay2 (TerminalID, TerminalSerial, ApiKey, ApiPassword) VALUES ('T100', 'SN555', 'key1', 'pw1')")
+        Press(Of RM.MercuryPay2)("Button17")
+        Tender()
+        Assert.Equal("MercuryPay2.Button17", Seen(0))
+        Dim invoice = Rows("SELECT invoiceid, payment FROM Invoice")
+        Assert.Single(invoice)
+        Assert.Matches("^42\|CC:\*\*\*\*1111 Auth:\d{6} Ref#:\d{16}$", invoice(0))
+        Assert.Equal({"MercuryPay2|T100|SN555|15.00|42|Ann|1111|Approved"}, Rows("SELECT Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, ErrorCode FROM CCTransactionLog"))
+    End Sub
+
+    ''' <summary>MerchantWARE's terminal path (Genius): the request goes to CayGen beside the program.</summary>
+    <Fact>
+    Public Sub MerchantWare_TerminalSaleFromTender_WritesTheInvoiceAndTheLog()
+        NewCardSale("MerchantWARE", "INSERT INTO MerchantWare (SiteID, AccountName, ForcedDuplicates, Key1, Genius, IPAddress, TerminalID) VALUES ('SITE9', 'Shop', 0, 'KEY9', 1, '127.0.0.1', 'none')")
+        Press(Of RM.MerchantWARE)("Button19")
+        Tender()
+        Assert.Equal("MerchantWARE.Button19", Seen(0))
+        Dim invoice = Rows("SELECT invoiceid, payment FROM Invoice")
+        Assert.Single(invoice)
+        Assert.Matches("^42\|CC:\*\*\*\*1111 AuthCode:\d{6} RefNum:\d{10}$", invoice(0))
+        Assert.Single(Rows("SELECT * FROM CCTransactionLog"))
+    End Sub
+
+    ''' <summary>Setup > Credit Card Processing Setup: the choice is kept in Setup and in CCProcessing.</summary>
+    <Fact>
+    Public Sub ChangeProcessor_FromTheSetupMenu_SavesTheChoice()
+        NewCardSale("none")
+        Dim main = RM.My.MyProject.Forms.Form1
+        GetType(RM.Form1).GetMethod("CreditCardProcessingSetupToolStripMenuItem_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main, {Nothing, EventArgs.Empty})
+        Dim f = RM.My.MyProject.Forms.ChangeProcessor
+        Assert.True(f.Button1.Visible)
+        Assert.False(f.Button17.Visible Or f.Button18.Visible)
+        f.Combo1.SelectedItem = "Mercury2"
+        Deadline = Date.Now.AddSeconds(30)
+        Clock.Start()
+        f.Button1.PerformClick()
+        Clock.Stop()
+        Assert.Equal("Mercury2", RM.Module1.CCProcessing)
+        Assert.Equal({"Mercury2"}, Rows("SELECT CCProcessing FROM Setup"))
+    End Sub
+
+End Class
