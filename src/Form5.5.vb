@@ -181,12 +181,11 @@ Partial Friend Class Form5
         Work = "none"
 
         customerid = "0"
-        ' The form is closed before FinishSale is called and disposed after it (Mono shows no
-        ' message box and ends no modal loop after a dialog disposed in its own handler).
-        Me.Close()
+        ' The form is disposed before FinishSale is called, so the handler's remaining work must
+        ' not touch this form's controls.
+        Me.Dispose()
 
         FinishSale()
-        Me.Dispose()
     End Sub
 
     Private Sub LinkLabel1_LinkClicked_1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked

@@ -43,7 +43,7 @@ Friend Class Form61
             LoggedInSalesperson = salesperson
             LoggedInEmpFN = EmpFN
             LoggedInEmpLN = EmpLN
-            Me.Close() : Me.Dispose() ' closed first: Mono leaves the forms behind a modal dialog disabled when it is only disposed
+            Me.Dispose()
         Else
             MsgBox("Access Denied!", MsgBoxStyle.Critical, "Error")
         End If

@@ -353,10 +353,13 @@ Public Class Screens2Tests
         f.DataGridView1.Rows(1).Selected = True
         f.BindingSource1.Position = 1
         Dim seen As String = ""
+        Dim processor As RM.XCHARGE = Nothing
         Answering(Sub() Raise(f, "Button9_Click"), Sub(box)
                                                      Dim x = TryCast(box, RM.XCHARGE)
                                                      If x IsNot Nothing Then seen = x.TextAmount.Text & " " & x.Text3.Text & " " & x.txtRefNum.Text & " " & x.Button9.Visible & " " & x.Button17.Visible
+                                                     If x IsNot Nothing Then processor = x
                                                  End Sub)
+        processor.Dispose() ' the next card sale gets a new form, not this post-authorization one
         Assert.Equal("40.00 12 XC-991 True False", seen)
     End Sub
 End Class
