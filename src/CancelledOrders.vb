@@ -315,7 +315,8 @@ Friend Class CancelledOrders
                     ' width of 900 and columns of 100, 200 and 150 (total 450) give widths of 200,
                     ' 400 and 300, with left edges at the margin, +200 and +600.
                     nWidth = CShort((oColumn.Width * e.MarginBounds.Width) / nTotalWidth)
-                    nHeaderHeight = CShort(e.Graphics.MeasureString(oColumn.HeaderText, oColumn.InheritedStyle.Font, nWidth).Height + 11)
+                    ' Mono gives a column's InheritedStyle no font; the headers take the grid's font then.
+                    nHeaderHeight = CShort(e.Graphics.MeasureString(oColumn.HeaderText, If(oColumn.InheritedStyle.Font, DataGridView1.Font), nWidth).Height + 11)
                     oColumnLefts(nColPos) = nLeft
                     oColumnWidths(nColPos) = nWidth
                     oColumnTypes(nColPos) = oColumn.GetType
@@ -350,7 +351,7 @@ Friend Class CancelledOrders
                             oStringFormat.Alignment = StringAlignment.Near
                             e.Graphics.FillRectangle(New SolidBrush(Drawing.Color.LightGray), New Rectangle(oColumnLefts(nColPos), nTop, oColumnWidths(nColPos), nHeaderHeight))
                             e.Graphics.DrawRectangle(Pens.Black, New Rectangle(oColumnLefts(nColPos), nTop, oColumnWidths(nColPos), nHeaderHeight))
-                            e.Graphics.DrawString(oColumn.HeaderText, oColumn.InheritedStyle.Font, New SolidBrush(oColumn.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(nColPos), nTop, oColumnWidths(nColPos), nHeaderHeight), oStringFormat)
+                            e.Graphics.DrawString(oColumn.HeaderText, If(oColumn.InheritedStyle.Font, DataGridView1.Font), New SolidBrush(oColumn.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(nColPos), nTop, oColumnWidths(nColPos), nHeaderHeight), oStringFormat)
                             nColPos += 1
                         End If
                     Next

@@ -274,7 +274,8 @@ Partial Friend Class Form4
                     'object provided to the PrintPage event. 
                     'The font used for the column header
                     'is used to obtain the height for any line of text.
-                    nRowHeight = e.Graphics.MeasureString(oColumn.HeaderText, oColumn.InheritedStyle.Font, nWidth).Height + 11
+                    ' Mono gives a column's InheritedStyle no font; the headers take the grid's font then.
+                    nRowHeight = e.Graphics.MeasureString(oColumn.HeaderText, If(oColumn.InheritedStyle.Font, DataGridView1.Font), nWidth).Height + 11
 
                     'Set the left position of this column.
                     oColumnLefts(nArrayIndex) = nLeftMargin
@@ -357,7 +358,7 @@ Partial Friend Class Form4
                         e.Graphics.DrawRectangle(Pens.Black, New Rectangle(oColumnLefts(nArrayIndex), nTopMargin, oColumnWidths(nArrayIndex), nRowHeight))
 
                         'Draw the header text
-                        e.Graphics.DrawString(oColumn.HeaderText, oColumn.InheritedStyle.Font, New SolidBrush(oColumn.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(nArrayIndex), nTopMargin, oColumnWidths(nArrayIndex), nRowHeight), oStringFormat)
+                        e.Graphics.DrawString(oColumn.HeaderText, If(oColumn.InheritedStyle.Font, DataGridView1.Font), New SolidBrush(oColumn.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(nArrayIndex), nTopMargin, oColumnWidths(nArrayIndex), nRowHeight), oStringFormat)
 
                         'Move to the next column.
                         nArrayIndex += 1

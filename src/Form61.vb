@@ -43,7 +43,6 @@ Friend Class Form61
             LoggedInSalesperson = salesperson
             LoggedInEmpFN = EmpFN
             LoggedInEmpLN = EmpLN
-            Me.Close() 'ends ShowDialog first: a form disposed inside it leaves Form1 disabled on Mono
             Me.Dispose()
         Else
             MsgBox("Access Denied!", MsgBoxStyle.Critical, "Error")

@@ -427,16 +427,26 @@ CREATE TABLE TableGrid (
   waiter text NOT NULL DEFAULT 'none'
 );
 
--- Empty in/out slots read as '' (Form26, Form20).
+-- Empty in/out slots read as '' (Form26, Form20); Form26's Update writes a slot left blank as NULL.
 CREATE TABLE TimeClock (
   empnumber text NOT NULL DEFAULT 'none',
   Date datetime NOT NULL DEFAULT CURRENT_TIMESTAMP,
-  in1 text NOT NULL DEFAULT '',
-  out1 text NOT NULL DEFAULT '',
-  in2 text NOT NULL DEFAULT '',
-  out2 text NOT NULL DEFAULT '',
-  in3 text NOT NULL DEFAULT '',
-  out3 text NOT NULL DEFAULT ''
+  in1 text NULL DEFAULT '',
+  out1 text NULL DEFAULT '',
+  in2 text NULL DEFAULT '',
+  out2 text NULL DEFAULT '',
+  in3 text NULL DEFAULT '',
+  out3 text NULL DEFAULT ''
+);
+
+-- Kept report choices of Form25 (Customized Reports), read through OpenReports.
+CREATE TABLE Reports (
+  ReportName text NOT NULL DEFAULT 'none',
+  GroupBy text NOT NULL DEFAULT 'Sale Line',
+  SalesPerson text NOT NULL DEFAULT 'All',
+  Register text NOT NULL DEFAULT 'All',
+  Class text NOT NULL DEFAULT 'All',
+  PRIMARY KEY('ReportName')
 );
 
 -- Column order matters: Form63 reads column 0 as the date and column 1 as the time.
@@ -768,4 +778,6 @@ INSERT INTO Customer (CustomerID) VALUES (0);
 INSERT INTO emailSetup (email) VALUES ('none');
 INSERT INTO Floor DEFAULT VALUES;
 INSERT INTO AppointmentsSetup DEFAULT VALUES;
-INSERT INTO CashBalance DEFAULT VALUES;
+-- The face values Form58 counts the drawer in: the ladder's defaults hold the bills and the dollar
+-- coin; the cents go in here.
+INSERT INTO CashBalance (coin1, coin2, coin3, coin4, coin5) VALUES ('0.01', '0.05', '0.10', '0.25', '0.50');

@@ -3,9 +3,10 @@ Imports System.Reflection
 ' The start and sale dialogs (login, cash tender, registration) driven as a user would: a timer
 ' answers each modal dialog the program opens while the program's own routine waits on it.
 Public Class DialogsTests
+    Implements IDisposable
 
     Friend WithEvents Clock As New Timer With {.Interval = 100}
-    Private ReadOnly Answers As New Queue(Of Func(Of Form, Boolean))
+    Friend ReadOnly Answers As New Queue(Of Func(Of Form, Boolean))
     Friend ReadOnly Seen As New List(Of String)
 
     ' Each tick hands the oldest pending answer to the visible dialogs until one takes it; a dialog
@@ -40,10 +41,12 @@ Public Class DialogsTests
                         End Function)
     End Sub
 
+    ' Presses the button once this tick has returned, so a button that opens another dialog
+    ' (the log-in's password box, the sale's change message) can be answered in turn.
     Friend Sub Press(Of T As Form)(button As String)
         Answers.Enqueue(Function(f)
                             If Not TypeOf f Is T Then Return False
-                            CType(f.Controls(button), Button).PerformClick()
+                            f.BeginInvoke(New Action(AddressOf CType(f.Controls(button), Button).PerformClick))
                             Return True
                         End Function)
     End Sub
@@ -56,6 +59,11 @@ Public Class DialogsTests
                             f.Close()
                             Return True
                         End Function)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Clock.Dispose()
+        RM.Module1.CnclChck = False
     End Sub
 
     Private Shared Sub Exec(connection As String, ParamArray sql() As String)
@@ -104,7 +112,6 @@ Public Class DialogsTests
         managerpass.Invoke(login, Nothing)
         Assert.False(CBool(result.GetValue(login)))
         Assert.False(RM.Module1.CnclChck)
-        Clock.Stop()
         login.Dispose()
     End Sub
 
@@ -121,8 +128,6 @@ Public Class DialogsTests
         Type(Of RM.CashCollection)(Nothing)
         Assert.Equal("", RM.Module1.CashCollectionBox("Please collect: 12.50, and enter the collected amount below :", "12.50"))
         Assert.True(RM.Module1.CnclChck)
-        Clock.Stop()
-        RM.Module1.CnclChck = False
     End Sub
 
     <Fact>
@@ -151,7 +156,6 @@ Public Class DialogsTests
         Assert.Equal(0, Answers.Count)
         Assert.Equal(3, Seen.Count)
         Assert.Equal("MsgBox:Registration", Seen.Last())
-        Clock.Stop()
 
         Assert.Equal(stored, Scalar(RM.Module1.SQLConnectionString, "SELECT pass FROM Setup LIMIT 1"))
         Assert.True(RM.Module1.DEMO)
