@@ -453,7 +453,6 @@ Partial Class Form1
         ' This uses the default instance of Form61. ShowDialog blocks until it closes.
         Fname = Form61
         Fname.ShowDialog()
-        Fname.Dispose()
 
         ' This runs only after the dialog closes, so the menu shows whatever EmpFN and EmpLN hold
         ' at that point. The padding spaces are part of the text.

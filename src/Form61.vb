@@ -43,7 +43,7 @@ Friend Class Form61
             LoggedInSalesperson = salesperson
             LoggedInEmpFN = EmpFN
             LoggedInEmpLN = EmpLN
-            Me.Close() 'Form1 disposes it once ShowDialog has returned: disposed inside it, Mono leaves Form1 disabled
+            Me.Dispose()
         Else
             MsgBox("Access Denied!", MsgBoxStyle.Critical, "Error")
         End If
