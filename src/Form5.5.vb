@@ -181,9 +181,8 @@ Partial Friend Class Form5
         Work = "none"
 
         customerid = "0"
-        ' The form is disposed before FinishSale is called, so the handler's remaining work must
-        ' not touch this form's controls.
-        Me.Dispose()
+        ' The form is closed before FinishSale is called; CustomerInfo disposes it after ShowDialog.
+        Me.Close()
 
         FinishSale()
     End Sub
