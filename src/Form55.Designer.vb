@@ -238,7 +238,7 @@ Me.Button17.UseVisualStyleBackColor = True
 'Form55
 '
 Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
-Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 Me.ClientSize = New System.Drawing.Size(308, 410)
 Me.ControlBox = False
