@@ -1,0 +1,98 @@
+''' <summary>
+''' Setup screens opened from Form1's Setup menu: Quick Menu Buttons (Form37), Hardware Setup
+''' (Form54), Invoice / Receipt Setup (Form60) and e-mail and SMS Setup (emailSetup). Form54's and
+''' Form60's Submit restart the program (Application.Restart), so only what they show is run here.
+''' </summary>
+Public Class SetupScreensTests
+    Implements IDisposable
+
+    Private ReadOnly Main As RM.Form1 = RM.My.MyProject.Forms.Form1
+
+    Public Sub New()
+        SaleScreenTestData.Prepare(Main)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In New ArrayList(Application.OpenForms)
+            f.Dispose()
+        Next
+        Main.Dispose()
+        SQLiteConnection.ClearAllPools()
+    End Sub
+
+    ''' <summary>
+    ''' A new sub-menu (yes, then its name) and a quick button in it are stored; on Close the sale
+    ''' screen shows the sub-menu tab and the button.
+    ''' </summary>
+    <Fact>
+    Public Sub QuickMenuButtons_NewSubMenuAndButton_ShowOnTheSaleScreen()
+        Main.qmb_Click(Nothing, EventArgs.Empty)
+        Dim quick = RM.My.MyProject.Forms.Form37
+        Dim answers As New Dictionary(Of String, Action(Of Form)) From {
+            {"Form44", Sub(f) CType(f, RM.Form44).Button9.PerformClick()},
+            {"Form43", Sub(f)
+                           CType(f, RM.Form43).Text1.Text = "Drinks"
+                           CType(f, RM.Form43).Button1.PerformClick()
+                       End Sub}}
+        Assert.Equal({"Success"}, SaleScreenTestData.Answering(Sub() FormsCTestData.Click(quick.Button6), answers))
+        quick.Text1.Text = "COKE"
+        Assert.Equal({"Success"}, SaleScreenTestData.Answering(Sub() FormsCTestData.Click(quick.Button5), New Dictionary(Of String, Action(Of Form))))
+        Assert.Equal("Drinks", FormsCTestData.Scalar("SELECT SubMenu FROM QuickButtons WHERE ButtonName = 'COKE'"))
+
+        FormsCTestData.Click(quick.Button3)
+        Assert.Equal({"Drinks", "COKE"}, {Main.Button17.Text, Main.LblCom5.Text})
+        Assert.True(Main.Button17.Visible And Main.LblCom5.Visible)
+    End Sub
+
+    ''' <summary>
+    ''' Hardware Setup opens at its designed size and shows the stored printer kind (receipt
+    ''' printer), barcode length and pole display width.
+    ''' </summary>
+    <Fact>
+    Public Sub HardwareSetup_ShowsTheStoredSettings()
+        FormsCTestData.Run("UPDATE Setup SET printeroff = 0, Printer = 0, barcode = 12, PolePORT = 'COM3', PoleChars = 40")
+        Main.Hs_Click(Nothing, EventArgs.Empty)
+        Dim hardware = RM.My.MyProject.Forms.Form54
+        Assert.Equal(New Size(689, 598), hardware.ClientSize)
+        Assert.True(hardware.ImgOpt1.Visible)
+        Assert.Equal({"12", "40"}, {hardware.Text1.Text, hardware.Text13.Text})
+    End Sub
+
+    ''' <summary>
+    ''' Invoice / Receipt Setup opens at its designed size and shows the stored fonts and the
+    ''' yes/no choices of Setup6.
+    ''' </summary>
+    <Fact>
+    Public Sub ReceiptSetup_ShowsTheStoredFontsAndChoices()
+        FormsCTestData.Run("UPDATE Setup6 SET ReceiptFontName = 'Courier New', ReceiptFontSize = '10', ReceiptCustomerName = 1, ReceiptLogo = 0")
+        Main.rds_Click(Nothing, EventArgs.Empty)
+        Dim receipt = RM.My.MyProject.Forms.Form60
+        Assert.Equal(New Size(695, 363), receipt.ClientSize)
+        Assert.Equal({"Courier New", "10"}, {receipt.Text1.Text, receipt.Text2.Text})
+        Assert.True(receipt.ImgOpt5.Visible And receipt.ImgOpt2.Visible)
+    End Sub
+
+    ''' <summary>
+    ''' e-mail and SMS Setup (at its designed size): Save keeps the account (address, server, port, user, password, SSL
+    ''' off); opened again, the form splits the address back into name and domain.
+    ''' </summary>
+    <Fact>
+    Public Sub EmailSetup_SaveKeepsTheAccount_AndItIsShownAgain()
+        Main.EmailAndSMSSetupToolStripMenuItem.PerformClick()
+        Dim mail = RM.My.MyProject.Forms.emailSetup
+        Assert.Equal(New Size(570, 375), mail.ClientSize)
+        mail.Text1.Text = "pos.test" : mail.Combo1.Text = "gmail.com"
+        mail.Text2.Text = "127.0.0.1" : mail.Text3.Text = "2525"
+        mail.Text4.Text = "pos.test" : mail.Text5.Text = "secret"
+        FormsCTestData.Click(mail.ImgChk3)
+        Assert.Equal({"Information"}, SaleScreenTestData.Answering(Sub() FormsCTestData.Click(mail.Button19), New Dictionary(Of String, Action(Of Form))))
+        Assert.Equal("pos.test@gmail.com|127.0.0.1|2525|pos.test|secret|0",
+                     FormsCTestData.Scalar("SELECT email || '|' || server || '|' || port || '|' || username || '|' || password || '|' || ssl FROM emailSetup"))
+
+        mail.Dispose()
+        Main.EmailAndSMSSetupToolStripMenuItem.PerformClick()
+        mail = RM.My.MyProject.Forms.emailSetup
+        Assert.Equal({"pos.test", "gmail.com", "127.0.0.1", "2525"}, {mail.Text1.Text, mail.Combo1.Text, mail.Text2.Text, mail.Text3.Text})
+    End Sub
+
+End Class
