@@ -181,8 +181,9 @@ Partial Friend Class Form5
         Work = "none"
 
         customerid = "0"
-        ' The form is closed before FinishSale is called; CustomerInfo disposes it after ShowDialog.
-        Me.Close()
+        ' The form is disposed before FinishSale is called, so the handler's remaining work must
+        ' not touch this form's controls.
+        Me.Dispose()
 
         FinishSale()
     End Sub

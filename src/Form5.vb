@@ -89,8 +89,8 @@ Partial Friend Class Form5
         ' customerid column.
         customerid = Text4.Text
         ' The shared variables are already assigned at this point, so FinishSale runs after the
-        ' form is closed with the values copied above (CustomerInfo disposes it after ShowDialog).
-        Close()
+        ' form is disposed with the values copied above.
+        Dispose()
         FinishSale()
     End Sub
 

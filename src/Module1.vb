@@ -2429,7 +2429,6 @@ L0:
         If ci = True Then
             With Form5
                 .ShowDialog()
-                .Dispose() 'closed, not disposed, inside ShowDialog: disposed there, Mono shows no message box of FinishSale (the change due)
             End With
         Else 'If a customer Info or record is not needed then immediately continue and let it happen naturally.
             ''''''open Customer database''''''
