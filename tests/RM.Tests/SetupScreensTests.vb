@@ -6,18 +6,11 @@
 Public Class SetupScreensTests
     Implements IDisposable
 
-    Private ReadOnly Main As RM.Form1 = RM.My.MyProject.Forms.Form1
-
-    Public Sub New()
-        SaleScreenTestData.Prepare(Main)
-    End Sub
+    Private ReadOnly Dialogs As New DialogsTests()
+    Private ReadOnly Main As RM.Form1 = SaleScreenTestData.Start(Dialogs)
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In New ArrayList(Application.OpenForms)
-            f.Dispose()
-        Next
-        Main.Dispose()
-        SQLiteConnection.ClearAllPools()
+        SaleScreenTestData.Finish(Dialogs)
     End Sub
 
     ''' <summary>
@@ -28,15 +21,14 @@ Public Class SetupScreensTests
     Public Sub QuickMenuButtons_NewSubMenuAndButton_ShowOnTheSaleScreen()
         Main.qmb_Click(Nothing, EventArgs.Empty)
         Dim quick = RM.My.MyProject.Forms.Form37
-        Dim answers As New Dictionary(Of String, Action(Of Form)) From {
-            {"Form44", Sub(f) CType(f, RM.Form44).Button9.PerformClick()},
-            {"Form43", Sub(f)
-                           CType(f, RM.Form43).Text1.Text = "Drinks"
-                           CType(f, RM.Form43).Button1.PerformClick()
-                       End Sub}}
-        Assert.Equal({"Success"}, SaleScreenTestData.Answering(Sub() FormsCTestData.Click(quick.Button6), answers))
+        Dialogs.Press(Of RM.Form44)("Button9")
+        Dialogs.Type(Of RM.Form43)("Drinks")
+        Dialogs.CloseMessage()
+        FormsCTestData.Click(quick.Button6)
         quick.Text1.Text = "COKE"
-        Assert.Equal({"Success"}, SaleScreenTestData.Answering(Sub() FormsCTestData.Click(quick.Button5), New Dictionary(Of String, Action(Of Form))))
+        Dialogs.CloseMessage()
+        FormsCTestData.Click(quick.Button5)
+        Assert.Equal({"MsgBox:Success", "MsgBox:Success"}, Dialogs.Seen.Where(Function(seen) seen.StartsWith("MsgBox:")))
         Assert.Equal("Drinks", FormsCTestData.Scalar("SELECT SubMenu FROM QuickButtons WHERE ButtonName = 'COKE'"))
 
         FormsCTestData.Click(quick.Button3)
@@ -85,7 +77,9 @@ Public Class SetupScreensTests
         mail.Text2.Text = "127.0.0.1" : mail.Text3.Text = "2525"
         mail.Text4.Text = "pos.test" : mail.Text5.Text = "secret"
         FormsCTestData.Click(mail.ImgChk3)
-        Assert.Equal({"Information"}, SaleScreenTestData.Answering(Sub() FormsCTestData.Click(mail.Button19), New Dictionary(Of String, Action(Of Form))))
+        Dialogs.CloseMessage()
+        FormsCTestData.Click(mail.Button19)
+        Assert.Equal({"MsgBox:Information"}, Dialogs.Seen)
         Assert.Equal("pos.test@gmail.com|127.0.0.1|2525|pos.test|secret|0",
                      FormsCTestData.Scalar("SELECT email || '|' || server || '|' || port || '|' || username || '|' || password || '|' || ssl FROM emailSetup"))
 
