@@ -26,10 +26,6 @@ Partial Class Form23
         ' l holds the prompt text, dbpath the full old file path, folder its file name, f its
         ' directory, and coll the folder that receives the backup copy.
         Dim l, dbpath, folder, coll, f As String
-        ' rm229.mdb (ODBC Access driver) and rm.pos (ACE OLE DB) are read through Windows-only
-        ' drivers; on Mono an OleDbConnection ends the process and the .mdb copy fails after
-        ' emptying Setup, so those two are refused there before anything is touched.
-        If UpgradeFrom <> 23 And Type.GetType("Mono.Runtime") IsNot Nothing Then MsgBox("This old database can only be read on Windows (it needs the Microsoft Access drivers).", MsgBoxStyle.Critical, "Error") : Exit Sub
         If UpgradeFrom = 229 Then
             l = "Is your other/old version of this software between versions 2.2997 and 2.29991? (otherwise this upgrade will fail and you may experience data discrepancies)"
             ' msgboxYN returns a string, and only "vbYes" goes ahead. Any other answer leaves the

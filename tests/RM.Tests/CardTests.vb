@@ -17,10 +17,12 @@ Public Class CardTests
     Private ReadOnly Seen As New List(Of String)
     Private Deadline As Date
 
-    ' Disposed controls are finalized while the display is still there (Mono's finalizers of
-    ' double-buffered controls fail once the runner unloads the domain).
+    ' The processor forms that closed themselves are disposed (the program does that when it is
+    ' next idle), and disposed controls are finalized while the display is still there (Mono's
+    ' finalizers of forms and double-buffered controls fail at the runner's exit).
     Public Sub Dispose() Implements IDisposable.Dispose
         Clock.Dispose()
+        Application.RaiseIdle(EventArgs.Empty)
         GC.Collect()
         GC.WaitForPendingFinalizers()
     End Sub

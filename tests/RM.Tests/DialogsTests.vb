@@ -9,18 +9,26 @@ Public Class DialogsTests
     Friend ReadOnly Answers As New Queue(Of Func(Of Form, Boolean))
     Friend ReadOnly Seen As New List(Of String)
 
+    Private Waited As Integer
+
     ' Each tick hands the oldest pending answer to the visible dialogs until one takes it; a dialog
-    ' no answer was queued for is noted and closed, so a wrong path fails instead of hanging.
+    ' no answer was queued for, or one the pending answer has not taken for ten seconds, is noted
+    ' and closed, so a wrong path fails instead of hanging.
     Private Sub Clock_Tick(sender As Object, e As EventArgs) Handles Clock.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Answers.Count = 0 Then
-                If f.Visible AndAlso (f.Modal OrElse f.GetType().Name = "MessageBoxForm") Then
+            If Not f.Visible Then Continue For
+            If Answers.Count > 0 AndAlso Answers.Peek()(f) Then
+                Answers.Dequeue()
+                Waited = 0
+                Return
+            End If
+            If f.Modal OrElse f.GetType().Name = "MessageBoxForm" Then
+                Waited += 1
+                If Answers.Count = 0 OrElse Waited > 100 Then
                     Seen.Add("Unexpected:" & f.GetType().Name)
                     f.Close()
+                    Waited = 0
                 End If
-            ElseIf f.Visible AndAlso Answers.Peek()(f) Then
-                Answers.Dequeue()
-                Return
             End If
         Next
     End Sub
@@ -61,8 +69,10 @@ Public Class DialogsTests
                         End Function)
     End Sub
 
+    ' A dialog that closed itself is disposed when the program is next idle: that happens here.
     Public Sub Dispose() Implements IDisposable.Dispose
         Clock.Dispose()
+        Application.RaiseIdle(EventArgs.Empty)
         RM.Module1.CnclChck = False
     End Sub
 

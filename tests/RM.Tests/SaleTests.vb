@@ -40,16 +40,16 @@ Public Class SaleTests
     ''' items, an empty ticket and Cash chosen.
     ''' </summary>
     Private Sub Start(ParamArray sql() As String)
-        If Started Is Nothing OrElse Started.IsDisposed OrElse Started IsNot Main Then
+        If Not Main.Visible Then
             FormsCTestData.MakeDatabase()
             Dialogs.Press(Of RM.Form11)("Button2")
             Dialogs.Press(Of RM.Form44)("Button7")
             Dialogs.Press(Of RM.Form61)("Button3")
             Dialogs.Type(Of RM.PassInputForm)("123")
             Main.Show()
-            Started = Main
             LoginPrompt = Dialogs.Seen.FirstOrDefault()
         End If
+        Started = Main
         FormsCTestData.MakeDatabase()
         FormsCTestData.Run(Items.Concat(sql).ToArray())
         FormsCTestData.Click(Main.Button7)
@@ -111,7 +111,7 @@ Public Class SaleTests
     ''' </summary>
     <Fact>
     Public Sub Start_ShowsTheTrialNotice_LogsInTheManager_AndOpensTheMainScreen()
-        If Started IsNot Nothing AndAlso Not Started.IsDisposed Then Started.Close()
+        If Main.Visible Then Main.Close()
         Start()
         Assert.True(Main.Visible)
         Assert.False(Main.Label7.Visible)
