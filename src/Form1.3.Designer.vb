@@ -21,6 +21,7 @@ Partial Class Form1
         Me.CD = New System.Windows.Forms.ToolStripMenuItem
         Me.CR = New System.Windows.Forms.ToolStripMenuItem
         Me.CPrnt = New System.Windows.Forms.ToolStripMenuItem
+        Me.SalesAutomatedDiscountsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.rpts = New System.Windows.Forms.ToolStripMenuItem
         Me.mr = New System.Windows.Forms.ToolStripMenuItem
         Me.cdb = New System.Windows.Forms.ToolStripMenuItem
@@ -289,7 +290,7 @@ Partial Class Form1
         '
         'Inv
         '
-        Me.Inv.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FInv, Me.BrwsInv, Me.bcid, Me.ins, Me.CD, Me.CR, Me.CPrnt})
+        Me.Inv.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FInv, Me.BrwsInv, Me.bcid, Me.ins, Me.CD, Me.CR, Me.CPrnt, Me.SalesAutomatedDiscountsToolStripMenuItem})
         Me.Inv.Name = "Inv"
         Me.Inv.Size = New System.Drawing.Size(69, 20)
         Me.Inv.Text = "Inventory"
@@ -335,6 +336,12 @@ Partial Class Form1
         Me.CPrnt.Name = "CPrnt"
         Me.CPrnt.Size = New System.Drawing.Size(288, 22)
         Me.CPrnt.Text = "Coupon Printing"
+        '
+        'SalesAutomatedDiscountsToolStripMenuItem
+        '
+        Me.SalesAutomatedDiscountsToolStripMenuItem.Name = "SalesAutomatedDiscountsToolStripMenuItem"
+        Me.SalesAutomatedDiscountsToolStripMenuItem.Size = New System.Drawing.Size(288, 22)
+        Me.SalesAutomatedDiscountsToolStripMenuItem.Text = "Sales (Automated Discounts)"
         '
         'rpts
         '

@@ -220,7 +220,7 @@ Partial Class Form1
 
     End Sub
 
-    Private Sub SalesAutomatedDiscountsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SalesAutomatedDiscountsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesAutomatedDiscountsToolStripMenuItem.Click
         With Sales
             .Show() : .Activate()
         End With

@@ -36,6 +36,7 @@ Partial Friend Class Form1
     Friend WithEvents PostAuthorizationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EmailAndSMSSetupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ImportCustomerInfoFromExcelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesAutomatedDiscountsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
   ''' <summary>
   ''' In VB.NET a single As clause applies to every name in the list, so t3, t8, t2 and t4 are all

@@ -249,6 +249,31 @@ Public Class Screens1Tests
         Assert.Equal({"1|10% OFF", "2|your whole order"}, Rows("SELECT [lineNo], lntext FROM CouponLines WHERE cpnname = 'Ten off' ORDER BY [lineNo]"))
     End Sub
 
+    ''' <summary>
+    ''' Sales (Automated Discounts) from the Inventory menu: a named "each item 10% off" sale is
+    ''' saved; once cleared, the form refuses to save a sale with no name.
+    ''' </summary>
+    <Fact>
+    Public Sub AutomatedDiscounts_SavesANamedSale_AndRefusesOneWithoutAName()
+        FreshDatabase()
+        Using main As New RM.Form1()
+            main.SalesAutomatedDiscountsToolStripMenuItem.PerformClick()
+        End Using
+        Dim f As RM.Sales = RM.My.MyProject.Forms.Sales
+        Try
+            Assert.True(f.Visible)
+            f.Combo2.Text = "Summer"
+            Raise(f, "ImgUnOpt5_Click")
+            f.TextBox1.Text = "10"
+            Assert.Equal({"Information"}, DialogsShownBy(Sub() Raise(f, "Button18_Click")))
+            Raise(f, "Button20_Click")
+            Assert.Equal({"Error"}, DialogsShownBy(Sub() Raise(f, "Button18_Click")))
+        Finally
+            f.Close()
+        End Try
+        Assert.Equal({"Summer|0|10"}, Rows("SELECT SaleName, BuyQty, GetPercentageOff FROM AutomatedSales"))
+    End Sub
+
     ''' <summary>The sale screen looks items up before coupons, so an item's code can't be a coupon's.</summary>
     <Fact>
     Public Sub CouponDesigner_RefusesABarcodeNumberThatIsAnItem()
