@@ -18,20 +18,18 @@ Namespace Global.ChargeItProClient
         Public Property Setup As String = ""
 
         ' The answer of the last Process.
-        Public Property Approved As Boolean
         Public Property ResultText As String = ""
         Public Property ApprovalCode As String = ""
         Public Property AccountLast4 As String = ""
         Public Property CardType As String = ""
-        Public Property ApprovedAmount As String = ""
         Public Property UniqueTransID As String = ""
 
         ''' <summary>
         ''' tranType: CreditSale, DebitSale, CreditReturn, DebitReturn or Void; a return or void
-        ''' names the original sale by its unique transaction id. Returns Approved.
+        ''' names the original sale by its unique transaction id. Returns whether it was approved.
         ''' </summary>
         Public Function Process(ByVal tranType As String, ByVal amount As String, ByVal invoice As String, ByVal uniqueTransRef As String) As Boolean
-            Approved = False : ApprovalCode = "" : AccountLast4 = "" : CardType = "" : ApprovedAmount = "" : UniqueTransID = ""
+            ApprovalCode = "" : AccountLast4 = "" : CardType = "" : UniqueTransID = ""
             If Not IsThisMachine(Trim(Setup)) Then Return Decline("COULD NOT CONNECT TO THE DEVICE SERVICE AT " & Setup)
             If Trim(UserID) = "" OrElse Trim(Password) = "" Then Return Decline("LOGIN FAILED: USER ID AND PASSWORD REQUIRED")
             Dim value As Decimal
@@ -40,13 +38,11 @@ Namespace Global.ChargeItProClient
                     If Not ParseAmount(amount, value) Then Return Decline("INVALID AMOUNT " & amount)
                     If Trim(invoice) = "" Then Return Decline("INVOICE NUMBER REQUIRED")
                     If tranType.EndsWith("Return") AndAlso Not IsTransID(uniqueTransRef) Then Return Decline("INVALID ORIGINAL TRANSACTION " & uniqueTransRef)
-                    ApprovedAmount = value.ToString("0.00", CultureInfo.CurrentCulture)
                 Case "Void"
                     If Not IsTransID(uniqueTransRef) Then Return Decline("INVALID ORIGINAL TRANSACTION " & uniqueTransRef)
                 Case Else
                     Return Decline("INVALID TRANSACTION TYPE " & tranType)
             End Select
-            Approved = True
             ResultText = "APPROVED"
             ApprovalCode = NewNumber(6)
             AccountLast4 = "1111"
