@@ -16,8 +16,6 @@ Namespace Global.DSIPDCXLib
         ' Gift card balances by merchant (the device reads the card; the stand-in has one card).
         Private Shared ReadOnly GiftBalances As New Dictionary(Of String, Decimal)
         Private _hosts As String = ""
-        Private _connectTimeout As Short = 10
-        Private _responseTimeout As Short = 60
 
         ''' <summary>Sets the processor hosts (comma-separated names or addresses).</summary>
         Public Function ServerIPConfig(ByVal HostList As String, ByVal ProcessControl As Short) As String
@@ -26,13 +24,12 @@ Namespace Global.DSIPDCXLib
             Return Response("Success", "Host list set", "ServerIPConfig", Nothing)
         End Function
 
+        ' Nothing is sent over the network, so the timeouts are accepted and have nothing to bound.
         Public Function SetConnectTimeout(ByVal Timeout As Short) As String
-            _connectTimeout = Timeout
             Return ""
         End Function
 
         Public Function SetResponseTimeout(ByVal Timeout As Short) As String
-            _responseTimeout = Timeout
             Return ""
         End Function
 
