@@ -57,14 +57,12 @@ Namespace Global.SIM
             Action = 0 : Amount = "" : CommMethod = 0 : PaymentEngine = 0 : IPAddress = "" : Port = ""
             MerchantNumber = "" : Processor = "" : UserID = "" : SSL = False : Timeout = "" : LoggingLevel = ""
             MaxLogSize = "" : SwipeTimeout = "" : Ticket = "" : TroutD = ""
-            ErrorCode = "" : ErrorDescription = ""
-            _result = "" : _resultCode = "" : _responseText = "" : _authCode = "" : _card = "" : _reference = "" : _resultTroutD = ""
+            ClearResult()
         End Sub
 
         ''' <summary>Sends the transaction; False when the server can't be reached (see ErrorCode).</summary>
         Public Function Process() As Boolean
-            ErrorCode = "" : ErrorDescription = ""
-            _result = "" : _resultCode = "" : _responseText = "" : _authCode = "" : _card = "" : _reference = "" : _resultTroutD = ""
+            ClearResult()
             Dim portNo As Integer
             If Not Integer.TryParse(If(Port, "").Trim(), portNo) OrElse portNo <= 0 OrElse portNo > 65535 Then
                 Return Fail("-1", "Invalid port " & Port)
@@ -131,6 +129,12 @@ Namespace Global.SIM
         Public Function GetTroutD() As String
             Return _resultTroutD
         End Function
+
+        ' Forgets the answer of the last Process, its communication error included.
+        Private Sub ClearResult()
+            ErrorCode = "" : ErrorDescription = ""
+            _result = "" : _resultCode = "" : _responseText = "" : _authCode = "" : _card = "" : _reference = "" : _resultTroutD = ""
+        End Sub
 
         Private Function Fail(ByVal code As String, ByVal text As String) As Boolean
             ErrorCode = code
