@@ -17,9 +17,7 @@ Namespace Global.XChargeClient
         ' The folder this program is in. Started as "<folder>\Name.exe" on a system whose separator
         ' is "/", the whole path is one file name to the runtime, so it is split here.
         Public Function ProgramDir() As String
-            Dim loc As String = Reflection.Assembly.GetEntryAssembly().Location
-            If Path.DirectorySeparatorChar <> "\"c Then loc = loc.Replace("\"c, Path.DirectorySeparatorChar)
-            Return Path.GetDirectoryName(Path.GetFullPath(loc))
+            Return Path.GetDirectoryName(Path.GetFullPath(NativePath(Reflection.Assembly.GetEntryAssembly().Location)))
         End Function
 
         Public Function Main(ByVal args() As String) As Integer
