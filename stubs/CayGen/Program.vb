@@ -56,14 +56,15 @@ Namespace Global.CayGen
                 Return Tag("Error", "Invalid credentials: Name, SiteID and Key are required")
             End If
             Dim amount As Decimal
+            ' An approval: these tags, the command's own in between (a refusal returns its own text).
             Dim sb As New StringBuilder()
+            sb.Append(Tag("Status", "APPROVED")).Append(Tag("ApprovalStatus", "APPROVED"))
             Select Case command
                 Case "PROCESS CARD", "PREAUTH"
                     ' The terminal at IPAddress is the stand-in itself; an address that isn't one
                     ' can't be reached.
                     If Not IsAddress(Field(q, "IPAddress")) Then Return Tag("Error", "5   Unable to connect to the remote server")
                     If Not ParseAmount(Field(q, "Amount"), amount) Then Return Declined("Invalid amount " & Field(q, "Amount"))
-                    sb.Append(Tag("Status", "APPROVED")).Append(Tag("ApprovalStatus", "APPROVED"))
                     sb.Append(Tag("AmountApproved", Money(amount)))
                     sb.Append(Tag("AuthorizationCode", Digits(6)))
                     sb.Append(Tag("Token", Digits(10)))
@@ -71,12 +72,10 @@ Namespace Global.CayGen
                     sb.Append(Tag("PaymentType", "VISA"))
                     sb.Append(Tag("TransactionType", If(command = "PREAUTH", "PREAUTH", Field(q, "TransType"))))
                     sb.Append(Tag("EntryMode", "SWIPE"))
-                    sb.Append(Tag("ErrorMessage", ""))
                 Case "VOID", "REFUND", "POSTAUTH"
                     If Field(q, "RefNum") = "" Then Return Declined("RefNum (token) required")
                     Dim amountText As String = If(command = "VOID", "", Field(q, "Amount"))
                     If command <> "VOID" AndAlso Not ParseAmount(amountText, amount) Then Return Declined("Invalid amount " & amountText)
-                    sb.Append(Tag("Status", "APPROVED")).Append(Tag("ApprovalStatus", "APPROVED"))
                     sb.Append(Tag("AuthorizationCode", Digits(6)))
                     sb.Append(Tag("ReferenceID", Field(q, "RefNum")))
                     sb.Append(Tag("Token", Digits(10)))
@@ -84,7 +83,6 @@ Namespace Global.CayGen
                     sb.Append(Tag("TransactionDate", Date.Now.ToString("M/d/yyyy h:mm:ss tt", CultureInfo.InvariantCulture)))
                     sb.Append(Tag("AccountNumber", "XXXXXXXXXXXX1111"))
                     sb.Append(Tag("AmountApproved", If(command = "VOID", "0.00", Money(amount))))
-                    sb.Append(Tag("ErrorMessage", ""))
                 Case "GIFT ADD VALUE", "GIFT BALANCE"
                     Dim bal As Decimal = GiftBalance()
                     If command = "GIFT ADD VALUE" Then
@@ -92,15 +90,14 @@ Namespace Global.CayGen
                         bal += amount
                         SaveGiftBalance(bal)
                     End If
-                    sb.Append(Tag("Status", "APPROVED")).Append(Tag("ApprovalStatus", "APPROVED"))
                     sb.Append(Tag("Token", Digits(10)))
                     sb.Append(Tag("GiftcardNumber", "XXXXXXXXXXXX5678"))
                     sb.Append(Tag("ResponseMessage", If(command = "GIFT BALANCE", "BALANCE INQUIRY", "VALUE ADDED")))
                     sb.Append(Tag("CardBalance", Money(bal)))
-                    sb.Append(Tag("ErrorMessage", ""))
                 Case Else
                     Return Tag("Error", "Unknown command " & Field(q, "Command"))
             End Select
+            sb.Append(Tag("ErrorMessage", ""))
             Return sb.ToString()
         End Function
 
