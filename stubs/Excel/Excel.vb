@@ -11,9 +11,6 @@ Namespace Global.Microsoft.Office.Interop.Excel
 
     Public Enum XlBordersIndex
         xlEdgeLeft = 7
-        xlEdgeTop = 8
-        xlEdgeBottom = 9
-        xlEdgeRight = 10
     End Enum
 
     Public Enum XlChartType
@@ -21,7 +18,6 @@ Namespace Global.Microsoft.Office.Interop.Excel
     End Enum
 
     Public Enum XlRowCol
-        xlRows = 1
         xlColumns = 2
     End Enum
 
@@ -39,7 +35,6 @@ Namespace Global.Microsoft.Office.Interop.Excel
     End Enum
 
     Public Enum XlChartLocation
-        xlLocationAsNewSheet = 1
         xlLocationAsObject = 2
     End Enum
 
@@ -139,12 +134,6 @@ Namespace Global.Microsoft.Office.Interop.Excel
             Items.Remove(wb)
             If _app.ActiveWorkbook Is wb Then _app.ActiveWorkbook = If(Items.Count > 0, Items(Items.Count - 1), Nothing)
         End Sub
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return Items.Count
-            End Get
-        End Property
     End Class
 
     Public Class Workbook
@@ -364,12 +353,6 @@ Namespace Global.Microsoft.Office.Interop.Excel
                 Return (Row - 1) * 15.0
             End Get
         End Property
-
-        Public ReadOnly Property Worksheet As Worksheet
-            Get
-                Return _sheet
-            End Get
-        End Property
     End Class
 
     Public Class Borders
@@ -417,8 +400,6 @@ Namespace Global.Microsoft.Office.Interop.Excel
         Public Property SourceData As Range
         Public Property PlotBy As Object
         Public Property DataLabels As Object
-        ''' <summary>The sheet the chart was placed on, once Location put it there.</summary>
-        Public Property PlacedOn As Worksheet
 
         Public Sub SetSourceData(ByVal Source As Range, Optional ByVal PlotBy As Object = Nothing)
             SourceData = Source
@@ -438,8 +419,7 @@ Namespace Global.Microsoft.Office.Interop.Excel
         ''' <summary>Embeds the chart in the named sheet as the shape "Chart N".</summary>
         Public Function Location(ByVal Where As Object, Optional ByVal Name As Object = Nothing) As Chart
             If CInt(Where) = XlChartLocation.xlLocationAsObject Then
-                PlacedOn = _book.Sheets(CStr(Name))
-                PlacedOn.ShapeList.Add(New Shape("Chart " & _number, Me))
+                _book.Sheets(CStr(Name)).ShapeList.Add(New Shape("Chart " & _number, Me))
             End If
             Return Me
         End Function
