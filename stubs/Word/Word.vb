@@ -10,19 +10,16 @@ Imports System.Text
 Namespace Global.Microsoft.Office.Interop.Word
 
     Public Enum WdPaperTray
-        wdPrinterDefaultBin = 0
         wdPrinterManualFeed = 4
     End Enum
 
     Public Enum WdMailMergeMainDocType
         wdNotAMergeDocument = -1
-        wdFormLetters = 0
         wdMailingLabels = 1
     End Enum
 
     Public Enum WdMailMergeDestination
         wdSendToNewDocument = 0
-        wdSendToPrinter = 1
     End Enum
 
     <ComVisible(True), ProgId("Word.Application")>
@@ -51,10 +48,6 @@ Namespace Global.Microsoft.Office.Interop.Word
                 Return ActiveDocument.Selection
             End Get
         End Property
-
-        Public Sub Quit(Optional ByVal SaveChanges As Object = Nothing)
-            Visible = False
-        End Sub
     End Class
 
     Public Class Documents
@@ -71,12 +64,6 @@ Namespace Global.Microsoft.Office.Interop.Word
             _app.ActiveDocument = d
             Return d
         End Function
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return Items.Count
-            End Get
-        End Property
 
         Friend Sub Remove(ByVal d As Document)
             Items.Remove(d)
@@ -96,7 +83,6 @@ Namespace Global.Microsoft.Office.Interop.Word
         Friend ReadOnly Body As New StringBuilder()
         Public ReadOnly Property MailMerge As MailMerge
         Public ReadOnly Property Selection As Selection
-        Public Property Closed As Boolean
 
         Friend Sub New(ByVal app As Application)
             _app = app
@@ -112,7 +98,6 @@ Namespace Global.Microsoft.Office.Interop.Word
         End Property
 
         Public Sub Close(Optional ByRef SaveChanges As Object = Nothing, Optional ByRef OriginalFormat As Object = Nothing, Optional ByRef RouteDocument As Object = Nothing) Implements _Document.Close
-            Closed = True
             _app.Documents.Remove(Me)
         End Sub
     End Class
@@ -136,7 +121,6 @@ Namespace Global.Microsoft.Office.Interop.Word
 
         Public Sub Delete()
             _doc.Body.Remove(Start, [End] - Start)
-            _doc.MailMerge.Fields.Items.Clear()
         End Sub
 
         Public Sub InsertAfter(ByVal Text As String)
@@ -178,43 +162,17 @@ Namespace Global.Microsoft.Office.Interop.Word
         End Sub
     End Class
 
-    Public Class MailMergeField
-        Public ReadOnly Property Name As String
-        Public ReadOnly Property Font As Font
-
-        Friend Sub New(ByVal name As String, ByVal font As Font)
-            _Name = name
-            _Font = font
-        End Sub
-    End Class
-
     Public Class MailMergeFields
-        Private ReadOnly _doc As Document
-        Public ReadOnly Items As New List(Of MailMergeField)
-
-        Friend Sub New(ByVal doc As Document)
-            _doc = doc
-        End Sub
-
         ''' <summary>Puts a «Name» field at the range (the end of the document).</summary>
-        Public Function Add(ByVal Range As Range, ByVal Name As String) As MailMergeField
-            Dim f As New MailMergeField(Name, New Font With {.Name = _doc.Selection.Font.Name, .Size = _doc.Selection.Font.Size})
+        Public Sub Add(ByVal Range As Range, ByVal Name As String)
             Range.InsertAfter(ChrW(171) & Name & ChrW(187))
-            Items.Add(f)
-            Return f
-        End Function
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return Items.Count
-            End Get
-        End Property
+        End Sub
     End Class
 
     Public Class MailMerge
         Private ReadOnly _app As Application
         Private ReadOnly _doc As Document
-        Public ReadOnly Property Fields As MailMergeFields
+        Public ReadOnly Property Fields As New MailMergeFields()
         Public Property MainDocumentType As Integer = WdMailMergeMainDocType.wdNotAMergeDocument
         Public Property Destination As Integer = WdMailMergeDestination.wdSendToNewDocument
         Public Property DataSourceName As String
@@ -224,7 +182,6 @@ Namespace Global.Microsoft.Office.Interop.Word
         Friend Sub New(ByVal app As Application, ByVal doc As Document)
             _app = app
             _doc = doc
-            _Fields = New MailMergeFields(doc)
         End Sub
 
         Public Sub OpenDataSource(ByVal Name As String, ParamArray ByVal Rest() As Object)
@@ -289,7 +246,6 @@ Namespace Global.Microsoft.Office.Interop.Word
     ''' document becomes the merge's main document.</summary>
     Public Class MailingLabel
         Private ReadOnly _app As Application
-        Public Property LabelName As String
 
         Friend Sub New(ByVal app As Application)
             _app = app
@@ -299,17 +255,16 @@ Namespace Global.Microsoft.Office.Interop.Word
                                               Optional ByVal AutoText As Object = Nothing, Optional ByVal ExtractAddress As Object = Nothing,
                                               Optional ByVal LaserTray As Object = Nothing, Optional ByVal PrintEPostageLabel As Object = Nothing,
                                               Optional ByVal Vertical As Object = Nothing) As Document
-            Return NewLabels(CStr(LabelID), AutoText)
+            Return NewLabels(AutoText)
         End Function
 
         Public Function CreateNewDocument(Optional ByVal Name As Object = Nothing, Optional ByVal Address As Object = Nothing,
                                           Optional ByVal AutoText As Object = Nothing, Optional ByVal ExtractAddress As Object = Nothing,
                                           Optional ByVal LaserTray As Object = Nothing) As Document
-            Return NewLabels(CStr(Name), AutoText)
+            Return NewLabels(AutoText)
         End Function
 
-        Private Function NewLabels(ByVal label As String, ByVal autoText As Object) As Document
-            LabelName = label
+        Private Function NewLabels(ByVal autoText As Object) As Document
             Dim main As Document = _app.ActiveDocument
             Dim entry As AutoTextEntry = Nothing
             If main IsNot Nothing AndAlso autoText IsNot Nothing AndAlso _app.NormalTemplate.AutoTextEntries.Items.TryGetValue(CStr(autoText), entry) Then main.MailMerge.Layout = entry.Value
