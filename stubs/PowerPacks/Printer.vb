@@ -142,11 +142,8 @@ Namespace Global.Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
         End Sub
 
         ''' <summary>Draws a picture at x, y (twips), Width1 by Height1 twips.</summary>
-        Public Sub PaintPicture(ByVal Picture As Image, ByVal X1 As Single, ByVal Y1 As Single,
-                                Optional ByVal Width1 As Object = Nothing, Optional ByVal Height1 As Object = Nothing)
-            Dim w As Single = If(Width1 Is Nothing, Picture.Width * 15.0F, CSng(Width1))
-            Dim h As Single = If(Height1 Is Nothing, Picture.Height * 15.0F, CSng(Height1))
-            _page.Add(New PrinterItem With {.X = X1, .Y = Y1, .Width = w, .Height = h, .Picture = CType(Picture.Clone(), Image)})
+        Public Sub PaintPicture(ByVal Picture As Image, ByVal X1 As Single, ByVal Y1 As Single, ByVal Width1 As Single, ByVal Height1 As Single)
+            _page.Add(New PrinterItem With {.X = X1, .Y = Y1, .Width = Width1, .Height = Height1, .Picture = CType(Picture.Clone(), Image)})
         End Sub
 
         Public Sub NewPage()
@@ -239,8 +236,6 @@ Namespace Global.Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
     ''' <summary>The installed printers, in the order the system lists them (the database keeps a
     ''' printer's index).</summary>
     Public Class PrinterCollection
-        Implements IEnumerable(Of Printer)
-
         Private ReadOnly _names As New List(Of String)
 
         Friend Sub New()
@@ -266,18 +261,6 @@ Namespace Global.Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
                 Return New Printer(_names(Index))
             End Get
         End Property
-
-        Public Function GetEnumerator() As IEnumerator(Of Printer) Implements IEnumerable(Of Printer).GetEnumerator
-            Dim list As New List(Of Printer)
-            For i As Integer = 0 To _names.Count - 1
-                list.Add(Item(i))
-            Next
-            Return list.GetEnumerator()
-        End Function
-
-        Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return GetEnumerator()
-        End Function
     End Class
 
     Public Module GlobalModule
