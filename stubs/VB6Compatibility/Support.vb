@@ -58,10 +58,6 @@ Namespace Global.Microsoft.VisualBasic.Compatibility.VB6
             LB.Items(Index) = Item
         End Sub
 
-        Public Sub SetItemString(ByVal CB As ComboBox, ByVal Index As Integer, ByVal Item As String)
-            CB.Items(Index) = Item
-        End Sub
-
         Public Function FontChangeName(ByVal CurrFont As Font, ByVal Name As String) As Font
             Return New Font(Name, CurrFont.SizeInPoints, CurrFont.Style, GraphicsUnit.Point)
         End Function
