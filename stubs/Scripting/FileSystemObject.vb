@@ -1,5 +1,5 @@
 ' Stand-in for the Windows COM object Scripting.FileSystemObject (scrrun.dll, which can't be had
-' here): CreateObject("Scripting.FileSystemObject") makes this class; its checks ask the file system.
+' here): CreateObject("Scripting.FileSystemObject") makes this class; FolderExists asks the file system.
 Imports System.IO
 Imports System.Runtime.InteropServices
 
@@ -11,11 +11,6 @@ Namespace Global.Scripting
         Public Function FolderExists(ByVal FolderSpec As String) As Boolean
             If String.IsNullOrEmpty(FolderSpec) Then Return False
             Return Directory.Exists(FolderSpec) OrElse Directory.Exists(Native(FolderSpec))
-        End Function
-
-        Public Function FileExists(ByVal FileSpec As String) As Boolean
-            If String.IsNullOrEmpty(FileSpec) Then Return False
-            Return File.Exists(FileSpec) OrElse File.Exists(Native(FileSpec))
         End Function
 
         ' A Windows path written with backslashes, in this system's form.
