@@ -6,13 +6,9 @@ Namespace Global.DAO
     End Class
 
     Public Class Database
-        Public Sub Close()
-        End Sub
     End Class
 
     Public Class Recordset
-        Public Sub Close()
-        End Sub
     End Class
 
 End Namespace
