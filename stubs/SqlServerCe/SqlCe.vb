@@ -7,13 +7,8 @@ Imports System.IO
 Namespace Global.System.Data.SqlServerCe
 
     Public Class SqlCeConnection
-        Implements IDisposable
-
         Public Property ConnectionString As String
         Friend Inner As SQLiteConnection
-
-        Public Sub New()
-        End Sub
 
         Public Sub New(ByVal connectionString As String)
             Me.ConnectionString = connectionString
@@ -27,12 +22,6 @@ Namespace Global.System.Data.SqlServerCe
                     If kv.Length = 2 AndAlso kv(0).Trim().Equals("Data Source", StringComparison.OrdinalIgnoreCase) Then Return kv(1).Trim()
                 Next
                 Return ""
-            End Get
-        End Property
-
-        Public ReadOnly Property State As ConnectionState
-            Get
-                Return If(Inner Is Nothing, ConnectionState.Closed, Inner.State)
             End Get
         End Property
 
@@ -51,20 +40,11 @@ Namespace Global.System.Data.SqlServerCe
             If Inner IsNot Nothing Then Inner.Close()
             Inner = Nothing
         End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Close()
-        End Sub
     End Class
 
     Public Class SqlCeCommand
-        Implements IDisposable
-
         Public Property CommandText As String
         Public Property Connection As SqlCeConnection
-
-        Public Sub New()
-        End Sub
 
         Public Sub New(ByVal commandText As String, ByVal connection As SqlCeConnection)
             Me.CommandText = commandText
@@ -85,20 +65,9 @@ Namespace Global.System.Data.SqlServerCe
                 Return c.ExecuteNonQuery()
             End Using
         End Function
-
-        Public Function ExecuteScalar() As Object
-            Using c = Inner()
-                Return c.ExecuteScalar()
-            End Using
-        End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-        End Sub
     End Class
 
     Public Class SqlCeDataReader
-        Implements IDisposable
-
         Private ReadOnly _r As SQLiteDataReader
 
         Friend Sub New(ByVal r As SQLiteDataReader)
@@ -115,28 +84,8 @@ Namespace Global.System.Data.SqlServerCe
             End Get
         End Property
 
-        Default Public ReadOnly Property Item(ByVal ordinal As Integer) As Object
-            Get
-                Return _r(ordinal)
-            End Get
-        End Property
-
-        Public ReadOnly Property FieldCount As Integer
-            Get
-                Return _r.FieldCount
-            End Get
-        End Property
-
-        Public Function GetName(ByVal ordinal As Integer) As String
-            Return _r.GetName(ordinal)
-        End Function
-
         Public Sub Close()
             _r.Close()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            _r.Dispose()
         End Sub
     End Class
 
