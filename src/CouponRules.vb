@@ -72,17 +72,9 @@ Partial Friend Class CouponRules
             ' CAST keeps DataTable.Load from taking rowid, which repeats across the five tables, as a key.
             sql = sql & "SELECT '" & kind & "' AS RuleKind, " & col & " AS Rule, CAST(rowid AS integer) AS RowKey FROM " & TableString & " WHERE upper(cpncode) = @cpncode"
         Next
-        Dim cn As New SQLiteConnection(SQLConnectionString)
-        Dim cmd As New SQLiteCommand(sql, cn)
+        Dim cmd As New SQLiteCommand(sql)
         cmd.Parameters.AddWithValue("@cpncode", UCase(Trim(Combo1.Text)))
-        cn.Open()
-        Dim dr As SQLiteDataReader = cmd.ExecuteReader
-        Dim tbl As New DataTable("Rules")
-        tbl.Load(dr)
-        dr.Close()
-        cn.Close()
-        BindingSource1.DataSource = tbl
-        DataGridView1.DataSource = BindingSource1
+        FillGrid(cmd, BindingSource1, DataGridView1)
         DataGridView1.Columns.Item("RowKey").Visible = False
         DataGridView1.Columns.Item("RuleKind").HeaderText = "Kind"
         DataGridView1.Columns.Item("Rule").Width = 300

@@ -30,18 +30,10 @@ Partial Friend Class Form12
     ''' </summary>
     Private Sub ShowTraffic(ByVal Period As String, ByVal PeriodOrder As String, ByVal PeriodTitle As String)
         Call OpenInvoice()
-        Dim cn As New SQLiteConnection(SQLConnectionString)
-        Dim cmd As New SQLiteCommand("SELECT " & Period & " AS Period, COUNT(DISTINCT i.InvoiceID) AS Sales, TOTAL(c.Price) AS Amount, MIN(" & PeriodOrder & ") AS PeriodOrder FROM " & TableString & " i LEFT JOIN [Cross] c ON c.InvoiceID = i.InvoiceID WHERE i.[Date] BETWEEN @dt1 AND @dt2 GROUP BY Period ORDER BY PeriodOrder", cn)
+        Dim cmd As New SQLiteCommand("SELECT " & Period & " AS Period, COUNT(DISTINCT i.InvoiceID) AS Sales, TOTAL(c.Price) AS Amount, MIN(" & PeriodOrder & ") AS PeriodOrder FROM " & TableString & " i LEFT JOIN [Cross] c ON c.InvoiceID = i.InvoiceID WHERE i.[Date] BETWEEN @dt1 AND @dt2 GROUP BY Period ORDER BY PeriodOrder")
         cmd.Parameters.AddWithValue("@dt1", CDate(DateTimePicker1.Value.ToShortDateString))
         cmd.Parameters.AddWithValue("@dt2", CDate(DateTimePicker2.Value.ToShortDateString))
-        cn.Open()
-        Dim dr As SQLiteDataReader = cmd.ExecuteReader
-        Dim tbl As New DataTable(TableString)
-        tbl.Load(dr)
-        dr.Close()
-        cn.Close()
-        BindingSource1.DataSource = tbl
-        DataGridView1.DataSource = BindingSource1
+        Dim tbl As DataTable = FillGrid(cmd, BindingSource1, DataGridView1)
         DataGridView1.Columns.Item("PeriodOrder").Visible = False
         DataGridView1.Columns.Item("Period").HeaderText = PeriodTitle
         DataGridView1.Columns.Item("Amount").DefaultCellStyle.Format = "N" & Decimals1

@@ -19,16 +19,8 @@ Partial Friend Class Form14
         Call CenterForm(Me)
 
         Call OpenCustomer()
-        Dim mycn As New SQLiteConnection(SQLConnectionString)
-        Dim mycm As New SQLiteCommand(SqlCommandString & " ORDER BY CustomerID", mycn)
-        mycn.Open()
-        Dim myDr As SQLiteDataReader = mycm.ExecuteReader
-        Dim myDt As New DataTable(TableString)
-        myDt.Load(myDr)
-        BindingSource1.DataSource = myDt
-        DataGridView1.DataSource = BindingSource1
-        myDr.Close()
-        mycn.Close()
+        Dim mycm As New SQLiteCommand(SqlCommandString & " ORDER BY CustomerID")
+        FillGrid(mycm, BindingSource1, DataGridView1)
         DataGridView1.ClearSelection()
     End Sub
 End Class

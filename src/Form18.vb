@@ -28,16 +28,8 @@ Partial Friend Class Form18
 
     Private Sub RefreshTable()
         Call OpenTimeClock()
-        Dim cn As New SQLiteConnection(SQLConnectionString)
-        Dim cmd As New SQLiteCommand("SELECT t.[Date], t.empnumber, e.EmpFN, e.EmpLN, t.in1, t.out1, t.in2, t.out2, t.in3, t.out3 FROM " & TableString & " t LEFT JOIN Employee e ON e.EmpNumber = t.empnumber ORDER BY t.[Date] DESC, t.empnumber", cn)
-        cn.Open()
-        Dim dr As SQLiteDataReader = cmd.ExecuteReader
-        Dim tbl As New DataTable(TableString)
-        tbl.Load(dr)
-        dr.Close()
-        cn.Close()
-        BindingSource1.DataSource = tbl
-        DataGridView1.DataSource = BindingSource1
+        Dim cmd As New SQLiteCommand("SELECT t.[Date], t.empnumber, e.EmpFN, e.EmpLN, t.in1, t.out1, t.in2, t.out2, t.in3, t.out3 FROM " & TableString & " t LEFT JOIN Employee e ON e.EmpNumber = t.empnumber ORDER BY t.[Date] DESC, t.empnumber")
+        FillGrid(cmd, BindingSource1, DataGridView1)
         DataGridView1.Columns.Item("Date").DefaultCellStyle.Format = "d"
         DataGridView1.Columns.Item("empnumber").HeaderText = "Employee #"
         DataGridView1.Columns.Item("EmpFN").HeaderText = "First Name"

@@ -88,21 +88,13 @@ Partial Friend Class Form25
         If Group = "" Then Sql = Sql & " ORDER BY i.InvoiceID, c.LineID" Else Sql = Sql & " GROUP BY 1 ORDER BY 1"
 
         Call OpenInvoice()
-        Dim cn As New SQLiteConnection(SQLConnectionString)
-        Dim cmd As New SQLiteCommand(Sql, cn)
+        Dim cmd As New SQLiteCommand(Sql)
         cmd.Parameters.AddWithValue("@dt1", CDate(DateTimePicker1.Value.ToShortDateString))
         cmd.Parameters.AddWithValue("@dt2", CDate(DateTimePicker2.Value.ToShortDateString))
         cmd.Parameters.AddWithValue("@emp", Combo3.Text)
         cmd.Parameters.AddWithValue("@reg", Combo4.Text)
         cmd.Parameters.AddWithValue("@cls", Combo5.Text)
-        cn.Open()
-        Dim dr As SQLiteDataReader = cmd.ExecuteReader
-        Dim tbl As New DataTable(TableString)
-        tbl.Load(dr)
-        dr.Close()
-        cn.Close()
-        BindingSource1.DataSource = tbl
-        DataGridView1.DataSource = BindingSource1
+        Dim tbl As DataTable = FillGrid(cmd, BindingSource1, DataGridView1)
         DataGridView1.Columns.Item("Amount").DefaultCellStyle.Format = "N" & Decimals1
         DataGridView1.ClearSelection()
 

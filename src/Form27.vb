@@ -29,18 +29,10 @@ Partial Friend Class Form27
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Call OpenInventory()
-        Dim cn As New SQLiteConnection(SQLConnectionString)
-        Dim cmd As New SQLiteCommand("SELECT ItemID, ItemDescription, Class, Stock FROM " & TableString & " WHERE (ItemID LIKE @find OR ItemDescription LIKE @find) and itemid <> @ItemID1 ORDER BY ItemID", cn)
+        Dim cmd As New SQLiteCommand("SELECT ItemID, ItemDescription, Class, Stock FROM " & TableString & " WHERE (ItemID LIKE @find OR ItemDescription LIKE @find) and itemid <> @ItemID1 ORDER BY ItemID")
         cmd.Parameters.AddWithValue("@find", "%" & Trim(Text1.Text) & "%")
         cmd.Parameters.AddWithValue("@ItemID1", "Deleted Item")
-        cn.Open()
-        Dim dr As SQLiteDataReader = cmd.ExecuteReader
-        Dim tbl As New DataTable(TableString)
-        tbl.Load(dr)
-        BindingSource1.DataSource = tbl
-        DataGridView1.DataSource = BindingSource1
-        dr.Close()
-        cn.Close()
+        FillGrid(cmd, BindingSource1, DataGridView1)
         DataGridView1.Columns.Item("ItemDescription").HeaderText = "Description"
     End Sub
 

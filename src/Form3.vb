@@ -20,20 +20,12 @@ Partial Friend Class Form3
         Call CenterForm(Me)
 
         Call OpenInventory()
-        Dim cn As New SQLiteConnection(SQLConnectionString)
         ' Only the public columns are read; the sale price is SupplyPrice plus Markup percent.
-        Dim cmd As New SQLiteCommand("SELECT ItemID, ItemDescription, Class, (SupplyPrice + (SupplyPrice * Markup / 100.0)) as SalePrice, Stock, SupplierID, DateSupplied FROM " & TableString & " WHERE itemid <> @ItemID1 and itemid <> @ItemID2 and itemid NOT LIKE @ItemID3 ORDER BY ItemID", cn)
+        Dim cmd As New SQLiteCommand("SELECT ItemID, ItemDescription, Class, (SupplyPrice + (SupplyPrice * Markup / 100.0)) as SalePrice, Stock, SupplierID, DateSupplied FROM " & TableString & " WHERE itemid <> @ItemID1 and itemid <> @ItemID2 and itemid NOT LIKE @ItemID3 ORDER BY ItemID")
         cmd.Parameters.AddWithValue("@ItemID1", "Deleted Item")
         cmd.Parameters.AddWithValue("@ItemID2", "TIP")
         cmd.Parameters.AddWithValue("@ItemID3", "SERVICE CHARGE%")
-        cn.Open()
-        Dim dr As SQLiteDataReader = cmd.ExecuteReader
-        Dim tbl As New DataTable(TableString)
-        tbl.Load(dr)
-        BindingSource1.DataSource = tbl
-        DataGridView1.DataSource = BindingSource1
-        dr.Close()
-        cn.Close()
+        FillGrid(cmd, BindingSource1, DataGridView1)
 
         DataGridView1.Columns.Item("SalePrice").DefaultCellStyle.Format = "N" & Decimals1
         DataGridView1.Columns.Item("ItemDescription").HeaderText = "Description"

@@ -33,18 +33,10 @@ Partial Friend Class Form30
         Button1.Top = Button1.Top - 1
 
         Call OpenInventory()
-        Dim cn As New SQLiteConnection(SQLConnectionString)
-        Dim cmd As New SQLiteCommand("SELECT ItemID, ItemDescription, Class, Stock, (SupplyPrice + (SupplyPrice * Markup / 100.0)) as SalePrice FROM " & TableString & " WHERE (ItemID LIKE @find OR ItemDescription LIKE @find) and itemid <> @ItemID1 ORDER BY ItemID", cn)
+        Dim cmd As New SQLiteCommand("SELECT ItemID, ItemDescription, Class, Stock, (SupplyPrice + (SupplyPrice * Markup / 100.0)) as SalePrice FROM " & TableString & " WHERE (ItemID LIKE @find OR ItemDescription LIKE @find) and itemid <> @ItemID1 ORDER BY ItemID")
         cmd.Parameters.AddWithValue("@find", "%" & Trim(Text1.Text) & "%")
         cmd.Parameters.AddWithValue("@ItemID1", "Deleted Item")
-        cn.Open()
-        Dim dr As SQLiteDataReader = cmd.ExecuteReader
-        Dim tbl As New DataTable(TableString)
-        tbl.Load(dr)
-        BindingSource1.DataSource = tbl
-        DataGridView1.DataSource = BindingSource1
-        dr.Close()
-        cn.Close()
+        FillGrid(cmd, BindingSource1, DataGridView1)
 
         DataGridView1.Columns.Item("SalePrice").DefaultCellStyle.Format = "N" & Decimals1
         DataGridView1.Columns.Item("ItemDescription").HeaderText = "Description"

@@ -21,19 +21,11 @@ Partial Friend Class Form31
         Call CenterForm(Me)
 
         Call OpenInventory()
-        Dim cn As New SQLiteConnection(SQLConnectionString)
-        Dim cmd As New SQLiteCommand("SELECT ItemID, ItemDescription, Stock, SupplyPrice, (SupplyPrice + (SupplyPrice * Markup / 100.0)) as SalePrice, (Stock * SupplyPrice) as CostValue, (Stock * (SupplyPrice + (SupplyPrice * Markup / 100.0))) as SaleValue FROM " & TableString & " WHERE Stock > 0 and itemid <> @ItemID1 and itemid <> @ItemID2 and itemid NOT LIKE @ItemID3 ORDER BY ItemID", cn)
+        Dim cmd As New SQLiteCommand("SELECT ItemID, ItemDescription, Stock, SupplyPrice, (SupplyPrice + (SupplyPrice * Markup / 100.0)) as SalePrice, (Stock * SupplyPrice) as CostValue, (Stock * (SupplyPrice + (SupplyPrice * Markup / 100.0))) as SaleValue FROM " & TableString & " WHERE Stock > 0 and itemid <> @ItemID1 and itemid <> @ItemID2 and itemid NOT LIKE @ItemID3 ORDER BY ItemID")
         cmd.Parameters.AddWithValue("@ItemID1", "Deleted Item")
         cmd.Parameters.AddWithValue("@ItemID2", "TIP")
         cmd.Parameters.AddWithValue("@ItemID3", "SERVICE CHARGE%")
-        cn.Open()
-        Dim dr As SQLiteDataReader = cmd.ExecuteReader
-        Dim tbl As New DataTable(TableString)
-        tbl.Load(dr)
-        BindingSource1.DataSource = tbl
-        DataGridView1.DataSource = BindingSource1
-        dr.Close()
-        cn.Close()
+        Dim tbl As DataTable = FillGrid(cmd, BindingSource1, DataGridView1)
 
         Dim CostTotal As Double = 0
         Dim SaleTotal As Double = 0

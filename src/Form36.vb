@@ -31,17 +31,9 @@ Partial Friend Class Form36
 
     Private Sub RefreshLines()
         Call OpenTableGrid()
-        Dim cn As New SQLiteConnection(SQLConnectionString)
-        Dim cmd As New SQLiteCommand("SELECT IdentityColumn, itemno, qty, ItemID FROM " & TableString & " WHERE tablename = @tablename ORDER BY itemno", cn)
+        Dim cmd As New SQLiteCommand("SELECT IdentityColumn, itemno, qty, ItemID FROM " & TableString & " WHERE tablename = @tablename ORDER BY itemno")
         cmd.Parameters.AddWithValue("@tablename", Trim(Text3.Text))
-        cn.Open()
-        Dim dr As SQLiteDataReader = cmd.ExecuteReader
-        Dim tbl As New DataTable(TableString)
-        tbl.Load(dr)
-        dr.Close()
-        cn.Close()
-        BindingSource1.DataSource = tbl
-        DataGridView1.DataSource = BindingSource1
+        FillGrid(cmd, BindingSource1, DataGridView1)
         DataGridView1.Columns.Item("IdentityColumn").Visible = False
         DataGridView1.Columns.Item("itemno").HeaderText = "Line"
         DataGridView1.Columns.Item("qty").HeaderText = "Qty"

@@ -20,17 +20,9 @@ Partial Friend Class Form45
         Call CenterForm(Me)
 
         Call OpenInventory()
-        Dim cn As New SQLiteConnection(SQLConnectionString)
-        Dim cmd As New SQLiteCommand("SELECT ItemID, ItemDescription, Class, Stock, lsan, SupplierID FROM " & TableString & " WHERE Lsa = @Lsa and Stock <= lsan ORDER BY ItemID", cn)
+        Dim cmd As New SQLiteCommand("SELECT ItemID, ItemDescription, Class, Stock, lsan, SupplierID FROM " & TableString & " WHERE Lsa = @Lsa and Stock <= lsan ORDER BY ItemID")
         cmd.Parameters.AddWithValue("@Lsa", True)
-        cn.Open()
-        Dim dr As SQLiteDataReader = cmd.ExecuteReader
-        Dim tbl As New DataTable(TableString)
-        tbl.Load(dr)
-        BindingSource1.DataSource = tbl
-        DataGridView1.DataSource = BindingSource1
-        dr.Close()
-        cn.Close()
+        FillGrid(cmd, BindingSource1, DataGridView1)
 
         DataGridView1.Columns.Item("ItemDescription").HeaderText = "Description"
         DataGridView1.Columns.Item("lsan").HeaderText = "Alert Level"

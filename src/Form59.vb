@@ -26,16 +26,8 @@ Partial Friend Class Form59
 
     Private Sub RefreshCoupons()
         Call OpenCoupons()
-        Dim cn As New SQLiteConnection(SQLConnectionString)
-        Dim cmd As New SQLiteCommand("SELECT rowid AS RowKey, cpnname, cpncode, pricedscnt, percentagedscnt, brcdfntsize, barcodeAlignment FROM " & TableString & " ORDER BY cpnname", cn)
-        cn.Open()
-        Dim dr As SQLiteDataReader = cmd.ExecuteReader
-        Dim tbl As New DataTable(TableString)
-        tbl.Load(dr)
-        dr.Close()
-        cn.Close()
-        BindingSource1.DataSource = tbl
-        DataGridView1.DataSource = BindingSource1
+        Dim cmd As New SQLiteCommand("SELECT rowid AS RowKey, cpnname, cpncode, pricedscnt, percentagedscnt, brcdfntsize, barcodeAlignment FROM " & TableString & " ORDER BY cpnname")
+        FillGrid(cmd, BindingSource1, DataGridView1)
         DataGridView1.Columns.Item("RowKey").Visible = False
         DataGridView1.Columns.Item("cpnname").ReadOnly = True
         DataGridView1.Columns.Item("cpncode").ReadOnly = True
@@ -50,17 +42,9 @@ Partial Friend Class Form59
 
     Private Sub RefreshLines()
         Call OpenCouponLines()
-        Dim cn As New SQLiteConnection(SQLConnectionString)
-        Dim cmd As New SQLiteCommand("SELECT rowid AS RowKey, * FROM " & TableString & " WHERE cpnname = @cpnname ORDER BY [lineNo]", cn)
+        Dim cmd As New SQLiteCommand("SELECT rowid AS RowKey, * FROM " & TableString & " WHERE cpnname = @cpnname ORDER BY [lineNo]")
         cmd.Parameters.AddWithValue("@cpnname", CurrentCoupon())
-        cn.Open()
-        Dim dr As SQLiteDataReader = cmd.ExecuteReader
-        Dim tbl As New DataTable(TableString)
-        tbl.Load(dr)
-        dr.Close()
-        cn.Close()
-        BindingSource2.DataSource = tbl
-        DataGridView2.DataSource = BindingSource2
+        FillGrid(cmd, BindingSource2, DataGridView2)
         DataGridView2.Columns.Item("RowKey").Visible = False
         DataGridView2.Columns.Item("cpnname").Visible = False
         DataGridView2.Columns.Item("fntcolor").Visible = False

@@ -1,9 +1,30 @@
+Imports System.Data.SQLite
+
 ''' <summary>
-''' Prints a report grid on the reports printer (ReportsPrintSet) as fixed-width text, the way
-''' Form28 prints its report: the title, the column headers, then one line per row. Each column is
-''' as wide as its longest text, at most 24 characters.
+''' Fills the browse and report grids from a query (FillGrid). Prints a report grid on the reports
+''' printer (ReportsPrintSet) as fixed-width text, the way Form28 prints its report: the title, the
+''' column headers, then one line per row. Each column is as wide as its longest text, at most 24
+''' characters.
 ''' </summary>
 Module GridReports
+
+    ''' <summary>
+    ''' Runs the query on the database the last Open sub named (SQLConnectionString) and shows its
+    ''' rows in the grid through the grid's binding source. Returns the rows, for the totals.
+    ''' </summary>
+    Public Function FillGrid(ByVal Cmd As SQLiteCommand, ByVal Source As BindingSource, ByVal Grid As DataGridView) As DataTable
+        Dim tbl As New DataTable(TableString)
+        Using cn As New SQLiteConnection(SQLConnectionString)
+            Cmd.Connection = cn
+            cn.Open()
+            Dim dr As SQLiteDataReader = Cmd.ExecuteReader
+            tbl.Load(dr)
+            dr.Close()
+        End Using
+        Source.DataSource = tbl
+        Grid.DataSource = Source
+        Return tbl
+    End Function
 
     Public Sub PrintGrid(ByVal Title As String, ByVal Grid As DataGridView)
         Dim cols As New List(Of DataGridViewColumn)
