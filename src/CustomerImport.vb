@@ -52,16 +52,7 @@ Partial Friend Class CustomerImport
         Try
             Dim names As New List(Of String)
             Dim cols As New List(Of Integer)
-            Dim c As Integer = 1
-            Do While Trim("" & xlSheet.Cells(1, c).Value) <> ""
-                For Each nm As String In CustomerColumns
-                    If UCase(nm) = UCase(Trim("" & xlSheet.Cells(1, c).Value)) Then
-                        names.Add(nm)
-                        cols.Add(c)
-                    End If
-                Next
-                c = c + 1
-            Loop
+            Form46.SheetColumns(xlSheet, CustomerColumns, names, cols)
             If names.Count = 0 Then Throw New Exception("row 1 of the first sheet names no customer column.")
 
             ' The last customer number given out; each imported customer takes the next one.

@@ -53,16 +53,7 @@ Partial Friend Class Form46
             ' The column names of row 1 that are inventory columns, and where they stand.
             Dim names As New List(Of String)
             Dim cols As New List(Of Integer)
-            Dim c As Integer = 1
-            Do While Trim("" & xlSheet.Cells(1, c).Value) <> ""
-                For Each nm As String In ItemColumns
-                    If UCase(nm) = UCase(Trim("" & xlSheet.Cells(1, c).Value)) Then
-                        names.Add(nm)
-                        cols.Add(c)
-                    End If
-                Next
-                c = c + 1
-            Loop
+            SheetColumns(xlSheet, ItemColumns, names, cols)
             If Not names.Contains("ItemID") Then Throw New Exception("row 1 of the first sheet has no ItemID column.")
 
             ' The UPDATE sets and the INSERT columns of this sheet.
@@ -124,4 +115,22 @@ Partial Friend Class Form46
         End Try
         Return count
     End Function
+
+    ''' <summary>
+    ''' Adds to names and cols the headings of row 1 of the sheet that are among Columns (in any
+    ''' case, as Columns spells them) and the columns they head, up to the first empty heading.
+    ''' CustomerImport reads its sheet's headings the same way.
+    ''' </summary>
+    Friend Shared Sub SheetColumns(ByVal xlSheet As Object, ByVal Columns() As String, ByVal names As List(Of String), ByVal cols As List(Of Integer))
+        Dim c As Integer = 1
+        Do While Trim("" & xlSheet.Cells(1, c).Value) <> ""
+            For Each nm As String In Columns
+                If UCase(nm) = UCase(Trim("" & xlSheet.Cells(1, c).Value)) Then
+                    names.Add(nm)
+                    cols.Add(c)
+                End If
+            Next
+            c = c + 1
+        Loop
+    End Sub
 End Class
