@@ -25,15 +25,7 @@ Partial Friend Class CouponRules
         Combo2.SelectedIndex = 0
 
         Call OpenCoupons()
-        Dim cn As New SQLiteConnection(SQLConnectionString)
-        Dim cmd As New SQLiteCommand("SELECT cpnname FROM " & TableString & " ORDER BY cpnname", cn)
-        cn.Open()
-        Dim dr As SQLiteDataReader = cmd.ExecuteReader
-        Do While dr.Read
-            Combo1.Items.Add(dr("cpnname").ToString)
-        Loop
-        dr.Close()
-        cn.Close()
+        FillList(Combo1, "SELECT cpnname FROM " & TableString & " ORDER BY cpnname")
         If Combo1.Items.Count > 0 Then Combo1.SelectedIndex = 0
     End Sub
 

@@ -40,16 +40,8 @@ Partial Friend Class Form25
     ''' <summary>Fills a list with the values the query returns; a filter list starts on "All".</summary>
     Private Sub FillChoices(ByVal Combo As ComboBox, ByVal Sql As String)
         Call OpenReports()
-        Dim cn As New SQLiteConnection(SQLConnectionString)
-        Dim cmd As New SQLiteCommand(Sql & " ORDER BY 1", cn)
-        cn.Open()
-        Dim dr As SQLiteDataReader = cmd.ExecuteReader
         Combo.Items.Clear()
-        While dr.Read
-            Combo.Items.Add(dr(0).ToString)
-        End While
-        dr.Close()
-        cn.Close()
+        FillList(Combo, Sql & " ORDER BY 1")
         If Combo.DropDownStyle = ComboBoxStyle.DropDownList Then Combo.Text = "All"
     End Sub
 

@@ -22,15 +22,7 @@ Partial Friend Class Form33
     Private Sub Form33_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Call CenterForm(Me)
         Call OpenAccounting()
-        Dim cn As New SQLiteConnection(SQLConnectionString)
-        Dim cmd As New SQLiteCommand("SELECT DISTINCT AccountID FROM " & TableString & " ORDER BY AccountID", cn)
-        cn.Open()
-        Dim dr As SQLiteDataReader = cmd.ExecuteReader
-        While dr.Read
-            Combo1.Items.Add(dr("AccountID").ToString)
-        End While
-        dr.Close()
-        cn.Close()
+        FillList(Combo1, "SELECT DISTINCT AccountID FROM " & TableString & " ORDER BY AccountID")
         If Combo1.Items.Count > 0 Then Combo1.SelectedIndex = 0
     End Sub
 

@@ -1,10 +1,10 @@
 Imports System.Data.SQLite
 
 ''' <summary>
-''' Fills the browse and report grids from a query (FillGrid). Prints a report grid on the reports
-''' printer (ReportsPrintSet) as fixed-width text, the way Form28 prints its report: the title, the
-''' column headers, then one line per row. Each column is as wide as its longest text, at most 24
-''' characters.
+''' Fills the browse and report grids (FillGrid) and lists (FillList) from a query. Prints a report
+''' grid on the reports printer (ReportsPrintSet) as fixed-width text, the way Form28 prints its
+''' report: the title, the column headers, then one line per row. Each column is as wide as its
+''' longest text, at most 24 characters.
 ''' </summary>
 Module GridReports
 
@@ -25,6 +25,21 @@ Module GridReports
         Grid.DataSource = Source
         Return tbl
     End Function
+
+    ''' <summary>
+    ''' Adds to the list the first column of each row the query returns on the database the last
+    ''' Open sub named.
+    ''' </summary>
+    Public Sub FillList(ByVal Combo As ComboBox, ByVal Sql As String)
+        Using cn As New SQLiteConnection(SQLConnectionString)
+            cn.Open()
+            Dim dr As SQLiteDataReader = New SQLiteCommand(Sql, cn).ExecuteReader
+            While dr.Read
+                Combo.Items.Add(dr(0).ToString)
+            End While
+            dr.Close()
+        End Using
+    End Sub
 
     Public Sub PrintGrid(ByVal Title As String, ByVal Grid As DataGridView)
         Dim cols As New List(Of DataGridViewColumn)

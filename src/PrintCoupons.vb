@@ -20,15 +20,7 @@ Partial Friend Class PrintCoupons
     Private Sub PrintCoupons_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Call CenterForm(Me)
         Call OpenCoupons()
-        Dim cn As New SQLiteConnection(SQLConnectionString)
-        Dim cmd As New SQLiteCommand("SELECT cpnname FROM " & TableString & " ORDER BY cpnname", cn)
-        cn.Open()
-        Dim dr As SQLiteDataReader = cmd.ExecuteReader
-        Do While dr.Read
-            Combo1.Items.Add(dr("cpnname").ToString)
-        Loop
-        dr.Close()
-        cn.Close()
+        FillList(Combo1, "SELECT cpnname FROM " & TableString & " ORDER BY cpnname")
         If Combo1.Items.Count > 0 Then Combo1.SelectedIndex = 0
     End Sub
 
