@@ -45,23 +45,6 @@ Public Class DatabaseTests
     End Function
 
     ''' <summary>
-    ''' Runs code that may show message boxes; each box is closed and its caption returned.
-    ''' </summary>
-    Private Shared Function DialogsShownBy(work As Action) As List(Of String)
-        Dim shown As New List(Of String)
-        Using watch As New Timer With {.Interval = 200}
-            AddHandler watch.Tick, Sub()
-                                       For Each f As Form In New ArrayList(Application.OpenForms)
-                                           If f.Modal Then shown.Add(f.Text) : f.Close()
-                                       Next
-                                   End Sub
-            watch.Start()
-            work()
-        End Using
-        Return shown
-    End Function
-
-    ''' <summary>
     ''' A database older than every upgrade step, on the shipped schema: Form1's ladder, step by
     ''' step as Form1_Load runs it, then RepairDatabase, must show no box and leave every table
     ''' with the schema's columns, its first rows kept and dbver at the ladder's last step.
@@ -80,12 +63,12 @@ Public Class DatabaseTests
 
         Dim main As New RM.Form1()
         Dim steps = {"2333", "2335", "2336", "2337", "2338", "2341", "2342", "2344", "2347", "23481", "23483", "2349", "235", "2352", "2353", "2358"}
-        Dim shown = DialogsShownBy(Sub()
-                                       For Each s In steps
-                                           GetType(RM.Form1).GetMethod("ExecuteUpgradeDB" & s, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main, Nothing)
-                                       Next
-                                       main.RepairDatabase()
-                                   End Sub)
+        Dim shown = FormsCTestData.DialogsShownBy(Sub()
+                                                      For Each s In steps
+                                                          GetType(RM.Form1).GetMethod("ExecuteUpgradeDB" & s, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main, Nothing)
+                                                      Next
+                                                      main.RepairDatabase()
+                                                  End Sub)
 
         Assert.Empty(shown)
         Using cn As New SQLiteConnection("Data Source=" & DbFile & ";Password=rm321")

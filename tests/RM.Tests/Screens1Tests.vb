@@ -61,21 +61,6 @@ Public Class Screens1Tests
         target.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, {Nothing, EventArgs.Empty})
     End Sub
 
-    ''' <summary>Runs code that may show message boxes; each box is closed and its caption returned.</summary>
-    Private Shared Function DialogsShownBy(work As Action) As List(Of String)
-        Dim shown As New List(Of String)
-        Using watch As New Timer With {.Interval = 200}
-            AddHandler watch.Tick, Sub()
-                                       For Each f As Form In New ArrayList(Application.OpenForms)
-                                           If f.Modal Then shown.Add(f.Text) : f.Close()
-                                       Next
-                                   End Sub
-            watch.Start()
-            work()
-        End Using
-        Return shown
-    End Function
-
     Private Shared Function Column(grid As DataGridView, name As String) As List(Of String)
         Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(name).FormattedValue.ToString()).ToList()
     End Function
@@ -265,9 +250,9 @@ Public Class Screens1Tests
             f.Combo2.Text = "Summer"
             Raise(f, "ImgUnOpt5_Click")
             f.TextBox1.Text = "10"
-            Assert.Equal({"Information"}, DialogsShownBy(Sub() Raise(f, "Button18_Click")))
+            Assert.Equal({"Information"}, FormsCTestData.DialogsShownBy(Sub() Raise(f, "Button18_Click")))
             Raise(f, "Button20_Click")
-            Assert.Equal({"Error"}, DialogsShownBy(Sub() Raise(f, "Button18_Click")))
+            Assert.Equal({"Error"}, FormsCTestData.DialogsShownBy(Sub() Raise(f, "Button18_Click")))
         Finally
             f.Close()
         End Try
@@ -281,7 +266,7 @@ Public Class Screens1Tests
         Using f As New RM.Form59()
             f.Show()
             f.Text1.Text = "Free drink" : f.Text2.Text = "coke" : f.Text3.Text = "1" : f.Text4.Text = "0"
-            Assert.Equal({"Error"}, DialogsShownBy(Sub() Raise(f, "Button1_Click")))
+            Assert.Equal({"Error"}, FormsCTestData.DialogsShownBy(Sub() Raise(f, "Button1_Click")))
         End Using
         Assert.Empty(Rows("SELECT * FROM Coupons"))
     End Sub
@@ -339,7 +324,7 @@ Public Class Screens1Tests
         Dim f As RM.PrintCoupons = RM.My.MyProject.Forms.PrintCoupons
         Try
             f.Text1.Text = "1"
-            Assert.Empty(DialogsShownBy(Sub() Raise(f, "Button1_Click")))
+            Assert.Empty(FormsCTestData.DialogsShownBy(Sub() Raise(f, "Button1_Click")))
         Finally
             f.Close()
         End Try
@@ -380,7 +365,7 @@ Public Class Screens1Tests
             f.Text1.Text = "burg"
             Raise(f, "Button1_Click")
             Assert.Equal({"BURGER"}, Column(f.DataGridView1, "ItemID"))
-            DialogsShownBy(Sub() Raise(f, "Button2_Click"))
+            FormsCTestData.DialogsShownBy(Sub() Raise(f, "Button2_Click"))
             Assert.Equal("BURGER", editor.Text1.Text)
             Assert.Equal("Cheese burger", editor.Text2.Text)
         Finally
@@ -406,7 +391,7 @@ Public Class Screens1Tests
         Assert.Equal({"COKE", "BURGER"}, Column(f.DataGridView1, "ItemID"))
         f.DataGridView1.ClearSelection()
         f.DataGridView1.Rows(0).Selected = True
-        DialogsShownBy(Sub() Raise(f, "Button1_Click"))
+        FormsCTestData.DialogsShownBy(Sub() Raise(f, "Button1_Click"))
         Assert.Equal({"COKE|2"}, Rows("SELECT ItemID, Qty FROM SalesGrid WHERE Qty > 0"))
         ' Put back and taken off again: the stock is what it was.
         Assert.Equal({"4"}, Rows("SELECT Stock FROM Inventory WHERE ItemID = 'COKE'"))

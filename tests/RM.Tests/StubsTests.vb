@@ -12,21 +12,6 @@ Public Class StubsTests
         target.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, {Nothing, EventArgs.Empty})
     End Sub
 
-    ''' <summary>Runs code that may show message boxes; each box is closed and its caption returned.</summary>
-    Private Shared Function DialogsShownBy(work As Action) As List(Of String)
-        Dim shown As New List(Of String)
-        Using watch As New Timer With {.Interval = 200}
-            AddHandler watch.Tick, Sub()
-                                       For Each f As Form In New ArrayList(Application.OpenForms)
-                                           If f.Modal Then shown.Add(f.Text) : f.Close()
-                                       Next
-                                   End Sub
-            watch.Start()
-            work()
-        End Using
-        Return shown
-    End Function
-
     ''' <summary>Profit report rows for two invoices, as the calculation leaves them.</summary>
     Private Shared Function ProfitReport() As RM.Form28
         Dim f As New RM.Form28()
@@ -89,7 +74,7 @@ Public Class StubsTests
             RM.Module1.Decimals1 = 2
             RM.Module1.ReceiptFontSize = 8
             Using f As RM.Form28 = ProfitReport()
-                Assert.Empty(DialogsShownBy(Sub() Raise(f, "Button4_Click")))
+                Assert.Empty(FormsCTestData.DialogsShownBy(Sub() Raise(f, "Button4_Click")))
             End Using
             Dim doc As PrinterDocument = RM.Module1.SharePrinter.Printer.LastDocument
             Dim lines As String() = doc.Text.Split(ChrW(10))
