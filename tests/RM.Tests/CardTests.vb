@@ -10,8 +10,6 @@ Imports System.Reflection
 Public Class CardTests
     Implements IDisposable
 
-    Private Shared ReadOnly DbFile As String = Path.Combine(Application.StartupPath, "RM.db3")
-    Private Shared ReadOnly Db As String = "Data Source=" & DbFile & ";Password=rm321"
     Private WithEvents Clock As New Timer With {.Interval = 150}
     Private ReadOnly Answers As New Queue(Of Func(Of Form, Boolean))
     Private ReadOnly Seen As New List(Of String)
@@ -70,57 +68,15 @@ Public Class CardTests
                         End Function)
     End Sub
 
-    Private Shared Sub Exec(ParamArray sql() As String)
-        Using cn As New SQLiteConnection(Db)
-            cn.Open()
-            For Each s In sql
-                Call New SQLiteCommand(s, cn).ExecuteNonQuery()
-            Next
-        End Using
-    End Sub
-
-    Private Shared Function Rows(sql As String) As List(Of String)
-        Dim result As New List(Of String)
-        Using cn As New SQLiteConnection(Db)
-            cn.Open()
-            Using rd = New SQLiteCommand(sql, cn).ExecuteReader()
-                While rd.Read()
-                    Dim cells As New List(Of String)
-                    For i = 0 To rd.FieldCount - 1
-                        cells.Add(rd(i).ToString())
-                    Next
-                    result.Add(String.Join("|", cells))
-                End While
-            End Using
-        End Using
-        Return result
-    End Function
-
     ''' <summary>
     ''' A fresh RM.db3 from the schema (encrypted as the first start leaves it), the processor
     ''' chosen in Setup, one line on the sale ticket and "Charge" picked on the sale screen.
     ''' </summary>
     Private Sub NewCardSale(processor As String, ParamArray settings() As String)
-        Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        Do Until File.Exists(Path.Combine(dir.FullName, "src", "RM.schema.sql"))
-            dir = dir.Parent
-        Loop
-        SQLiteConnection.ClearAllPools()
-        File.Delete(DbFile)
-        Dim start As New ProcessStartInfo("sqlite3", "-bail """ & DbFile & """") With {.UseShellExecute = False, .RedirectStandardInput = True}
-        Using sqlite3 As Process = Process.Start(start)
-            sqlite3.StandardInput.Write(File.ReadAllText(Path.Combine(dir.FullName, "src", "RM.schema.sql")))
-            sqlite3.StandardInput.Close()
-            sqlite3.WaitForExit()
-        End Using
-        Using cn As New SQLiteConnection("Data Source=" & DbFile)
-            cn.Open()
-            cn.ChangePassword("rm321")
-        End Using
-        RM.Module1.dbpath = Application.StartupPath & "\RM.db3"
-        Exec("UPDATE Setup SET CCProcessing = '" & processor & "', CustInfo = 0, InvNum = 41",
-             "INSERT INTO SalesGrid (Description, ItemID, Qty, price) VALUES ('Coffee', 'A1', 1, 15)")
-        Exec(settings)
+        FormsCTestData.MakeDatabase()
+        FormsCTestData.Run("UPDATE Setup SET CCProcessing = '" & processor & "', CustInfo = 0, InvNum = 41",
+                           "INSERT INTO SalesGrid (Description, ItemID, Qty, price) VALUES ('Coffee', 'A1', 1, 15)")
+        FormsCTestData.Run(settings)
         StartSaleScreen()
         RM.Module1.CCProcessing = processor
         RM.Module1.Decimals1 = 2
@@ -176,14 +132,14 @@ Public Class CardTests
         Press(Of RM.XCHARGE)("Button17")
         Tender()
         Assert.Equal("XCHARGE.Button17", Seen(0))
-        Assert.Equal({"42|CC:****1111 Approval:"}, Rows("SELECT invoiceid, substr(payment, 1, 21) FROM Invoice"))
-        Assert.Equal({"X-Charge|MID7|shop1|15.00|42|Ann|1111|SUCCESS"}, Rows("SELECT Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, ErrorMessage FROM CCTransactionLog"))
+        Assert.Equal({"42|CC:****1111 Approval:"}, FormsCTestData.Rows("SELECT invoiceid, substr(payment, 1, 21) FROM Invoice"))
+        Assert.Equal({"X-Charge|MID7|shop1|15.00|42|Ann|1111|SUCCESS"}, FormsCTestData.Rows("SELECT Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, ErrorMessage FROM CCTransactionLog"))
     End Sub
 
     ''' <summary>Presses the button once the processor has answered (the log has its row).</summary>
     Private Sub PressWhenLogged(Of T As Form)(button As String)
         Answers.Enqueue(Function(f)
-                            If Not TypeOf f Is T OrElse Rows("SELECT 1 FROM CCTransactionLog").Count = 0 Then Return False
+                            If Not TypeOf f Is T OrElse FormsCTestData.Rows("SELECT 1 FROM CCTransactionLog").Count = 0 Then Return False
                             Seen.Add(GetType(T).Name & "." & button)
                             Dim b As Button = f.GetType().GetField("_" & button, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
                             f.BeginInvoke(New Action(AddressOf b.PerformClick))
@@ -199,8 +155,8 @@ Public Class CardTests
         PressWhenLogged(Of RM.XCHARGE)("Button22")
         Tender()
         Assert.Equal({"XCHARGE.Button17", "XCHARGE.Button22"}, Seen)
-        Assert.Empty(Rows("SELECT * FROM Invoice"))
-        Assert.Equal({"X-Charge|DECLINED"}, Rows("SELECT Integration, ErrorMessage FROM CCTransactionLog"))
+        Assert.Empty(FormsCTestData.Rows("SELECT * FROM Invoice"))
+        Assert.Equal({"X-Charge|DECLINED"}, FormsCTestData.Rows("SELECT Integration, ErrorMessage FROM CCTransactionLog"))
     End Sub
 
     <Fact>
@@ -209,10 +165,10 @@ Public Class CardTests
         Press(Of RM.MercuryPay)("Button17")
         Tender()
         Assert.Equal("MercuryPay.Button17", Seen(0))
-        Dim invoice = Rows("SELECT invoiceid, payment FROM Invoice")
+        Dim invoice = FormsCTestData.Rows("SELECT invoiceid, payment FROM Invoice")
         Assert.Single(invoice)
         Assert.Matches("^42\|CC:\*\*\*\*1111 Auth:\d{6} Ref#:42 Rec#:\d+$", invoice(0))
-        Assert.Equal({"MercuryPay|MID7|shop1|15.00|42|Ann|1111|Approved"}, Rows("SELECT Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, ErrorCode FROM CCTransactionLog"))
+        Assert.Equal({"MercuryPay|MID7|shop1|15.00|42|Ann|1111|Approved"}, FormsCTestData.Rows("SELECT Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, ErrorCode FROM CCTransactionLog"))
     End Sub
 
     ''' <summary>
@@ -234,8 +190,8 @@ Public Class CardTests
         Tender()
         Assert.StartsWith("PCCharge integration fee: UNPAID", unpaid)
         Assert.Contains("MsgBox:Information:You need to pay the integration fee," & vbNewLine & "before you can use the PCCharge integration to this software!", Seen)
-        Assert.Empty(Rows("SELECT * FROM Invoice"))
-        Assert.Empty(Rows("SELECT * FROM CCTransactionLog"))
+        Assert.Empty(FormsCTestData.Rows("SELECT * FROM Invoice"))
+        Assert.Empty(FormsCTestData.Rows("SELECT * FROM CCTransactionLog"))
     End Sub
 
     <Fact>
@@ -244,10 +200,10 @@ Public Class CardTests
         Press(Of RM.ChargeItPro)("Button17")
         Tender()
         Assert.Equal("ChargeItPro.Button17", Seen(0))
-        Dim invoice = Rows("SELECT invoiceid, payment FROM Invoice")
+        Dim invoice = FormsCTestData.Rows("SELECT invoiceid, payment FROM Invoice")
         Assert.Single(invoice)
         Assert.Matches("^42\|CC:\*\*\*\*1111 Approval:\d{6} UniqueTransID:CIP\d{16}$", invoice(0))
-        Assert.Equal({"ChargeItPro|shop1|15.00|42|Ann|1111|APPROVED"}, Rows("SELECT Integration, UserID, Amount, Invoice, Employee, Last4Digits, ErrorCode FROM CCTransactionLog"))
+        Assert.Equal({"ChargeItPro|shop1|15.00|42|Ann|1111|APPROVED"}, FormsCTestData.Rows("SELECT Integration, UserID, Amount, Invoice, Employee, Last4Digits, ErrorCode FROM CCTransactionLog"))
     End Sub
 
     <Fact>
@@ -256,10 +212,10 @@ Public Class CardTests
         Press(Of RM.MercuryPay2)("Button17")
         Tender()
         Assert.Equal("MercuryPay2.Button17", Seen(0))
-        Dim invoice = Rows("SELECT invoiceid, payment FROM Invoice")
+        Dim invoice = FormsCTestData.Rows("SELECT invoiceid, payment FROM Invoice")
         Assert.Single(invoice)
         Assert.Matches("^42\|CC:\*\*\*\*1111 Auth:\d{6} Ref#:\d{16}$", invoice(0))
-        Assert.Equal({"MercuryPay2|T100|SN555|15.00|42|Ann|1111|Approved"}, Rows("SELECT Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, ErrorCode FROM CCTransactionLog"))
+        Assert.Equal({"MercuryPay2|T100|SN555|15.00|42|Ann|1111|Approved"}, FormsCTestData.Rows("SELECT Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, ErrorCode FROM CCTransactionLog"))
     End Sub
 
     ''' <summary>MerchantWARE's terminal path (Genius): the request goes to CayGen beside the program.</summary>
@@ -269,10 +225,10 @@ Public Class CardTests
         Press(Of RM.MerchantWARE)("Button19")
         Tender()
         Assert.Equal("MerchantWARE.Button19", Seen(0))
-        Dim invoice = Rows("SELECT invoiceid, payment FROM Invoice")
+        Dim invoice = FormsCTestData.Rows("SELECT invoiceid, payment FROM Invoice")
         Assert.Single(invoice)
         Assert.Matches("^42\|CC:\*\*\*\*1111 AuthCode:\d{6} RefNum:\d{10}$", invoice(0))
-        Assert.Single(Rows("SELECT * FROM CCTransactionLog"))
+        Assert.Single(FormsCTestData.Rows("SELECT * FROM CCTransactionLog"))
     End Sub
 
     ''' <summary>Setup > Credit Card Processing Setup: the choice is kept in Setup and in CCProcessing.</summary>
@@ -290,7 +246,7 @@ Public Class CardTests
         f.Button1.PerformClick()
         Clock.Stop()
         Assert.Equal("Mercury2", RM.Module1.CCProcessing)
-        Assert.Equal({"Mercury2"}, Rows("SELECT CCProcessing FROM Setup"))
+        Assert.Equal({"Mercury2"}, FormsCTestData.Rows("SELECT CCProcessing FROM Setup"))
     End Sub
 
 End Class

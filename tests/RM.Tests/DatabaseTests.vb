@@ -8,24 +8,6 @@ Public Class DatabaseTests
 
     Private Shared ReadOnly DbFile As String = Path.Combine(Application.StartupPath, "RM.db3")
 
-    ''' <summary>Makes a plain RM.db3 beside the program from the schema file, with sqlite3.</summary>
-    Private Shared Sub MakeDatabaseFromSchema()
-        Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        Do Until File.Exists(Path.Combine(dir.FullName, "src", "RM.schema.sql"))
-            dir = dir.Parent
-        Loop
-        SQLiteConnection.ClearAllPools()
-        File.Delete(DbFile)
-        Dim start As New ProcessStartInfo("sqlite3", "-bail """ & DbFile & """") With {.UseShellExecute = False, .RedirectStandardInput = True}
-        Using sqlite3 As Process = Process.Start(start)
-            sqlite3.StandardInput.Write(File.ReadAllText(Path.Combine(dir.FullName, "src", "RM.schema.sql")))
-            sqlite3.StandardInput.Close()
-            sqlite3.WaitForExit()
-            Assert.Equal(0, sqlite3.ExitCode)
-        End Using
-        RM.Module1.dbpath = Application.StartupPath & "\RM.db3"
-    End Sub
-
     ''' <summary>Every table as "name: column type notnull default pk, ..." in lower case, sorted.</summary>
     Private Shared Function Tables(cn As SQLiteConnection) As List(Of String)
         Dim names As New List(Of String)
@@ -51,7 +33,7 @@ Public Class DatabaseTests
     ''' </summary>
     <Fact>
     Public Sub SchemaFile_UpgradeLadderAndRepair_BringItBackToItself()
-        MakeDatabaseFromSchema()
+        FormsCTestData.MakePlainDatabase()
         Dim schema As List(Of String)
         ' The first start encrypts the plain file (Form1_Load); the ladder's connections carry the key.
         Using cn As New SQLiteConnection("Data Source=" & DbFile)

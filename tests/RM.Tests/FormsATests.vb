@@ -6,8 +6,6 @@ Imports System.Reflection
 ''' </summary>
 Public Class FormsATests
 
-    Private Shared ReadOnly DbFile As String = Path.Combine(Application.StartupPath, "RM.db3")
-
     ''' <summary>
     ''' A fresh RM.db3 from src/RM.schema.sql, encrypted as the first start leaves it, the manager
     ''' logged in, and no form of an earlier test left open.
@@ -16,30 +14,10 @@ Public Class FormsATests
         For Each f As Form In New ArrayList(Application.OpenForms)
             f.Close()
         Next
-        Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        Do Until File.Exists(Path.Combine(dir.FullName, "src", "RM.schema.sql"))
-            dir = dir.Parent
-        Loop
-        SQLiteConnection.ClearAllPools()
-        File.Delete(DbFile)
-        Using cn As New SQLiteConnection("Data Source=" & DbFile)
-            cn.Open()
-            Call New SQLiteCommand(File.ReadAllText(Path.Combine(dir.FullName, "src", "RM.schema.sql")), cn).ExecuteNonQuery()
-            For Each s In sql
-                Call New SQLiteCommand(s, cn).ExecuteNonQuery()
-            Next
-            cn.ChangePassword("rm321")
-        End Using
-        RM.Module1.dbpath = Application.StartupPath & "\RM.db3"
-        RM.Module1.LogIn = Scalar("SELECT ManagerPass FROM Setup").ToString()
+        FormsCTestData.MakeDatabase()
+        FormsCTestData.Run(sql)
+        RM.Module1.LogIn = FormsCTestData.Scalar("SELECT ManagerPass FROM Setup").ToString()
     End Sub
-
-    Private Shared Function Scalar(sql As String) As Object
-        Using cn As New SQLiteConnection("Data Source=" & DbFile & ";Password=rm321")
-            cn.Open()
-            Return New SQLiteCommand(sql, cn).ExecuteScalar()
-        End Using
-    End Function
 
     Private Shared Function Centered(f As Form) As Boolean
         Dim screenSize = Screen.PrimaryScreen.Bounds.Size
@@ -53,7 +31,7 @@ Public Class FormsATests
         Dim f = RM.My.MyProject.Forms.Form2
         Assert.True(f.Visible)
         Assert.Equal(CStr(Today), f.Text4.Text)
-        Assert.Equal(CLng(Scalar("SELECT COUNT(*) FROM Markup")), CLng(f.Combo1.Items.Count))
+        Assert.Equal(CLng(FormsCTestData.Scalar("SELECT COUNT(*) FROM Markup")), CLng(f.Combo1.Items.Count))
     End Sub
 
     <Fact>
@@ -149,13 +127,13 @@ Public Class FormsATests
         RM.My.MyProject.Forms.Form1.ci_Click(Nothing, EventArgs.Empty)
         Dim f = RM.My.MyProject.Forms.Form21
         Assert.True(f.Visible)
-        Dim newId = CLng(Scalar("SELECT CustNum FROM Setup")) + 1
+        Dim newId = CLng(FormsCTestData.Scalar("SELECT CustNum FROM Setup")) + 1
         f.Text1.Text = "Bob"
         f.Text2.Text = "Ray"
         f.Text3.Text = "555-0199"
         f.Button20_Click(Nothing, EventArgs.Empty)
-        Assert.Equal(newId, CLng(Scalar("SELECT customerid FROM Customer WHERE home = '555-0199' AND FName = 'Bob' AND Lname = 'Ray'")))
-        Assert.Equal(newId, CLng(Scalar("SELECT CustNum FROM Setup")))
+        Assert.Equal(newId, CLng(FormsCTestData.Scalar("SELECT customerid FROM Customer WHERE home = '555-0199' AND FName = 'Bob' AND Lname = 'Ray'")))
+        Assert.Equal(newId, CLng(FormsCTestData.Scalar("SELECT CustNum FROM Setup")))
         Dim clearAll = GetType(RM.Form21).GetMethod("Button17_Click", BindingFlags.Instance Or BindingFlags.NonPublic)
         clearAll.Invoke(f, {Nothing, EventArgs.Empty})
         Assert.Equal("", f.Text4.Text)

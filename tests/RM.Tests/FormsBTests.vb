@@ -7,34 +7,13 @@ Imports System.Reflection
 Public Class FormsBTests
     Implements IDisposable
 
-    Private Shared ReadOnly DbFile As String = Path.Combine(Application.StartupPath, "RM.db3")
     Private ReadOnly Main As RM.Form1
 
-    ''' <summary>
-    ''' A database made from src/RM.schema.sql with sqlite3, then the given SQL, then keyed with the
-    ''' program's own password (the key its connection strings carry).
-    ''' </summary>
+    ''' <summary>A fresh database (FormsCTestData.MakeDatabase) with the given SQL run in it.</summary>
     Private Shared Sub FreshDatabase(ParamArray sql() As String)
-        Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        Do Until File.Exists(Path.Combine(dir.FullName, "src", "RM.schema.sql"))
-            dir = dir.Parent
-        Loop
-        SQLiteConnection.ClearAllPools()
-        File.Delete(DbFile)
-        Dim start As New ProcessStartInfo("sqlite3", "-bail """ & DbFile & """") With {.UseShellExecute = False, .RedirectStandardInput = True}
-        Using sqlite3 As Process = Process.Start(start)
-            sqlite3.StandardInput.Write(File.ReadAllText(Path.Combine(dir.FullName, "src", "RM.schema.sql")))
-            sqlite3.StandardInput.Write(String.Join(";" & vbLf, sql) & ";" & vbLf)
-            sqlite3.StandardInput.Close()
-            sqlite3.WaitForExit()
-            Assert.Equal(0, sqlite3.ExitCode)
-        End Using
-        RM.Module1.dbpath = Application.StartupPath & "\RM.db3"
+        FormsCTestData.MakeDatabase()
+        FormsCTestData.Run(sql)
         RM.Module1.OpenSetup()
-        Using cn As New SQLiteConnection("Data Source=" & DbFile)
-            cn.Open()
-            cn.ChangePassword(New SQLiteConnectionStringBuilder(RM.Module1.SQLConnectionString).Password)
-        End Using
     End Sub
 
     Private Shared Function Open(name As String) As Form

@@ -116,13 +116,14 @@ Public Class ReservationsTests
 End Class
 
 ''' <summary>
-''' Shared by the tests of Form22, Form64, MerchantWARE, Form17 and Form1's window images.
+''' Shared by the test classes: the fresh database, its queries, and events and dialogs raised as
+''' the user would.
 ''' </summary>
 Friend Module FormsCTestData
     Private ReadOnly DbFile As String = Path.Combine(Application.StartupPath, "RM.db3")
 
-    ''' <summary>A fresh RM.db3 from src/RM.schema.sql, keyed as Form1_Load leaves it.</summary>
-    Sub MakeDatabase()
+    ''' <summary>A plain RM.db3 beside the program, made from src/RM.schema.sql with sqlite3.</summary>
+    Sub MakePlainDatabase()
         Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
         Do Until File.Exists(Path.Combine(dir.FullName, "src", "RM.schema.sql"))
             dir = dir.Parent
@@ -134,12 +135,18 @@ Friend Module FormsCTestData
             sqlite3.StandardInput.Write(File.ReadAllText(Path.Combine(dir.FullName, "src", "RM.schema.sql")))
             sqlite3.StandardInput.Close()
             sqlite3.WaitForExit()
+            Assert.Equal(0, sqlite3.ExitCode)
         End Using
+        RM.Module1.dbpath = Application.StartupPath & "\RM.db3"
+    End Sub
+
+    ''' <summary>A fresh RM.db3 from src/RM.schema.sql, keyed as Form1_Load leaves it.</summary>
+    Sub MakeDatabase()
+        MakePlainDatabase()
         Using cn As New SQLiteConnection("Data Source=" & DbFile)
             cn.Open()
             cn.ChangePassword("rm321")
         End Using
-        RM.Module1.dbpath = Application.StartupPath & "\RM.db3"
         RM.Module1.AutoCompleteSetting = True
         RM.Module1.AutoComplete = True
     End Sub
@@ -158,6 +165,24 @@ Friend Module FormsCTestData
             cn.Open()
             Return New SQLiteCommand(sql, cn).ExecuteScalar()
         End Using
+    End Function
+
+    ''' <summary>The rows of a query, each as its values joined by "|".</summary>
+    Function Rows(sql As String) As List(Of String)
+        Dim result As New List(Of String)
+        Using cn As New SQLiteConnection("Data Source=" & DbFile & ";Password=rm321")
+            cn.Open()
+            Using rd = New SQLiteCommand(sql, cn).ExecuteReader()
+                While rd.Read()
+                    Dim values As New List(Of String)
+                    For i = 0 To rd.FieldCount - 1
+                        values.Add(rd(i).ToString())
+                    Next
+                    result.Add(String.Join("|", values))
+                End While
+            End Using
+        End Using
+        Return result
     End Function
 
     ''' <summary>Raises an event of a control as the user would (OnClick, OnLeave...).</summary>

@@ -88,19 +88,6 @@ Public Class SaleTests
         Return Main.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("ItemID").Value.ToString() & " " & FormatNumber(r.Cells("price").Value, 2)).ToArray()
     End Function
 
-    Private Shared Function Rows(sql As String) As String()
-        Dim result As New List(Of String)
-        Using cn As New SQLiteConnection("Data Source=" & Path.Combine(Application.StartupPath, "RM.db3") & ";Password=rm321")
-            cn.Open()
-            Using rd = New SQLiteCommand(sql, cn).ExecuteReader()
-                While rd.Read()
-                    result.Add(String.Join("|", Enumerable.Range(0, rd.FieldCount).Select(Function(i) rd(i).ToString())))
-                End While
-            End Using
-        End Using
-        Return result.ToArray()
-    End Function
-
     Private Shared Function Printed() As String()
         Return RM.Module1.SharePrinter.Printer.LastDocument.Text.Split(ChrW(10))
     End Function
@@ -143,9 +130,9 @@ Public Class SaleTests
         FormsCTestData.Click(Main.Button10)
 
         Assert.Equal({"Please collect: 5.00, and enter the collected amount below :|5.00|5.00", "MsgBox:Thank you!"}, Dialogs.Seen)
-        Assert.Equal({"1|Cash|False"}, Rows("SELECT InvoiceID, Payment, Refunded FROM Invoice"))
-        Assert.Equal({"1|1|APL1|1|3|8", "1|2|BRD2|1|2|0"}, Rows("SELECT InvoiceID, LineID, ItemID, Qty, Price, Tax FROM [Cross] ORDER BY LineID"))
-        Assert.Equal({"APL1|9", "BRD2|4"}, Rows("SELECT ItemID, Stock FROM Inventory ORDER BY ItemID"))
+        Assert.Equal({"1|Cash|False"}, FormsCTestData.Rows("SELECT InvoiceID, Payment, Refunded FROM Invoice"))
+        Assert.Equal({"1|1|APL1|1|3|8", "1|2|BRD2|1|2|0"}, FormsCTestData.Rows("SELECT InvoiceID, LineID, ItemID, Qty, Price, Tax FROM [Cross] ORDER BY LineID"))
+        Assert.Equal({"APL1|9", "BRD2|4"}, FormsCTestData.Rows("SELECT ItemID, Stock FROM Inventory ORDER BY ItemID"))
         Dim receipt = Printed()
         Assert.Contains("Invoice # 1", receipt.First(Function(l) l.StartsWith("Invoice #")))
         Assert.Contains("Apple pie", receipt)
@@ -231,7 +218,7 @@ Public Class SaleTests
         Dialogs.Type(Of RM.Form43)("0")
         FormsCTestData.Click(Main.Button9)
         Assert.Equal({"GIFTBOX 4.25"}, Ticket())
-        Assert.Equal({"GIFTBOX|Gift box|CUSTOM"}, Rows("SELECT ItemID, ItemDescription, Class FROM Inventory WHERE ItemID = 'GIFTBOX'"))
+        Assert.Equal({"GIFTBOX|Gift box|CUSTOM"}, FormsCTestData.Rows("SELECT ItemID, ItemDescription, Class FROM Inventory WHERE ItemID = 'GIFTBOX'"))
     End Sub
 
     <Fact>
@@ -242,7 +229,7 @@ Public Class SaleTests
         SelectLine(1)
         FormsCTestData.Click(Main.Button5)
         Assert.Equal({"APL1 3.00"}, Ticket())
-        Assert.Equal({"APL1|9", "BRD2|5"}, Rows("SELECT ItemID, Stock FROM Inventory ORDER BY ItemID"))
+        Assert.Equal({"APL1|9", "BRD2|5"}, FormsCTestData.Rows("SELECT ItemID, Stock FROM Inventory ORDER BY ItemID"))
     End Sub
 
     <Fact>
@@ -252,7 +239,7 @@ Public Class SaleTests
         Ring("BRD2")
         Key(Keys.F2)
         Assert.Equal(0, Main.DataGridView1.RowCount)
-        Assert.Equal({"APL1|10", "BRD2|5"}, Rows("SELECT ItemID, Stock FROM Inventory ORDER BY ItemID"))
+        Assert.Equal({"APL1|10", "BRD2|5"}, FormsCTestData.Rows("SELECT ItemID, Stock FROM Inventory ORDER BY ItemID"))
     End Sub
 
     <Fact>
@@ -287,8 +274,8 @@ Public Class SaleTests
         Dialogs.CloseMessage()
         Dialogs.Press(Of RM.Form5)("Button1")
         FormsCTestData.Click(Main.Button10)
-        Assert.Equal({"1|CHK: 1042"}, Rows("SELECT InvoiceID, Payment FROM Invoice"))
-        Assert.Equal({"1|APL1|3"}, Rows("SELECT InvoiceID, ItemID, Price FROM [Cross]"))
+        Assert.Equal({"1|CHK: 1042"}, FormsCTestData.Rows("SELECT InvoiceID, Payment FROM Invoice"))
+        Assert.Equal({"1|APL1|3"}, FormsCTestData.Rows("SELECT InvoiceID, ItemID, Price FROM [Cross]"))
     End Sub
 
     ''' <summary>
@@ -331,10 +318,10 @@ Public Class SaleTests
         Dialogs.Press(Of RM.Form44)("Button9")
         Dialogs.CloseMessage()
         FormsCTestData.Click(f.Button2)
-        Assert.Equal({"1|1|APL1|3", "1|2|BRD2|2", "1|3|APL1|-3", "1|4|BRD2|-2"}, Rows("SELECT InvoiceID, LineID, ItemID, Price FROM [Cross] ORDER BY LineID"))
-        Assert.Equal({"APL1|10", "BRD2|5"}, Rows("SELECT ItemID, Stock FROM Inventory ORDER BY ItemID"))
-        Assert.Equal({"5|1"}, Rows("SELECT Amount, invoiceid FROM Refunds"))
-        Assert.Equal({"True"}, Rows("SELECT Refunded FROM Invoice"))
+        Assert.Equal({"1|1|APL1|3", "1|2|BRD2|2", "1|3|APL1|-3", "1|4|BRD2|-2"}, FormsCTestData.Rows("SELECT InvoiceID, LineID, ItemID, Price FROM [Cross] ORDER BY LineID"))
+        Assert.Equal({"APL1|10", "BRD2|5"}, FormsCTestData.Rows("SELECT ItemID, Stock FROM Inventory ORDER BY ItemID"))
+        Assert.Equal({"5|1"}, FormsCTestData.Rows("SELECT Amount, invoiceid FROM Refunds"))
+        Assert.Equal({"True"}, FormsCTestData.Rows("SELECT Refunded FROM Invoice"))
     End Sub
 
     Private Sub PointTheBackupAtATempFolder()
@@ -351,7 +338,7 @@ Public Class SaleTests
         Ring("APL1")
         Main.ext.PerformClick()
         Assert.True(Started.IsDisposed)
-        Assert.Equal({"APL1|10"}, Rows("SELECT ItemID, Stock FROM Inventory WHERE ItemID = 'APL1'"))
+        Assert.Equal({"APL1|10"}, FormsCTestData.Rows("SELECT ItemID, Stock FROM Inventory WHERE ItemID = 'APL1'"))
         Dim copy = Assert.Single(Directory.GetFiles(Backups, "RM_Backup_*.db3"))
         Assert.Equal(New FileInfo(Path.Combine(Application.StartupPath, "RM.db3")).Length, New FileInfo(copy).Length)
     End Sub

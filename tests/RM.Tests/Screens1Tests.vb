@@ -12,49 +12,15 @@ Public Class Screens1Tests
     ''' it is the station's and the shared database (dbpath) at once, with a few items and a table.
     ''' </summary>
     Private Shared Sub FreshDatabase()
-        Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        Do Until File.Exists(Path.Combine(dir.FullName, "src", "RM.schema.sql"))
-            dir = dir.Parent
-        Loop
-        SQLiteConnection.ClearAllPools()
-        File.Delete(Path.Combine(Application.StartupPath, "RM.db3"))
-        RM.Module1.dbpath = Application.StartupPath & "\RM.db3"
-        Exec(File.ReadAllText(Path.Combine(dir.FullName, "src", "RM.schema.sql")))
-        Exec("INSERT INTO Inventory (ItemID, ItemDescription, SupplyPrice, markup, Class, Stock, Lsa, lsan, dtq) VALUES " &
-             "('COKE', 'Coca Cola can', 0.5, 100, 'DRINKS', 4, 1, 10, 0), ('BURGER', 'Cheese burger', 2, 150, 'FOOD', 20, 0, 50, 0), " &
-             "('FRIES', 'French fries', 1, 200, 'FOOD', 5, 1, 5, 0), ('WATER', 'Water bottle', 0.25, 300, 'DRINKS', 30, 1, 5, 0), ('TIP', 'Tip', 0, 0, 'TIP', 0, 0, 0, 1)")
-        Exec("INSERT INTO Markup (Class, Tax, Tax2) VALUES ('DRINKS', 0, 0), ('FOOD', 0, 0)")
+        FormsCTestData.MakeDatabase()
+        FormsCTestData.Run("INSERT INTO Inventory (ItemID, ItemDescription, SupplyPrice, markup, Class, Stock, Lsa, lsan, dtq) VALUES " &
+                           "('COKE', 'Coca Cola can', 0.5, 100, 'DRINKS', 4, 1, 10, 0), ('BURGER', 'Cheese burger', 2, 150, 'FOOD', 20, 0, 50, 0), " &
+                           "('FRIES', 'French fries', 1, 200, 'FOOD', 5, 1, 5, 0), ('WATER', 'Water bottle', 0.25, 300, 'DRINKS', 30, 1, 5, 0), ('TIP', 'Tip', 0, 0, 'TIP', 0, 0, 0, 1)")
+        FormsCTestData.Run("INSERT INTO Markup (Class, Tax, Tax2) VALUES ('DRINKS', 0, 0), ('FOOD', 0, 0)")
         RM.Module1.Decimals1 = 2
         RM.Module1.sign = "$"
         RM.Module1.LogIn = "123"
     End Sub
-
-    Private Shared Sub Exec(sql As String)
-        RM.Module1.OpenSetupNT()
-        Using cn As New SQLiteConnection(RM.Module1.SQLConnectionString)
-            cn.Open()
-            Call New SQLiteCommand(sql, cn).ExecuteNonQuery()
-        End Using
-    End Sub
-
-    ''' <summary>The rows of a query, each as its values joined by "|".</summary>
-    Private Shared Function Rows(sql As String) As List(Of String)
-        Dim result As New List(Of String)
-        RM.Module1.OpenSetupNT()
-        Using cn As New SQLiteConnection(RM.Module1.SQLConnectionString)
-            cn.Open()
-            Using rd = New SQLiteCommand(sql, cn).ExecuteReader()
-                While rd.Read()
-                    Dim values As New List(Of String)
-                    For i = 0 To rd.FieldCount - 1
-                        values.Add(rd(i).ToString())
-                    Next
-                    result.Add(String.Join("|", values))
-                End While
-            End Using
-        End Using
-        Return result
-    End Function
 
     ''' <summary>Runs a form's event handler as its control's event would.</summary>
     Private Shared Sub Raise(target As Object, handler As String)
@@ -104,7 +70,7 @@ Public Class Screens1Tests
     <Fact>
     Public Sub BrowseCustomers_ListsTheCustomerTableToTheManager()
         FreshDatabase()
-        Exec("INSERT INTO Customer (CustomerID, FName, LName) VALUES (7, 'Mary', 'Jones')")
+        FormsCTestData.Run("INSERT INTO Customer (CustomerID, FName, LName) VALUES (7, 'Mary', 'Jones')")
         Using main As New RM.Form1()
             main.bcd_Click(Nothing, EventArgs.Empty)
         End Using
@@ -190,13 +156,13 @@ Public Class Screens1Tests
             IO.File.Delete(file)
         End Try
         Assert.Equal({"COKE|Coke can|0.6|100|DRINKS|12|False", "TEA|Iced tea|0.4|150|none|24|False"},
-                     Rows("SELECT ItemID, ItemDescription, SupplyPrice, markup, Class, Stock, dtq FROM Inventory WHERE ItemID IN ('COKE', 'TEA', 'NEVER') ORDER BY ItemID"))
+                     FormsCTestData.Rows("SELECT ItemID, ItemDescription, SupplyPrice, markup, Class, Stock, dtq FROM Inventory WHERE ItemID IN ('COKE', 'TEA', 'NEVER') ORDER BY ItemID"))
     End Sub
 
     <Fact>
     Public Sub CustomerImport_GivesEachCustomerTheNextCustomerNumber()
         FreshDatabase()
-        Exec("UPDATE Setup SET CustNum = 41")
+        FormsCTestData.Run("UPDATE Setup SET CustNum = 41")
         Dim file As String = Workbook("FName,LName,Cell,Carrier", "Mary,Jones,555-1234,@vtext.com", "Bob,,,")
         Using main As New RM.Form1()
             Raise(main, "ImportCustomerInfoFromExcelToolStripMenuItem_Click")
@@ -209,8 +175,8 @@ Public Class Screens1Tests
             IO.File.Delete(file)
         End Try
         Assert.Equal({"42|Mary|Jones|555-1234|@vtext.com|none", "43|Bob|none|none|none|none"},
-                     Rows("SELECT CustomerID, FName, LName, cell, Carrier, Home FROM Customer WHERE CustomerID > 0 ORDER BY CustomerID"))
-        Assert.Equal({"43"}, Rows("SELECT CustNum FROM Setup"))
+                     FormsCTestData.Rows("SELECT CustomerID, FName, LName, cell, Carrier, Home FROM Customer WHERE CustomerID > 0 ORDER BY CustomerID"))
+        Assert.Equal({"43"}, FormsCTestData.Rows("SELECT CustNum FROM Setup"))
     End Sub
 
     <Fact>
@@ -230,8 +196,8 @@ Public Class Screens1Tests
         Finally
             f.Close()
         End Try
-        Assert.Equal({"CPN10|Ten off|0|10"}, Rows("SELECT cpncode, cpnname, pricedscnt, percentagedscnt FROM Coupons"))
-        Assert.Equal({"1|10% OFF", "2|your whole order"}, Rows("SELECT [lineNo], lntext FROM CouponLines WHERE cpnname = 'Ten off' ORDER BY [lineNo]"))
+        Assert.Equal({"CPN10|Ten off|0|10"}, FormsCTestData.Rows("SELECT cpncode, cpnname, pricedscnt, percentagedscnt FROM Coupons"))
+        Assert.Equal({"1|10% OFF", "2|your whole order"}, FormsCTestData.Rows("SELECT [lineNo], lntext FROM CouponLines WHERE cpnname = 'Ten off' ORDER BY [lineNo]"))
     End Sub
 
     ''' <summary>
@@ -256,7 +222,7 @@ Public Class Screens1Tests
         Finally
             f.Close()
         End Try
-        Assert.Equal({"Summer|0|10"}, Rows("SELECT SaleName, BuyQty, GetPercentageOff FROM AutomatedSales"))
+        Assert.Equal({"Summer|0|10"}, FormsCTestData.Rows("SELECT SaleName, BuyQty, GetPercentageOff FROM AutomatedSales"))
     End Sub
 
     ''' <summary>The sale screen looks items up before coupons, so an item's code can't be a coupon's.</summary>
@@ -268,7 +234,7 @@ Public Class Screens1Tests
             f.Text1.Text = "Free drink" : f.Text2.Text = "coke" : f.Text3.Text = "1" : f.Text4.Text = "0"
             Assert.Equal({"Error"}, FormsCTestData.DialogsShownBy(Sub() Raise(f, "Button1_Click")))
         End Using
-        Assert.Empty(Rows("SELECT * FROM Coupons"))
+        Assert.Empty(FormsCTestData.Rows("SELECT * FROM Coupons"))
     End Sub
 
     ''' <summary>
@@ -278,7 +244,7 @@ Public Class Screens1Tests
     <Fact>
     Public Sub CouponRules_AreReadByTheSaleScreensCouponCheck()
         FreshDatabase()
-        Exec("INSERT INTO Coupons (cpncode, cpnname, pricedscnt, percentagedscnt) VALUES ('CPN10', 'Ten off', 0, 10)")
+        FormsCTestData.Run("INSERT INTO Coupons (cpncode, cpnname, pricedscnt, percentagedscnt) VALUES ('CPN10', 'Ten off', 0, 10)")
         Using main As New RM.Form1()
             main.CR_Click(Nothing, EventArgs.Empty)
         End Using
@@ -312,9 +278,9 @@ Public Class Screens1Tests
     <Fact>
     Public Sub CouponPrinting_PrintsTheLinesAndTheBarcode()
         FreshDatabase()
-        Exec("INSERT INTO Coupons (cpncode, cpnname, pricedscnt, percentagedscnt, brcdfntsize, barcodeAlignment) VALUES ('CPN10', 'Ten off', 0, 10, 24, 'Center')")
-        Exec("INSERT INTO CouponLines (cpnname, [lineNo], lntext, fntsize, fntcolor, fntstyle, fnteffect, fntname, txtalignment, LineSpacing) VALUES " &
-             "('Ten off', 2, 'your whole order', 10, 'Black', 'Regular', 'None', 'Arial', 'Left', 0), ('Ten off', 1, '10% OFF', 14, 'Black', 'Bold', 'None', 'Arial', 'Center', 0)")
+        FormsCTestData.Run("INSERT INTO Coupons (cpncode, cpnname, pricedscnt, percentagedscnt, brcdfntsize, barcodeAlignment) VALUES ('CPN10', 'Ten off', 0, 10, 24, 'Center')")
+        FormsCTestData.Run("INSERT INTO CouponLines (cpnname, [lineNo], lntext, fntsize, fntcolor, fntstyle, fnteffect, fntname, txtalignment, LineSpacing) VALUES " &
+                           "('Ten off', 2, 'your whole order', 10, 'Black', 'Regular', 'None', 'Arial', 'Left', 0), ('Ten off', 1, '10% OFF', 14, 'Black', 'Bold', 'None', 'Arial', 'Center', 0)")
         RM.Module1.printeroff = False
         RM.Module1.ReceiptFontName = "Arial"
         RM.Module1.ReceiptFontSize = 8
@@ -339,7 +305,7 @@ Public Class Screens1Tests
     <Fact>
     Public Sub TestSMS_IsAnEmailToTheCarriersGatewayFromTheSavedAccount()
         FreshDatabase()
-        Exec("UPDATE emailSetup SET email = 'shop@example.com', server = 'smtp.example.com', port = '587', username = 'shop', password = 'x', ssl = 1")
+        FormsCTestData.Run("UPDATE emailSetup SET email = 'shop@example.com', server = 'smtp.example.com', port = '587', username = 'shop', password = 'x', ssl = 1")
         Using f As New RM.SMS()
             f.Show()
             f.Text1.Text = "(555) 123-4567"
@@ -380,8 +346,8 @@ Public Class Screens1Tests
     <Fact>
     Public Sub SplitCheck_TakesTheChosenLinesToTheSaleScreen()
         FreshDatabase()
-        Exec("INSERT INTO TableGrid (tablename, itemno, qty, ItemID, waiter) VALUES ('T4', 1, 2, 'COKE', '7'), ('T4', 2, 1, 'BURGER', '7'), ('T5', 1, 1, 'FRIES', '8')")
-        Exec("INSERT INTO Employee (EmpNumber, EmpFN, EmpLN, EmpPass) VALUES ('7', 'Ann', 'Lee', '777')")
+        FormsCTestData.Run("INSERT INTO TableGrid (tablename, itemno, qty, ItemID, waiter) VALUES ('T4', 1, 2, 'COKE', '7'), ('T4', 2, 1, 'BURGER', '7'), ('T5', 1, 1, 'FRIES', '8')")
+        FormsCTestData.Run("INSERT INTO Employee (EmpNumber, EmpFN, EmpLN, EmpPass) VALUES ('7', 'Ann', 'Lee', '777')")
         RM.Module1.PolePORT = "none"
         Dim table As New RM.Form53()
         table.Text3.Text = "T4"
@@ -392,13 +358,13 @@ Public Class Screens1Tests
         f.DataGridView1.ClearSelection()
         f.DataGridView1.Rows(0).Selected = True
         FormsCTestData.DialogsShownBy(Sub() Raise(f, "Button1_Click"))
-        Assert.Equal({"COKE|2"}, Rows("SELECT ItemID, Qty FROM SalesGrid WHERE Qty > 0"))
+        Assert.Equal({"COKE|2"}, FormsCTestData.Rows("SELECT ItemID, Qty FROM SalesGrid WHERE Qty > 0"))
         ' Put back and taken off again: the stock is what it was.
-        Assert.Equal({"4"}, Rows("SELECT Stock FROM Inventory WHERE ItemID = 'COKE'"))
+        Assert.Equal({"4"}, FormsCTestData.Rows("SELECT Stock FROM Inventory WHERE ItemID = 'COKE'"))
         Assert.True(RM.Module1.FromTable)
         Assert.Equal("T4", RM.Module1.FromTableNo)
         Assert.Equal("7", RM.Module1.salesperson)
-        Assert.Equal(3, Rows("SELECT * FROM TableGrid").Count)
+        Assert.Equal(3, FormsCTestData.Rows("SELECT * FROM TableGrid").Count)
     End Sub
 
 End Class

@@ -11,23 +11,7 @@ Public Class Screens2Tests
 
     ''' <summary>A fresh RM.db3 beside the program, encrypted as the first start leaves it, and the manager logged in.</summary>
     Public Sub New()
-        Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        Do Until File.Exists(Path.Combine(dir.FullName, "src", "RM.schema.sql"))
-            dir = dir.Parent
-        Loop
-        SQLiteConnection.ClearAllPools()
-        File.Delete(DbFile)
-        Dim start As New ProcessStartInfo("sqlite3", "-bail """ & DbFile & """") With {.UseShellExecute = False, .RedirectStandardInput = True}
-        Using sqlite3 As Process = Process.Start(start)
-            sqlite3.StandardInput.Write(File.ReadAllText(Path.Combine(dir.FullName, "src", "RM.schema.sql")))
-            sqlite3.StandardInput.Close()
-            sqlite3.WaitForExit()
-        End Using
-        Using cn As New SQLiteConnection("Data Source=" & DbFile)
-            cn.Open()
-            cn.ChangePassword("rm321")
-        End Using
-        RM.Module1.dbpath = Application.StartupPath & "\RM.db3"
+        FormsCTestData.MakeDatabase()
         RM.Module1.LogIn = "123"
         RM.Module1.Decimals1 = 2
         RM.Module1.sign = "$"
