@@ -58,26 +58,17 @@ Public Class CardTests
                         End Function)
     End Sub
 
-    ''' <summary>Types into Text1 of an input dialog of type T and presses its OK (Button1).</summary>
-    Private Sub Type(Of T As Form)(text As String)
-        Answers.Enqueue(Function(f)
-                            If Not TypeOf f Is T Then Return False
-                            CType(f.Controls("Text1"), TextBox).Text = text
-                            f.BeginInvoke(New Action(AddressOf CType(f.Controls("Button1"), Button).PerformClick))
-                            Return True
-                        End Function)
-    End Sub
-
     ''' <summary>
-    ''' A fresh RM.db3 from the schema (encrypted as the first start leaves it), the processor
-    ''' chosen in Setup, one line on the sale ticket and "Charge" picked on the sale screen.
+    ''' The sale screen as SaleScreenTestData.Start leaves it (its start-up dialogs answered through
+    ''' DialogsTests' queue), then the processor chosen in Setup and one line on the sale ticket.
     ''' </summary>
     Private Sub NewCardSale(processor As String, ParamArray settings() As String)
-        FormsCTestData.MakeDatabase()
+        Using dialogs As New DialogsTests()
+            SaleScreenTestData.Start(dialogs)
+        End Using
         FormsCTestData.Run("UPDATE Setup SET CCProcessing = '" & processor & "', CustInfo = 0, InvNum = 41",
                            "INSERT INTO SalesGrid (Description, ItemID, Qty, price) VALUES ('Coffee', 'A1', 1, 15)")
         FormsCTestData.Run(settings)
-        StartSaleScreen()
         RM.Module1.CCProcessing = processor
         RM.Module1.Decimals1 = 2
         RM.Module1.printeroff = True
@@ -85,27 +76,6 @@ Public Class CardTests
         RM.Module1.drawer = "none"
         RM.Module1.salesperson = "Ann"
         RM.Module1.MultiPayAmnts = ""
-    End Sub
-
-    ''' <summary>
-    ''' The sale screen as the program starts it (Form1_Load: the trial notice, "activate now?",
-    ''' the log-in with the manager password), once for all the tests here.
-    ''' </summary>
-    Private Sub StartSaleScreen()
-        Dim main = RM.My.MyProject.Forms.Form1
-        If main.Visible Then Return
-        Press(Of RM.Form11)("Button2")
-        Press(Of RM.Form44)("Button7")
-        Press(Of RM.Form61)("Button3")
-        Type(Of RM.PassInputForm)("123")
-        Deadline = Date.Now.AddSeconds(60)
-        Clock.Start()
-        main.Show()
-        Do While Answers.Count > 0 AndAlso Date.Now < Deadline
-            Application.DoEvents()
-        Loop
-        Clock.Stop()
-        Seen.Clear()
     End Sub
 
     ''' <summary>

@@ -159,18 +159,24 @@ Public Class CustomersTablesTests
 End Class
 
 ''' <summary>
-''' Shared by CustomersTablesTests and SetupScreensTests.
+''' Shared by the tests run on the sale screen: CustomersTablesTests, SetupScreensTests, SaleTests
+''' and CardTests.
 ''' </summary>
 Friend Module SaleScreenTestData
+
+    ''' <summary>What the log-in prompt showed when the last Start started the sale screen, else Nothing.</summary>
+    Friend LoginPrompt As String
 
     ''' <summary>
     ''' Starts the dialogs' clock and returns the sale screen, started once as the program starts it
     ''' (trial notice: Continue Trial, no key now, log-in with the shipped manager password), then
-    ''' for each test a fresh database, an empty ticket, Cash chosen and no printing.
+    ''' for each test a fresh database with the given SQL run in it, an empty ticket, Cash chosen
+    ''' and no printing.
     ''' </summary>
-    Function Start(dialogs As DialogsTests) As RM.Form1
+    Function Start(dialogs As DialogsTests, ParamArray sql() As String) As RM.Form1
         dialogs.Clock.Start()
         Dim main = RM.My.MyProject.Forms.Form1
+        LoginPrompt = Nothing
         If Not main.Visible Then
             FormsCTestData.MakeDatabase()
             dialogs.Press(Of RM.Form11)("Button2")
@@ -178,8 +184,10 @@ Friend Module SaleScreenTestData
             dialogs.Press(Of RM.Form61)("Button3")
             dialogs.Type(Of RM.PassInputForm)("123")
             main.Show()
+            LoginPrompt = dialogs.Seen.FirstOrDefault()
         End If
         FormsCTestData.MakeDatabase()
+        FormsCTestData.Run(sql)
         FormsCTestData.Click(main.Button7)
         FormsCTestData.Click(main.ImgUnOpt1)
         RM.Module1.printeroff = True

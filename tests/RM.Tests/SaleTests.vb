@@ -9,7 +9,6 @@ Public Class SaleTests
 
     Private ReadOnly Dialogs As New DialogsTests()
     Private Shared Started As RM.Form1
-    Private LoginPrompt As String
     Private Shared ReadOnly Backups As String = Path.Combine(Path.GetTempPath(), "rm_sale_backups")
 
     ''' <summary>Two items as Form2 stores them: APL1 3.00 with 8% tax in it, BRD2 2.00 untaxed.</summary>
@@ -35,27 +34,11 @@ Public Class SaleTests
     End Sub
 
     ''' <summary>
-    ''' Form1 started once as the program starts (trial notice: Continue Trial; no key now; log-in
-    ''' with the shipped manager password), then for each test a fresh database with the two
-    ''' items, an empty ticket and Cash chosen.
+    ''' The sale screen as SaleScreenTestData.Start leaves it (started once as the program starts,
+    ''' then for each test a fresh database, an empty ticket and Cash chosen), with the two items.
     ''' </summary>
     Private Sub Start(ParamArray sql() As String)
-        If Not Main.Visible Then
-            FormsCTestData.MakeDatabase()
-            Dialogs.Press(Of RM.Form11)("Button2")
-            Dialogs.Press(Of RM.Form44)("Button7")
-            Dialogs.Press(Of RM.Form61)("Button3")
-            Dialogs.Type(Of RM.PassInputForm)("123")
-            Main.Show()
-            LoginPrompt = Dialogs.Seen.FirstOrDefault()
-        End If
-        Started = Main
-        FormsCTestData.MakeDatabase()
-        FormsCTestData.Run(Items.Concat(sql).ToArray())
-        FormsCTestData.Click(Main.Button7)
-        FormsCTestData.Click(Main.ImgUnOpt1)
-        RM.Module1.printeroff = True
-        Dialogs.Seen.Clear()
+        Started = SaleScreenTestData.Start(Dialogs, Items.Concat(sql).ToArray())
     End Sub
 
     ''' <summary>Types the code into Item # and presses Enter.</summary>
@@ -104,7 +87,7 @@ Public Class SaleTests
         Assert.False(Main.Label7.Visible)
         Assert.True(RM.Module1.DEMO)
         Assert.Equal("123", RM.Module1.LogIn)
-        Assert.Equal("Please enter a Manager or Employee Password:|123|123", LoginPrompt)
+        Assert.Equal("Please enter a Manager or Employee Password:|123|123", SaleScreenTestData.LoginPrompt)
         Assert.Equal("Your Company's Name Goes Here", Main.label1.Text)
         ' Mono leaves the windows behind a modal dialog disabled when the dialog is only disposed.
         Dim xplat = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
