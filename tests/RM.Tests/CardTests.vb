@@ -46,11 +46,10 @@ Public Class CardTests
         Next
     End Sub
 
-    ''' <summary>Presses a button of the form of type T once it is shown.</summary>
-    Private Sub Press(Of T As Form)(button As String, Optional setup As Action(Of T) = Nothing)
+    ''' <summary>Presses a button of the form of type T once it is shown (and, if given, ready).</summary>
+    Private Sub Press(Of T As Form)(button As String, Optional ready As Func(Of Boolean) = Nothing)
         Answers.Enqueue(Function(f)
-                            If Not TypeOf f Is T Then Return False
-                            If setup IsNot Nothing Then setup(CType(f, T))
+                            If Not TypeOf f Is T OrElse (ready IsNot Nothing AndAlso Not ready()) Then Return False
                             Seen.Add(GetType(T).Name & "." & button)
                             Dim b As Button = f.GetType().GetField("_" & button, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
                             f.BeginInvoke(New Action(AddressOf b.PerformClick))
@@ -106,23 +105,13 @@ Public Class CardTests
         Assert.Equal({"X-Charge|MID7|shop1|15.00|42|Ann|1111|SUCCESS"}, FormsCTestData.Rows("SELECT Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, ErrorMessage FROM CCTransactionLog"))
     End Sub
 
-    ''' <summary>Presses the button once the processor has answered (the log has its row).</summary>
-    Private Sub PressWhenLogged(Of T As Form)(button As String)
-        Answers.Enqueue(Function(f)
-                            If Not TypeOf f Is T OrElse FormsCTestData.Rows("SELECT 1 FROM CCTransactionLog").Count = 0 Then Return False
-                            Seen.Add(GetType(T).Name & "." & button)
-                            Dim b As Button = f.GetType().GetField("_" & button, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
-                            f.BeginInvoke(New Action(AddressOf b.PerformClick))
-                            Return True
-                        End Function)
-    End Sub
-
     <Fact>
     Public Sub XCharge_DeclinedRequest_LeavesNoInvoice()
         ' An account without its password: the client declines the request.
         NewCardSale("X-Charge", "INSERT INTO XCharge (UserID, password, MerchantID, xcpath) VALUES ('shop1', '', 'MID7', '" & Application.StartupPath & "/XCharge.exe')")
         Press(Of RM.XCHARGE)("Button17")
-        PressWhenLogged(Of RM.XCHARGE)("Button22")
+        ' Once the processor has answered (the log has its row).
+        Press(Of RM.XCHARGE)("Button22", Function() FormsCTestData.Rows("SELECT 1 FROM CCTransactionLog").Count > 0)
         Tender()
         Assert.Equal({"XCHARGE.Button17", "XCHARGE.Button22"}, Seen)
         Assert.Empty(FormsCTestData.Rows("SELECT * FROM Invoice"))
