@@ -72,15 +72,10 @@ Public Class ReservationsTests
     <Fact>
     Public Sub WorkingHours_AreKeptAndTheDayGridRunsBetweenThem()
         Dim f = OpenFromMenu()
-        Dim answers As New Queue(Of String)({"8:00 AM", "12:00 PM"})
-        Using watch As New System.Windows.Forms.Timer With {.Interval = 200}
-            AddHandler watch.Tick, Sub()
-                                       For Each box In Application.OpenForms.OfType(Of RM.Form43)().ToList()
-                                           box.Text1.Text = answers.Dequeue()
-                                           box.Button1.PerformClick()
-                                       Next
-                                   End Sub
-            watch.Start()
+        Using dialogs As New DialogsTests()
+            dialogs.Type(Of RM.Form43)("8:00 AM")
+            dialogs.Type(Of RM.Form43)("12:00 PM")
+            dialogs.Clock.Start()
             f.Button1.PerformClick()
         End Using
         Assert.Equal("8:00 AM", FormsCTestData.Scalar("SELECT TimeFrom FROM AppointmentsSetup"))
