@@ -8,24 +8,6 @@ Public Class DatabaseTests
 
     Private Shared ReadOnly DbFile As String = Path.Combine(Application.StartupPath, "RM.db3")
 
-    ''' <summary>Makes a plain RM.db3 beside the program from the schema file, with sqlite3.</summary>
-    Private Shared Sub MakeDatabaseFromSchema()
-        Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        Do Until File.Exists(Path.Combine(dir.FullName, "src", "RM.schema.sql"))
-            dir = dir.Parent
-        Loop
-        SQLiteConnection.ClearAllPools()
-        File.Delete(DbFile)
-        Dim start As New ProcessStartInfo("sqlite3", "-bail """ & DbFile & """") With {.UseShellExecute = False, .RedirectStandardInput = True}
-        Using sqlite3 As Process = Process.Start(start)
-            sqlite3.StandardInput.Write(File.ReadAllText(Path.Combine(dir.FullName, "src", "RM.schema.sql")))
-            sqlite3.StandardInput.Close()
-            sqlite3.WaitForExit()
-            Assert.Equal(0, sqlite3.ExitCode)
-        End Using
-        RM.Module1.dbpath = Application.StartupPath & "\RM.db3"
-    End Sub
-
     ''' <summary>Every table as "name: column type notnull default pk, ..." in lower case, sorted.</summary>
     Private Shared Function Tables(cn As SQLiteConnection) As List(Of String)
         Dim names As New List(Of String)
@@ -45,30 +27,13 @@ Public Class DatabaseTests
     End Function
 
     ''' <summary>
-    ''' Runs code that may show message boxes; each box is closed and its caption returned.
-    ''' </summary>
-    Private Shared Function DialogsShownBy(work As Action) As List(Of String)
-        Dim shown As New List(Of String)
-        Using watch As New Timer With {.Interval = 200}
-            AddHandler watch.Tick, Sub()
-                                       For Each f As Form In New ArrayList(Application.OpenForms)
-                                           If f.Modal Then shown.Add(f.Text) : f.Close()
-                                       Next
-                                   End Sub
-            watch.Start()
-            work()
-        End Using
-        Return shown
-    End Function
-
-    ''' <summary>
     ''' A database older than every upgrade step, on the shipped schema: Form1's ladder, step by
     ''' step as Form1_Load runs it, then RepairDatabase, must show no box and leave every table
     ''' with the schema's columns, its first rows kept and dbver at the ladder's last step.
     ''' </summary>
     <Fact>
     Public Sub SchemaFile_UpgradeLadderAndRepair_BringItBackToItself()
-        MakeDatabaseFromSchema()
+        FormsCTestData.MakePlainDatabase()
         Dim schema As List(Of String)
         ' The first start encrypts the plain file (Form1_Load); the ladder's connections carry the key.
         Using cn As New SQLiteConnection("Data Source=" & DbFile)
@@ -80,12 +45,12 @@ Public Class DatabaseTests
 
         Dim main As New RM.Form1()
         Dim steps = {"2333", "2335", "2336", "2337", "2338", "2341", "2342", "2344", "2347", "23481", "23483", "2349", "235", "2352", "2353", "2358"}
-        Dim shown = DialogsShownBy(Sub()
-                                       For Each s In steps
-                                           GetType(RM.Form1).GetMethod("ExecuteUpgradeDB" & s, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main, Nothing)
-                                       Next
-                                       main.RepairDatabase()
-                                   End Sub)
+        Dim shown = FormsCTestData.DialogsShownBy(Sub()
+                                                      For Each s In steps
+                                                          GetType(RM.Form1).GetMethod("ExecuteUpgradeDB" & s, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main, Nothing)
+                                                      Next
+                                                      main.RepairDatabase()
+                                                  End Sub)
 
         Assert.Empty(shown)
         Using cn As New SQLiteConnection("Data Source=" & DbFile & ";Password=rm321")
