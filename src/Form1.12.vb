@@ -120,6 +120,9 @@ Partial Class Form1
                     BindingSource1.DataSource = dt
                     Dim view As DataRowView = BindingSource1.Current
                     If Me.BindingSource1.Count > 0 Then
+                        ' The item's automated sale, when it is on now, adds its percentage to the
+                        ' line's discount.
+                        tDiscnt = tDiscnt + AutomatedSaleDiscount(view.Row("AutomatedSale"))
                         ' With a 10 percent discount, an item described as "Burger" is labelled
                         ' "Burger | 10% Discount" on the ticket. The tax-inclusive path puts the
                         ' label in front instead.
@@ -958,6 +961,7 @@ Partial Class Form1
                     BindingSource1.DataSource = dt
                     Dim view As DataRowView = BindingSource1.Current
                     If Me.BindingSource1.Count > 0 Then
+                        tDiscnt = tDiscnt + AutomatedSaleDiscount(view.Row("AutomatedSale"))
                         If tDiscnt > 0 Then
                             ' With a 10 percent discount, "Burger" is labelled "10% Discount |
                             ' Burger", with the label in front rather than after.
@@ -1693,6 +1697,83 @@ Partial Class Form1
             eventArgs.Handled = True
         End If
     End Sub
+
+    ''' <summary>
+    ''' The percentage that the automated sale SaleName (an item's Inventory.AutomatedSale) takes
+    ''' off the line being rung, or 0. The sale is on when each of its date, time and day tables
+    ''' that holds rows for it has one that fits now, read as the Sales screen writes them: dates
+    ''' and times as "from - to", days as the weekday's name. Then its GetPercentageOff goes to the
+    ''' line that follows BuyQty lines of its items already on the ticket: every line for BuyQty 0
+    ''' (each item X % off), every second one for BuyQty 1.
+    ''' </summary>
+    Private Function AutomatedSaleDiscount(ByVal SaleName As String) As Single
+        Dim BuyQty As Single
+        Dim PercentOff As Single
+        Dim Fits As Boolean
+        Dim Ticket As New List(Of String)
+        Dim Lines As Integer
+
+        Call OpenAutomatedSales()
+        Dim con As New SQLite.SQLiteConnection(SQLConnectionString)
+        Dim cmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SaleName = @SaleName", con)
+        cmd.Parameters.AddWithValue("@SaleName", SaleName)
+        con.Open()
+        Dim readr As SQLite.SQLiteDataReader = cmd.ExecuteReader
+        Dim OnNow As Boolean = readr.Read
+        If OnNow Then
+            BuyQty = readr("BuyQty")
+            PercentOff = readr("GetPercentageOff")
+        End If
+        readr.Close()
+
+        For Each Part As String In {"Date", "Time", "Day"}
+            cmd.CommandText = "SELECT * FROM AutomatedSales" & Part & " WHERE SaleName = @SaleName"
+            readr = cmd.ExecuteReader
+            Fits = Not readr.HasRows
+            Do While readr.Read
+                Dim Span As String() = Split(readr("Sale" & Part), " - ")
+                If Part = "Day" Then
+                    Fits = Fits Or Span(0) = Today.DayOfWeek.ToString
+                Else
+                    ' A time-only string through CDate gets the same date part as TimeOfDay.
+                    Dim NowIs As Date = If(Part = "Date", Today, TimeOfDay)
+                    Fits = Fits Or (CDate(Span(0)) <= NowIs And NowIs <= CDate(Span(1)))
+                End If
+            Loop
+            readr.Close()
+            OnNow = OnNow And Fits
+        Next
+        con.Close()
+
+        If OnNow Then
+            ' The ticket's lines are in this station's RM.db3, which may not be the inventory's file.
+            Call OpenSalesGrid()
+            Dim con2 As New SQLite.SQLiteConnection(SQLConnectionString)
+            Dim cmd2 As New SQLite.SQLiteCommand(SqlCommandString, con2)
+            con2.Open()
+            readr = cmd2.ExecuteReader
+            Do While readr.Read
+                Ticket.Add(readr("itemid").ToString)
+            Loop
+            readr.Close()
+            con2.Close()
+        End If
+
+        ' Inventory is opened last, as the ring-up goes on with the TableString it leaves.
+        Call OpenInventory()
+        If OnNow Then
+            cmd.CommandText = "SELECT ItemID FROM " & TableString & " WHERE AutomatedSale = @SaleName"
+            con.Open()
+            readr = cmd.ExecuteReader
+            Do While readr.Read
+                Lines = Lines + Ticket.FindAll(Function(t) t = readr("ItemID").ToString).Count
+            Loop
+            readr.Close()
+            con.Close()
+        End If
+        If OnNow AndAlso Lines Mod (BuyQty + 1) = BuyQty Then Return PercentOff
+        Return 0
+    End Function
 #End Region
 
 End Class
