@@ -180,6 +180,30 @@ Public Class SaleTests
         Assert.Equal("4.23", Main.Text5.Text)
     End Sub
 
+    ''' <summary>
+    ''' Sales saved on the Sales (Automated Discounts) screen for today take effect when their items
+    ''' are rung: each item 20 % off, buy one get one half off; one for tomorrow's weekday doesn't.
+    ''' </summary>
+    <Fact>
+    Public Sub AutomatedSales_SavedForToday_DiscountTheItemsRung_AndOneForAnotherDayDoesNot()
+        Start("INSERT INTO Inventory (ItemID, ItemDescription, SupplyPrice, Class, dtq) VALUES ('CAKE', 'Cake', 4, 'BAKERY', 1)")
+        Main.SalesAutomatedDiscountsToolStripMenuItem.PerformClick()
+        Dim f = RM.My.MyProject.Forms.Sales
+        For Each sale In {({"Twenty", "APL1", "ImgUnOpt5", "0"}), ({"Half", "BRD2", "ImgUnOpt1", "0"}), ({"Never", "CAKE", "ImgUnOpt5", "1"})}
+            f.Combo2.Text = sale(0) : f.Combo3.Text = sale(1) : f.TextBox1.Text = "20"
+            FormsCTestData.Click(f.Controls.Find(sale(2), True)(0))
+            ' ImgUnChk5 to ImgUnChk11 are Monday to Sunday.
+            FormsCTestData.Click(f.Controls.Find("ImgUnChk" & 5 + (Today.AddDays(sale(3)).DayOfWeek + 6) Mod 7, True)(0))
+            FormsCTestData.Click(f.Command6)
+            FormsCTestData.Click(f.Command1)
+            Dialogs.CloseMessage()
+            FormsCTestData.Click(f.Button18)
+        Next
+        f.Close()
+        Ring("APL1") : Ring("BRD2") : Ring("BRD2") : Ring("CAKE")
+        Assert.Equal({"APL1 2.40", "BRD2 2.00", "BRD2 1.00", "CAKE 4.00"}, Ticket())
+    End Sub
+
     <Fact>
     Public Sub ServiceCharge_AddsThePercentOfTheTicket()
         Start()
