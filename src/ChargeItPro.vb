@@ -5,7 +5,9 @@ Imports System.Data.SQLite
 ''' ChargeItPro table. Like XCHARGE and PCCharge: a sale reads its amount and invoice from the sale
 ''' in progress, an approval continues the checkout (CustomerInfo, or chargeit for a part of a
 ''' multiple payment) with the payment text "CC:****nnnn Approval:... UniqueTransID:<id>" that a
-''' refund splits on "UniqueTransID:", and every answer is written to CCTransactionLog.
+''' refund splits on "UniqueTransID:", and every answer is written to CCTransactionLog. The gift
+''' buttons are numbered as XCHARGE's: 4 Balance, 6 Add Value, 7 Refund, 8 Sale; a gift sale
+''' continues the checkout as a card sale does, and Add Value and Balance leave the form open.
 ''' </summary>
 Partial Friend Class ChargeItPro
 
@@ -52,7 +54,7 @@ Partial Friend Class ChargeItPro
         Dim device As New ChargeItProClient.Device With {.UserID = Trim(Combo1.Text), .Password = TextBox1.Text, .Setup = Trim(TextBox2.Text)}
         Dim amount As String = Trim(TextAmount.Text), invoice As String = Trim(Text3.Text), employee As String = Trim(Text2.Text)
         Dim approved As Boolean = device.Process(tranType, amount, invoice, Trim(TextBox_UniqueTransRef.Text))
-        MsgBox(device.ResultText & vbNewLine & "Approval: " & device.ApprovalCode & vbNewLine & "UniqueTransID: " & device.UniqueTransID, If(approved, MsgBoxStyle.Information, MsgBoxStyle.Critical), tranType)
+        MsgBox(device.ResultText & vbNewLine & "Approval: " & device.ApprovalCode & vbNewLine & "UniqueTransID: " & device.UniqueTransID & If(device.Balance <> "", vbNewLine & "Balance: " & device.Balance, ""), If(approved, MsgBoxStyle.Information, MsgBoxStyle.Critical), tranType)
 
         OpenCCTransactionLog()
         Dim SQLConn As New SQLiteConnection(SQLConnectionString)
@@ -74,7 +76,7 @@ Partial Friend Class ChargeItPro
         SQLConn.Close()
 
         If Not approved Then Exit Sub
-        If tranType = "CreditSale" Or tranType = "DebitSale" Then
+        If tranType = "CreditSale" Or tranType = "DebitSale" Or tranType = "GiftSale" Then
             If Strings.Left(payment, 8) <> "Multiple" Then
                 payment = "CC:****" & device.AccountLast4 & " Approval:" & device.ApprovalCode & " UniqueTransID:" & device.UniqueTransID
                 Me.Dispose()
@@ -95,7 +97,7 @@ Partial Friend Class ChargeItPro
                 Me.Dispose()
                 chargeit()
             End If
-        Else
+        ElseIf tranType <> "GiftAddValue" And tranType <> "GiftBalance" Then
             Me.Dispose()
         End If
     End Sub
@@ -116,8 +118,24 @@ Partial Friend Class ChargeItPro
         Transaction("DebitReturn")
     End Sub
 
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         Transaction("Void")
+    End Sub
+
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+        Transaction("GiftSale")
+    End Sub
+
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+        Transaction("GiftAddValue")
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Transaction("GiftBalance")
+    End Sub
+
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        Transaction("GiftReturn")
     End Sub
 
     Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click

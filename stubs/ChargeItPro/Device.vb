@@ -2,8 +2,10 @@
 ' had here). RM's ChargeItPro form hands it the account (UserID, password) and its Setup, the
 ' station that runs the device service, which must be this machine. Process answers from what it is
 ' given: a well-formed sale or refund is approved for its own amount with an approval code and a
-' unique transaction id made here; one that isn't is declined with the reason in ResultText.
-' Nothing is sent anywhere.
+' unique transaction id made here; one that isn't is declined with the reason in ResultText. It
+' keeps the gift card's balance: add value and a gift refund raise it, a gift sale lowers it or is
+' declined for insufficient funds. Nothing is sent anywhere.
+Imports System.Collections.Generic
 Imports System.Globalization
 
 Namespace Global.ChargeItProClient
@@ -12,6 +14,8 @@ Namespace Global.ChargeItProClient
 
         Private Shared ReadOnly Rnd As New Random()
         Private Shared _sequence As Integer = 0
+        ' Gift card balances by account (the device reads the card; the stand-in has one gift card).
+        Private Shared ReadOnly GiftBalances As New Dictionary(Of String, Decimal)
 
         Public Property UserID As String = ""
         Public Property Password As String = ""
@@ -23,30 +27,50 @@ Namespace Global.ChargeItProClient
         Public Property AccountLast4 As String = ""
         Public Property CardType As String = ""
         Public Property UniqueTransID As String = ""
+        Public Property Balance As String = ""
 
         ''' <summary>
-        ''' tranType: CreditSale, DebitSale, CreditReturn, DebitReturn or Void; a return or void
-        ''' names the original sale by its unique transaction id. Returns whether it was approved.
+        ''' tranType: CreditSale, DebitSale, CreditReturn, DebitReturn, Void, GiftSale, GiftAddValue,
+        ''' GiftReturn or GiftBalance; a card return or void names the original sale by its unique
+        ''' transaction id. Returns whether it was approved.
         ''' </summary>
         Public Function Process(ByVal tranType As String, ByVal amount As String, ByVal invoice As String, ByVal uniqueTransRef As String) As Boolean
-            ApprovalCode = "" : AccountLast4 = "" : CardType = "" : UniqueTransID = ""
+            ApprovalCode = "" : AccountLast4 = "" : CardType = "" : UniqueTransID = "" : Balance = ""
             If Not IsThisMachine(Trim(Setup)) Then Return Decline("COULD NOT CONNECT TO THE DEVICE SERVICE AT " & Setup)
             If Trim(UserID) = "" OrElse Trim(Password) = "" Then Return Decline("LOGIN FAILED: USER ID AND PASSWORD REQUIRED")
             Dim value As Decimal
             Select Case tranType
-                Case "CreditSale", "DebitSale", "CreditReturn", "DebitReturn"
+                Case "CreditSale", "DebitSale", "CreditReturn", "DebitReturn", "GiftSale"
                     If Not ParseAmount(amount, value) Then Return Decline("INVALID AMOUNT " & amount)
                     If Trim(invoice) = "" Then Return Decline("INVOICE NUMBER REQUIRED")
                     If tranType.EndsWith("Return") AndAlso Not IsTransID(uniqueTransRef) Then Return Decline("INVALID ORIGINAL TRANSACTION " & uniqueTransRef)
+                Case "GiftAddValue", "GiftReturn"
+                    If Not ParseAmount(amount, value) Then Return Decline("INVALID AMOUNT " & amount)
                 Case "Void"
                     If Not IsTransID(uniqueTransRef) Then Return Decline("INVALID ORIGINAL TRANSACTION " & uniqueTransRef)
+                Case "GiftBalance"
                 Case Else
                     Return Decline("INVALID TRANSACTION TYPE " & tranType)
             End Select
+            Dim gift As Boolean = tranType.StartsWith("Gift")
+            If gift Then
+                SyncLock GiftBalances
+                    Dim bal As Decimal = 0
+                    GiftBalances.TryGetValue(UserID, bal)
+                    If tranType = "GiftSale" AndAlso value > bal Then
+                        Balance = bal.ToString("0.00", CultureInfo.CurrentCulture)
+                        Return Decline("INSUFFICIENT FUNDS")
+                    End If
+                    ' A balance inquiry carries no amount (value stays 0).
+                    If tranType = "GiftSale" Then bal -= value Else bal += value
+                    GiftBalances(UserID) = bal
+                    Balance = bal.ToString("0.00", CultureInfo.CurrentCulture)
+                End SyncLock
+            End If
             ResultText = "APPROVED"
             ApprovalCode = NewNumber(6)
-            AccountLast4 = "1111"
-            CardType = If(tranType.StartsWith("Debit"), "DEBIT", "VISA")
+            AccountLast4 = If(gift, "5678", "1111")
+            CardType = If(gift, "GIFT", If(tranType.StartsWith("Debit"), "DEBIT", "VISA"))
             UniqueTransID = "CIP" & Date.Now.ToString("yyMMddHHmmss") & Threading.Interlocked.Increment(_sequence).ToString("0000")
             Return True
         End Function
