@@ -326,7 +326,6 @@ Partial Class MercuryPay2
         Me.Button8.TabIndex = 16
         Me.Button8.Text = "Gift Card Sale"
         Me.Button8.UseVisualStyleBackColor = False
-        Me.Button8.Visible = False
         '
         'Button1
         '
@@ -343,7 +342,6 @@ Partial Class MercuryPay2
         Me.Button1.TabIndex = 17
         Me.Button1.Text = "Gift Card Issue"
         Me.Button1.UseVisualStyleBackColor = False
-        Me.Button1.Visible = False
         '
         'Button4
         '
@@ -360,7 +358,6 @@ Partial Class MercuryPay2
         Me.Button4.TabIndex = 18
         Me.Button4.Text = "Gift Card Balance"
         Me.Button4.UseVisualStyleBackColor = False
-        Me.Button4.Visible = False
         '
         'Button6
         '
@@ -377,7 +374,6 @@ Partial Class MercuryPay2
         Me.Button6.TabIndex = 19
         Me.Button6.Text = "Gift Card Add Value"
         Me.Button6.UseVisualStyleBackColor = False
-        Me.Button6.Visible = False
         '
         'Button7
         '
@@ -394,7 +390,6 @@ Partial Class MercuryPay2
         Me.Button7.TabIndex = 20
         Me.Button7.Text = "Gift Card Refund"
         Me.Button7.UseVisualStyleBackColor = False
-        Me.Button7.Visible = False
         '
         'MercuryPay2
         '

@@ -5,7 +5,8 @@ Imports System.Data.SQLite
 ''' kept in the local MercuryPay2 table. TextBox1 holds the invoice number where the sibling forms
 ''' use Text3. Like MercuryPay: an approved sale continues the checkout (CustomerInfo, or chargeit
 ''' for a part of a multiple payment) with the payment text "CC:****nnnn Auth:... Ref#:<ref>", which
-''' a refund splits on "Ref#:"; every answer is written to CCTransactionLog.
+''' a refund splits on "Ref#:"; every answer is written to CCTransactionLog. A gift sale continues
+''' the checkout as a card sale does; gift Issue, Add Value and Balance leave the form open.
 ''' </summary>
 Partial Friend Class MercuryPay2
 
@@ -82,7 +83,7 @@ Partial Friend Class MercuryPay2
         SQLConn.Close()
 
         If Not approved Then Exit Sub
-        If tranCode = "Sale" Or tranCode = "DebitSale" Then
+        If tranCode = "Sale" Or tranCode = "DebitSale" Or tranCode = "GiftSale" Then
             If Strings.Left(payment, 8) <> "Multiple" Then
                 payment = "CC:****" & last4 & " Auth:" & auth & " Ref#:" & refNo
                 Me.Dispose()
@@ -103,7 +104,7 @@ Partial Friend Class MercuryPay2
                 Me.Dispose()
                 chargeit()
             End If
-        Else
+        ElseIf tranCode <> "GiftIssue" And tranCode <> "GiftAddValue" And tranCode <> "GiftBalance" Then
             Me.Dispose()
         End If
     End Sub
@@ -126,6 +127,26 @@ Partial Friend Class MercuryPay2
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         Transaction("VoidSale")
+    End Sub
+
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+        Transaction("GiftSale")
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Transaction("GiftIssue")
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Transaction("GiftBalance")
+    End Sub
+
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+        Transaction("GiftAddValue")
+    End Sub
+
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        Transaction("GiftReturn")
     End Sub
 
     Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click

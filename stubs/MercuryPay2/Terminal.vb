@@ -2,7 +2,9 @@
 ' known by its TerminalID and serial, reached with an API key and password; a payment service that
 ' can't be had here). Process answers from the request it is given: a well-formed sale or return is
 ' approved for its own amount with an authorization code and a reference number made here; one
-' that isn't is declined, the reason in TextResponse. Nothing is sent anywhere.
+' that isn't is declined, the reason in TextResponse. It keeps the gift card's balance: issue, add
+' value and a gift return raise it, a gift sale lowers it or is declined for insufficient funds.
+' Nothing is sent anywhere.
 Imports System.Collections.Generic
 Imports System.Globalization
 
@@ -12,6 +14,8 @@ Namespace Global.MercuryTerminalClient
 
         Private Shared ReadOnly Rnd As New Random()
         Private Shared _sequence As Integer = 0
+        ' Gift card balances by terminal (the terminal reads the card; the stand-in has one gift card).
+        Private Shared ReadOnly GiftBalances As New Dictionary(Of String, Decimal)
 
         Public Property TerminalID As String = ""
         Public Property TerminalSerial As String = ""
@@ -19,9 +23,10 @@ Namespace Global.MercuryTerminalClient
         Public Property ApiPassword As String = ""
 
         ''' <summary>
-        ''' tranCode: Sale, DebitSale, Return, DebitReturn or VoidSale (a return or void names the
-        ''' original by refNo). The answer: CmdStatus (Approved/Declined), TextResponse, and on
-        ''' approval AcctNo, CardType, AuthCode, RefNo, Purchase, TranCode.
+        ''' tranCode: Sale, DebitSale, Return, DebitReturn or VoidSale (a card return or void names
+        ''' the original by refNo), GiftSale, GiftIssue, GiftAddValue, GiftReturn or GiftBalance. The
+        ''' answer: CmdStatus (Approved/Declined), TextResponse, and on approval AcctNo, CardType,
+        ''' AuthCode, RefNo, Purchase, TranCode; a gift answer has the card's Balance.
         ''' </summary>
         Public Function Process(ByVal tranCode As String, ByVal amount As String, ByVal invoiceNo As String, ByVal refNo As String, ByVal operatorID As String) As Dictionary(Of String, String)
             Dim r As New Dictionary(Of String, String)
@@ -30,20 +35,39 @@ Namespace Global.MercuryTerminalClient
             If Trim(ApiKey) = "" OrElse Trim(ApiPassword) = "" Then Return Decline(r, "AUTHENTICATION FAILED")
             Dim value As Decimal
             Select Case tranCode
-                Case "Sale", "DebitSale", "Return", "DebitReturn"
+                Case "Sale", "DebitSale", "Return", "DebitReturn", "GiftSale"
                     If Not ParseAmount(amount, value) Then Return Decline(r, "INVALID AMOUNT " & amount)
                     If Trim(invoiceNo) = "" Then Return Decline(r, "INVOICE NUMBER REQUIRED")
                     If tranCode.EndsWith("Return") AndAlso Not IsRefNo(refNo) Then Return Decline(r, "INVALID REFERENCE " & refNo)
                     r("Purchase") = value.ToString("0.00", CultureInfo.CurrentCulture)
+                Case "GiftIssue", "GiftAddValue", "GiftReturn"
+                    If Not ParseAmount(amount, value) Then Return Decline(r, "INVALID AMOUNT " & amount)
+                    r("Purchase") = value.ToString("0.00", CultureInfo.CurrentCulture)
                 Case "VoidSale"
                     If Not IsRefNo(refNo) Then Return Decline(r, "INVALID REFERENCE " & refNo)
+                Case "GiftBalance"
                 Case Else
                     Return Decline(r, "INVALID TRANSACTION " & tranCode)
             End Select
+            Dim gift As Boolean = tranCode.StartsWith("Gift")
+            If gift Then
+                SyncLock GiftBalances
+                    Dim bal As Decimal = 0
+                    GiftBalances.TryGetValue(TerminalID, bal)
+                    If tranCode = "GiftSale" AndAlso value > bal Then
+                        r("Balance") = bal.ToString("0.00", CultureInfo.CurrentCulture)
+                        Return Decline(r, "INSUFFICIENT FUNDS")
+                    End If
+                    ' A balance inquiry carries no amount (value stays 0).
+                    If tranCode = "GiftSale" Then bal -= value Else bal += value
+                    GiftBalances(TerminalID) = bal
+                    r("Balance") = bal.ToString("0.00", CultureInfo.CurrentCulture)
+                End SyncLock
+            End If
             r("CmdStatus") = "Approved"
             r("TextResponse") = "AP"
-            r("AcctNo") = "XXXXXXXXXXXX1111"
-            r("CardType") = If(tranCode.StartsWith("Debit"), "DEBIT", "VISA")
+            r("AcctNo") = If(gift, "XXXXXXXXXXXX5678", "XXXXXXXXXXXX1111")
+            r("CardType") = If(gift, "GIFT", If(tranCode.StartsWith("Debit"), "DEBIT", "VISA"))
             r("AuthCode") = NewNumber(6)
             r("RefNo") = Date.Now.ToString("yyMMddHHmmss") & Threading.Interlocked.Increment(_sequence).ToString("0000")
             r("OperatorID") = operatorID
