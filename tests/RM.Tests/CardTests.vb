@@ -95,6 +95,20 @@ Public Class CardTests
         Application.RaiseIdle(EventArgs.Empty)
     End Sub
 
+    ''' <summary>
+    ''' Customer > Gift Cards (the manager's password) opens the processor form in gift mode with
+    ''' the amount on the sale screen; returns when that form has closed.
+    ''' </summary>
+    Private Sub GiftCards(amount As String)
+        Dim main = RM.My.MyProject.Forms.Form1
+        main.Text5.Text = amount
+        Deadline = Date.Now.AddSeconds(30)
+        Clock.Start()
+        GetType(RM.Form1).GetMethod("GiftCardsToolStripMenuItem_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main, {Nothing, EventArgs.Empty})
+        Clock.Stop()
+        Application.RaiseIdle(EventArgs.Empty)
+    End Sub
+
     <Fact>
     Public Sub XCharge_CardSaleFromTender_WritesTheInvoiceAndTheLog()
         NewCardSale("X-Charge", "INSERT INTO XCharge (UserID, password, MerchantID, xcpath) VALUES ('shop1', 'pw1', 'MID7', '" & Application.StartupPath & "/XCharge.exe')")
@@ -175,6 +189,36 @@ Public Class CardTests
         Assert.Single(invoice)
         Assert.Matches("^42\|CC:\*\*\*\*1111 Auth:\d{6} Ref#:\d{16}$", invoice(0))
         Assert.Equal({"MercuryPay2|T100|SN555|15.00|42|Ann|1111|Approved"}, FormsCTestData.Rows("SELECT Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, ErrorCode FROM CCTransactionLog"))
+    End Sub
+
+    ''' <summary>A gift card issued for 20.00 in Gift Cards pays the 15.00 sale at TENDER.</summary>
+    <Fact>
+    Public Sub ChargeItPro_GiftCardIssuedInGiftCards_PaysAtTender()
+        NewCardSale("ChargeItPro", "INSERT INTO ChargeItPro (UserID, password, Setup) VALUES ('gift1', 'pw1', '127.0.0.1')")
+        Press(Of RM.ChargeItPro)("Button6")
+        Press(Of RM.ChargeItPro)("Button22", Function() FormsCTestData.Rows("SELECT 1 FROM CCTransactionLog").Count > 0)
+        GiftCards("20.00")
+        Press(Of RM.ChargeItPro)("Button8")
+        Tender()
+        Assert.Equal({"ChargeItPro.Button6", "ChargeItPro.Button22", "ChargeItPro.Button8"}, Seen.Where(Function(s) Not s.StartsWith("MsgBox:")))
+        Assert.Contains(Seen, Function(s) s.StartsWith("MsgBox:GiftSale:APPROVED") AndAlso s.EndsWith("Balance: 5.00"))
+        Assert.Matches("^42\|CC:\*\*\*\*5678 Approval:\d{6} UniqueTransID:CIP\d{16}$", FormsCTestData.Rows("SELECT invoiceid, payment FROM Invoice").Single())
+        Assert.Equal({"GiftAddValue|20.00|APPROVED", "GiftSale|15.00|APPROVED"}, FormsCTestData.Rows("SELECT TransactionType, Amount, ErrorCode FROM CCTransactionLog"))
+    End Sub
+
+    ''' <summary>A gift card issued for 20.00 in Gift Cards pays the 15.00 sale at TENDER.</summary>
+    <Fact>
+    Public Sub Mercury2_GiftCardIssuedInGiftCards_PaysAtTender()
+        NewCardSale("Mercury2", "INSERT INTO MercuryPay2 (TerminalID, TerminalSerial, ApiKey, ApiPassword) VALUES ('G100', 'SN555', 'key1', 'pw1')")
+        Press(Of RM.MercuryPay2)("Button1")
+        Press(Of RM.MercuryPay2)("Button22", Function() FormsCTestData.Rows("SELECT 1 FROM CCTransactionLog").Count > 0)
+        GiftCards("20.00")
+        Press(Of RM.MercuryPay2)("Button8")
+        Tender()
+        Assert.Equal({"MercuryPay2.Button1", "MercuryPay2.Button22", "MercuryPay2.Button8"}, Seen.Where(Function(s) Not s.StartsWith("MsgBox:")))
+        Assert.Contains(Seen, Function(s) s.StartsWith("MsgBox:Approved:TranCode: GiftSale") AndAlso s.Contains("Balance: 5.00"))
+        Assert.Matches("^42\|CC:\*\*\*\*5678 Auth:\d{6} Ref#:\d{16}$", FormsCTestData.Rows("SELECT invoiceid, payment FROM Invoice").Single())
+        Assert.Equal({"GiftIssue|20.00|Approved", "GiftSale|15.00|Approved"}, FormsCTestData.Rows("SELECT TransactionType, Amount, ErrorCode FROM CCTransactionLog"))
     End Sub
 
     ''' <summary>MerchantWARE's terminal path (Genius): the request goes to CayGen beside the program.</summary>
