@@ -3,10 +3,13 @@
 ' /XCTRANSACTIONID:, /USERID:, /PASSWORD: and /RESULTFILE: (the LOCK and window switches are
 ' accepted and ignored). It answers from those arguments and writes KEY=VALUE lines to the result
 ' file: a well-formed transaction is approved for its own amount with an approval code and a
-' transaction id made here; one that isn't is declined with the reason. Nothing is sent anywhere.
+' transaction id made here; one that isn't is declined with the reason. Then, as the client does,
+' it shows a decline's reason or a balance inquiry's balance in a small window of its own until the
+' user closes it. Nothing is sent anywhere.
 Imports System.Collections.Generic
 Imports System.Globalization
 Imports System.IO
+Imports System.Windows.Forms
 
 Namespace Global.XChargeClient
 
@@ -27,7 +30,14 @@ Namespace Global.XChargeClient
                 Console.Error.WriteLine("X-Charge stand-in: no /RESULTFILE: given")
                 Return 2
             End If
-            WriteResult(NativePath(resultFile.Trim()), Answer(opts))
+            Dim lines As List(Of String) = Answer(opts)
+            WriteResult(NativePath(resultFile.Trim()), lines)
+            Dim reason As String = lines.Find(Function(l) l.StartsWith("DESCRIPTION="))
+            If reason IsNot Nothing Then
+                MessageBox.Show("DECLINED: " & reason.Substring(12), "X-Charge")
+            ElseIf Opt(opts, "TRANSACTIONTYPE").ToUpperInvariant() = "GIFTBALANCEINQUIRY" Then
+                MessageBox.Show("Gift card balance: " & lines.Find(Function(l) l.StartsWith("BALANCE=")).Substring(8), "X-Charge")
+            End If
             Return 0
         End Function
 
@@ -86,7 +96,9 @@ Namespace Global.XChargeClient
             lines.Add("ACCOUNTTYPE=" & If(gift, "GIFT", "VISA"))
             If needsAmount Then lines.Add("APPROVEDAMOUNT=" & Money(amount))
             If gift Then lines.Add("BALANCE=" & Money(balance))
-            lines.Add("XCTRANSACTIONID=" & If(needsId, Opt(o, "XCTRANSACTIONID"), Date.Now.ToString("yyMMddHHmmss") & Digits(4)))
+            ' 15 digits with no leading zero: the program keeps a gift sale's id through Val, whose
+            ' Double holds that many whole.
+            lines.Add("XCTRANSACTIONID=" & If(needsId, Opt(o, "XCTRANSACTIONID"), Date.Now.ToString("yyMMddHHmmss") & Digits(3)))
             If Opt(o, "RECEIPT") <> "" Then lines.Add("RECEIPTNUMBER=" & Opt(o, "RECEIPT"))
             lines.Add("RECEIPT_ENTRYMETHOD=SWIPED")
             Return lines

@@ -96,6 +96,23 @@ Public Class CardTests
     End Sub
 
     ''' <summary>
+    ''' The X-Charge client shows a decline's reason in a window of its own until the user closes
+    ''' it: the clients this process started (their parent, in /proc/ID/stat, is this process) are
+    ''' ended.
+    ''' </summary>
+    Private Shared Sub CloseXChargeWindows()
+        Dim self As String = CStr(Process.GetCurrentProcess().Id)
+        For Each p As Process In Process.GetProcesses()
+            Try
+                Dim stat As String = IO.File.ReadAllText("/proc/" & p.Id & "/stat")
+                If stat.Substring(stat.LastIndexOf(")"c) + 2).Split(" "c)(1) = self AndAlso IO.File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains("XCharge.exe") Then p.Kill()
+            Catch ex As IO.IOException
+                ' The process ended meanwhile.
+            End Try
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Customer > Gift Cards (the manager's password) opens the processor form in gift mode with
     ''' the amount on the sale screen; returns when that form has closed.
     ''' </summary>
@@ -127,6 +144,7 @@ Public Class CardTests
         ' Once the processor has answered (the log has its row).
         Press(Of RM.XCHARGE)("Button22", Function() FormsCTestData.Rows("SELECT 1 FROM CCTransactionLog").Count > 0)
         Tender()
+        CloseXChargeWindows()
         Assert.Equal({"XCHARGE.Button17", "XCHARGE.Button22"}, Seen)
         Assert.Empty(FormsCTestData.Rows("SELECT * FROM Invoice"))
         Assert.Equal({"X-Charge|DECLINED"}, FormsCTestData.Rows("SELECT Integration, ErrorMessage FROM CCTransactionLog"))
