@@ -393,18 +393,18 @@ Partial Friend Class Form2
                                                                         "markup = @markup" & _
                                                                         " WHERE itemid= @itemid", SQLconnect2)
 
-            sqlComm.Parameters.AddWithValue("@Itemdescription", Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Trim(itemdescriptiontruncated), 50))
+            sqlComm.Parameters.AddWithValue("@itemdescription", Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Trim(itemdescriptiontruncated), 50))
             sqlComm.Parameters.AddWithValue("@supplyprice", Text3.Text)
             ' The date already passed IsDate above, so CDate converts it here without failing.
             sqlComm.Parameters.AddWithValue("@datesupplied", CDate(Text4.Text))
             sqlComm.Parameters.AddWithValue("@Class", Microsoft.VisualBasic.Trim(UCase(Combo1.Text)))
-            sqlComm.Parameters.AddWithValue("@Dtq", Dtq)
-            sqlComm.Parameters.AddWithValue("@Stock", Stock)
-            sqlComm.Parameters.AddWithValue("@Lsa", Lsa)
-            sqlComm.Parameters.AddWithValue("@Lsan", Lsan)
+            sqlComm.Parameters.AddWithValue("@dtq", Dtq)
+            sqlComm.Parameters.AddWithValue("@stock", Stock)
+            sqlComm.Parameters.AddWithValue("@lsa", Lsa)
+            sqlComm.Parameters.AddWithValue("@lsan", Lsan)
             sqlComm.Parameters.AddWithValue("@invoicepath", Text12.Text)
             sqlComm.Parameters.AddWithValue("@supplierid", Microsoft.VisualBasic.Trim(UCase(Combo2.Text)))
-            sqlComm.Parameters.AddWithValue("@Comm", Comm)
+            sqlComm.Parameters.AddWithValue("@comm", Comm)
             ' Weighed, like the other flags, comes from whether its check image is currently
             ' visible.
             sqlComm.Parameters.AddWithValue("@weighed", ImgChk4.Visible)

@@ -59,6 +59,30 @@ Public Class FormsATests
         Assert.StartsWith("Today's date: ", f.Label2.Text)
     End Sub
 
+    ''' <summary>
+    ''' Update of an existing item, loaded by Enter on its ID: the row gets the new description and
+    ''' the stock plus the quantity added.
+    ''' </summary>
+    <Fact>
+    Public Sub Form2_UpdateAnExistingItem_SavesItsRow()
+        FreshStart("INSERT INTO Markup (Class, Tax, Tax2) VALUES ('FOOD', 0, 0)", "INSERT INTO Supplier (supplierid) VALUES ('ACME')",
+                   "INSERT INTO Inventory (ItemID, ItemDescription, SupplyPrice, Class, SupplierID, markup, Stock, dtq) VALUES ('A1', 'Apple', 2, 'FOOD', 'ACME', 50, 5, 0)")
+        RM.My.MyProject.Forms.Form1.FInv_Click(Nothing, EventArgs.Empty)
+        Dim f = RM.My.MyProject.Forms.Form2
+        f.Text1.Text = "A1"
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.Text1, {New KeyPressEventArgs(ChrW(13))})
+        f.Text2.Text = "Green apple"
+        f.Text11.Text = "3"
+        Using dialogs As New DialogsTests()
+            dialogs.Press(Of RM.Form44)("Button9")
+            dialogs.CloseMessage()
+            dialogs.Clock.Start()
+            FormsCTestData.Click(f.Button19)
+            Assert.Equal({"MsgBox:Information"}, dialogs.Seen)
+        End Using
+        Assert.Equal({"A1|Green apple|8"}, FormsCTestData.Rows("SELECT ItemID, ItemDescription, Stock FROM Inventory"))
+    End Sub
+
     Private Shared ReadOnly Sale As String() = {
         "INSERT INTO Invoice (invoiceid, [Date], [Time], salesperson, register, locationorsource, payment) VALUES (5, '2024-03-04 00:00:00', '0001-01-01 13:14:15', '1', 'R1', 'NY', 'Cash')",
         "INSERT INTO Customer (customerid, FName, Lname, mi, Address, city, State, Zip, Country, home, Cell, [Work], Email, birthdate, Picture, Comments, comment2, comment3, specialssent, Carrier) VALUES (9, 'ANN', 'LEE', 'none', 'none', 'none', 'none', 'none', 'none', '555-0101', 'none', 'none', 'none', 'none', 'none', 'none', 'none', 'none', 0, 'none')",
