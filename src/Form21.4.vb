@@ -219,9 +219,9 @@ Partial Class Form21
                         ' which is set by OpenCustomer().
                         Dim mydetailcommand3 As New SQLiteCommand("UPDATE " & TableString & " SET home = @home, cell = @cell, [Work] = @work, email = @email, Comments = @Comments, comment2 = @comment2, comment3 = @comment3 WHERE customerid = @customerid", mydetailconnection)
                         mydetailcommand3.Parameters.AddWithValue("@home", HomePhone)
-                        mydetailcommand3.Parameters.AddWithValue("@Cell", CellPhone)
+                        mydetailcommand3.Parameters.AddWithValue("@cell", CellPhone)
                         mydetailcommand3.Parameters.AddWithValue("@work", WorkPhone)
-                        mydetailcommand3.Parameters.AddWithValue("@Email", emails)
+                        mydetailcommand3.Parameters.AddWithValue("@email", emails)
                         mydetailcommand3.Parameters.AddWithValue("@Comments", comments)
                         mydetailcommand3.Parameters.AddWithValue("@comment2", n2)
                         mydetailcommand3.Parameters.AddWithValue("@comment3", n3)

@@ -168,6 +168,24 @@ Public Class FormsATests
     End Sub
 
     ''' <summary>
+    ''' Merge Profiles, the older id asked first: the older row takes the newer cell phone and both
+    ''' e-mails, its own cell moves to Comment2, and the newer row goes.
+    ''' </summary>
+    <Fact>
+    Public Sub Form21_MergeProfiles_FoldsTheNewerIntoTheOlder()
+        FreshStart("INSERT INTO Customer (CustomerID, FName, LName, cell, email) VALUES (1, 'Ann', 'Lee', '555-0101', 'ann@old.com;'), (2, 'Ann', 'Lee', '555-0202', 'ann@new.com;')")
+        RM.My.MyProject.Forms.Form1.ci_Click(Nothing, EventArgs.Empty)
+        Using dialogs As New DialogsTests()
+            dialogs.Press(Of RM.Form44)("Button9")
+            dialogs.Type(Of RM.Form43)("1")
+            dialogs.Type(Of RM.Form43)("2")
+            dialogs.Clock.Start()
+            FormsCTestData.Click(RM.My.MyProject.Forms.Form21.Button2)
+        End Using
+        Assert.Equal({"1|555-0202|ann@new.com;ann@old.com;|555-0101"}, FormsCTestData.Rows("SELECT CustomerID, cell, email, comment2 FROM Customer WHERE CustomerID > 0"))
+    End Sub
+
+    ''' <summary>
     ''' Form21's person/business option pair swaps the layout as Form5's and Form56's do.
     ''' </summary>
     <Fact>
