@@ -277,21 +277,20 @@ Partial Friend Class Form23
         cmd2.ExecuteNonQuery()
 
         While ReaderX.Read()
-            ' 10 placeholders. The SQL writes them as @Bp17 to @Bp24, while the parameters below
-            ' are added under lowercase names such as @bp17.
+            ' 10 placeholders: @menu, @page and @Bp17 to @Bp24, added below under the same names.
             Using cmd5 As New SQLite.SQLiteCommand("INSERT INTO setup5 (menu,page,Bp17,Bp18,Bp19,Bp20,Bp21,Bp22,Bp23,Bp24) VALUES (@menu, @page, @Bp17, @Bp18, @Bp19, @Bp20, @Bp21, @Bp22, @Bp23, @Bp24)", connection2)
 
                 cmd5.Parameters.AddWithValue("@menu", ReaderX("menu"))
                 cmd5.Parameters.AddWithValue("@page", ReaderX("page"))
                 ' Reads the Access fields by their lowercase names bp17 to bp24.
-                cmd5.Parameters.AddWithValue("@bp17", ReaderX("bp17"))
-                cmd5.Parameters.AddWithValue("@bp18", ReaderX("bp18"))
-                cmd5.Parameters.AddWithValue("@bp19", ReaderX("bp19"))
-                cmd5.Parameters.AddWithValue("@bp20", ReaderX("bp20"))
-                cmd5.Parameters.AddWithValue("@bp21", ReaderX("bp21"))
-                cmd5.Parameters.AddWithValue("@bp22", ReaderX("bp22"))
-                cmd5.Parameters.AddWithValue("@bp23", ReaderX("bp23"))
-                cmd5.Parameters.AddWithValue("@bp24", ReaderX("bp24"))
+                cmd5.Parameters.AddWithValue("@Bp17", ReaderX("bp17"))
+                cmd5.Parameters.AddWithValue("@Bp18", ReaderX("bp18"))
+                cmd5.Parameters.AddWithValue("@Bp19", ReaderX("bp19"))
+                cmd5.Parameters.AddWithValue("@Bp20", ReaderX("bp20"))
+                cmd5.Parameters.AddWithValue("@Bp21", ReaderX("bp21"))
+                cmd5.Parameters.AddWithValue("@Bp22", ReaderX("bp22"))
+                cmd5.Parameters.AddWithValue("@Bp23", ReaderX("bp23"))
+                cmd5.Parameters.AddWithValue("@Bp24", ReaderX("bp24"))
 
                 cmd5.ExecuteNonQuery()
             End Using

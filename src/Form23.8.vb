@@ -455,14 +455,14 @@ Partial Friend Class Form23
 
                 cmd4.Parameters.AddWithValue("@menu", reader("menu"))
                 cmd4.Parameters.AddWithValue("@page", reader("page"))
-                cmd4.Parameters.AddWithValue("@bp17", reader("bp17"))
-                cmd4.Parameters.AddWithValue("@bp18", reader("bp18"))
-                cmd4.Parameters.AddWithValue("@bp19", reader("bp19"))
-                cmd4.Parameters.AddWithValue("@bp20", reader("bp20"))
-                cmd4.Parameters.AddWithValue("@bp21", reader("bp21"))
-                cmd4.Parameters.AddWithValue("@bp22", reader("bp22"))
-                cmd4.Parameters.AddWithValue("@bp23", reader("bp23"))
-                cmd4.Parameters.AddWithValue("@bp24", reader("bp24"))
+                cmd4.Parameters.AddWithValue("@Bp17", reader("bp17"))
+                cmd4.Parameters.AddWithValue("@Bp18", reader("bp18"))
+                cmd4.Parameters.AddWithValue("@Bp19", reader("bp19"))
+                cmd4.Parameters.AddWithValue("@Bp20", reader("bp20"))
+                cmd4.Parameters.AddWithValue("@Bp21", reader("bp21"))
+                cmd4.Parameters.AddWithValue("@Bp22", reader("bp22"))
+                cmd4.Parameters.AddWithValue("@Bp23", reader("bp23"))
+                cmd4.Parameters.AddWithValue("@Bp24", reader("bp24"))
 
                 cmd4.ExecuteNonQuery()
             End Using

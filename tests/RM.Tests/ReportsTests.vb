@@ -282,4 +282,31 @@ Public Class ReportsTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' The 2.3 import copies setup5's rows (a menu page's buttons 17 to 24); this rm.sdf is laid
+    ''' out as the schema and ends before setup6, so the chain stops there.
+    ''' </summary>
+    <Fact>
+    Public Sub Form23_UpgradeFrom23_CopiesSetup5()
+        Dim sdf = Path.Combine(Application.StartupPath, "rm.sdf")
+        FormsCTestData.MakePlainDatabase()
+        File.Copy(Path.Combine(Application.StartupPath, "RM.db3"), sdf, True)
+        Using cn As New SQLiteConnection("Data Source=" & sdf)
+            cn.Open()
+            Call New SQLiteCommand("DROP TABLE Setup6; INSERT INTO Setup5 (Menu, Page, Bp17, Bp24) VALUES ('DRINKS', 1, 'COLA', 'TEA')", cn).ExecuteNonQuery()
+        End Using
+        Start()
+        RM.Module1.UpgradeFrom = 23
+        Dialogs.Press(Of RM.Form44)("Button9")
+        Dialogs.Clock.Start()
+        Dim stopped = Assert.Throws(Of TargetInvocationException)(Sub() RM.My.MyProject.Forms.Form23.GetType().GetMethod("Button25_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(RM.My.MyProject.Forms.Form23, {Nothing, EventArgs.Empty}))
+        Dialogs.Clock.Stop()
+        SQLiteConnection.ClearAllPools()
+        Assert.Contains("setup6", stopped.InnerException.Message)
+        Assert.Equal({"DRINKS|1|COLA|TEA"}, FormsCTestData.Rows("SELECT Menu, Page, Bp17, Bp24 FROM Setup5"))
+        For Each copy In Directory.GetFiles(Application.StartupPath, "rmSDF_Upgrade_*.sdf").Concat({sdf})
+            File.Delete(copy)
+        Next
+    End Sub
+
 End Class
