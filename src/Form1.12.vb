@@ -741,7 +741,7 @@ Partial Class Form1
                                                             ' on every call.
                                                             For itemIndex = 0 To UBound(AffectedItem)
                                                                 x = AffectedItem(itemIndex)
-                                                                currentSubtotal = currentSubtotal + DataGridView1.Item("Price", x).Value
+                                                                currentSubtotal = currentSubtotal + DataGridView1.Item("price", x).Value
                                                             Next
                                                         End If
 
@@ -1478,7 +1478,7 @@ Partial Class Form1
                                                             ' tax-inclusive.
                                                             For itemIndex = 0 To UBound(AffectedItem)
                                                                 x = AffectedItem(itemIndex)
-                                                                currentSubtotal = currentSubtotal + DataGridView1.Item("Price", x).Value
+                                                                currentSubtotal = currentSubtotal + DataGridView1.Item("price", x).Value
                                                             Next
                                                         End If
 
