@@ -547,6 +547,7 @@ Partial Class Form1
                             ReDim ValidItem(0)
                             ReDim ValidTime(0)
                             ReDim RungClass(0)
+                            AffectedItem = Nothing
                             ' The restrictions are loaded by coupon name before they are checked.
                             ' Swapping these two calls would check the lists just emptied above.
                             GetCouponRestrictions(cpnname)
@@ -1313,6 +1314,7 @@ Partial Class Form1
                             ReDim ValidItem(0)
                             ReDim ValidTime(0)
                             ReDim RungClass(0)
+                            AffectedItem = Nothing
                             ' The restrictions are loaded before they are checked, and restricted
                             ' categories depend on those calls to be marked cleared.
                             GetCouponRestrictions(cpnname)

@@ -191,6 +191,22 @@ Public Class SaleTests
         Assert.Equal("5.50", Main.Text5.Text)
     End Sub
 
+    ''' <summary>
+    ''' Percentage coupons rung as items: one limited to a class takes its percent of that class's
+    ''' lines; one without rules rung after it takes its percent of the whole ticket.
+    ''' </summary>
+    <Fact>
+    Public Sub PercentCoupons_AClassRuleTakesItsLines_ALaterCouponWithoutRulesTheWholeTicket()
+        Start("UPDATE Markup SET Tax = 0",
+              "INSERT INTO Coupons (cpncode, cpnname, pricedscnt, percentagedscnt) VALUES ('CPN10', 'Bread ten', 0, 10), ('CPNALL', 'All ten', 0, 10)",
+              "INSERT INTO CouponClass (cpncode, Class) VALUES ('Bread ten', 'BAKERY')")
+        Ring("APL1")
+        Ring("BRD2")
+        Ring("CPN10")
+        Ring("CPNALL")
+        Assert.Equal({"APL1 3.00", "BRD2 2.00", "COUPON DISCOUNT -0.20", "COUPON DISCOUNT -0.48"}, Ticket())
+    End Sub
+
     <Fact>
     Public Sub CustomItem_IsAddedToInventory_AndRungUp()
         Start()
