@@ -31,7 +31,7 @@ Partial Friend Class Form27
         Call OpenInventory()
         Dim cmd As New SQLiteCommand("SELECT ItemID, ItemDescription, Class, Stock FROM " & TableString & " WHERE (ItemID LIKE @find OR ItemDescription LIKE @find) and itemid <> @ItemID1 ORDER BY ItemID")
         cmd.Parameters.AddWithValue("@find", "%" & Trim(Text1.Text) & "%")
-        cmd.Parameters.AddWithValue("@ItemID1", "Deleted Item")
+        cmd.Parameters.AddWithValue("@ItemID1", "DELETED ITEM")
         FillGrid(cmd, BindingSource1, DataGridView1)
         DataGridView1.Columns.Item("ItemDescription").HeaderText = "Description"
     End Sub

@@ -22,7 +22,7 @@ Partial Friend Class Form3
         Call OpenInventory()
         ' Only the public columns are read; the sale price is SupplyPrice plus Markup percent.
         Dim cmd As New SQLiteCommand("SELECT ItemID, ItemDescription, Class, (SupplyPrice + (SupplyPrice * Markup / 100.0)) as SalePrice, Stock, SupplierID, DateSupplied FROM " & TableString & " WHERE itemid <> @ItemID1 and itemid <> @ItemID2 and itemid NOT LIKE @ItemID3 ORDER BY ItemID")
-        cmd.Parameters.AddWithValue("@ItemID1", "Deleted Item")
+        cmd.Parameters.AddWithValue("@ItemID1", "DELETED ITEM")
         cmd.Parameters.AddWithValue("@ItemID2", "TIP")
         cmd.Parameters.AddWithValue("@ItemID3", "SERVICE CHARGE%")
         FillGrid(cmd, BindingSource1, DataGridView1)

@@ -22,7 +22,7 @@ Partial Friend Class Form31
 
         Call OpenInventory()
         Dim cmd As New SQLiteCommand("SELECT ItemID, ItemDescription, Stock, SupplyPrice, (SupplyPrice + (SupplyPrice * Markup / 100.0)) as SalePrice, (Stock * SupplyPrice) as CostValue, (Stock * (SupplyPrice + (SupplyPrice * Markup / 100.0))) as SaleValue FROM " & TableString & " WHERE Stock > 0 and itemid <> @ItemID1 and itemid <> @ItemID2 and itemid NOT LIKE @ItemID3 ORDER BY ItemID")
-        cmd.Parameters.AddWithValue("@ItemID1", "Deleted Item")
+        cmd.Parameters.AddWithValue("@ItemID1", "DELETED ITEM")
         cmd.Parameters.AddWithValue("@ItemID2", "TIP")
         cmd.Parameters.AddWithValue("@ItemID3", "SERVICE CHARGE%")
         Dim tbl As DataTable = FillGrid(cmd, BindingSource1, DataGridView1)

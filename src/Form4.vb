@@ -88,7 +88,7 @@ Partial Friend Class Form4
         ' so 10 * 15 / 100 gives 1, not 1.5.
         Dim cmd As New SQLiteCommand("SELECT *, (SupplyPrice + (SupplyPrice * Markup / 100)) as SalePrice FROM inventory WHERE itemid <> @ItemID1 and itemid <> @ItemID2 and itemid NOT LIKE @ItemID3", cn)
         ' The excluded ids go in as parameters, so the SQL text stays the same for every load.
-        cmd.Parameters.AddWithValue("@ItemID1", "Deleted Item")
+        cmd.Parameters.AddWithValue("@ItemID1", "DELETED ITEM")
         cmd.Parameters.AddWithValue("@ItemID2", "TIP")
         ' The % wildcard drops every item id that starts with "SERVICE CHARGE"; SQLite's LIKE
         ' ignores case for ASCII letters, so lower-case spellings are dropped too.
@@ -726,7 +726,7 @@ Partial Friend Class Form4
         ' Stock must be above zero here; the out-of-stock filter uses stock <= 0, so every item
         ' meets exactly one of the two conditions.
         Dim cmd As New SQLiteCommand("SELECT *, (SupplyPrice + (SupplyPrice * Markup / 100)) as SalePrice FROM inventory WHERE stock > 0 and itemid <> @ItemID1 and itemid <> @ItemID2 and itemid NOT LIKE @ItemID3", cn)
-        cmd.Parameters.AddWithValue("@ItemID1", "Deleted Item")
+        cmd.Parameters.AddWithValue("@ItemID1", "DELETED ITEM")
         cmd.Parameters.AddWithValue("@ItemID2", "TIP")
         cmd.Parameters.AddWithValue("@ItemID3", "SERVICE CHARGE%")
 
@@ -782,7 +782,7 @@ Partial Friend Class Form4
 
         ' stock <= 0 takes in items that are oversold (negative) as well as those at exactly zero.
         Dim cmd As New SQLiteCommand("SELECT *, (SupplyPrice + (SupplyPrice * Markup / 100)) as SalePrice FROM inventory WHERE stock <= 0 and itemid <> @ItemID1 and itemid <> @ItemID2 and itemid NOT LIKE @ItemID3", cn)
-        cmd.Parameters.AddWithValue("@ItemID1", "Deleted Item")
+        cmd.Parameters.AddWithValue("@ItemID1", "DELETED ITEM")
         cmd.Parameters.AddWithValue("@ItemID2", "TIP")
         cmd.Parameters.AddWithValue("@ItemID3", "SERVICE CHARGE%")
 
@@ -830,7 +830,7 @@ Partial Friend Class Form4
         ' With no stock condition, this list holds every item that the two stock filters hold
         ' between them.
         Dim cmd As New SQLiteCommand("SELECT *, (SupplyPrice + (SupplyPrice * Markup / 100)) as SalePrice FROM inventory WHERE itemid <> @ItemID1 and itemid <> @ItemID2 and itemid NOT LIKE @ItemID3", cn)
-        cmd.Parameters.AddWithValue("@ItemID1", "Deleted Item")
+        cmd.Parameters.AddWithValue("@ItemID1", "DELETED ITEM")
         cmd.Parameters.AddWithValue("@ItemID2", "TIP")
         cmd.Parameters.AddWithValue("@ItemID3", "SERVICE CHARGE%")
 

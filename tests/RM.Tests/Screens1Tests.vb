@@ -9,13 +9,15 @@ Public Class Screens1Tests
 
     ''' <summary>
     ''' A fresh RM.db3 beside the program from src/RM.schema.sql, encrypted as the program keeps it;
-    ''' it is the station's and the shared database (dbpath) at once, with a few items and a table.
+    ''' it is the station's and the shared database (dbpath) at once, with a few items and a table,
+    ''' and the row an item deleted in Edit Inventory leaves (renamed DELETED ITEM, its stock kept).
     ''' </summary>
     Private Shared Sub FreshDatabase()
         FormsCTestData.MakeDatabase()
         FormsCTestData.Run("INSERT INTO Inventory (ItemID, ItemDescription, SupplyPrice, markup, Class, Stock, Lsa, lsan, dtq) VALUES " &
                            "('COKE', 'Coca Cola can', 0.5, 100, 'DRINKS', 4, 1, 10, 0), ('BURGER', 'Cheese burger', 2, 150, 'FOOD', 20, 0, 50, 0), " &
-                           "('FRIES', 'French fries', 1, 200, 'FOOD', 5, 1, 5, 0), ('WATER', 'Water bottle', 0.25, 300, 'DRINKS', 30, 1, 5, 0), ('TIP', 'Tip', 0, 0, 'TIP', 0, 0, 0, 1)")
+                           "('FRIES', 'French fries', 1, 200, 'FOOD', 5, 1, 5, 0), ('WATER', 'Water bottle', 0.25, 300, 'DRINKS', 30, 1, 5, 0), ('TIP', 'Tip', 0, 0, 'TIP', 0, 0, 0, 1), " &
+                           "('DELETED ITEM', 'DELETED ITEM', 1, 100, 'DRINKS', 48, 0, 0, 0)")
         FormsCTestData.Run("INSERT INTO Markup (Class, Tax, Tax2) VALUES ('DRINKS', 0, 0), ('FOOD', 0, 0)")
         RM.Module1.Decimals1 = 2
         RM.Module1.sign = "$"
