@@ -21,6 +21,7 @@ Module GridReports
             tbl.Load(dr)
             dr.Close()
         End Using
+        Grid.DataSource = Nothing
         Source.DataSource = tbl
         Grid.DataSource = Source
         Return tbl

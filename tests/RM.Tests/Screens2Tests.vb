@@ -207,6 +207,11 @@ Public Class Screens2Tests
         Raise(f, "Button1_Click")
         Assert.Equal(1, f.DataGridView1.Rows.Count)
         Assert.Equal(5.0, f.DataGridView1.Rows(0).Cells("Amount").Value)
+        ' Run again by another grouping: the grid shows the new columns.
+        f.Combo2.Text = "Day"
+        Raise(f, "Button1_Click")
+        Assert.Equal(day.ToString("yyyy-MM-dd"), f.DataGridView1.Rows(0).Cells("Day").Value)
+        Assert.Equal(4, f.DataGridView1.Columns.Count)
     End Sub
 
     <Fact>
