@@ -422,7 +422,6 @@ Handler:
                 response_String = response_String & Chr(charact)
                 response_String1 = response_String1 & Hex(charact).PadLeft(2, "0")
             Next
-            response_String = response_String1
             If Len(response_String) > 7 Then
                 response_String = Strings.Right(response_String, Len(response_String) - 1)
                 response_String = Strings.Left(response_String, 7)
