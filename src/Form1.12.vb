@@ -550,6 +550,7 @@ Partial Class Form1
                             ReDim ValidItem(0)
                             ReDim ValidTime(0)
                             ReDim RungClass(0)
+                            AffectedItem = Nothing
                             ' The restrictions are loaded by coupon name before they are checked.
                             ' Swapping these two calls would check the lists just emptied above.
                             GetCouponRestrictions(cpnname)
@@ -744,7 +745,7 @@ Partial Class Form1
                                                             ' on every call.
                                                             For itemIndex = 0 To UBound(AffectedItem)
                                                                 x = AffectedItem(itemIndex)
-                                                                currentSubtotal = currentSubtotal + DataGridView1.Item("Price", x).Value
+                                                                currentSubtotal = currentSubtotal + DataGridView1.Item("price", x).Value
                                                             Next
                                                         End If
 
@@ -1317,6 +1318,7 @@ Partial Class Form1
                             ReDim ValidItem(0)
                             ReDim ValidTime(0)
                             ReDim RungClass(0)
+                            AffectedItem = Nothing
                             ' The restrictions are loaded before they are checked, and restricted
                             ' categories depend on those calls to be marked cleared.
                             GetCouponRestrictions(cpnname)
@@ -1482,7 +1484,7 @@ Partial Class Form1
                                                             ' tax-inclusive.
                                                             For itemIndex = 0 To UBound(AffectedItem)
                                                                 x = AffectedItem(itemIndex)
-                                                                currentSubtotal = currentSubtotal + DataGridView1.Item("Price", x).Value
+                                                                currentSubtotal = currentSubtotal + DataGridView1.Item("price", x).Value
                                                             Next
                                                         End If
 
