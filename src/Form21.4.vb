@@ -32,8 +32,8 @@ Partial Class Form21
             ' Both ids must be non-blank and numeric after trimming, or nothing is read or
             ' written. Because And does not short-circuit, every test is evaluated.
             If Len(Trim(customerid2)) > 0 And IsNumeric(Trim(customerid2)) And Len(Trim(customerid1)) > 0 And IsNumeric(Trim(customerid1)) Then
-                ' Auto-complete is switched off for the whole merge and switched back on at the
-                ' end only if AutoCompleteSetting is True.
+                ' Auto-complete is switched off for the first box filled below (each box's
+                ' TextChanged switches it back on when AutoCompleteSetting is True).
                 AutoComplete = False
                 index3 = 1
                 ' SQLConnectionString, SqlCommandString and TableString are read right after
@@ -98,8 +98,10 @@ Partial Class Form21
                 ' the older string is scanned from its start.
                 index3 = 1
                 ' Second pass: finds the older row, builds its merged values from that row and
-                ' from the newer profile now in the form, and writes them with one UPDATE.
-                For Each rowv In BindingSource1
+                ' from the newer profile now in the form, and writes them with one UPDATE. It walks
+                ' the table read above: the boxes' autocomplete, back on after the first box the
+                ' first pass fills, binds BindingSource1 to its own narrower lookups.
+                For Each rowv In source.DefaultView
                     If Trim(customerid2) = Trim(rowv.Row("customerid")) Then
                         ' Each merged value starts as "none", the same empty marker the table
                         ' uses, so an unset field is written back as "none".

@@ -173,7 +173,7 @@ Public Class FormsATests
     ''' </summary>
     <Fact>
     Public Sub Form21_MergeProfiles_FoldsTheNewerIntoTheOlder()
-        FreshStart("INSERT INTO Customer (CustomerID, FName, LName, cell, email) VALUES (1, 'Ann', 'Lee', '555-0101', 'ann@old.com;'), (2, 'Ann', 'Lee', '555-0202', 'ann@new.com;')")
+        FreshStart("INSERT INTO Customer (CustomerID, FName, LName, cell, email, home) VALUES (1, 'Ann', 'Lee', '555-0101', 'ann@old.com;', 'none'), (2, 'Ann', 'Lee', '555-0202', 'ann@new.com;', '555-0303')")
         RM.My.MyProject.Forms.Form1.ci_Click(Nothing, EventArgs.Empty)
         Using dialogs As New DialogsTests()
             dialogs.Press(Of RM.Form44)("Button9")
@@ -182,7 +182,7 @@ Public Class FormsATests
             dialogs.Clock.Start()
             FormsCTestData.Click(RM.My.MyProject.Forms.Form21.Button2)
         End Using
-        Assert.Equal({"1|555-0202|ann@new.com;ann@old.com;|555-0101"}, FormsCTestData.Rows("SELECT CustomerID, cell, email, comment2 FROM Customer WHERE CustomerID > 0"))
+        Assert.Equal({"1|555-0303|555-0202|ann@new.com;ann@old.com;|555-0101"}, FormsCTestData.Rows("SELECT CustomerID, home, cell, email, comment2 FROM Customer WHERE CustomerID > 0"))
     End Sub
 
     ''' <summary>
