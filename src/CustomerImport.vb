@@ -73,6 +73,8 @@ Partial Friend Class CustomerImport
                 For i As Integer = 0 To names.Count - 1
                     Dim v As String = Trim("" & xlSheet.Cells(r, cols(i)).Value)
                     If v <> "" Then blank = False Else v = "none"
+                    ' The program keeps e-mail addresses as a list, each ended by ";".
+                    If names(i) = "email" And v <> "none" And Not v.EndsWith(";") Then v = v & ";"
                     cmd.Parameters.AddWithValue("@" & names(i), v)
                 Next
                 If blank Then Exit Do

@@ -165,7 +165,7 @@ Public Class Screens1Tests
     Public Sub CustomerImport_GivesEachCustomerTheNextCustomerNumber()
         FreshDatabase()
         FormsCTestData.Run("UPDATE Setup SET CustNum = 41")
-        Dim file As String = Workbook("FName,LName,Cell,Carrier", "Mary,Jones,555-1234,@vtext.com", "Bob,,,")
+        Dim file As String = Workbook("FName,LName,Cell,Carrier,email", "Mary,Jones,555-1234,@vtext.com,mary@x.com", "Bob,,,,")
         Using main As New RM.Form1()
             Raise(main, "ImportCustomerInfoFromExcelToolStripMenuItem_Click")
         End Using
@@ -176,8 +176,8 @@ Public Class Screens1Tests
             f.Close()
             IO.File.Delete(file)
         End Try
-        Assert.Equal({"42|Mary|Jones|555-1234|@vtext.com|none", "43|Bob|none|none|none|none"},
-                     FormsCTestData.Rows("SELECT CustomerID, FName, LName, cell, Carrier, Home FROM Customer WHERE CustomerID > 0 ORDER BY CustomerID"))
+        Assert.Equal({"42|Mary|Jones|555-1234|@vtext.com|none|mary@x.com;", "43|Bob|none|none|none|none|none"},
+                     FormsCTestData.Rows("SELECT CustomerID, FName, LName, cell, Carrier, Home, email FROM Customer WHERE CustomerID > 0 ORDER BY CustomerID"))
         Assert.Equal({"43"}, FormsCTestData.Rows("SELECT CustNum FROM Setup"))
     End Sub
 
