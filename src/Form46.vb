@@ -105,6 +105,10 @@ Partial Friend Class Form46
                     cmd.CommandText = "INSERT INTO " & TableString & " (" & insCols & ") VALUES (" & insVals & ")"
                     cmd.ExecuteNonQuery()
                 End If
+                ' The sale screen takes the item's taxes from its class's Markup row, which Form2
+                ' writes with each item: a class new to Markup gets one, untaxed.
+                cmd.CommandText = "INSERT INTO Markup (Class, Tax, Tax2) SELECT Class, 0, 0 FROM " & TableString & " WHERE ItemID = @ItemID AND Class NOT IN (SELECT Class FROM Markup)"
+                cmd.ExecuteNonQuery()
                 count = count + 1
                 r = r + 1
             Loop

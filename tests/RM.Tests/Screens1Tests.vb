@@ -159,6 +159,8 @@ Public Class Screens1Tests
         End Try
         Assert.Equal({"COKE|Coke can|0.6|100|DRINKS|12|False", "TEA|Iced tea|0.4|150|none|24|False"},
                      FormsCTestData.Rows("SELECT ItemID, ItemDescription, SupplyPrice, markup, Class, Stock, dtq FROM Inventory WHERE ItemID IN ('COKE', 'TEA', 'NEVER') ORDER BY ItemID"))
+        ' The sale screen reads each item's class from Markup: the new class gets its row.
+        Assert.Equal({"DRINKS", "FOOD", "none"}, FormsCTestData.Rows("SELECT Class FROM Markup ORDER BY Class"))
     End Sub
 
     <Fact>
