@@ -134,9 +134,8 @@ Partial Class Form1
         Dim dd As Short
         Dim count2 As Short
 
-        ' This fills RungItem and RungClass. The loops below call UBound on them, which requires
-        ' the sale to have yielded at least one item, and at least one inventory row for the class
-        ' loop.
+        ' This fills RungItem and RungClass. The loops below call UBound on them; the caller sets
+        ' RungClass to one empty entry first, and an empty sale leaves RungItem as one.
         Call CheckRungClasses()
         If ClassRestrictions = True Then
             For bb = 0 To UBound(ValidClass)
@@ -230,6 +229,8 @@ Partial Class Form1
         Dim con As SQLiteConnection
         Dim count2 As Short
 
+        ' An empty sale leaves RungItem as this one empty entry, not the last sale's items.
+        ReDim RungItem(0)
         ' SqlCommandString is read just after this call, so the call has to come first.
         Call OpenSalesGrid()
         con = New SQLiteConnection(SQLConnectionString)

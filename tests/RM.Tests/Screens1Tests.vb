@@ -243,7 +243,8 @@ Public Class Screens1Tests
 
     ''' <summary>
     ''' The rules CouponRules writes are the ones the sale screen's coupon check reads and passes or
-    ''' fails: today's weekday and an all-day time pass, last year's dates fail.
+    ''' fails: today's weekday and an all-day time pass, last year's dates and an item not on the
+    ''' (empty) sale fail.
     ''' </summary>
     <Fact>
     Public Sub CouponRules_AreReadByTheSaleScreensCouponCheck()
@@ -257,12 +258,12 @@ Public Class Screens1Tests
             Assert.Equal("Ten off", f.Combo1.Text)
             Dim lastYear As Integer = Year(Today) - 1
             For Each rule In {({"Day", Today.ToString("dddd")}), ({"Time", "12:00 AM-11:59 PM"}),
-                              ({"Date", DateSerial(lastYear, 1, 1).ToShortDateString & "-" & DateSerial(lastYear, 12, 31).ToShortDateString})}
+                              ({"Date", DateSerial(lastYear, 1, 1).ToShortDateString & "-" & DateSerial(lastYear, 12, 31).ToShortDateString}), ({"Item", "coke"})}
                 f.Combo2.Text = rule(0)
                 f.Text1.Text = rule(1)
                 Raise(f, "Button1_Click")
             Next
-            Assert.Equal(3, f.DataGridView1.Rows.Count)
+            Assert.Equal(4, f.DataGridView1.Rows.Count)
         Finally
             f.Close()
         End Try
@@ -275,6 +276,8 @@ Public Class Screens1Tests
             Assert.True(flag("TimeRestrictions") And flag("TimeRestrictionCleared"))
             Assert.True(flag("DateRestrictions"))
             Assert.False(flag("DateRestrictionCleared"))
+            Assert.True(flag("ItemRestrictions"))
+            Assert.False(flag("ItemRestrictionCleared"))
         End Using
     End Sub
 
