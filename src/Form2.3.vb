@@ -327,7 +327,7 @@ Partial Friend Class Form2
 
                     ' The update is sent whether or not a row was found; the insert below runs
                     ' only when the count was zero.
-                    Dim SqlCommand3 As New SQLiteCommand("UPDATE " & TableString & " SET tax = @tax, tax2 = @tax2, KitchenPrinter = @KitchenPrinter, BarPrinter = @BarPrinter, ReceiptPrinter = @ReceiptPrinter  WHERE Class = @Class AND tax <> @tax And tax2 <> @tax2", tmpConnection)
+                    Dim SqlCommand3 As New SQLiteCommand("UPDATE " & TableString & " SET tax = @tax, tax2 = @tax2, KitchenPrinter = @KitchenPrinter, BarPrinter = @BarPrinter, ReceiptPrinter = @ReceiptPrinter  WHERE Class = @Class AND (tax <> @tax Or tax2 <> @tax2)", tmpConnection)
 
                     SqlCommand3.Parameters.AddWithValue("@tax", Text15.Text)
                     SqlCommand3.Parameters.AddWithValue("@tax2", Text5.Text)

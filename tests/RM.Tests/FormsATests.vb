@@ -83,6 +83,40 @@ Public Class FormsATests
         Assert.Equal({"A1|Green apple|8"}, FormsCTestData.Rows("SELECT ItemID, ItemDescription, Stock FROM Inventory"))
     End Sub
 
+    ''' <summary>
+    ''' Save of a new item with an ingredient, in a class already there, with another tax: the item
+    ''' and its recipe row are written, and the class takes the new tax, as the warning shown says.
+    ''' </summary>
+    <Fact>
+    Public Sub Form2_SaveANewItem_WritesItsRowsAndTheClassesNewTax()
+        FreshStart("INSERT INTO Markup (Class, Tax, Tax2) VALUES ('FOOD', 7, 0)",
+                   "INSERT INTO Inventory (ItemID, ItemDescription, Class, Stock, dtq) VALUES ('FLOUR', 'Flour', 'FOOD', 100, 0)")
+        RM.My.MyProject.Forms.Form1.FInv_Click(Nothing, EventArgs.Empty)
+        Dim f = RM.My.MyProject.Forms.Form2
+        f.Text1.Text = "pie"
+        f.Text2.Text = "Apple pie"
+        RM.Module1.AutoComplete = True
+        f.Combo1.SelectedItem = "FOOD"
+        f.Text3.Text = "2"
+        f.Text14.Text = "50"
+        f.Text15.Text = "8"
+        f.Combo2.Text = "ACME"
+        f.Text11.Text = "10"
+        f.text21.Text = "0.5"
+        f.Combo4.SelectedItem = "FLOUR"
+        Using dialogs As New DialogsTests()
+            dialogs.Press(Of RM.Form44)("Button9")
+            dialogs.Press(Of RM.GeneralWindow)("Button7")
+            dialogs.CloseMessage()
+            dialogs.Clock.Start()
+            FormsCTestData.Click(f.Button18)
+            Assert.Equal({"MsgBox:Information"}, dialogs.Seen)
+        End Using
+        Assert.Equal({"PIE|Apple pie|2|50|FOOD|ACME|10"}, FormsCTestData.Rows("SELECT ItemID, ItemDescription, SupplyPrice, markup, Class, SupplierID, Stock FROM Inventory WHERE ItemID = 'PIE'"))
+        Assert.Equal({"PIE|FLOUR|0.5"}, FormsCTestData.Rows("SELECT * FROM RecipeDeductions"))
+        Assert.Equal({"FOOD|8"}, FormsCTestData.Rows("SELECT Class, Tax FROM Markup"))
+    End Sub
+
     Private Shared ReadOnly Sale As String() = {
         "INSERT INTO Invoice (invoiceid, [Date], [Time], salesperson, register, locationorsource, payment) VALUES (5, '2024-03-04 00:00:00', '0001-01-01 13:14:15', '1', 'R1', 'NY', 'Cash')",
         "INSERT INTO Customer (customerid, FName, Lname, mi, Address, city, State, Zip, Country, home, Cell, [Work], Email, birthdate, Picture, Comments, comment2, comment3, specialssent, Carrier) VALUES (9, 'ANN', 'LEE', 'none', 'none', 'none', 'none', 'none', 'none', '555-0101', 'none', 'none', 'none', 'none', 'none', 'none', 'none', 'none', 0, 'none')",
