@@ -235,15 +235,15 @@ Partial Class Form1
                         Loop
                         rdr.Close()
 
-                        ' An item with no recipe rows skips the deduction loop entirely.
-                        If Not Trim(tmpstr) = "" Then
+                        ' An item with no recipe rows, or one refused for want of stock (NOS),
+                        ' skips the deduction loop entirely.
+                        If Not Trim(tmpstr) = "" And NOS = False Then
                             Dim Ingredient() As String = Trim(tmpstr).Split("~")
                             Dim Quantity() As String = Trim(tmpstr2).Split("~")
                             Dim idx As Integer
                             ' Each ingredient's stock drops by sold quantity times recipe
                             ' quantity. Selling 2 of an item whose recipe lists 0.25 of an
-                            ' ingredient removes 0.5 from that ingredient. This runs for every
-                            ' found item before NOS is consulted, and regardless of the
+                            ' ingredient removes 0.5 from that ingredient, regardless of the
                             ' ingredient's dtq flag.
                             For idx = 0 To UBound(Ingredient)
                                 ' OpenInventory is called on each pass so that TableString names
@@ -323,8 +323,7 @@ Partial Class Form1
 
 
                         ' Only lines with enough stock, or with untracked stock, are inserted. An
-                        ' out-of-stock item has by now shown its warnings and had its recipe
-                        ' ingredients deducted.
+                        ' out-of-stock item has by now shown its warnings.
                         If NOS = False Then
 
                             '=============================================================================================================================================================================
@@ -1056,12 +1055,12 @@ Partial Class Form1
                         Loop
                         rdr.Close()
 
-                        If Not Trim(tmpstr) = "" Then
+                        If Not Trim(tmpstr) = "" And NOS = False Then
                             Dim Ingredient() As String = Trim(tmpstr).Split("~")
                             Dim Quantity() As String = Trim(tmpstr2).Split("~")
                             Dim idx As Integer
-                            ' Each ingredient loses sold quantity times recipe quantity. This runs
-                            ' before NOS is consulted, and failures are ignored one by one.
+                            ' Each ingredient loses sold quantity times recipe quantity, for a line
+                            ' that goes on the ticket; failures are ignored one by one.
                             For idx = 0 To UBound(Ingredient)
                                 Call OpenInventory()
                                 Dim cmd22 As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET  stock = stock - @stock WHERE itemID = @itemID", sqlConnection2)

@@ -255,6 +255,22 @@ Public Class SaleTests
         Assert.Equal({"APL1|9", "BRD2|5"}, FormsCTestData.Rows("SELECT ItemID, Stock FROM Inventory ORDER BY ItemID"))
     End Sub
 
+    ''' <summary>
+    ''' An item with a recipe lowers its own stock and its ingredient's, by the quantity times the
+    ''' recipe's; a line refused for want of stock lowers neither.
+    ''' </summary>
+    <Fact>
+    Public Sub RecipeItem_LowersTheIngredientsStock_AndARefusedLineDoesNot()
+        Start("INSERT INTO RecipeDeductions (MainItem, RecipeIngredient, Qty) VALUES ('APL1', 'BRD2', 0.5)")
+        Main.Text7.Text = "2"
+        Ring("APL1")
+        Dialogs.CloseMessage()
+        Main.Text7.Text = "20"
+        Ring("APL1")
+        Assert.Equal({"APL1 6.00"}, Ticket())
+        Assert.Equal({"APL1|8", "BRD2|4"}, FormsCTestData.Rows("SELECT ItemID, Stock FROM Inventory ORDER BY ItemID"))
+    End Sub
+
     <Fact>
     Public Sub ClearAll_F2_EmptiesTheTicket_AndReturnsTheStock()
         Start()
