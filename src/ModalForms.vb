@@ -11,6 +11,11 @@ Module ModalForms
     Function DisposeAfterDialog(ByVal f As Form) As Boolean
         If Not (f.Modal AndAlso f.Visible) Then Return False
         f.Close()
+        ' My.Forms forgets it as it would a disposed form, so a caller that shows the form again
+        ' (chargeit, for the next card of a multiple payment) gets a new one.
+        For Each fi As Reflection.FieldInfo In My.Forms.GetType().GetFields()
+            If fi.GetValue(My.Forms) Is f Then fi.SetValue(My.Forms, Nothing)
+        Next
         Dim later As EventHandler = Nothing
         later = Sub(sender As Object, e As EventArgs)
                     If f.Modal Then Return

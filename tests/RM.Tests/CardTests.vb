@@ -209,6 +209,35 @@ Public Class CardTests
         Assert.Equal({"MercuryPay2|T100|SN555|15.00|42|Ann|1111|Approved"}, FormsCTestData.Rows("SELECT Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, ErrorCode FROM CCTransactionLog"))
     End Sub
 
+    ''' <summary>
+    ''' Multiple Funding: TENDER opens Form50, whose OK charges each card part in its own processor
+    ''' form, one after the other, then takes the cash and writes the invoice with the split.
+    ''' </summary>
+    <Fact>
+    Public Sub MultipleFunding_TwoCardsAndCash_ChargesEachCardThenWritesTheSplit()
+        NewCardSale("ChargeItPro", "INSERT INTO ChargeItPro (UserID, password, Setup) VALUES ('shop1', 'pw1', '127.0.0.1')")
+        Dim main = RM.My.MyProject.Forms.Form1
+        main.Text5.Text = "15.00"
+        main.ImgOpt1.Visible = False
+        main.ImgOpt2.Visible = False
+        main.ImgOpt3.Visible = False
+        GetType(RM.Form1).GetMethod("Button10_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main, {Nothing, EventArgs.Empty})
+        Dim split = RM.My.MyProject.Forms.Form50
+        split.Text1.Text = "10"
+        split.Text2.Text = "4"
+        split.Text4.Text = "1"
+        Press(Of RM.ChargeItPro)("Button17")
+        Press(Of RM.ChargeItPro)("Button17", Function() FormsCTestData.Rows("SELECT 1 FROM CCTransactionLog").Count = 1)
+        Deadline = Date.Now.AddSeconds(30)
+        Clock.Start()
+        split.Button1.PerformClick()
+        Clock.Stop()
+        Application.RaiseIdle(EventArgs.Empty)
+        Assert.Equal({"ChargeItPro.Button17", "ChargeItPro.Button17"}, Seen.Where(Function(s) Not s.StartsWith("MsgBox:")))
+        Assert.Equal({"42|Multiple: CC:1111 CC:1111 |CC=10.00;CC=4.00;Cash=1.00;"}, FormsCTestData.Rows("SELECT invoiceid, payment, MultiPayAmnts FROM Invoice"))
+        Assert.Equal({"10|APPROVED", "4|APPROVED"}, FormsCTestData.Rows("SELECT Amount, ErrorCode FROM CCTransactionLog"))
+    End Sub
+
     ''' <summary>A gift card issued for 20.00 in Gift Cards pays the 15.00 sale at TENDER.</summary>
     <Fact>
     Public Sub ChargeItPro_GiftCardIssuedInGiftCards_PaysAtTender()
