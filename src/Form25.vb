@@ -6,7 +6,8 @@ Partial Friend Class Form25
     ''' <summary>
     ''' Customized Reports: the sale lines (Invoice, Cross, the item's Class from Inventory) between
     ''' two dates, narrowed to one employee, register or item class, either line by line or summed by
-    ''' item, class, employee, register or day. A choice of grouping and filters is kept under a name
+    ''' item, class, employee, register or day (a refund line, its price negative, takes its
+    ''' quantity off). A choice of grouping and filters is kept under a name
     ''' in Reports (OpenReports) and chosen again from Combo1.
     ''' </summary>
     Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
@@ -73,7 +74,7 @@ Partial Friend Class Form25
         If Group = "" Then
             Sql = "SELECT i.InvoiceID, SUBSTR(i.[Date], 1, 10) AS Day, i.SalesPerson, i.Register, c.ItemID, v.Class, c.Qty, c.Price AS Amount"
         Else
-            Sql = "SELECT " & Group & " AS " & Combo2.Text & ", COUNT(DISTINCT i.InvoiceID) AS Sales, TOTAL(c.Qty) AS Qty, TOTAL(c.Price) AS Amount"
+            Sql = "SELECT " & Group & " AS " & Combo2.Text & ", COUNT(DISTINCT i.InvoiceID) AS Sales, TOTAL(CASE WHEN c.Price < 0 THEN -c.Qty ELSE c.Qty END) AS Qty, TOTAL(c.Price) AS Amount"
         End If
         Sql = Sql & " FROM Invoice i JOIN [Cross] c ON c.InvoiceID = i.InvoiceID LEFT JOIN Inventory v ON v.ItemID = c.ItemID" &
             " WHERE i.[Date] BETWEEN @dt1 AND @dt2 AND (@emp = 'All' OR i.SalesPerson = @emp) AND (@reg = 'All' OR i.Register = @reg) AND (@cls = 'All' OR v.Class = @cls)"

@@ -188,11 +188,14 @@ Public Class Screens2Tests
         Sale(1, day, "9:05 AM", 10, "1")
         Sale(2, day, "9:40 AM", 5, "2")
         Sale(3, day, "1:15 PM", 7, "1")
+        ' Refund writes its line with the quantity kept and the price negated.
+        Sql("INSERT INTO [Cross] (InvoiceID, LineID, ItemID, Qty, Price) VALUES (3, 2, 'SODA', 1, -7)")
         Dim f = Menu(Of RM.Form25)("cstrep_Click")
         f.Combo2.Text = "Employee"
         Raise(f, "Button1_Click")
         Assert.Equal(2, f.DataGridView1.Rows.Count)
-        Assert.Equal(17.0, f.DataGridView1.Rows(0).Cells("Amount").Value)
+        Assert.Equal(10.0, f.DataGridView1.Rows(0).Cells("Amount").Value)
+        Assert.Equal(1.0, f.DataGridView1.Rows(0).Cells("Qty").Value)
 
         f.Combo3.Text = "2"
         f.Combo1.Text = "Second till"
