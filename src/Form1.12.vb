@@ -1728,6 +1728,8 @@ Partial Class Form1
         readr.Close()
 
         For Each Part As String In {"Date", "Time", "Day"}
+            ' An item with no sale (or one not on) needs no further lookups.
+            If Not OnNow Then Exit For
             cmd.CommandText = "SELECT * FROM AutomatedSales" & Part & " WHERE SaleName = @SaleName"
             readr = cmd.ExecuteReader
             Fits = Not readr.HasRows
