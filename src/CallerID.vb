@@ -24,6 +24,7 @@ Friend Class CallerID
     ''' </summary>
     WithEvents Modem As New SerialPort
     Dim Buffer As String
+    Dim pendingCID As String = ""
     ''' <summary>
     ''' Set by AddCIDNumber and read by AddCIDName, so a NAME line always writes into the row made
     ''' by the most recent NMBR line.
@@ -73,7 +74,7 @@ Friend Class CallerID
 
     ''' <summary>
     ''' SerialPort raises this event off the UI thread. Invoke waits until updateTextBox has
-    ''' finished, and any exception from the read, the parsing or the message box is discarded here.
+    ''' finished, and any exception from the read, the parsing or the message box is shown here.
     ''' </summary>
     Private Sub DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles Modem.DataReceived
         Try
@@ -81,15 +82,15 @@ Friend Class CallerID
 
 
         Catch Excep As Exception
-
+            MsgBox(Excep.Message, vbCritical + vbOKOnly, "Error")
 
         End Try
 
     End Sub
 
     ''' <summary>
-    ''' Reads everything the port has buffered. Only when that chunk contains NMBR does it pull the
-    ''' number and name out, and it always echoes the raw text to the activity box.
+    ''' Reads everything the port has buffered. It pulls the number and name out of each complete
+    ''' line, and it always echoes the raw text to the activity box.
     ''' </summary>
     Sub updateTextBox()
         With txtDataReceived
@@ -98,14 +99,17 @@ Friend Class CallerID
             'add number
             Dim retIncomingNumber As String
 
-            ' Only the text buffered at this moment is returned, so a caller-ID line split across
-            ' two events is parsed in pieces and never rejoined.
+            ' Only the text buffered at this moment is returned, so it is joined to any partial
+            ' line left from earlier events and only complete lines are parsed.
             retIncomingNumber = Modem.ReadExisting.ToString
 
+            pendingCID &= retIncomingNumber
+            Dim lastBreak As Integer = pendingCID.LastIndexOf(vbLf)
 
-
-            If VB.Trim(retIncomingNumber) <> "" And retIncomingNumber.Contains("NMBR") Then
-                Dim strArrlines() As String = Split(retIncomingNumber, vbNewLine)
+            If lastBreak >= 0 Then
+                Dim completeLines As String = pendingCID.Substring(0, lastBreak + 1)
+                pendingCID = pendingCID.Substring(lastBreak + 1)
+                Dim strArrlines() As String = Split(completeLines.Replace(vbCr, ""), vbLf)
 
 
                 ' This local loop counter hides the field i, which AddCIDName still reads. A NMBR
@@ -316,8 +320,8 @@ Friend Class CallerID
         ' Zero means no row has been clicked since the form opened, so the user is asked to choose
         ' one.
         If index <> 0 Then
-            ' Turns the stored value back into a row index. The field itself is changed, not a
-            ' copy.
+            ' Turns the stored value back into a row index. The field itself is changed here and
+            ' restored after the lookup.
             index = index - 1
             With Form21
                 .Show()
@@ -361,6 +365,7 @@ Friend Class CallerID
                 End If
 
             End With
+            index = index + 1
 
         Else
             MsgBox("Please select a Customer Call instance from the CallerID table first!", vbCritical + vbOKOnly, "Error")
@@ -389,6 +394,7 @@ Friend Class CallerID
 
                 .Text3.Text = DataGridView1.Rows.Item(index).Cells(4).Value
             End With
+            index = index + 1
 
 
         Else
