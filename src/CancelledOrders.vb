@@ -333,7 +333,7 @@ Friend Class CancelledOrders
             oRow = DataGridView1.Rows(CInt(nRowPos))
             ' When another row height would reach the bottom margin, the page ends. nRowPos is not
             ' advanced, so the same row opens the next page under a fresh header.
-            If nTop + nHeaderHeight >= e.MarginBounds.Height + e.MarginBounds.Top Then
+            If nTop + nHeaderHeight + nHeaderHeight > e.MarginBounds.Height + e.MarginBounds.Top Then
                 DrawFooter(e, RowsPerPage)
                 NewPage = True
                 nPageNo += 1
@@ -369,7 +369,9 @@ Friend Class CancelledOrders
                         ' The cell type comes from the column type saved on page 1, indexed by
                         ' visible position. Text and link cells are drawn as plain strings.
                         If oColumnTypes(nColPos) Is GetType(DataGridViewTextBoxColumn) OrElse oColumnTypes(nColPos) Is GetType(DataGridViewLinkColumn) Then
-                            e.Graphics.DrawString(sFormattedText, oCell.InheritedStyle.Font, New SolidBrush(oCell.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(nColPos), nTop, oColumnWidths(nColPos), nHeaderHeight), oStringFormat)
+                            Using oTextBrush As New SolidBrush(oCell.InheritedStyle.ForeColor)
+                                e.Graphics.DrawString(sFormattedText, oCell.InheritedStyle.Font, oTextBrush, New RectangleF(oColumnLefts(nColPos), nTop, oColumnWidths(nColPos), nHeaderHeight), oStringFormat)
+                            End Using
                         ElseIf oColumnTypes(nColPos) Is GetType(DataGridViewButtonColumn) Then
                             ' The shared button is resized to the cell, given the cell text and
                             ' drawn to a bitmap, which is stamped at the cell position.
@@ -378,6 +380,7 @@ Friend Class CancelledOrders
                             oButtonImage = New Bitmap(oButton.Width, oButton.Height)
                             oButton.DrawToBitmap(oButtonImage, New Rectangle(0, 0, oButtonImage.Width, oButtonImage.Height))
                             e.Graphics.DrawImage(oButtonImage, New Point(oColumnLefts(nColPos), nTop))
+                            oButtonImage.Dispose()
                         ElseIf oColumnTypes(nColPos) Is GetType(DataGridViewCheckBoxColumn) Then
 
                             ' A 14 by 14 checkbox is centred on a white bitmap the size of the
@@ -387,8 +390,10 @@ Friend Class CancelledOrders
                             oCheckBoxImage = New Bitmap(oColumnWidths(nColPos), nHeaderHeight)
                             oCheckbBoxBitMap = Graphics.FromImage(oCheckBoxImage)
                             oCheckbBoxBitMap.FillRectangle(Brushes.White, New Rectangle(0, 0, oCheckBoxImage.Width, oCheckBoxImage.Height))
+                            oCheckbBoxBitMap.Dispose()
                             oCheckbox.DrawToBitmap(oCheckBoxImage, New Rectangle(CInt((oCheckBoxImage.Width - oCheckbox.Width) / 2), CInt((oCheckBoxImage.Height - oCheckbox.Height) / 2), oCheckbox.Width, oCheckbox.Height))
                             e.Graphics.DrawImage(oCheckBoxImage, New Point(oColumnLefts(nColPos), nTop))
+                            oCheckBoxImage.Dispose()
                         ElseIf oColumnTypes(nColPos) Is GetType(DataGridViewComboBoxColumn) Then
                             ' An empty combo box image is drawn first. The cell text is written
                             ' over it, 1 pixel in from the left and 16 pixels short of the right
@@ -397,7 +402,10 @@ Friend Class CancelledOrders
                             oComboBoxImage = New Bitmap(oComboBox.Width, oComboBox.Height)
                             oComboBox.DrawToBitmap(oComboBoxImage, New Rectangle(0, 0, oComboBoxImage.Width, oComboBoxImage.Height))
                             e.Graphics.DrawImage(oComboBoxImage, New Point(oColumnLefts(nColPos), nTop))
-                            e.Graphics.DrawString(oCell.Value.ToString, oCell.InheritedStyle.Font, New SolidBrush(oCell.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(nColPos) + 1, nTop, oColumnWidths(nColPos) - 16, nHeaderHeight), oStringFormatComboBox)
+                            oComboBoxImage.Dispose()
+                            Using oComboBrush As New SolidBrush(oCell.InheritedStyle.ForeColor)
+                                e.Graphics.DrawString(oCell.Value.ToString, oCell.InheritedStyle.Font, oComboBrush, New RectangleF(oColumnLefts(nColPos) + 1, nTop, oColumnWidths(nColPos) - 16, nHeaderHeight), oStringFormatComboBox)
+                            End Using
                         ElseIf oColumnTypes(nColPos) Is GetType(DataGridViewImageColumn) Then
                             ' The image is centred both horizontally and vertically in the cell.
                             oCellDim = New Rectangle(oColumnLefts(nColPos), nTop, oColumnWidths(nColPos), nHeaderHeight)
@@ -432,7 +440,7 @@ Friend Class CancelledOrders
         If nPageNo = 1 Then
             ' The total is estimated from how many rows fit on page 1. For example, 95 rows with
             ' 40 per page gives a ceiling of 2.375, which is 3, so the footer reads "1 of 3".
-            ToPage = Math.Ceiling(DataGridView1.Rows.Count / RowsPerPage).ToString
+            ToPage = Math.Max(1, Math.Ceiling(DataGridView1.Rows.Count / Math.Max(1, RowsPerPage))).ToString
         End If
         Dim sPageNo As String = nPageNo.ToString & " of " & ToPage
         ' Draw the date and the page number
