@@ -42,7 +42,7 @@ Partial Class Form1
                     ' Image8 shows the image at logo only when logo is not "none" and the file
                     ' exists; otherwise it is hidden.
                     If logo <> "none" Then
-                        If FExists(logo) Then Image8.Visible = True : Image8.Image = Image.FromFile(logo) Else Image8.Visible = False
+                        If FExists(logo) Then Image8.Visible = True : LoadLogoImage() Else Image8.Visible = False
                     Else
                         Image8.Visible = False
                     End If
@@ -71,7 +71,6 @@ Partial Class Form1
                     OpenSalesGrid()
                     cn = New SQLiteConnection(SQLConnectionString)
                     cmd = New SQLiteCommand(SqlCommandString, cn)
-                    cn.Open()
                     ' Worked example: a supply price of 2.00 with Text7 at 3 gives pprice1 = 6.00.
                     ' A markup of 25 gives pprice2 = 1.50, and a dscnt of 10 gives vatm = 0.75, so
                     ' the stored price is 6.75, rounded to Decimals1 places.
@@ -79,6 +78,7 @@ Partial Class Form1
                     Dim pprice2 As Single = array1(7) * pprice1 / 100
 
                     vatm = (pprice1 + pprice2) * no / 100
+                    cn.Open()
                     ' When ImgChk3 is visible, both rates are forced to zero before the insert, so
                     ' the line is stored without tax and counted in the untaxed total Text3.
                     If ImgChk3.Visible = True Then array1(8) = 0 : array1(10) = 0
@@ -202,7 +202,7 @@ Partial Class Form1
                     array1(4) = reader("stock").ToString
 
                     array1(7) = reader("markup").ToString
-                    If logo <> "none" And FExists(logo) Then Image8.Visible = True : Image8.Image = Image.FromFile(logo) Else Image8.Visible = False
+                    If logo <> "none" And FExists(logo) Then Image8.Visible = True : LoadLogoImage() Else Image8.Visible = False
                     array1(5) = reader("supplierid").ToString
                     newitem = True
                     Exit While
@@ -347,5 +347,13 @@ Partial Class Form1
         ' The grid is reloaded from the sales table on every call, including calls where Text1 was
         ' empty.
         RefreshDataGridView()
+    End Sub
+
+    Private Sub LoadLogoImage()
+        Dim old As Image = Image8.Image
+        Using img As Image = Image.FromFile(logo)
+            Image8.Image = New Bitmap(img)
+        End Using
+        If old IsNot Nothing Then old.Dispose()
     End Sub
 End Class
