@@ -4,6 +4,9 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 Partial Class Form1
     Inherits System.Windows.Forms.Form
 
+    ' Sale-line position (RungItem index) of each RungClass entry, filled alongside RungClass.
+    Private RungClassLine() As Short
+
     ''' <summary>
     ''' Loads the five restriction kinds for one coupon, one query each. The order is class, date,
     ''' day, item, then time. cpnname is compared upper-cased and trimmed against upper(cpncode), so
@@ -150,10 +153,10 @@ Partial Class Form1
                         If ItemRestrictions = False Then
 
                             ReDim Preserve AffectedItem(count2)
-                            ' dd is a RungClass position. With items A (class DRINK), B (no
-                            ' inventory row) and C (class FOOD), RungClass holds DRINK, FOOD. A
-                            ' FOOD match stores "1" even though C is the third rung item.
-                            AffectedItem(count2) = CStr(dd)
+                            ' dd is a RungClass position, mapped back to its sale line. With
+                            ' items A (class DRINK), B (no inventory row) and C (class FOOD),
+                            ' RungClass holds DRINK, FOOD. A FOOD match stores "2", C's position.
+                            AffectedItem(count2) = CStr(RungClassLine(dd))
                             count2 = count2 + 1
                         End If
                     End If
@@ -231,6 +234,8 @@ Partial Class Form1
 
         ' An empty sale leaves RungItem as this one empty entry, not the last sale's items.
         ReDim RungItem(0)
+        ' The callers reset RungClass to one empty entry; its sale line starts as 0 with it.
+        ReDim RungClassLine(0)
         ' SqlCommandString is read just after this call, so the call has to come first.
         Call OpenSalesGrid()
         con = New SQLiteConnection(SQLConnectionString)
@@ -272,7 +277,9 @@ Partial Class Form1
 
                 Do While (readr2.Read())
                     ReDim Preserve RungClass(count)
+                    ReDim Preserve RungClassLine(count)
                     RungClass(count) = readr2("Class")
+                    RungClassLine(count) = count2
                     count = count + 1
                 Loop
                 readr2.Close()
