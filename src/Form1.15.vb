@@ -101,6 +101,11 @@ Partial Class Form1
                     Dim hr As String
                     ' Converts the 1-based line number to a grid row index, so Text6 "3" gives row
                     ' 2. Column 1 of that row supplies the item text for the prompt and the log.
+                    If IsNumeric(Trim(Text6.Text)) = False Then
+                        Text6.Text = ""
+                        Text1.Focus()
+                        Exit Sub
+                    End If
                     intRowIndex = CShort(Trim(Text6.Text) - 1)
                     'ask for a reason why this item is being canceled.
                     If Trim(EmpFN & EmpLN) = "" Then
@@ -121,7 +126,7 @@ Partial Class Form1
                     cn.Open()
                     ' The log row stores the time, the approver, the invoice number and the item
                     ' text. It is written before the line is looked up, so it is kept even when
-                    ' Text6 is not numeric or no sales row matches.
+                    ' no sales row matches.
                     cmd = New SQLiteCommand("INSERT INTO " & TableString & " (DT, Employee, Table1, Item, Reason) VALUES (@DT, @Employee, @Table1, @Item, @Reason)", cn)
                     cmd.Parameters.AddWithValue("@DT", Date.Now)
                     cmd.Parameters.AddWithValue("@Employee", hr)
