@@ -356,12 +356,12 @@ Partial Class Form1
         x13.Parameters.AddWithValue("@dbver", "2.335")
 
         ' All five commands share this one connection, and each runs in its own Try, so a failure
-        ' skips only that step.
+        ' skips only that step, except a failed copy, which ends the upgrade.
         Conn.Open()
 
-        ' The empty Catch blocks swallow every error, so later steps always run. Example: if the
-        ' INSERT fails, the DROP still removes SetupOld and the UPDATE changes zero rows, leaving
-        ' Setup empty.
+        ' The other empty Catch blocks swallow every error, so later steps run. Example: if the
+        ' INSERT fails, the upgrade stops there, SetupOld keeps the old rows and Setup is left
+        ' empty.
         Try
             rrrr.ExecuteNonQuery()
         Catch ex As Exception
@@ -377,11 +377,12 @@ Partial Class Form1
         Try
             x11.ExecuteNonQuery()
         Catch ex As Exception
-
+            Conn.Close()
+            Exit Sub
         End Try
 
-        ' This runs even when the copy failed, so SetupOld's rows are not kept for another
-        ' attempt.
+        ' This runs only when the copy succeeded, so SetupOld's rows are kept for another
+        ' attempt otherwise.
         Try
             x12.ExecuteNonQuery()
         Catch ex As Exception
@@ -433,7 +434,8 @@ Partial Class Form1
         Try
             x11.ExecuteNonQuery()
         Catch ex As Exception
-
+            Conn.Close()
+            Exit Sub
         End Try
 
         Try
@@ -455,8 +457,8 @@ Partial Class Form1
 
     ''' <summary>
     ''' Rebuilds the Employee table at dbpath the same way, adding a Pass13 flag and an EmpNumber
-    ''' primary key, then sets Setup's DBver to 2.336. Each step again runs in its own Try with an
-    ''' empty Catch.
+    ''' primary key, then sets Setup's DBver to 2.336. Each step again runs in its own Try; a
+    ''' failed copy ends the upgrade.
     ''' </summary>
     Private Sub ExecuteUpgradeDB2336()
         Dim ConnSTRING As String = "Data Source=" & dbpath & ";Password=rm321"
@@ -473,8 +475,8 @@ Partial Class Form1
         Dim x12 As New SQLiteCommand("DROP TABLE EmployeeOld", Conn)
 
 
-        ' The version is written to Setup even though only Employee was rebuilt, and it is written
-        ' even when the earlier steps failed.
+        ' The version is written to Setup even though only Employee was rebuilt, and it is not
+        ' written when the copy failed.
         Dim x13 As New SQLiteCommand("UPDATE Setup SET dbver = @dbver", Conn)
         x13.Parameters.AddWithValue("@dbver", "2.336")
 
@@ -495,13 +497,13 @@ Partial Class Form1
         Try
             x11.ExecuteNonQuery()
         Catch ex As Exception
-
+            Conn.Close()
+            Exit Sub
         End Try
 
         Try
-            ' As in the Setup upgrade, this drop runs even when the copy failed. If the rename and
-            ' create succeeded but the copy failed, Employee is left empty and EmployeeOld is
-            ' gone.
+            ' As in the Setup upgrade, this drop runs only after a successful copy. If the copy
+            ' failed, the upgrade stopped above and EmployeeOld keeps its rows.
             x12.ExecuteNonQuery()
         Catch ex As Exception
 
