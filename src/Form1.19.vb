@@ -45,7 +45,7 @@ Partial Class Form1
 
         ' Each step has its own empty Catch. An error in one step, such as renaming when
         ' EmployeeOld already exists, is discarded, and the later steps and the version stamp
-        ' still run.
+        ' still run, except that EmployeeOld is not dropped when the copy fails.
         Try
             cmd1.ExecuteNonQuery()
         Catch ex As Exception
@@ -59,14 +59,16 @@ Partial Class Form1
 
         End Try
 
+        Dim empCopied As Boolean = False
         Try
             cmd3.ExecuteNonQuery()
+            empCopied = True
         Catch ex As Exception
 
         End Try
 
         Try
-            cmd4.ExecuteNonQuery()
+            If empCopied Then cmd4.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
@@ -99,15 +101,15 @@ Partial Class Form1
         ' once within an invoice.
         Dim cmd6 As New SQLiteCommand("CREATE TABLE Cross (InvoiceID integer NOT NULL DEFAULT 0, LineID integer NOT NULL DEFAULT 0, ItemID text NOT NULL DEFAULT none, CustomerID integer NOT NULL DEFAULT 0, Supply real NOT NULL DEFAULT 0, Price real NOT NULL DEFAULT 0, Qty real NOT NULL DEFAULT 0, Tax real NOT NULL DEFAULT 0, Tax2 real NOT NULL DEFAULT 0, PRIMARY KEY('InvoiceID','LineID'))", conn)
 
-        ' Supply is filled from Inventory.SupplyPrice through an inner join on ItemID. A line
-        ' whose ItemID has no Inventory row is not copied. An ItemID listed twice in Inventory
+        ' Supply is filled from Inventory.SupplyPrice through a left join on ItemID. A line
+        ' whose ItemID has no Inventory row is copied with Supply 0. An ItemID listed twice in Inventory
         ' produces two rows with the same key, which makes the whole statement fail. Example:
         ' CrossOld (InvoiceID 5, LineID 1, ItemID 'A') with Inventory 'A' at SupplyPrice 2.5
         ' becomes a Cross row with Supply 2.5.
-        Dim cmd7 As New SQLiteCommand("INSERT INTO Cross (invoiceid, LineID, ItemID, customerid, Supply, Price, Qty, Tax, Tax2) SELECT CrossOld.InvoiceID, CrossOld.LineID , CrossOld.ItemID , CrossOld.CustomerID , Inventory.SupplyPrice , CrossOld.Price , CrossOld.Qty , CrossOld.Tax , CrossOld.Tax2  FROM CrossOld,Inventory WHERE Inventory.ItemID=CrossOld.ItemID", conn)
+        Dim cmd7 As New SQLiteCommand("INSERT INTO Cross (invoiceid, LineID, ItemID, customerid, Supply, Price, Qty, Tax, Tax2) SELECT CrossOld.InvoiceID, CrossOld.LineID , CrossOld.ItemID , CrossOld.CustomerID , IFNULL(Inventory.SupplyPrice, 0) , CrossOld.Price , CrossOld.Qty , CrossOld.Tax , CrossOld.Tax2  FROM CrossOld LEFT JOIN Inventory ON Inventory.ItemID=CrossOld.ItemID", conn)
 
-        ' This drop does not depend on how the copy turned out, because the empty Catch above lets
-        ' it run either way.
+        ' This drop runs only when the copy above succeeded, so CrossOld is kept if the copy
+        ' fails.
         Dim cmd8 As New SQLiteCommand("DROP TABLE CrossOld", conn)
 
         'sales grid
@@ -164,14 +166,16 @@ Partial Class Form1
 
         End Try
 
+        Dim crossCopied As Boolean = False
         Try
             cmd7.ExecuteNonQuery()
+            crossCopied = True
         Catch ex As Exception
 
         End Try
 
         Try
-            cmd8.ExecuteNonQuery()
+            If crossCopied Then cmd8.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
@@ -203,14 +207,16 @@ Partial Class Form1
 
         End Try
 
+        Dim mwCopied As Boolean = False
         Try
             cmdinsertnewmw.ExecuteNonQuery()
+            mwCopied = True
         Catch ex As Exception
 
         End Try
 
         Try
-            cmdkillmwog.ExecuteNonQuery()
+            If mwCopied Then cmdkillmwog.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
@@ -264,9 +270,9 @@ Partial Class Form1
 
         Dim cmd6 As New SQLiteCommand("CREATE TABLE Cross (InvoiceID integer NOT NULL DEFAULT 0, LineID integer NOT NULL DEFAULT 0, ItemID text NOT NULL DEFAULT none, CustomerID integer NOT NULL DEFAULT 0, Supply real NOT NULL DEFAULT 0, Price real NOT NULL DEFAULT 0, Qty real NOT NULL DEFAULT 0, Tax real NOT NULL DEFAULT 0, Tax2 real NOT NULL DEFAULT 0, PRIMARY KEY('InvoiceID','LineID'))", conn)
 
-        ' This uses the same inner join as the dbpath version: lines with no Inventory match are
-        ' not carried over, and Supply comes from SupplyPrice.
-        Dim cmd7 As New SQLiteCommand("INSERT INTO Cross (invoiceid, LineID, ItemID, customerid, Supply, Price, Qty, Tax, Tax2) SELECT CrossOld.InvoiceID, CrossOld.LineID , CrossOld.ItemID , CrossOld.CustomerID , Inventory.SupplyPrice , CrossOld.Price , CrossOld.Qty , CrossOld.Tax , CrossOld.Tax2  FROM CrossOld,Inventory WHERE Inventory.ItemID=CrossOld.ItemID", conn)
+        ' This uses the same left join as the dbpath version: lines with no Inventory match are
+        ' carried over with Supply 0, and otherwise Supply comes from SupplyPrice.
+        Dim cmd7 As New SQLiteCommand("INSERT INTO Cross (invoiceid, LineID, ItemID, customerid, Supply, Price, Qty, Tax, Tax2) SELECT CrossOld.InvoiceID, CrossOld.LineID , CrossOld.ItemID , CrossOld.CustomerID , IFNULL(Inventory.SupplyPrice, 0) , CrossOld.Price , CrossOld.Qty , CrossOld.Tax , CrossOld.Tax2  FROM CrossOld LEFT JOIN Inventory ON Inventory.ItemID=CrossOld.ItemID", conn)
 
         Dim cmd8 As New SQLiteCommand("DROP TABLE CrossOld", conn)
 
@@ -315,14 +321,16 @@ Partial Class Form1
 
         End Try
 
+        Dim crossCopied As Boolean = False
         Try
             cmd7.ExecuteNonQuery()
+            crossCopied = True
         Catch ex As Exception
 
         End Try
 
         Try
-            cmd8.ExecuteNonQuery()
+            If crossCopied Then cmd8.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
