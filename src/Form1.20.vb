@@ -127,7 +127,7 @@ Partial Friend Class Form1
                 If Reader1("supplierid") = "NONE" Then
                     found = True
 
-                    Dim command = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET supplierweb = @none, supplierservice = @none, Comments = @none WHERE supplierweb <> @none or supplierservice <> @none or Comments <> @none", SqlConnection1)
+                    Dim command = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET supplierweb = @none, supplierservice = @none, Comments = @none WHERE supplierid = 'NONE' AND (supplierweb <> @none or supplierservice <> @none or Comments <> @none)", SqlConnection1)
                     command.Parameters.AddWithValue("@none", "none")
                     command.Parameters.AddWithValue("@none", "none")
                     command.Parameters.AddWithValue("@none", "none")
@@ -298,7 +298,7 @@ Partial Friend Class Form1
                 If Reader1("supplierid") = "NONE" Then
                     found = True
 
-                    Dim command = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET supplierweb = @none, supplierservice = @none, Comments = @none WHERE supplierweb <> @none or supplierservice <> @none or Comments <> @none", SqlConnection1)
+                    Dim command = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET supplierweb = @none, supplierservice = @none, Comments = @none WHERE supplierid = 'NONE' AND (supplierweb <> @none or supplierservice <> @none or Comments <> @none)", SqlConnection1)
                     command.Parameters.AddWithValue("@none", "none")
                     command.Parameters.AddWithValue("@none", "none")
                     command.Parameters.AddWithValue("@none", "none")
@@ -434,7 +434,7 @@ Partial Friend Class Form1
 
                     ' Reached only when a NONE supplier exists. Otherwise the insert below creates
                     ' one.
-                    Dim command = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET supplierweb = @none, supplierservice = @none, Comments = @none WHERE supplierweb <> @none or supplierservice <> @none or Comments <> @none", SqlConnection1)
+                    Dim command = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET supplierweb = @none, supplierservice = @none, Comments = @none WHERE supplierid = 'NONE' AND (supplierweb <> @none or supplierservice <> @none or Comments <> @none)", SqlConnection1)
                     command.Parameters.AddWithValue("@none", "none")
                     command.Parameters.AddWithValue("@none", "none")
                     command.Parameters.AddWithValue("@none", "none")
