@@ -37,8 +37,8 @@ Partial Friend Class Form1
         ' One connection is opened and shared by all five commands, in the order they run below.
         DBconn.Open()
 
-        ' Each step has its own Try with an empty Catch, so a failing statement is ignored and the
-        ' later steps still run.
+        ' Each step has its own Try, so a failing statement is ignored and the later steps still
+        ' run, except that a failed copy stops here and SetupOld is kept.
         Try
             sqlcmdRNT.ExecuteNonQuery()
         Catch ex As Exception
@@ -54,7 +54,8 @@ Partial Friend Class Form1
         Try
             SqlCmdCpXfrVbl.ExecuteNonQuery()
         Catch ex As Exception
-
+            DBconn.Close()
+            Exit Sub
         End Try
 
         Try
@@ -105,7 +106,8 @@ Partial Friend Class Form1
         Try
             SqlCmdCpXfrVbl.ExecuteNonQuery()
         Catch ex As Exception
-
+            DBconn.Close()
+            Exit Sub
         End Try
 
         Try
@@ -387,6 +389,7 @@ Partial Friend Class Form1
         Dim sqlcmd3 As New SQLiteCommand(SqlCommandString, SqlConnection3)
 
         SqlConnection3.Open()
+        Try
 
         ' Row indexes run from 0 to RowCount - 1; with no rows, nothing is inserted and QtyTotal
         ' stays 0.
@@ -429,9 +432,11 @@ Partial Friend Class Form1
             ' 1.5 leave it at 3.5.
             QtyTotal += qty
         End While
-        ' All the inserts share this one connection, which is closed only after the last row is
-        ' written.
-        SqlConnection3.Close()
+        ' All the inserts share this one connection, which is closed after the last row is
+        ' written or when a row fails.
+        Finally
+            SqlConnection3.Close()
+        End Try
 
     End Sub
 End Class
