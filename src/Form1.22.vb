@@ -81,6 +81,7 @@ Partial Friend Class Form1
         'Logo
         If Not logo = "none" And FExists(logo) = True And ReceiptLogo = True Then
             rImagee = System.Drawing.Bitmap.FromFile(logo)
+            Try
 
             ' A logo wider than the usable width is scaled by the ratio. Example: a 504x200 image
             ' with usable width 252 gives Lefty 0.5, so it is drawn at 252x100 and Top grows by
@@ -101,6 +102,9 @@ Partial Friend Class Form1
                 e.Graphics.DrawImage(rImagee, 0, 0)
                 Top = Top + rImagee.Height
             End If
+            Finally
+                rImagee.Dispose()
+            End Try
             ' One blank line separates the logo from the next block.
             Top = Top + font.Height
         End If
@@ -110,6 +114,7 @@ Partial Friend Class Form1
         ' font is restored afterwards, so every later line uses ReceiptFontName.
         If BarcodeReceipt Then
 
+            font.Dispose()
             font = New Font(BarcodeFont1, ReceiptFontSize)
 
             FinalHeader = PaperWidth - PaperWidth * Hpm / 100
@@ -120,6 +125,7 @@ Partial Friend Class Form1
             e.Graphics.DrawString("*" & invoiceid & "*", font, Brushes.Black, CenteredTextFinal, Top)
 
             Top = Top + font.Height
+            font.Dispose()
             font = New Font(ReceiptFontName, ReceiptFontSize)
 
             Top = Top + font.Height
@@ -158,7 +164,7 @@ Partial Friend Class Form1
         e.Graphics.DrawString(Registro & register, font, Brushes.Black, 0, Top)
 
         FinalHeader = PaperWidth - PaperWidth * Hpm / 100
-        CenteredText = e.Graphics.MeasureString(Location & " " & CompanyLocation, font)
+        CenteredText = e.Graphics.MeasureString(Location & CompanyLocation, font)
         ' Right alignment puts x at usable width minus text width, so the text ends at the right
         ' edge.
         CenteredTextFinal = FinalHeader - CenteredText.Width
@@ -207,6 +213,7 @@ Partial Friend Class Form1
 
         SQLCmd = New SQLiteCommand(SqlCommandString, connection)
         connection.Open()
+        Try
 
         ' Walks grid rows 0 to RowCount−1. Cell values are converted implicitly to the declared
         ' types, so a non-numeric cell throws here.
@@ -262,7 +269,9 @@ Partial Friend Class Form1
             Top = Top + font.Height
 
         Loop
-        connection.Close()
+        Finally
+            connection.Close()
+        End Try
 
         '-----------------------
 
@@ -489,9 +498,9 @@ Partial Friend Class Form1
 
 
         ' Looks at each two-character slice of payment for "CC". Example: "CC Visa" (length 7)
-        ' checks positions 1 to 4 and matches at 1. The PreAuthorization block sits outside the
-        ' match test, so it runs on every pass the loop makes.
-        For Rowww = 1 To Len(Trim(payment)) - 3
+        ' checks positions 1 to 6 and matches at 1. The PreAuthorization block runs only on the
+        ' first pass.
+        For Rowww = 1 To Len(Trim(payment)) - 1
 
             If Trim(UCase(Mid(payment, Rowww, 2))) = "CC" And EMV = True Then
 
@@ -519,7 +528,7 @@ Partial Friend Class Form1
 
 
             ' Blank tip and total lines are right-aligned for the customer to fill in.
-            If PreAuthorization = True Then
+            If PreAuthorization = True And Rowww = 1 Then
                 Top = Top + font.Height
 
                 FinalHeader = PaperWidth - PaperWidth * Hpm / 100
@@ -577,9 +586,9 @@ Partial Friend Class Form1
 
                 Top = Top + font.Height
 
-                ' Setting Rowww to length−2 makes the Next step exceed the loop's upper bound, so
+                ' Setting Rowww to length−1 makes the Next step exceed the loop's upper bound, so
                 ' the card slip prints at most once.
-                Rowww = Len(Trim(payment)) - 2
+                Rowww = Len(Trim(payment)) - 1
             End If
 
         Next
@@ -664,6 +673,8 @@ Partial Friend Class Form1
             e.Graphics.DrawString(endmsg3, font, Brushes.Black, New Rectangle(0, Top, CenteredArea.Width, CenteredArea.Height), sf)
         End If
 
+
+        font.Dispose()
 
         ' amtcol is cleared so the next receipt does not show this collected amount.
         amtcol = 0
