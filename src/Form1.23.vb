@@ -91,6 +91,7 @@ Partial Friend Class Form1
                     e.Graphics.DrawImage(i, 0, 0)
                     l = l + i.Height
                 End If
+                i.Dispose()
 
                 ' This adds one blank line between the logo and the text below it.
                 l = l + Font.Height
@@ -155,7 +156,7 @@ Partial Friend Class Form1
         ' The register is left-aligned, and the location is right-aligned on the same line by
         ' subtracting its measured width from the usable width.
         e.Graphics.DrawString(reg & register, Font, Brushes.Black, 0, l)
-        l2 = PaperWidth - PaperWidth * Hpm / 100 - e.Graphics.MeasureString(loc & " " & CompanyLocation, Font).Width()
+        l2 = PaperWidth - PaperWidth * Hpm / 100 - e.Graphics.MeasureString(loc & CompanyLocation, Font).Width()
         e.Graphics.DrawString(loc & CompanyLocation, Font, Brushes.Black, l2, l)
         l = l + Font.Height
         e.Graphics.DrawString(time & dd & " / " & tt, Font, Brushes.Black, 0, l)
@@ -190,6 +191,7 @@ Partial Friend Class Form1
         Dim describeditems As Integer
         ' QtyTotal gathers the printed quantities across the loop.
         QtyTotal = 0
+        If rowcounttoremove = 0 Then invexists = True
         ' Each pass runs the sales query again, uses its first row, deletes that itemno and counts
         ' what is left. The loop ends only when the count reaches zero, so three rows take three
         ' passes with counts 2, 1 and 0.
@@ -200,6 +202,7 @@ Partial Friend Class Form1
             SqlLiteConnection2.Open()
             Dim te As SQLiteDataReader
             te = SqlLiteCommand2.ExecuteReader()
+            Try
             Do While te.Read()
                 itemnoreceipt = CShort(te("itemno").ToString())
                 price = CType(te("price").ToString(), Single)
@@ -216,8 +219,10 @@ Partial Friend Class Form1
             SqlLiteCommand2 = New SQLiteCommand("DELETE FROM " & TableString & " WHERE itemno = @itemno", SqlLiteConnection2)
             SqlLiteCommand2.Parameters.AddWithValue("@itemno", itemnoreceipt)
             SqlLiteCommand2.ExecuteNonQuery()
-            te.Close()
-            SqlLiteConnection2.Close()
+            Finally
+                te.Close()
+                SqlLiteConnection2.Close()
+            End Try
             SqlLiteConnection2 = New SQLiteConnection(SQLConnectionString)
             SqlLiteCommand2 = New SQLiteCommand("SELECT COUNT(*) FROM " & TableString, SqlLiteConnection2)
             SqlLiteConnection2.Open()
@@ -237,6 +242,7 @@ Partial Friend Class Form1
             SqlLiteConnection2.Open()
             Dim sqlliteReader0 As SQLiteDataReader
             sqlliteReader0 = SqlLiteCommand2.ExecuteReader()
+            descrreceipt = ""
             Do While sqlliteReader0.Read()
                 If UCase(Trim(itemidreceipt)) = UCase(Trim(sqlliteReader0("ItemID").ToString())) Then
                     descrreceipt = sqlliteReader0("itemdescription").ToString()
