@@ -125,6 +125,8 @@ Partial Class Form1
                 End If
             End If
 
+            b.Dispose()
+
             ' One blank font line separates the logo from the text below.
             printY = printY + PrintFont.Height
 
@@ -478,7 +480,7 @@ Partial Class Form1
 
         line1 = "Invoice #: "
         line4 = "Bar Copy"
-        line5 = "Employee"
+        line5 = "Employee: "
 
 
         OpenSetup6()
