@@ -433,8 +433,9 @@ Partial Class Form1
         Dim cm9 As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu ORDER BY ButtonOrder,ButtonName", someconn4)
         cm9.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         someconn4.Open()
-        rst9 = cm9.ExecuteReader
         Dim added As Boolean = False
+        Try
+        rst9 = cm9.ExecuteReader
         Do While rst9.Read
 
             ' Rows named none, compared trimmed and case-insensitively, are skipped and do not set
@@ -454,9 +455,10 @@ Partial Class Form1
             End If
 
         Loop
-
-        rst9.Close()
-        someconn4.Close()
+        Finally
+            If rst9 IsNot Nothing Then rst9.Close()
+            someconn4.Close()
+        End Try
 
         If added = True Then
 
@@ -485,10 +487,10 @@ Partial Class Form1
             ' even when the path is none.
             If Not ButtonPicture = "none" And FExists(ButtonPicture) Then
 
-                PicCom5.Image = Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom5, Image.FromFile(ButtonPicture))
 
             Else
-                PicCom5.Image = Nothing
+                SetQuickPicture(PicCom5, Nothing)
             End If
 
             LblCom5.Text = ButtonName
@@ -497,9 +499,9 @@ Partial Class Form1
         ElseIf LblCom6.Visible = False Then
 
             If Not ButtonPicture = "none" And FExists(ButtonPicture) Then
-                PicCom6.Image = Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom6, Image.FromFile(ButtonPicture))
             Else
-                PicCom6.Image = Nothing
+                SetQuickPicture(PicCom6, Nothing)
             End If
             LblCom6.Text = ButtonName
             ShowQuickButton6()
@@ -507,9 +509,9 @@ Partial Class Form1
         ElseIf LblCom7.Visible = False Then
 
             If Not ButtonPicture = "none" And FExists(ButtonPicture) Then
-                PicCom7.Image = Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom7, Image.FromFile(ButtonPicture))
             Else
-                PicCom7.Image = Nothing
+                SetQuickPicture(PicCom7, Nothing)
             End If
             LblCom7.Text = ButtonName
             ShowQuickButton7()
@@ -517,9 +519,9 @@ Partial Class Form1
         ElseIf LblCom8.Visible = False Then
 
             If Not ButtonPicture = "none" And FExists(ButtonPicture) Then
-                PicCom8.Image = Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom8, Image.FromFile(ButtonPicture))
             Else
-                PicCom8.Image = Nothing
+                SetQuickPicture(PicCom8, Nothing)
             End If
             LblCom8.Text = ButtonName
             ShowQuickButton8()
@@ -527,9 +529,9 @@ Partial Class Form1
         ElseIf LblCom10.Visible = False Then
 
             If Not ButtonPicture = "none" And FExists(ButtonPicture) Then
-                PicCom10.Image = Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom10, Image.FromFile(ButtonPicture))
             Else
-                PicCom10.Image = Nothing
+                SetQuickPicture(PicCom10, Nothing)
             End If
             LblCom10.Text = ButtonName
             ShowQuickButton10()
@@ -537,18 +539,18 @@ Partial Class Form1
         ElseIf LblCom11.Visible = False Then
 
             If Not ButtonPicture = "none" And FExists(ButtonPicture) Then
-                PicCom11.Image = Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom11, Image.FromFile(ButtonPicture))
             Else
-                PicCom11.Image = Nothing
+                SetQuickPicture(PicCom11, Nothing)
             End If
             LblCom11.Text = ButtonName
             ShowQuickButton11()
 
         ElseIf LblCom12.Visible = False Then
             If Not ButtonPicture = "none" And FExists(ButtonPicture) Then
-                PicCom12.Image = Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom12, Image.FromFile(ButtonPicture))
             Else
-                PicCom12.Image = Nothing
+                SetQuickPicture(PicCom12, Nothing)
             End If
             LblCom12.Text = ButtonName
             ShowQuickButton12()
@@ -556,9 +558,9 @@ Partial Class Form1
         ElseIf LblCom14.Visible = False Then
 
             If Not ButtonPicture = "none" And FExists(ButtonPicture) Then
-                PicCom14.Image = Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom14, Image.FromFile(ButtonPicture))
             Else
-                PicCom14.Image = Nothing
+                SetQuickPicture(PicCom14, Nothing)
             End If
             LblCom14.Text = ButtonName
             ShowQuickButton14()
@@ -566,9 +568,9 @@ Partial Class Form1
         ElseIf LblCom15.Visible = False Then
 
             If Not ButtonPicture = "none" And FExists(ButtonPicture) Then
-                PicCom15.Image = Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom15, Image.FromFile(ButtonPicture))
             Else
-                PicCom15.Image = Nothing
+                SetQuickPicture(PicCom15, Nothing)
             End If
             LblCom15.Text = ButtonName
             ShowQuickButton15()
@@ -576,9 +578,9 @@ Partial Class Form1
         ElseIf LblCom16.Visible = False Then
 
             If Not ButtonPicture = "none" And FExists(ButtonPicture) Then
-                PicCom16.Image = Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom16, Image.FromFile(ButtonPicture))
             Else
-                PicCom16.Image = Nothing
+                SetQuickPicture(PicCom16, Nothing)
             End If
             LblCom16.Text = ButtonName
             ShowQuickButton16()
@@ -586,9 +588,9 @@ Partial Class Form1
         ElseIf LblCom17.Visible = False Then
 
             If Not ButtonPicture = "none" And FExists(ButtonPicture) Then
-                PicCom17.Image = Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom17, Image.FromFile(ButtonPicture))
             Else
-                PicCom17.Image = Nothing
+                SetQuickPicture(PicCom17, Nothing)
             End If
             LblCom17.Text = ButtonName
             ShowQuickButton17()
@@ -658,4 +660,10 @@ Partial Class Form1
         End If
 
     End Function
+
+    Private Sub SetQuickPicture(ByVal Pic As PictureBox, ByVal NewImage As Image)
+        Dim OldImage As Image = Pic.Image
+        Pic.Image = NewImage
+        If OldImage IsNot Nothing Then OldImage.Dispose()
+    End Sub
 End Class
