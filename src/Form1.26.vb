@@ -459,10 +459,10 @@ Partial Friend Class Form1
                 Dim BText6 As String = rd2.Item("button6").ToString
                 Dim BText7 As String = rd2.Item("button7").ToString
                 Dim BText8 As String = rd2.Item("button8").ToString
-                ' Both branches insert button1 with the next order number, so button1 is always
-                ' copied whatever its text. The branch taken only decides whether Includes1 is
-                ' cleared. With Includes1 True and button1 reading "Sub Menu 1", the flag drops to
-                ' False, and a later row with the same text takes the Else branch.
+                ' Both branches insert button1 with the next order number. A button1 still reading
+                ' "Sub Menu 1" is copied only while Includes1 is True. With Includes1 True and
+                ' button1 reading "Sub Menu 1", the flag drops to False, and a later row with the
+                ' same text is skipped.
                 If Trim(BText1) = "Sub Menu 1" And Includes1 = True Then
                     Includes1 = False
 
@@ -475,10 +475,10 @@ Partial Friend Class Form1
 
                     End Try
                     CurrentButtonCount += 1
-                Else
+                ElseIf Not Trim(BText1) = "Sub Menu 1" Then
 
-                    ' Else branch: the same insert for any other button1 text. This includes a
-                    ' button1 still reading "Sub Menu 1" when Includes1 is already False.
+                    ' ElseIf branch: the same insert for any other button1 text. A button1 still
+                    ' reading "Sub Menu 1" when Includes1 is already False is skipped.
                     cmd4 = New SQLite.SQLiteCommand("INSERT INTO QuickSubMenuButtons (ButtonName,ButtonOrder) VALUES (@ButtonName,@ButtonOrder)", cn1)
                     cmd4.Parameters.AddWithValue("@ButtonName", Trim(BText1))
                     cmd4.Parameters.AddWithValue("@ButtonOrder", CurrentButtonCount + 1)
@@ -1053,7 +1053,7 @@ Partial Friend Class Form1
                 Dim BText7 As String = rd4.Item("button7").ToString
                 Dim BText8 As String = rd4.Item("button8").ToString
                 ' Same rule as in the first sub-menu pass. If that pass cleared Includes1 and no
-                ' joined page belonged to "Sub Menu 1", the Else branch runs instead. Both
+                ' joined page belonged to "Sub Menu 1", that placeholder is skipped. Both
                 ' branches insert button1.
                 If Trim(BText1) = "Sub Menu 1" And Includes1 = True Then
                     Includes1 = False
@@ -1067,7 +1067,7 @@ Partial Friend Class Form1
 
                     End Try
                     CurrentButtonCount += 1
-                Else
+                ElseIf Not Trim(BText1) = "Sub Menu 1" Then
 
                     cmd4 = New SQLite.SQLiteCommand("INSERT INTO QuickSubMenuButtons (ButtonName,ButtonOrder) VALUES (@ButtonName,@ButtonOrder)", cn1)
                     cmd4.Parameters.AddWithValue("@ButtonName", Trim(BText1))
@@ -1079,8 +1079,7 @@ Partial Friend Class Form1
                     End Try
                     CurrentButtonCount += 1
                 End If
-                ' Slots 2 to 8 again skip their "Sub Menu N" placeholders. Only button1 is always
-                ' copied.
+                ' Slots 2 to 8 again skip their "Sub Menu N" placeholders.
                 If Not Trim(BText2) = "Sub Menu 2" Then
 
                     cmd4 = New SQLite.SQLiteCommand("INSERT INTO QuickSubMenuButtons (ButtonName,ButtonOrder) VALUES (@ButtonName,@ButtonOrder)", cn1)
@@ -1238,6 +1237,7 @@ Partial Friend Class Form1
         ' "tip" and "TIP" all match, and "Service Charge" is compared as "SERVICE CHARGE".
         cmd9.Parameters.AddWithValue("@Class1", UCase("Service Charge"))
         cmd9.Parameters.AddWithValue("@Class2", "TIP")
+        Dim MarkupCopied As Boolean
 
         Try
             ' The rename frees the name Markup for the new table. If Markup does not exist, the
@@ -1259,13 +1259,14 @@ Partial Friend Class Form1
             ' cmd6 runs. Under SQLite's default conflict handling, a repeated Class would abort
             ' the whole INSERT…SELECT.
             cmd3.ExecuteNonQuery()
+            MarkupCopied = True
         Catch ex As Exception
 
         End Try
         Try
             ' Dropping only after the copy keeps the tax data. Running the drop earlier would lose
             ' it.
-            cmd4.ExecuteNonQuery()
+            If MarkupCopied Then cmd4.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
