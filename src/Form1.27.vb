@@ -1112,7 +1112,7 @@ Partial Friend Class Form1
         CMD2 = New SQLite.SQLiteCommand("ALTER TABLE Markup RENAME TO MarkupOld", cn)
         ' The new layout adds three printer flags that default to 0 and makes Class the primary
         ' key. If MarkupOld holds the same Class twice, the INSERT ... SELECT fails as one
-        ' statement and its error is swallowed. The DROP below still runs.
+        ' statement and its error is swallowed. The DROP below is then skipped, so MarkupOld is kept.
         CMD9 = New SQLite.SQLiteCommand("CREATE TABLE Markup (Class text NOT NULL DEFAULT none, Tax real NOT NULL DEFAULT 0, Tax2 real NOT NULL DEFAULT 0, KitchenPrinter logical NOT NULL DEFAULT '0', BarPrinter logical NOT NULL DEFAULT '0', ReceiptPrinter logical NOT NULL DEFAULT '0', PRIMARY KEY('Class'))", cn)
         CMD3 = New SQLite.SQLiteCommand("INSERT INTO Markup (Class, Tax, Tax2) SELECT Class, Tax, Tax2 FROM MarkupOld", cn)
         CMD5 = New SQLite.SQLiteCommand("DROP TABLE MarkupOld", cn)
@@ -1170,17 +1170,19 @@ Partial Friend Class Form1
         End Try
 
 
+        Dim MarkupCopied As Boolean = False
         Try
             ' Copies only Class, Tax and Tax2. The three printer flags hold their default of 0
             ' until the update below sets them.
             CMD3.ExecuteNonQuery()
+            MarkupCopied = True
         Catch ex As Exception
 
         End Try
 
         Try
-            ' Drops the old table whether or not the copy above succeeded.
-            CMD5.ExecuteNonQuery()
+            ' Drops the old table only when the copy above succeeded.
+            If MarkupCopied Then CMD5.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
