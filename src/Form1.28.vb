@@ -191,7 +191,7 @@ Public Sub PrintToBarPrinter()
         CNUpgradeDB.Open()
         ' Each statement has its own Try with an empty Catch, so a failing step, such as creating
         ' DeletedOrders when that table already exists, is skipped without notice and the later
-        ' steps still run.
+        ' steps still run, except that EmployeeOld is dropped only once its rows were copied.
         Try
             CMDNUpgradeDB.ExecuteNonQuery()
         Catch ex As Exception
@@ -202,16 +202,20 @@ Public Sub PrintToBarPrinter()
         Catch ex As Exception
 
         End Try
+        Dim employeesCopied As Boolean = False
         Try
             CMDNUpgradeDBc.ExecuteNonQuery()
+            employeesCopied = True
         Catch ex As Exception
 
         End Try
-        Try
-            CMDNUpgradeDBd.ExecuteNonQuery()
-        Catch ex As Exception
+        If employeesCopied Then
+            Try
+                CMDNUpgradeDBd.ExecuteNonQuery()
+            Catch ex As Exception
 
-        End Try
+            End Try
+        End If
         Try
             CMDNUpgradeDBe.ExecuteNonQuery()
         Catch ex As Exception
@@ -379,7 +383,7 @@ Public Sub PrintToBarPrinter()
 
     ''' <summary>
     ''' Rebuilds Setup to add the networking columns, rebuilds MerchantWARE to add TerminalID, then
-    ''' writes the version. All four Setup steps run before the MerchantWARE steps, and the version
+    ''' writes the version. All four Setup steps come before the MerchantWARE steps, and the version
     ''' update runs last so that it writes to the rebuilt Setup table.
     ''' </summary>
     Private Sub ExecuteUpgradeDB23483()
@@ -514,16 +518,20 @@ Public Sub PrintToBarPrinter()
         Catch ex As Exception
 
         End Try
+        Dim setupCopied As Boolean = False
         Try
             CMDNUpgradeDBc.ExecuteNonQuery()
+            setupCopied = True
         Catch ex As Exception
 
         End Try
-        Try
-            CMDNUpgradeDBd.ExecuteNonQuery()
-        Catch ex As Exception
+        If setupCopied Then
+            Try
+                CMDNUpgradeDBd.ExecuteNonQuery()
+            Catch ex As Exception
 
-        End Try
+            End Try
+        End If
         Try
             CMDNUpgradeDBe.ExecuteNonQuery()
         Catch ex As Exception
@@ -534,16 +542,20 @@ Public Sub PrintToBarPrinter()
         Catch ex As Exception
 
         End Try
+        Dim merchantCopied As Boolean = False
         Try
             CMDNUpgradeDBg.ExecuteNonQuery()
+            merchantCopied = True
         Catch ex As Exception
 
         End Try
-        Try
-            CMDNUpgradeDBh.ExecuteNonQuery()
-        Catch ex As Exception
+        If merchantCopied Then
+            Try
+                CMDNUpgradeDBh.ExecuteNonQuery()
+            Catch ex As Exception
 
-        End Try
+            End Try
+        End If
         Try
             ' Runs last and writes the version text to every Setup row, whether or not the earlier
             ' steps succeeded, because their errors are swallowed.
