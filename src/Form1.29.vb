@@ -7,7 +7,8 @@ Partial Friend Class Form1
     ''' <summary>
     ''' Rebuilds the store-settings table and the card-processor table in RM.db3 beside the
     ''' executable, then stamps the version string 2.3483. Every statement runs in its own Try, so a
-    ''' failing step neither stops the later ones nor reaches the caller. Only the Open call can
+    ''' failing step does not reach the caller. A failed copy puts the old table back instead of
+    ''' dropping it, and any failed step leaves the version unstamped. Only the Open call can
     ''' throw out of this method.
     ''' </summary>
     Private Sub ExecuteUpgradeDB23483Local()
@@ -41,64 +42,87 @@ Partial Friend Class Form1
 
         ' Open sits outside any Try, so a missing or unopenable file throws to the caller before
         ' any statement runs.
+        Dim setupFailed As Boolean = False
+        Dim merchantFailed As Boolean = False
         SQLconnection.Open()
-        ' The empty Catch means a failing step, such as a rename when the table is absent, is
-        ' skipped silently and the next step still runs.
+        ' A failing step, such as a rename when the table is absent, is recorded and otherwise
+        ' skipped silently, and the next step still runs.
         Try
             SQLcommand.ExecuteNonQuery()
         Catch ex As Exception
-
+            setupFailed = True
         End Try
         Try
             SQLcommand2.ExecuteNonQuery()
         Catch ex As Exception
-
+            setupFailed = True
         End Try
         Try
             SQLcommand3.ExecuteNonQuery()
         Catch ex As Exception
-
+            If Not setupFailed Then RestoreOldTable(SQLconnection, "Setup")
+            setupFailed = True
         End Try
-        Try
-            SQLcommand4.ExecuteNonQuery()
-        Catch ex As Exception
-
-        End Try
+        If Not setupFailed Then
+            Try
+                SQLcommand4.ExecuteNonQuery()
+            Catch ex As Exception
+                setupFailed = True
+            End Try
+        End If
         Try
             SQLcommand5.ExecuteNonQuery()
         Catch ex As Exception
-
+            merchantFailed = True
         End Try
         Try
             SQLcommand6.ExecuteNonQuery()
         Catch ex As Exception
-
+            merchantFailed = True
         End Try
         Try
             SQLcommand7.ExecuteNonQuery()
         Catch ex As Exception
-
+            If Not merchantFailed Then RestoreOldTable(SQLconnection, "MerchantWARE")
+            merchantFailed = True
         End Try
-        Try
-            SQLcommand8.ExecuteNonQuery()
-        Catch ex As Exception
+        If Not merchantFailed Then
+            Try
+                SQLcommand8.ExecuteNonQuery()
+            Catch ex As Exception
+                merchantFailed = True
+            End Try
+        End If
 
-        End Try
+        ' Runs after the eight rebuild steps, and only when none of them failed.
+        If Not setupFailed AndAlso Not merchantFailed Then
+            Try
+                SQLcommand9.ExecuteNonQuery()
+            Catch ex As Exception
 
-        ' Runs after all eight rebuild steps, whatever their outcome.
-        Try
-            SQLcommand9.ExecuteNonQuery()
-        Catch ex As Exception
-
-        End Try
+            End Try
+        End If
         ' Reached whenever Open succeeded, because every call after it is wrapped.
         SQLconnection.Close()
+    End Sub
+
+    Private Sub RestoreOldTable(ByVal conn As SQLiteConnection, ByVal tableName As String)
+        Try
+            Using dropNew As New SQLiteCommand("DROP TABLE " & tableName, conn)
+                dropNew.ExecuteNonQuery()
+            End Using
+            Using renameBack As New SQLiteCommand("ALTER TABLE " & tableName & "Old RENAME TO " & tableName, conn)
+                renameBack.ExecuteNonQuery()
+            End Using
+        Catch
+        End Try
     End Sub
 
     ''' <summary>
     ''' Adds the terminal table, keyed on the pair TerminalID and TerminalSerial, to the database at
     ''' Module1.dbpath and sets its version string to 2.349. Both statements swallow their errors,
-    ''' so if the table already exists the version update still runs.
+    ''' so if the table already exists the version update still runs; any other creation error
+    ''' skips the version update.
     ''' </summary>
     Private Sub ExecuteUpgradeDB2349()
         Dim SQLconnection As New SQLiteConnection("Data Source=" & Module1.dbpath & ";Password=rm321")
@@ -112,7 +136,10 @@ Partial Friend Class Form1
         Try
             SQLcommand.ExecuteNonQuery()
         Catch ex As Exception
-
+            If Not If(ex.Message, "").ToLower().Contains("already exists") Then
+                SQLconnection.Close()
+                Exit Sub
+            End If
         End Try
         Try
             SQLcommand2.ExecuteNonQuery()
