@@ -32,8 +32,7 @@ Partial Friend Class Form1
         ' CustomerID 7 and Carrier 'none'.
         Dim sql44 As String = "INSERT INTO Customer (FName, Lname, home, SpecialsSent, customerid, Address, MI, city, State, Zip, Country, Cell, Work, Birthdate, picture, email, comments, comment2, comment3) SELECT FName, Lname, home, SpecialsSent, customerid, Address, MI, city, State, Zip, Country, Cell, Work, Birthdate, picture, email, comments, comment2, comment3 FROM CustomerOld"
         Dim tablecmd44 As SQLite.SQLiteCommand = New SQLite.SQLiteCommand(sql44, cn)
-        ' The drop runs whether or not the copy succeeded, because each statement below has its
-        ' own Try.
+        ' The drop runs only after the copy has succeeded, so the old rows are kept otherwise.
         Dim sql22b As String = "DROP TABLE CustomerOld"
         Dim tablecmd22b As SQLite.SQLiteCommand = New SQLite.SQLiteCommand(sql22b, cn)
 
@@ -76,23 +75,25 @@ Partial Friend Class Form1
         Catch ex As Exception
 
         End Try
+        Dim customerCopied As Boolean = False
         Try
             tablecmd44.ExecuteNonQuery()
+            customerCopied = True
         Catch ex As Exception
 
         End Try
 
 
         Try
-            tablecmd22b.ExecuteNonQuery()
+            If customerCopied Then tablecmd22b.ExecuteNonQuery()
         Catch ex As Exception
         End Try
 
 
         Try
-            ' This runs even when earlier steps failed, so dbver can read 2.352 on a database
-            ' whose Customer rebuild did not finish.
-            tablecmd6.ExecuteNonQuery()
+            ' This runs only after the Customer copy succeeded, so dbver reads 2.352 only on a
+            ' database whose Customer rebuild finished.
+            If customerCopied Then tablecmd6.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
@@ -151,17 +152,19 @@ Partial Friend Class Form1
         Catch ex As Exception
 
         End Try
+        Dim customerCopied As Boolean = False
         Try
-            ' If this copy fails, Customer stays empty, and the drop below still removes
-            ' CustomerOld together with its rows.
+            ' If this copy fails, Customer stays empty, and the drop below is skipped so
+            ' CustomerOld keeps its rows.
             tablecmd44.ExecuteNonQuery()
+            customerCopied = True
         Catch ex As Exception
 
         End Try
 
 
         Try
-            tablecmd22b.ExecuteNonQuery()
+            If customerCopied Then tablecmd22b.ExecuteNonQuery()
         Catch ex As Exception
         End Try
 
@@ -269,14 +272,16 @@ Partial Friend Class Form1
         Catch ex As Exception
 
         End Try
+        Dim inventoryCopied As Boolean = False
         Try
             tablecmd55.ExecuteNonQuery()
+            inventoryCopied = True
         Catch ex As Exception
 
         End Try
         Try
-            ' Like the Customer drop, this removes InventoryOld even when the copy above failed.
-            tablecmd3b.ExecuteNonQuery()
+            ' Like the Customer drop, this removes InventoryOld only when the copy above succeeded.
+            If inventoryCopied Then tablecmd3b.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
@@ -291,15 +296,17 @@ Partial Friend Class Form1
         Catch ex As Exception
 
         End Try
+        Dim setupCopied As Boolean = False
         Try
             ' Pass is among the copied columns, so its old value sits in the new table only until
             ' the final update resets it.
             tablecmd444.ExecuteNonQuery()
+            setupCopied = True
         Catch ex As Exception
 
         End Try
         Try
-            tablecmd4b.ExecuteNonQuery()
+            If setupCopied Then tablecmd4b.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
