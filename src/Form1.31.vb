@@ -85,16 +85,20 @@ Partial Class Form1
             createNewInventory.ExecuteNonQuery()
         Catch ex As Exception
         End Try
+        Dim inventoryCopied As Boolean = False
         Try
             ' Must come after the new table exists and before InventoryOld is dropped, since it
             ' reads from one and writes to the other.
             populateNewInventory.ExecuteNonQuery()
+            inventoryCopied = True
         Catch ex As Exception
         End Try
-        Try
-            dropOldInventory.ExecuteNonQuery()
-        Catch ex As Exception
-        End Try
+        If inventoryCopied Then
+            Try
+                dropOldInventory.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+        End If
         Try
             ' The Setup rebuild follows the Inventory one. The two touch different tables, so
             ' their relative order does not change the result.
