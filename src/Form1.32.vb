@@ -849,6 +849,7 @@ Partial Friend Class Form1
                     End If
 
                     ' Rename existing table to a temp legacy name
+                    Dim renamedOld As Boolean = False
                     Try
                         Using cmdRename As New System.Data.SQLite.SQLiteCommand(
                     "ALTER TABLE DeletedOrders RENAME TO DeletedOrdersOld;",
@@ -856,6 +857,7 @@ Partial Friend Class Form1
                             ' Renaming keeps the old rows under DeletedOrdersOld so the new table
                             ' can take the original name while the data is copied across.
                             cmdRename.ExecuteNonQuery()
+                            renamedOld = True
                         End Using
                     Catch ex As Exception
                         MsgBox("Database Repair: Failed renaming DeletedOrders (schema repair)." & vbCrLf & ex.Message,
@@ -899,6 +901,10 @@ Partial Friend Class Form1
                         MsgBox("Database Repair: Failed copying DeletedOrders data into new schema." & vbCrLf & ex.Message,
                            MsgBoxStyle.Exclamation,
                            "Database Repair")
+                        If renamedOld Then
+                            tx.Rollback()
+                            Return
+                        End If
                     End Try
 
                     ' Drop old table
@@ -933,8 +939,9 @@ Partial Friend Class Form1
                     End Try
 
 
-                    ' This single commit makes all the steps above permanent; a step that reported
-                    ' an error does not stop the commit of the steps that succeeded.
+                    ' This single commit makes all the steps above permanent; a failed copy of the
+                    ' renamed rows rolls everything back, while any other step that reported an
+                    ' error does not stop the commit of the steps that succeeded.
                     tx.Commit()
                 End Using
             End Using
