@@ -361,7 +361,7 @@ Partial Friend Class Form1
         Dim slid As String
         Dim qty As Single
         ' Each pass takes the first row of the sales grid table, deletes every row with its
-        ' itemid, and returns that row's qty to inventory. The loop stops on the first pass that
+        ' itemid, and returns the total qty of those rows to inventory. The loop stops on the first pass that
         ' finds the table empty, so an empty table costs one query.
         Do Until fin = True
 
@@ -376,7 +376,9 @@ Partial Friend Class Form1
             rowView = BindingSource1.Current
             If BindingSource1.Count > 0 Then
                 slid = rowView.Row.Item("itemid")
-                qty = rowView.Row.Item("qty")
+                Dim cmd4 As New SQLiteCommand("SELECT SUM(qty) FROM " & TableString & " WHERE itemid = @itemid", conn)
+                cmd4.Parameters.AddWithValue("@itemid", slid)
+                qty = cmd4.ExecuteScalar
                 ' TableString is concatenated because a table name cannot be a parameter, while
                 ' itemid stays a parameter.
                 Dim cmd3 As New SQLiteCommand("DELETE FROM " & TableString & " WHERE itemid = @itemid", conn)
@@ -389,7 +391,7 @@ Partial Friend Class Form1
             reader.Close()
             conn.Close()
             ' Inventory is updated on a new connection after the sales connection closes, using
-            ' the slid and qty saved from the deleted row.
+            ' the slid and qty saved from the deleted rows.
             If fin = False Then
                 Call OpenInventory()
                 conn = New SQLiteConnection(SQLConnectionString)
