@@ -397,6 +397,8 @@ Partial Friend Class Form1
                 conn = New SQLite.SQLiteConnection(SQLConnectionString)
                 cmd = New SQLite.SQLiteCommand(SqlCommandString, conn)
                 conn.Open()
+            Else
+                Throw
             End If
         End Try
         rdr = cmd.ExecuteReader 'save the data read stream from the database in the memory data reader variable for access by the program code
@@ -653,6 +655,8 @@ Partial Friend Class Form1
                 SQLConnectionString = SQLConnectionString & "Password=rm321"
                 conn4 = New SQLite.SQLiteConnection(SQLConnectionString)
                 conn4.Open()
+            Else
+                Throw
             End If
         End Try
 
