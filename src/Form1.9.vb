@@ -23,14 +23,14 @@ Partial Friend Class Form1
         Button13.Visible = False
 
         OpenSetup2()
-        Dim connection1 As New SQLiteConnection(sqlconnectionstring),
+        Using connection1 As New SQLiteConnection(sqlconnectionstring),
           command1 As New SQLiteCommand("SELECT * FROM " & TableString &
         " WHERE Menu = @MainSubMenu and Page = @mainMenuNum", connection1)
         command1.Parameters.AddWithValue("@MainSubMenu", MainSubMenu)
         command1.Parameters.AddWithValue("@mainMenuNum", mainMenuNum)
         connection1.Open()
 
-        Dim reader1 As SQLiteDataReader = command1.ExecuteReader()
+        Using reader1 As SQLiteDataReader = command1.ExecuteReader()
         While reader1.Read()
             LblCom5.Text = reader1("button1")
             LblCom6.Text = reader1("button2")
@@ -43,6 +43,18 @@ Partial Friend Class Form1
             LblCom15.Text = reader1("button9")
             LblCom16.Text = reader1("button10")
             LblCom17.Text = reader1("button11")
+
+            ClearPicImage(PicCom5)
+            ClearPicImage(PicCom6)
+            ClearPicImage(PicCom7)
+            ClearPicImage(PicCom8)
+            ClearPicImage(PicCom10)
+            ClearPicImage(PicCom11)
+            ClearPicImage(PicCom12)
+            ClearPicImage(PicCom14)
+            ClearPicImage(PicCom15)
+            ClearPicImage(PicCom16)
+            ClearPicImage(PicCom17)
 
             If reader1("bp1") <> "none" And FExists(reader1("bp1")) Then
                 PicCom5.Image = Image.FromFile(reader1("bp1"))
@@ -112,10 +124,18 @@ Partial Friend Class Form1
         End While
 
         reader1.Close()
+        End Using
         connection1.Close()
+        End Using
 
         ShowFullMainButtons()
 
+    End Sub
+
+    Private Sub ClearPicImage(ByVal pic As PictureBox)
+        Dim oldImage As Image = pic.Image
+        pic.Image = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     Private Sub ShowFullMainButtons()
