@@ -177,7 +177,7 @@ Partial Friend Class Form13
                                 Tax2Count = Tax2Count + 1
                             End If
                         Loop : myreader.Close()
-                        If GrandTotal > 0 Then
+                        u = 0 : If GrandTotal > 0 Then
                             ' The same lines are read again and grouped by their (tax1, tax2)
                             ' pair, with prices summed and u counting the groups. For example,
                             ' lines (5,0,10), (5,0,4) and (0,8,3) give rows (5,0,14) and (0,8,3),
