@@ -90,9 +90,9 @@ Partial Friend Class Form13
 		
 		
 		' FormatNumber rounds to Decimals1 places, and the result is stored as Single; with
-		' Decimals1 = 2, "12.345" becomes 12.35. CSng raises an error if the text box is empty.
-		taxedSum = FormatNumber(CSng(Text4.Text), Decimals1)
-		untaxedSum = FormatNumber(CSng(Text5.Text), Decimals1)
+		' Decimals1 = 2, "12.345" becomes 12.35. An empty text box counts as zero.
+		taxedSum = FormatNumber(If(Trim(Text4.Text) = "", 0!, CSng(Text4.Text)), Decimals1)
+		untaxedSum = FormatNumber(If(Trim(Text5.Text) = "", 0!, CSng(Text5.Text)), Decimals1)
 		
 		ReportsPrintSet()
 		
@@ -105,23 +105,23 @@ Partial Friend Class Form13
 		Next 
 		SharePrinter.Printer.Print("")
 		' Each amount is re-formatted from the text box, so the printout uses Decimals1 whatever
-		' the box shows.
-		SharePrinter.Printer.Print("Refunds from past sales: " & FormatNumber(Text8.Text, Decimals1))
-		SharePrinter.Printer.Print("CASH: " & FormatNumber(Text9.Text, Decimals1))
-		SharePrinter.Printer.Print(Label15.Text & " " & FormatNumber(Text10.Text, Decimals1))
-		SharePrinter.Printer.Print(Label16.Text & " " & FormatNumber(Text11.Text, Decimals1))
-		SharePrinter.Printer.Print(Label8.Text & " " & FormatNumber(Text3.Text, Decimals1))
+		' the box shows; an empty box prints as zero.
+		SharePrinter.Printer.Print("Refunds from past sales: " & FormatNumber(If(Trim(Text8.Text) = "", "0", Text8.Text), Decimals1))
+		SharePrinter.Printer.Print("CASH: " & FormatNumber(If(Trim(Text9.Text) = "", "0", Text9.Text), Decimals1))
+		SharePrinter.Printer.Print(Label15.Text & " " & FormatNumber(If(Trim(Text10.Text) = "", "0", Text10.Text), Decimals1))
+		SharePrinter.Printer.Print(Label16.Text & " " & FormatNumber(If(Trim(Text11.Text) = "", "0", Text11.Text), Decimals1))
+		SharePrinter.Printer.Print(Label8.Text & " " & FormatNumber(If(Trim(Text3.Text) = "", "0", Text3.Text), Decimals1))
 		If Label12.Visible = True Then
 			' The second tax line is printed only when its label is visible; Form13_Load hides it
 			' when the setup row names the second tax "none".
-			SharePrinter.Printer.Print(Label12.Text & " " & FormatNumber(Text7.Text, Decimals1))
+			SharePrinter.Printer.Print(Label12.Text & " " & FormatNumber(If(Trim(Text7.Text) = "", "0", Text7.Text), Decimals1))
 		End If
-		SharePrinter.Printer.Print("Taxed total for this register: " & FormatNumber(Text4.Text, Decimals1))
-		SharePrinter.Printer.Print("Untaxed total for this register: " & FormatNumber(Text5.Text, Decimals1))
+		SharePrinter.Printer.Print("Taxed total for this register: " & FormatNumber(If(Trim(Text4.Text) = "", "0", Text4.Text), Decimals1))
+		SharePrinter.Printer.Print("Untaxed total for this register: " & FormatNumber(If(Trim(Text5.Text) = "", "0", Text5.Text), Decimals1))
 		' Computed from the rounded values, not read from a box; for example, 100.00 taxed plus
 		' 20.50 untaxed prints 120.50.
 		SharePrinter.Printer.Print("Grand total without taxes for this register: " & FormatNumber(taxedSum + untaxedSum, Decimals1))
-		SharePrinter.Printer.Print("Grand total for this register: " & FormatNumber(Text2.Text, Decimals1))
+		SharePrinter.Printer.Print("Grand total for this register: " & FormatNumber(If(Trim(Text2.Text) = "", "0", Text2.Text), Decimals1))
 		
 		' EndDoc sends the accumulated page to the printer; nothing prints before it.
 		SharePrinter.Printer.EndDoc()
@@ -434,6 +434,7 @@ Partial Friend Class Form13
 			.DataGridView1.Font = New Font("tahoma", 8)
 			.DataGridView1.Columns(0).HeaderText = "Invoice Number"
 			.DataGridView1.Columns(1).HeaderText = "Amount"
+			.DataGridView1.Rows.Clear()
 			For ux1 = 0 To UBound(RefundsExplainedArray, 2)
 				' Rows are written at index ux1, which matches the new row only while the grid
 				' starts with no rows.
@@ -489,6 +490,7 @@ ErrorHandler:
 			.DataGridView1.Columns(1).HeaderText = "Line#"
 			.DataGridView1.Columns(2).HeaderText = "Item Price"
 			.DataGridView1.Columns(3).HeaderText = "Tax Percentage (%)"
+			.DataGridView1.Rows.Clear()
 			For ux1 = 0 To UBound(Tax1ExplainedArray, 2)
 				.DataGridView1.Rows.Add()
 				.DataGridView1.Rows(ux1).Cells(0).Value = Tax1ExplainedArray(0, ux1)
@@ -544,6 +546,7 @@ ErrorHandler:
 			.DataGridView1.Columns(1).HeaderText = "Line#"
 			.DataGridView1.Columns(2).HeaderText = "Item Price"
 			.DataGridView1.Columns(3).HeaderText = "Tax Percentage (%)"
+			.DataGridView1.Rows.Clear()
 			For ux1 = 0 To UBound(Tax2ExplainedArray, 2)
 				.DataGridView1.Rows.Add()
 				.DataGridView1.Rows(ux1).Cells(0).Value = Tax2ExplainedArray(0, ux1)
