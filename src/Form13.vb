@@ -19,6 +19,7 @@ Partial Friend Class Form13
         Dim tmp As Object
         Dim a As Short
         Timer1.Enabled = False
+        Try
         ' Moving the button down one pixel, pausing and moving it back gives a pressed look before
         ' the slower Excel work starts.
         Button9.Top = Button9.Top + 1
@@ -146,6 +147,8 @@ Partial Friend Class Form13
         oChart = Nothing
         ' Dropping the references leaves the visible Excel window open with the finished report.
         tmp = Nothing
+        Finally
         Timer1.Enabled = True
+        End Try
     End Sub
 End Class
