@@ -200,6 +200,10 @@ Partial Class Form15
                                 End If
                             End If
                         Next
+                        ' Rows of the same item selected earlier in this batch count as refunded too.
+                        For aa = 0 To b - 1 Step 1
+                            If itemsid(CInt(array_select(aa)) - 1) = itemsid(index - 1) Then ss = ss + qtyA(CInt(array_select(aa)) - 1)
+                        Next
                         ' Also catches a selected row that is itself a refund line: sold 1 and
                         ' refunded 1 gives s=1, ss=1, so s<=ss.
                         If s <= ss Then
