@@ -97,7 +97,9 @@ Partial Friend Class Form15
                 ' hidden, so a logo left from an earlier receipt does not carry over.
                 If logo <> "none" And FExists(logo) And ReceiptLogo Then
                     Form6.Image8.Visible = True
+                    Dim oldLogo As Image = Form6.Image8.Image
                     Form6.Image8.Image = Image.FromFile(logo)
+                    If oldLogo IsNot Nothing Then oldLogo.Dispose()
                 Else
                     Form6.Image8.Visible = False
                 End If
@@ -405,11 +407,11 @@ Partial Friend Class Form15
                                 xd.Button8.Visible = False
                                 xd.Button21.Visible = False
 
-                                ' The marker must appear in Text6. Otherwise Split returns a
-                                ' single element and reading words(1) raises an index error.
+                                ' If the marker is missing from Text6, Split returns a single
+                                ' element and the reference field is not filled in.
                                 Dim words As Object
                                 words = Split(Text6.Text, "Approval:")
-                                xd.txtRefNum.Text = words(1)
+                                If UBound(words) >= 1 Then xd.txtRefNum.Text = words(1)
                                 xd.ShowDialog()
                             ElseIf CCProcessing = "MerchantWARE" Then
 
@@ -419,7 +421,7 @@ Partial Friend Class Form15
 
                                 Dim words As Object
                                 words = Split(Text6.Text, "RefNum:")
-                                mw.txtRefNum.Text = words(1)
+                                If UBound(words) >= 1 Then mw.txtRefNum.Text = words(1)
                                 mw.Button17.Visible = False
                                 mw.Button19.Visible = False
                                 mw.Button10.Visible = False
@@ -432,7 +434,7 @@ Partial Friend Class Form15
 
                                 Dim words As Object
                                 words = Split(Text6.Text, "TroutD:")
-                                pc.txtTroutD.Text = words(1)
+                                If UBound(words) >= 1 Then pc.txtTroutD.Text = words(1)
                                 pc.Button17.Visible = False
                                 pc.Button21.Visible = False
                                 pc.ShowDialog()
@@ -444,7 +446,7 @@ Partial Friend Class Form15
 
                                 Dim words As Object
                                 words = Split(Text6.Text, "UniqueTransID:")
-                                cit.TextBox_UniqueTransRef.Text = words(1)
+                                If UBound(words) >= 1 Then cit.TextBox_UniqueTransRef.Text = words(1)
                                 cit.Button17.Visible = False
                                 cit.Button18.Visible = False
                                 cit.Button21.Visible = False
@@ -466,7 +468,7 @@ Partial Friend Class Form15
 
                                 Dim words As Object
                                 words = Split(Text6.Text, "Auth:")
-                                mercury.txtRefNum.Text = words(1)
+                                If UBound(words) >= 1 Then mercury.txtRefNum.Text = words(1)
                                 mercury.ShowDialog()
                             ElseIf CCProcessing = "Mercury2" Then
 
@@ -485,7 +487,7 @@ Partial Friend Class Form15
 
                                 Dim words As Object
                                 words = Split(Text6.Text, "Ref#:")
-                                mercury2.txtRefNum.Text = words(1)
+                                If UBound(words) >= 1 Then mercury2.txtRefNum.Text = words(1)
                                 mercury2.ShowDialog()
                             Else
                                 ' A processor setting that matches none of the above shows the
