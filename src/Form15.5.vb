@@ -35,7 +35,7 @@ Partial Friend Class Form15
         Dim TipDue, TotalDue, SubTotal, GrandTotal, Collected, ChangeDue, QuantityPurchased, PaymentTitle, customerid1, CustomerName1, Home1, Cell1, Work1 As String
         Dim gt1 As Single
         Dim row As DataRowView
-        Dim InvoiceTable As DataTable
+        Dim InvoiceTable As DataTable = Nothing
 
         'Setting PAGE 'e' clip box Rectangle width
         Dim tRectfVisibleClipBounds As RectangleF = e.Graphics.VisibleClipBounds
@@ -145,6 +145,7 @@ Partial Friend Class Form15
                 e.Graphics.DrawImage(Picture, 0, 0)
                 y = y + Picture.Height
             End If
+            Picture.Dispose()
         End If
 
         y = y + printFont.Height
@@ -264,10 +265,12 @@ Partial Friend Class Form15
 
         QtyTotal = 0
 
-        ' Each pass reloads the invoice lines into a new DataTable, binds it to BindingSource1,
-        ' prints the current row, then moves forward to test for the end.
+        ' The first pass loads the invoice lines into a new DataTable and binds it to
+        ' BindingSource1 at its first row; each pass prints the current row, then moves forward
+        ' to test for the end.
         Do While Not endoffile
 
+            If InvoiceTable Is Nothing Then
             SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
             SqlCommandString = "select [cross].lineid as LineID,[cross].itemid as ItemID,inventory.itemdescription as Description,[cross].qty as Qty,[cross].price as Price,[cross].tax as Tax,[cross].tax2 as Tax2 from invoice,[cross],customer,inventory where invoice.invoiceid=[cross].invoiceid and customer.customerid=[cross].customerid and inventory.itemid=[cross].itemid and invoice.invoiceid = @invoiceid order by [cross].lineid "
 
@@ -282,6 +285,9 @@ Partial Friend Class Form15
             Me.BindingSource1.DataSource = InvoiceTable
             SQLReader.Close()
             SQLCon.Close()
+            BindingSource1.MoveFirst()
+            End If
+            If BindingSource1.Count = 0 Then Exit Do
             row = BindingSource1.Current
             line = row.Row.Item("lineid")
             price = row.Row.Item("price")
@@ -627,7 +633,7 @@ Partial Friend Class Form15
             EMV = False
         End If
         'Print EMV receipt code if commands positions are less than or equal to total positions in EmvReceipt
-        For n = 1 To Len(Trim(payment)) - 3
+        For n = 1 To Len(Trim(payment)) - 1
             ' The scan compares two characters at a time, case-insensitively, against "CC".
             If Trim(UCase(Mid(payment, n, 2))) = "CC" And EMV = True Then
 
@@ -653,7 +659,7 @@ Partial Friend Class Form15
 
             ' When PreAuthorization is set, blank tip and total lines are printed right-aligned,
             ' with an extra blank row between them.
-            If PreAuthorization = True Then
+            If PreAuthorization = True And n = 1 Then
                 y = y + printFont.Height
                 'Print Tip:
                 Dim VisibleClipBoundsWidth_tip As Single = (VisibleClipBoundsWidth - (VisibleClipBoundsWidth * Hpm / 100))
@@ -672,9 +678,9 @@ Partial Friend Class Form15
             End If
 
             ' A CC match prints a centered signature line and a three-row cardholder agreement,
-            ' then sets n to Len(Trim(payment)) - 2. Next then pushes n past the bound, so this
-            ' block prints at most once. For "CC Visa", the match is at n 1, n becomes 5 and then
-            ' 6, which is past the bound of 4.
+            ' then sets n to Len(Trim(payment)). Next then pushes n past the bound, so this
+            ' block prints at most once. For "CC Visa", the match is at n 1, n becomes 7 and then
+            ' 8, which is past the bound of 6.
             If Trim(UCase(Mid(payment, n, 2))) = "CC" Then
                 y = y + printFont.Height
                 Dim VisibleClipBoundsWidth_X As Single = (VisibleClipBoundsWidth - (VisibleClipBoundsWidth * Hpm / 100))
@@ -702,7 +708,7 @@ Partial Friend Class Form15
 
                 y = y + printFont.Height
                 y = y + printFont.Height
-                n = Len(Trim(payment)) - 2
+                n = Len(Trim(payment))
             End If
         Next n
 
