@@ -33,18 +33,23 @@ Partial Friend Class Form15
                 End If
             Next
             Dim str() As String = Trim$(allRows$).Split(CChar(",")) ' line number
+            Dim rowCount As Integer = DataGridView1.RowCount
+            ' Lines are split from the highest line number down, so the lower ones keep their numbers.
+            Array.Sort(str, Function(p, q) CInt(Trim$(DataGridView1.Item(0, CInt(q) - 1).Value)).CompareTo(CInt(Trim$(DataGridView1.Item(0, CInt(p) - 1).Value))))
             For I As Integer = 0 To UBound(str)
                 index = CInt(str(I))
                 Dim id As Short, pr!, c!, qty!, iid$, tax!, tax2!
+                qty = 0
 
                 OpenCross()
                 Dim mycn As New SQLiteConnection(SQLConnectionString)
-                Dim mydr As SQLiteDataReader
+                Dim mydr As SQLiteDataReader = Nothing
                 Dim ACMD As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE InvoiceID = @InvoiceID and LineID = @LineID", mycn)
                 ACMD.Parameters.AddWithValue("@InvoiceID", Trim$(Text1.Text))
                 ' The line number comes from the row's first cell, not from its position in the
                 ' grid.
                 ACMD.Parameters.AddWithValue("@LineID", Trim$(DataGridView1.Item(0, index - 1).Value))
+                Try
                 mycn.Open()
                 mydr = ACMD.ExecuteReader()
                 ' Only the first matching record is read; if none matches, the locals keep their
@@ -69,9 +74,9 @@ Partial Friend Class Form15
                     ACMD1.ExecuteNonQuery()
 
                     Dim x As Short
-                    ' Each later line number x + 1 is rewritten to x, up to the grid's row count,
+                    ' Each later line number x + 1 is rewritten to x, up to the current line count,
                     ' so numbering stays contiguous after the delete.
-                    For x = id To DataGridView1.RowCount
+                    For x = id To rowCount
                         Dim ACMD4 As New SQLiteCommand("UPDATE " & TableString & " SET LineID = @LineID WHERE InvoiceID = @InvoiceID and LineID = @LineID2", mycn)
                         ACMD4.Parameters.AddWithValue("@LineID", x)
                         ACMD4.Parameters.AddWithValue("@InvoiceID", Trim$(Text1.Text))
@@ -81,7 +86,7 @@ Partial Friend Class Form15
 
                     ' New lines are numbered from RowCount onward; e.g. with 5 grid rows and qty
                     ' 3, old lines become 1 to 4 and the new ones are 5, 6 and 7.
-                    For x = DataGridView1.RowCount To DataGridView1.RowCount + qty - 1
+                    For x = rowCount To rowCount + qty - 1
                         Dim ACMD2 As New SQLiteCommand("INSERT INTO " & TableString & " (invoiceid,lineid,itemid,customerid,qty,supply,price,tax,tax2) VALUES (@invoiceid,@lineid,@itemid,@customerid,@qty,@supply,@price,@tax,@tax2)", mycn)
                         ACMD2.Parameters.AddWithValue("@invoiceid", Trim$(Text1.Text))
                         ACMD2.Parameters.AddWithValue("@lineid", x)
@@ -96,8 +101,12 @@ Partial Friend Class Form15
                         ACMD2.Parameters.AddWithValue("@tax2", tax2)
                         ACMD2.ExecuteNonQuery()
                     Next
+                    rowCount += CInt(qty) - 1
                 End If
-                mycn.Close()
+                Finally
+                    If mydr IsNot Nothing Then mydr.Close()
+                    mycn.Close()
+                End Try
             Next
             ' Reloads the grid so it shows the new lines.
             Button25_Click(Button25, New System.EventArgs())
