@@ -243,9 +243,10 @@ Partial Friend Class Form15
                                 .List3.Items.Clear()
                                 .List7.Items.Clear()
                                 .List8.Items.Clear()
-                                ' Appends the new page number to Form6's Label7 text, then adds
-                                ' the line that overflowed as the first entry on the new page.
-                                .Label7.Text = .Label7.Text & CStr(pagenum)
+                                ' Sets Form6's Label7 text to "Page # " and the new page number, as
+                                ' the sale receipt does, then adds the line that overflowed as the
+                                ' first entry on the new page.
+                                .Label7.Text = "Page # " & CStr(pagenum)
 
                                 .List1.Items.Add(CStr(line))
                                 .List2.Items.Add(itemdescription)
