@@ -38,7 +38,8 @@ Partial Friend Class Form16
         SQLiteConnection(SQLConnectionString)
         Dim mycm As New  _
         SQLiteCommand(SqlCommandString, mycn)
-        Dim myDr As SQLiteDataReader
+        Dim myDr As SQLiteDataReader = Nothing
+        Try
         mycn.Open()
         myDr = mycm.ExecuteReader
         Dim myDt As New DataTable(TableString)
@@ -49,6 +50,11 @@ Partial Friend Class Form16
         DataGridView1.DataSource = BindingSource1
         myDr.Close()
         mycn.Close()
+        Finally
+            If myDr IsNot Nothing Then myDr.Close()
+            mycm.Dispose()
+            mycn.Dispose()
+        End Try
         ' A column lookup by name returns Nothing when the column is absent, so each line fails if
         ' the table lacks that pass column.
         DataGridView1.Columns("Pass1").Visible = False
