@@ -47,7 +47,7 @@ Partial Friend Class Form2
             ' back only when AutoCompleteSetting is True.
             Timer1.Enabled = False
             AutoComplete = False
-            NewID = inputbox1("Please enter the new item ID (to replace """ & OldID & """):", "")
+            NewID = Trim(inputbox1("Please enter the new item ID (to replace """ & OldID & """):", ""))
 
             OpenInventory()
             connection = New SQLiteConnection(SQLConnectionString)
