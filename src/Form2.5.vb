@@ -233,6 +233,7 @@ Partial Friend Class Form2
             ' recipe and modifier keys. All of these lookups depend on that shared form of the id.
             comminv.Parameters.AddWithValue("@itemid", Microsoft.VisualBasic.Trim(UCase(Text1.Text)))
             Dim rdinv As SQLiteDataReader
+            Try
             SQLconnect2.Open()
             rdinv = comminv.ExecuteReader()
 
@@ -594,6 +595,9 @@ Partial Friend Class Form2
 
                 SQLconnect2.Close()
             End If
+            Finally
+                SQLconnect2.Close()
+            End Try
 
             ' The modifier menu controls are hidden again after the save, because the form is
             ' returning to add mode.
