@@ -103,7 +103,7 @@ Partial Friend Class Form2
 
                         If DeleteItem Then
 
-                            Dim cmd4 As New SQLiteCommand("DELETE FROM " & TableString & " WHERE itemid = @itemid", cn1)
+                            Dim cmd4 As New SQLiteCommand("DELETE FROM " & TableString & " WHERE upper(itemid) = @itemid", cn1)
                             cmd4.Parameters.AddWithValue("@itemid", Trim(UCase(Text1.Text)))
 
                             ' Runs only when a placeholder row already exists and the user
@@ -115,7 +115,7 @@ Partial Friend Class Form2
                             ' Both the ID and the description become DELETED ITEM, so the row
                             ' stays in the table under the reserved ID, which the autocomplete and
                             ' the delete guard both skip.
-                            Dim cmd4 As New SQLiteCommand("UPDATE " & TableString & " SET itemid = @itemid, itemdescription = @itemdescription WHERE itemid = @itemid2", cn1)
+                            Dim cmd4 As New SQLiteCommand("UPDATE " & TableString & " SET itemid = @itemid, itemdescription = @itemdescription WHERE upper(itemid) = @itemid2", cn1)
                             cmd4.Parameters.AddWithValue("@itemid", "DELETED ITEM")
                             cmd4.Parameters.AddWithValue("@itemdescription", "DELETED ITEM")
                             cmd4.Parameters.AddWithValue("@itemid2", Trim(UCase(Text1.Text)))
@@ -183,7 +183,7 @@ Partial Friend Class Form2
 
                     ' Rows that pointed at the item are kept but repointed to the text "Deleted
                     ' Item", so their other columns survive the deletion.
-                    Dim cmd2 As New SQLiteCommand("UPDATE " & TableString & " SET itemid = @itemid WHERE itemid = @itemid2", cn1)
+                    Dim cmd2 As New SQLiteCommand("UPDATE " & TableString & " SET itemid = @itemid WHERE upper(itemid) = @itemid2", cn1)
                     cmd2.Parameters.AddWithValue("@itemid", "Deleted Item")
                     cmd2.Parameters.AddWithValue("@itemid2", Trim(UCase(Text1.Text)))
 
@@ -200,7 +200,7 @@ Partial Friend Class Form2
 
                     cn1.Open()
 
-                    Dim cmd7 As New SQLiteCommand("UPDATE " & TableString & " SET itemid = @itemid WHERE itemid = @itemid2", cn1)
+                    Dim cmd7 As New SQLiteCommand("UPDATE " & TableString & " SET itemid = @itemid WHERE upper(itemid) = @itemid2", cn1)
                     cmd7.Parameters.AddWithValue("@itemid", "Deleted Item")
                     cmd7.Parameters.AddWithValue("@itemid2", Trim(UCase(Text1.Text)))
 
@@ -618,8 +618,8 @@ Partial Friend Class Form2
                         ImgChk2.Visible = True
                         ImgUnChk2.Visible = False
                     Else
-                        ImgChk1.Visible = False
-                        ImgUnChk1.Visible = True
+                        ImgChk2.Visible = False
+                        ImgUnChk2.Visible = True
                     End If
 
                     'Pictures
