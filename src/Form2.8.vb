@@ -46,8 +46,9 @@ Partial Friend Class Form2
                     ' Counts supplier rows already named with the replacement, matching
                     ' case-insensitively through upper(). A count above zero means the rename is
                     ' really a merge into an existing supplier.
-                    Dim MyCommandToFindSupplierNumber As New Data.SQLite.SQLiteCommand("SELECT COUNT(*) FROM " & TableString & " WHERE upper(supplierid) = @supplierid", objConn2)
+                    Dim MyCommandToFindSupplierNumber As New Data.SQLite.SQLiteCommand("SELECT COUNT(*) FROM " & TableString & " WHERE upper(supplierid) = @supplierid AND upper(supplierid) <> @supplierid2", objConn2)
                     MyCommandToFindSupplierNumber.Parameters.AddWithValue("@supplierid", Trim(UCase(SupplierReplacementInput)))
+                    MyCommandToFindSupplierNumber.Parameters.AddWithValue("@supplierid2", Trim(UCase(SupplierString)))
                     loopnum = MyCommandToFindSupplierNumber.ExecuteScalar
                     ' Example: renaming "ACME" to "BOLT" while "BOLT" already exists gives loopnum
                     ' 1. The ACME row is deleted, BOLT keeps its own web, service and comment
