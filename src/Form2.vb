@@ -74,7 +74,7 @@ Partial Friend Class Form2
             Dim sqlconnection1 As SQLiteConnection
             Dim sqlcommand1 As SQLiteCommand
             Dim sqlquery1 As String
-            Dim sqlreader1 As SQLiteDataReader
+            Dim sqlreader1 As SQLiteDataReader = Nothing
             sqlconnection1 = New SQLiteConnection(SQLConnectionString)
             ' Matching ignores case: the column is uppercased in SQL and the parameter is trimmed
             ' and uppercased, so " bar " finds a stored "Bar". The table name is joined into the
@@ -83,6 +83,7 @@ Partial Friend Class Form2
             sqlcommand1 = New SQLiteCommand(sqlquery1, sqlconnection1)
             sqlcommand1.Parameters.AddWithValue("@Class", Trim(UCase(Combo1.Text)))
             sqlconnection1.Open()
+            Try
             sqlreader1 = sqlcommand1.ExecuteReader()
             ' When several rows match, each one overwrites the fields and the last row read wins.
             ' When none match, the fields keep their earlier values.
@@ -113,11 +114,14 @@ Partial Friend Class Form2
                     ImgUnChk6.Visible = True
                 End If
             Loop
-            sqlreader1.Close()
-            sqlconnection1.Close()
-            ' If AutoCompleteSetting is false the flag stays off after this, so later selections
-            ' skip the lookup and typing is not completed.
-            If AutoCompleteSetting = True Then AutoComplete = True
+            Finally
+                If sqlreader1 IsNot Nothing Then sqlreader1.Close()
+                sqlconnection1.Close()
+                ' If AutoCompleteSetting is false the flag stays off after this, so later selections
+                ' skip the lookup and typing is not completed.
+                If AutoCompleteSetting = True Then AutoComplete = True
+                Timer1.Enabled = True
+            End Try
         End If
         Timer1.Enabled = True
     End Sub
@@ -134,10 +138,9 @@ Partial Friend Class Form2
                 AutoComplete = False
                 Dim i As Short
                 For i = 0 To ComboCount - 1
-                    ' The prefix length comes from the trimmed text, but the untrimmed text is
-                    ' compared. For example, "be " gives length 2 and is compared with "Be", so
-                    ' nothing matches.
-                    If UCase(Combo1.Text) = UCase(VB.Left(VB6.GetItemString(Combo1, i), Len(Trim(Combo1.Text)))) Then
+                    ' The prefix length comes from the text as typed, so "big " is compared with
+                    ' the first four characters of each item, spaces included.
+                    If UCase(Combo1.Text) = UCase(VB.Left(VB6.GetItemString(Combo1, i), Len(Combo1.Text))) Then
                         Dim origLen As Short
                         Dim diffLen As Short
                         Dim ComboLen As Short
@@ -197,9 +200,9 @@ Partial Friend Class Form2
                     End If
                 Next i
             End If
-            ' Called whether or not an item matched. It queries only if AutoComplete is true at
-            ' this moment, which can happen when the Text assignment above ran TextChanged and set
-            ' the flag back.
+            ' Called whether or not an item matched. The flag is set back first, so it queries
+            ' whenever AutoCompleteSetting is true.
+            If AutoCompleteSetting = True Then AutoComplete = True
             Call Combo1_SelectedValueChanged(Combo1, New System.EventArgs())
         End If
         ' A class of "MODIFIER" (trimmed, any case) shows the modifier controls and hides the
@@ -330,6 +333,7 @@ Partial Friend Class Form2
                     End If
                 Next i
             End If
+            If AutoCompleteSetting = True Then AutoComplete = True
             Call Combo2_SelectedValueChanged(Combo2, New System.EventArgs())
         End If
         If AutoCompleteSetting = True Then AutoComplete = True
