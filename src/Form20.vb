@@ -130,7 +130,7 @@ Partial Friend Class Form20
             MsgBox("Please enter an employee number!", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Error")
             Text3.Focus()
 
-        ElseIf VB6.Format(Text1.Text, Today) > VB6.Format(Text2.Text, Today) Then
+        ElseIf CDate(Text1.Text) > CDate(Text2.Text) Then
             'check to make sure date1 is earlier than date2
             MsgBox("Please make sure ""from date"" is earlier date than ""to date""", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Error")
             Text1.Focus()
@@ -138,6 +138,7 @@ Partial Friend Class Form20
 
             Call OpenEmployee()
 
+            Try
             mycon.Open()
             reader = mycmd1.ExecuteReader()
 
@@ -164,8 +165,13 @@ Partial Friend Class Form20
                 End If
             End While
 
-            reader.Close()
-            mycon.Close()
+            Catch
+                Me.Cursor = Cursors.Default
+                Throw
+            Finally
+                If reader IsNot Nothing Then reader.Close()
+                mycon.Close()
+            End Try
 
             d1 = CDate(Text1.Text)
             d2 = CDate(Text2.Text)
@@ -187,9 +193,9 @@ Partial Friend Class Form20
                     greater = False
                     less = False
 
-                    ' Time-clock rows are matched to Text3 exactly, without the trimming and case
+                    ' Time-clock rows are matched to Text3 with the same trimming and case
                     ' folding used for the employee lookup.
-                    If reader.Item("empnumber").ToString() = Text3.Text Then
+                    If VB.Trim(UCase(reader.Item("empnumber").ToString())) = VB.Trim(UCase(Text3.Text)) Then
 
                         ' Splits the clock date and both range limits into year, month and day so
                         ' the two chains below can compare them field by field.
