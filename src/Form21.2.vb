@@ -157,8 +157,10 @@ Partial Friend Class Form21
     ''' image in place.
     ''' </summary>
     Private Sub Text17_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text17.TextChanged
+        Dim OldImage As System.Drawing.Image = Image1.Image
         If FExists(Trim(Text17.Text)) Then Image1.Image = System.Drawing.Image.FromFile(Trim(Text17.Text))
         If Trim(Text17.Text) = "" Then Image1.Image = Nothing
+        If OldImage IsNot Nothing AndAlso Not OldImage Is Image1.Image Then OldImage.Dispose()
     End Sub
 
 
@@ -243,15 +245,15 @@ Partial Friend Class Form21
             Dim Sql As String
             ' Both names are compared upper-cased on each side, so the match ignores case and
             ' surrounding spaces. Rows with customerid 0 are never returned.
-            Sql = "SELECT * FROM Customer WHERE upper(Lname) = @Text2 and upper(FName) = @Text1 and customerid <> 0"
+            Sql = "SELECT * FROM Customer WHERE upper(Lname) = upper(@Text2) and upper(FName) = upper(@Text1) and customerid <> 0"
             Dim Cmd = New SQLiteCommand(Sql, Cnn)
-            Cmd.Parameters.AddWithValue("@Text1", UCase(Trim(Text1.Text)))
-            Cmd.Parameters.AddWithValue("@Text2", UCase(Trim(Text2.Text)))
+            Cmd.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
+            Cmd.Parameters.AddWithValue("@Text2", Trim(Text2.Text))
             Dim Sql1 As String
-            Sql1 = "SELECT COUNT(*) FROM Customer WHERE upper(Lname) = @Text2 and upper(FName) = @Text1 and customerid <> 0"
+            Sql1 = "SELECT COUNT(*) FROM Customer WHERE upper(Lname) = upper(@Text2) and upper(FName) = upper(@Text1) and customerid <> 0"
             Dim Cmd1 = New SQLiteCommand(Sql1, Cnn)
-            Cmd1.Parameters.AddWithValue("@Text1", UCase(Trim(Text1.Text)))
-            Cmd1.Parameters.AddWithValue("@Text2", UCase(Trim(Text2.Text)))
+            Cmd1.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
+            Cmd1.Parameters.AddWithValue("@Text2", Trim(Text2.Text))
             ' One open connection serves both commands. The count runs first so the duplicate
             ' warning can appear before any field is filled.
             Cnn.Open()
