@@ -65,6 +65,7 @@ Partial Friend Class Form21
             DBReader = DBCommand.ExecuteReader
 
             Combo1.BeginUpdate()
+            Try
 
             ' Each matching row overwrites the boxes, so when several customers share a work
             ' number, the last row read is the one left on screen.
@@ -109,6 +110,7 @@ Partial Friend Class Form21
 
                 Combo1.Items.Clear()
                 If Trim(DBReader("Email")) <> "none" Then
+                    SpcLoc = 1
                     For AtLoc = 1 To Len(Trim(DBReader("Email")))
                         If Mid(Trim(DBReader("Email")), AtLoc, 1) = ";" Then
                             Combo1.Items.Add(Mid(Trim(DBReader("Email")), SpcLoc, AtLoc - SpcLoc))
@@ -143,9 +145,11 @@ Partial Friend Class Form21
                 Button21.Visible = True
 
             End While
+            Finally
             Combo1.EndUpdate()
             DBReader.Close()
             DBConnect.Close()
+            End Try
         End If
 
         ' AutoComplete is switched back on only when the user setting allows completion, so it
