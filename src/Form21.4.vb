@@ -29,17 +29,18 @@ Partial Class Form21
             msg2 = "Enter the CustomerID of the second(newer) customer profile or the higher CustomerID number:"
             msg1 = ""
             customerid1 = inputbox1(msg2, msg1)
-            ' Both ids must be non-blank and numeric after trimming, or nothing is read or
+            ' Both ids must be non-blank, numeric and different after trimming, or nothing is read or
             ' written. Because And does not short-circuit, every test is evaluated.
-            If Len(Trim(customerid2)) > 0 And IsNumeric(Trim(customerid2)) And Len(Trim(customerid1)) > 0 And IsNumeric(Trim(customerid1)) Then
+            If Len(Trim(customerid2)) > 0 And IsNumeric(Trim(customerid2)) And Len(Trim(customerid1)) > 0 And IsNumeric(Trim(customerid1)) And Trim(customerid1) <> Trim(customerid2) Then
                 ' Auto-complete is switched off for the first box filled below (each box's
                 ' TextChanged switches it back on when AutoCompleteSetting is True).
                 AutoComplete = False
                 index3 = 1
+                Dim merged As Boolean = False
                 ' SQLConnectionString, SqlCommandString and TableString are read right after
                 ' OpenCustomer(), so it must run before the connection and query are built.
                 OpenCustomer()
-                Dim mydetailconnection As New SQLiteConnection(SQLConnectionString)
+                Using mydetailconnection As New SQLiteConnection(SQLConnectionString)
                 Dim mydetailcommand As New SQLiteCommand(SqlCommandString, mydetailconnection)
                 mydetailconnection.Open()
                 Dim reader As SQLiteDataReader = mydetailcommand.ExecuteReader()
@@ -62,14 +63,14 @@ Partial Class Form21
                         End If
                         ' The table uses the text "none" for an empty column, so those values are
                         ' never copied into the boxes.
-                        If Trim(rowv.Row("Address")) <> "none" Then Text9.Text = rowv.Row("Address")
-                        If Trim(rowv.Row("City")) <> "none" Then Text8.Text = rowv.Row("City")
-                        If Trim(rowv.Row("State")) <> "none" Then Text13.Text = rowv.Row("State")
-                        If Trim(rowv.Row("Zip")) <> "none" Then Text14.Text = rowv.Row("Zip")
-                        If Trim(rowv.Row("Country")) <> "none" Then Text15.Text = rowv.Row("Country")
-                        If Trim(rowv.Row("home")) <> "none" Then Text3.Text = rowv.Row("home")
-                        If Trim(rowv.Row("Cell")) <> "none" Then Text5.Text = rowv.Row("Cell")
-                        If Trim(rowv.Row("work")) <> "none" Then Text7.Text = rowv.Row("work")
+                        If Trim(rowv.Row("Address")) <> "none" Then Text9.Text = rowv.Row("Address") Else Text9.Text = ""
+                        If Trim(rowv.Row("City")) <> "none" Then Text8.Text = rowv.Row("City") Else Text8.Text = ""
+                        If Trim(rowv.Row("State")) <> "none" Then Text13.Text = rowv.Row("State") Else Text13.Text = ""
+                        If Trim(rowv.Row("Zip")) <> "none" Then Text14.Text = rowv.Row("Zip") Else Text14.Text = ""
+                        If Trim(rowv.Row("Country")) <> "none" Then Text15.Text = rowv.Row("Country") Else Text15.Text = ""
+                        If Trim(rowv.Row("home")) <> "none" Then Text3.Text = rowv.Row("home") Else Text3.Text = ""
+                        If Trim(rowv.Row("Cell")) <> "none" Then Text5.Text = rowv.Row("Cell") Else Text5.Text = ""
+                        If Trim(rowv.Row("work")) <> "none" Then Text7.Text = rowv.Row("work") Else Text7.Text = ""
                         ' The combo is cleared only here, so the older profile's e-mails added
                         ' later are appended after the newer ones.
                         Combo1.Items.Clear()
@@ -198,10 +199,9 @@ Partial Class Form21
                         Else
                             WorkPhone = Trim(rowv.Row("work"))
                         End If
-                        ' The comparison is against "none", not against blank, so boxes that were
-                        ' never filled still pass. The address goes into Comment3 as
+                        ' All four boxes must be non-blank and not "none". The address goes into Comment3 as
                         ' "Address,City", a line break, then "State,Zip".
-                        If Trim(Text9.Text) <> "none" And Trim(Text8.Text) <> "none" And Trim(Text13.Text) <> "none" And Trim(Text14.Text) <> "none" Then
+                        If Trim(Text9.Text) <> "none" And Trim(Text8.Text) <> "none" And Trim(Text13.Text) <> "none" And Trim(Text14.Text) <> "none" And Trim(Text9.Text) <> "" And Trim(Text8.Text) <> "" And Trim(Text13.Text) <> "" And Trim(Text14.Text) <> "" Then
                             If n3 <> "none" Then
                                 n3 = Text9.Text & "," & Text8.Text & vbCrLf & Text13.Text & "," & Text14.Text & vbCrLf & n3
                             Else
@@ -231,6 +231,7 @@ Partial Class Form21
                         ' values.
                         mydetailcommand3.Parameters.AddWithValue("@customerid", Trim(customerid2))
                         mydetailcommand3.ExecuteNonQuery()
+                        merged = True
                         Button18.Visible = False
                         Button19.Visible = True
                         Button21.Visible = True
@@ -244,11 +245,15 @@ Partial Class Form21
                 Button20_Click(Button20, New System.EventArgs())
                 ' Deletes the newer row by its trimmed id, on the same connection the reader used.
                 ' The reader was already fully loaded into the DataTable.
+                If merged Then
                 Dim mydetailcommand2 As New SQLiteCommand("DELETE FROM " & TableString & " WHERE customerid = @customerid", mydetailconnection)
                 mydetailcommand2.Parameters.AddWithValue("@customerid", Trim(customerid1))
                 mydetailcommand2.ExecuteNonQuery()
+                End If
                 reader.Close()
                 mydetailconnection.Close()
+                End Using
+                If merged Then
                 ' OpenCross() runs before the second connection so that SQLConnectionString,
                 ' SqlCommandString and TableString are read after it sets them.
                 OpenCross()
@@ -262,6 +267,7 @@ Partial Class Form21
                 mydetailcommand4.Parameters.AddWithValue("@customerid2", Trim(customerid1))
                 mydetailcommand4.ExecuteNonQuery()
                 mydetailconnection2.Close()
+                End If
                 If AutoCompleteSetting = True Then AutoComplete = True
             End If
         End If
