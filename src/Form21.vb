@@ -68,6 +68,7 @@ Partial Friend Class Form21
 
             ' Suspends repainting while Combo1's items are cleared and refilled for a match.
             Combo1.BeginUpdate()
+            Try
             Do While reader.Read
 
 
@@ -122,6 +123,7 @@ Partial Friend Class Form21
                         Combo1.Items.Clear()
                         If Trim(reader.Item("Email")) <> "none" Then
 
+                            I = 1
                             For E = 1 To Len(Trim(reader.Item("Email")))
 
                                 If Mid(Trim(reader.Item("Email")), E, 1) = ";" Then Combo1.Items.Add(Mid(Trim(reader.Item("Email")), I, E - I)) : I = E + 1
@@ -154,7 +156,7 @@ Partial Friend Class Form21
 
                         ' Mid reads the untrimmed column, so A counts from its raw first
                         ' character.
-                        If Trim(UCase(Combo1.Text)) & ";" = Trim(UCase(Mid(reader.Item("Email"), A, Len(Trim(Combo1.Text)) + 1))) Then
+                        If (A = 1 OrElse Trim(Mid(reader.Item("Email"), A - 1, 1)) = "" OrElse Mid(reader.Item("Email"), A - 1, 1) = ";") AndAlso Trim(UCase(Combo1.Text)) & ";" = Trim(UCase(Mid(reader.Item("Email"), A, Len(Trim(Combo1.Text)) + 1))) Then
 
                             If reader.Item("FName") = "BUSINESS" Then
                                 If ImgUnOpt2.Visible Then ImgUnOpt2_Click(ImgUnOpt2, New System.EventArgs())
@@ -194,6 +196,7 @@ Partial Friend Class Form21
                             If Trim(reader.Item("Email")) <> "none" Then
 
 
+                                I = 1
                                 For E = 1 To Len(Trim(reader.Item("Email")))
 
                                     If Mid(Trim(reader.Item("Email")), E, 1) = ";" Then Combo1.Items.Add(Mid(Trim(reader.Item("Email")), I, E - I)) : I = E + 1
@@ -218,10 +221,12 @@ Partial Friend Class Form21
 
 
             Loop
+            Finally
             Combo1.EndUpdate()
 
             reader.Close()
             tcon.Close()
+            End Try
         End If
 
         If AutoCompleteSetting = True Then AutoComplete = True
