@@ -41,7 +41,7 @@ Partial Class Form22
         If Len(Text2.Text) <= 2 And Len(Text7.Text) <= 2 Then
             If IsNumeric(Text2.Text) And IsNumeric(Text7.Text) Then
                 If CDbl(Text2.Text) > 0 Then
-                    If CDbl(Text2.Text) <= 12 And CDbl(Text7.Text) <= 59 Then
+                    If CDbl(Text2.Text) <= 12 And CDbl(Text7.Text) <= 59 And (Text7.Text Like "#" Or Text7.Text Like "##") Then
                         FromTimeOkay = True
 
                     End If
@@ -52,7 +52,7 @@ Partial Class Form22
         If Len(Text9.Text) <= 2 And Len(Text8.Text) <= 2 Then
             If IsNumeric(Text9.Text) And IsNumeric(Text8.Text) Then
                 If CDbl(Text9.Text) > 0 Then
-                    If CDbl(Text9.Text) <= 12 And CDbl(Text8.Text) <= 59 Then
+                    If CDbl(Text9.Text) <= 12 And CDbl(Text8.Text) <= 59 And (Text8.Text Like "#" Or Text8.Text Like "##") Then
                         ToTimeOkay = True
 
                     End If
@@ -198,9 +198,9 @@ Partial Class Form22
                     cnnMS.Open()
 
                     ' Times are compared as times of day. When the start is later than the end,
-                    ' the hour and minute texts are swapped, while AM/PM still comes from ImgChk1
-                    ' for the start and ImgChk3 for the end. For example, 3:00 PM to 1:00 PM is
-                    ' stored as "01:00 PM" to "03:00 PM".
+                    ' the hour and minute texts are swapped together with their AM/PM choices
+                    ' (ImgChk3 then gives the start and ImgChk1 the end). For example, 3:00 PM to
+                    ' 1:00 PM is stored as "01:00 PM" to "03:00 PM".
                     If FromTimeFromText <= ToTimeFromText Then
                         If ImgChk1.Visible = True Then
                             FromTime = Text2.Text + ":" + Text7.Text + " " + "AM"
@@ -218,7 +218,7 @@ Partial Class Form22
 
 
                     Else
-                        If ImgChk1.Visible = True Then
+                        If ImgChk3.Visible = True Then
                             FromTime = Text9.Text + ":" + Text8.Text + " " + "AM"
                             FromTime1 = Text9.Text + ":" + Text8.Text + " " + "AM"
                         Else
@@ -226,7 +226,7 @@ Partial Class Form22
                             FromTime1 = Text9.Text + ":" + Text8.Text + " " + "PM"
                         End If
 
-                        If ImgChk3.Visible = True Then
+                        If ImgChk1.Visible = True Then
                             ToTime = Text2.Text + ":" + Text7.Text + " " + "AM"
                         Else
                             ToTime = Text2.Text + ":" + Text7.Text + " " + "PM"
@@ -255,11 +255,11 @@ Partial Class Form22
                     ' adding text, and words after the third are dropped. For example, "Ann B Lee"
                     ' gives {"Ann", "B", "Lee"} with intCount 2.
                     For intLoop = 1 To Len(Trim(Text4.Text))
-                        If Mid(Text4.Text, intLoop, 1) = " " Then
+                        If Mid(Trim(Text4.Text), intLoop, 1) = " " Then
                             intCount = intCount + 1
                         Else
                             If intCount < 3 Then
-                                strName(intCount) = strName(intCount) & Mid(Text4.Text, intLoop, 1)
+                                strName(intCount) = strName(intCount) & Mid(Trim(Text4.Text), intLoop, 1)
                             End If
                         End If
                     Next intLoop
@@ -302,9 +302,10 @@ Partial Class Form22
                     ElseIf intCount = 2 Then
                         OpenCustomer()
                         cnnMS = New SQLiteConnection(SQLConnectionString)
-                        cmdMS = New SQLiteCommand("SELECT (FName || ' ' || Lname) AS FullName FROM " & TableString & " WHERE upper(FullName) = @name", cnnMS)
+                        cmdMS = New SQLiteCommand("SELECT (FName || ' ' || Lname) AS FullName FROM " & TableString & " WHERE upper(FullName) = @name OR upper(FullName) = @name2", cnnMS)
 
                         cmdMS.Parameters.AddWithValue("@name", Trim(UCase(Text4.Text)))
+                        cmdMS.Parameters.AddWithValue("@name2", UCase(strName(0) & " " & strName(2)))
 
                         cnnMS.Open()
 
