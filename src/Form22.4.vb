@@ -31,15 +31,15 @@ Partial Friend Class Form22
             ' Builds the start time from the hour and minute boxes, with the suffix chosen by
             ' ImgChk1. For example, Text2 "9", Text7 "30" and ImgChk1 visible give 9:30 AM.
             If ImgChk1.Visible = True Then
-                d1 = CDate(Text2.Text & ":" & Text7.Text & " AM")
+                If IsDate(Text2.Text & ":" & Text7.Text & " AM") Then d1 = CDate(Text2.Text & ":" & Text7.Text & " AM")
             Else
-                d1 = CDate(Text2.Text & ":" & Text7.Text & " PM")
+                If IsDate(Text2.Text & ":" & Text7.Text & " PM") Then d1 = CDate(Text2.Text & ":" & Text7.Text & " PM")
             End If
 
             If ImgChk3.Visible = True Then
-                d2 = CDate(Text9.Text & ":" & Text8.Text & " AM")
+                If IsDate(Text9.Text & ":" & Text8.Text & " AM") Then d2 = CDate(Text9.Text & ":" & Text8.Text & " AM")
             Else
-                d2 = CDate(Text9.Text & ":" & Text8.Text & " PM")
+                If IsDate(Text9.Text & ":" & Text8.Text & " PM") Then d2 = CDate(Text9.Text & ":" & Text8.Text & " PM")
             End If
 
             ' Validation chain. The first failing check shows its message, may clear and focus
@@ -54,12 +54,12 @@ Partial Friend Class Form22
                 MsgBox("Please put a proper time here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
                 Text2.Focus()
 
-            ElseIf CDbl(Microsoft.VisualBasic.Left(Text2.Text, 2)) < 6 And ImgChk1.Visible = True Then
+            ElseIf IsNumeric(Microsoft.VisualBasic.Left(Text2.Text, 2)) AndAlso CDbl(Microsoft.VisualBasic.Left(Text2.Text, 2)) < 6 And ImgChk1.Visible = True Then
                 MsgBox("The earliest time needs to be 6am.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
                 Text2.Text = ""
                 Text2.Focus()
 
-            ElseIf Len(Text2.Text) > 2 Or IsNumeric(Text2.Text) = False Or CDbl(Text2.Text) > 24 Or CDbl(Text2.Text) < 0 Then
+            ElseIf Len(Text2.Text) > 2 OrElse IsNumeric(Text2.Text) = False OrElse CDbl(Text2.Text) > 24 OrElse CDbl(Text2.Text) < 0 Then
                 MsgBox("Please put a proper time here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
                 Text2.Text = ""
                 Text2.Focus()
@@ -68,7 +68,7 @@ Partial Friend Class Form22
                 MsgBox("Please put a proper time here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
                 Text7.Focus()
 
-            ElseIf Len(Text7.Text) > 2 Or IsNumeric(Text7.Text) = False Or CDbl(Text7.Text) > 59 Or CDbl(Text7.Text) < 0 Then
+            ElseIf Len(Text7.Text) > 2 OrElse IsNumeric(Text7.Text) = False OrElse CDbl(Text7.Text) > 59 OrElse CDbl(Text7.Text) < 0 Then
                 MsgBox("Please put a proper time here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
                 Text7.Text = ""
                 Text7.Focus()
@@ -80,12 +80,12 @@ Partial Friend Class Form22
                 MsgBox("Please put a proper time here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
                 Text9.Focus()
 
-            ElseIf CDbl(Microsoft.VisualBasic.Left(Text9.Text, 2)) < 6 And ImgChk3.Visible = True Then
+            ElseIf IsNumeric(Microsoft.VisualBasic.Left(Text9.Text, 2)) AndAlso CDbl(Microsoft.VisualBasic.Left(Text9.Text, 2)) < 6 And ImgChk3.Visible = True Then
                 MsgBox("The latest time needs to be 12am.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
                 Text9.Text = ""
                 Text9.Focus()
 
-            ElseIf Len(Text9.Text) > 2 Or IsNumeric(Text9.Text) = False Or CDbl(Text9.Text) > 24 Or CDbl(Text9.Text) < 0 Then
+            ElseIf Len(Text9.Text) > 2 OrElse IsNumeric(Text9.Text) = False OrElse CDbl(Text9.Text) > 24 OrElse CDbl(Text9.Text) < 0 Then
                 MsgBox("Please put a proper time here", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
                 Text9.Text = ""
                 Text9.Focus()
@@ -94,7 +94,7 @@ Partial Friend Class Form22
                 MsgBox("Please put a proper time here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
                 Text8.Focus()
 
-            ElseIf Len(Text8.Text) > 2 Or IsNumeric(Text8.Text) = False Or CDbl(Text8.Text) > 59 Or CDbl(Text8.Text) < 0 Then
+            ElseIf Len(Text8.Text) > 2 OrElse IsNumeric(Text8.Text) = False OrElse CDbl(Text8.Text) > 59 OrElse CDbl(Text8.Text) < 0 Then
                 MsgBox("Please put a proper time here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
                 Text8.Text = ""
                 Text8.Focus()
