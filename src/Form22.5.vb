@@ -13,6 +13,7 @@ Partial Class Form22
         Dim i As Short
         Dim test2 As Boolean
         Dim t(2) As String
+        Dim Tname As String
 
         ' Moves the button down one pixel for 0.04 seconds so it looks pressed.
         Button22.Top = Button22.Top + 1
@@ -23,12 +24,16 @@ Partial Class Form22
         ' and the Nwrds < 3 guard keeps writes inside t(0) to t(2). "John Smith" gives Nwrds 1,
         ' t(0) "John" and t(1) "Smith". "John A Smith" gives Nwrds 2, with "A" in t(1) and "Smith"
         ' in t(2).
-        For i = 1 To Len(Trim(Text4.Text))
-            If Mid(Text4.Text, i, 1) = " " Then
+        Tname = Trim(Text4.Text)
+        Do While InStr(Tname, "  ") > 0
+            Tname = Replace(Tname, "  ", " ")
+        Loop
+        For i = 1 To Len(Tname)
+            If Mid(Tname, i, 1) = " " Then
                 Nwrds = Nwrds + 1
             Else
                 If Nwrds < 3 Then
-                    t(Nwrds) = t(Nwrds) & Mid(Text4.Text, i, 1)
+                    t(Nwrds) = t(Nwrds) & Mid(Tname, i, 1)
                 End If
             End If
         Next i
@@ -42,11 +47,12 @@ Partial Class Form22
             ' compared in upper case, so "john smith" matches "John Smith"; the parameter also
             ' keeps the typed text out of the SQL.
             Dim Objcmdsql As New SQLiteCommand("SELECT (FName || ' ' || Lname) AS FullName FROM " & TableString & " WHERE upper(FullName) = @name", Objcnsql)
-            Objcmdsql.Parameters.AddWithValue("@name", Trim(UCase(Text4.Text)))
+            Objcmdsql.Parameters.AddWithValue("@name", Trim(UCase(Tname)))
 
 
             Dim Objdtrsql As SQLiteDataReader
             Objcnsql.Open()
+            Try
             Objdtrsql = Objcmdsql.ExecuteReader
 
             ' The loop only records whether at least one row matched; the row values are never
@@ -54,8 +60,10 @@ Partial Class Form22
             Do While Objdtrsql.Read
                 test2 = True
             Loop
-            Objdtrsql.Close()
-            Objcnsql.Close()
+            Finally
+                If Objdtrsql IsNot Nothing Then Objdtrsql.Close()
+                Objcnsql.Close()
+            End Try
             ' With two words, Form21 opens only when the customer exists.
             If test2 = True Then
                 With Form21
@@ -73,18 +81,21 @@ Partial Class Form22
             'build SQL command for cusomter file
             Dim Objcnsql As New SQLiteConnection(SQLConnectionString)
             Dim Objcmdsql As New SQLiteCommand("SELECT (FName || ' ' || Lname) AS FullName FROM " & TableString & " WHERE upper(FullName) = @name", Objcnsql)
-            Objcmdsql.Parameters.AddWithValue("@name", Trim(UCase(Text4.Text)))
+            Objcmdsql.Parameters.AddWithValue("@name", Trim(UCase(Tname)))
 
 
             Dim Objdtrsql As SQLiteDataReader
             Objcnsql.Open()
+            Try
             Objdtrsql = Objcmdsql.ExecuteReader
 
             Do While Objdtrsql.Read
                 test2 = True
             Loop
-            Objdtrsql.Close()
-            Objcnsql.Close()
+            Finally
+                If Objdtrsql IsNot Nothing Then Objdtrsql.Close()
+                Objcnsql.Close()
+            End Try
             ' With three words the result is reversed: Form21 opens only when no customer matched
             ' the whole text. It receives the first and third words, and the middle word is
             ' dropped.
@@ -122,6 +133,7 @@ Partial Class Form22
         Dim Objcmdsql As New SQLiteCommand(SqlCommandString, Objcnsql)
         Dim Objdtrsql As SQLiteDataReader
         Objcnsql.Open()
+        Try
         Objdtrsql = Objcmdsql.ExecuteReader
         ' BeginUpdate and EndUpdate stop the combo box from redrawing after every added name.
         Combo1.BeginUpdate()
@@ -131,8 +143,10 @@ Partial Class Form22
             Combo1.Items.Add(Objdtrsql("empfn") & " " & Objdtrsql("empln"))
         Loop
         Combo1.EndUpdate()
-        Objdtrsql.Close()
-        Objcnsql.Close()
+        Finally
+            If Objdtrsql IsNot Nothing Then Objdtrsql.Close()
+            Objcnsql.Close()
+        End Try
 
         ' The same pattern follows OpenAppointmentsSetup: SqlCommandString is used next, now as
         ' the setup query.
@@ -141,6 +155,7 @@ Partial Class Form22
         Objcnsql = New SQLiteConnection(SQLConnectionString)
         Objcmdsql = New SQLiteCommand(SqlCommandString, Objcnsql)
         Objcnsql.Open()
+        Try
         Objdtrsql = Objcmdsql.ExecuteReader
         ' Only the first setup row is used, because the loop exits after one pass. With no rows,
         ' GridStartTime and GridEndTime keep their earlier values.
@@ -156,8 +171,10 @@ Partial Class Form22
             End If
             Exit Do
         Loop
-        Objdtrsql.Close()
-        Objcnsql.Close()
+        Finally
+            If Objdtrsql IsNot Nothing Then Objdtrsql.Close()
+            Objcnsql.Close()
+        End Try
         ' Today is converted to text in the current culture's date format, and PopulateDayGrid
         ' later parses it back from this box.
         Text1.Text = Today
@@ -203,12 +220,13 @@ Partial Class Form22
 
         Dim Objdtrsql As SQLiteDataReader
         Objcnsql.Open()
+        Try
         Objdtrsql = Objcmdsql.ExecuteReader
         While Objdtrsql.Read
-            ' Both slot indexes start at 0 for each record, so a time that matches no row header
-            ' falls on the first row. Despite the Col in their names, they hold row numbers.
-            FromTimeCol = 0
-            ToTimeCol = 0
+            ' Both slot indexes start at -1 for each record, so a booking whose times both match no
+            ' row header is not written. Despite the Col in their names, they hold row numbers.
+            FromTimeCol = -1
+            ToTimeCol = -1
             For i = 0 To NumEmployees - 1
 
                 ' The appointment is written only in the column whose header equals the employee's
@@ -275,6 +293,10 @@ Partial Class Form22
 
                     Next j
 
+                    ' A booking that runs past the last slot, or starts before the first, is shown
+                    ' up to the grid's edge.
+                    If FromTimeCol >= 0 And ToTimeCol < 0 Then ToTimeCol = DataGridView1.RowCount - 1
+                    If ToTimeCol >= 0 And FromTimeCol < 0 Then FromTimeCol = 0
                     If FromTimeCol >= 0 And ToTimeCol >= 0 Then
 
                         ' Number of rows the booking covers, counting both ends: a start slot of
@@ -367,8 +389,10 @@ Partial Class Form22
             Next i
         End While
 
-        Objdtrsql.Close()
-        Objcnsql.Close()
+        Finally
+            If Objdtrsql IsNot Nothing Then Objdtrsql.Close()
+            Objcnsql.Close()
+        End Try
         ' Sorting is turned off on every column, because rows are tied to time slots and a sort
         ' would mix them up.
         For Each column In DataGridView1.Columns
@@ -402,6 +426,7 @@ Partial Class Form22
         Dim Objcmdsql As New SQLiteCommand(SqlCommandString, Objcnsql)
         Dim Objdtrsql As SQLiteDataReader
         Objcnsql.Open()
+        Try
         Objdtrsql = Objcmdsql.ExecuteReader
         While Objdtrsql.Read
             UseA = False
@@ -474,8 +499,10 @@ Partial Class Form22
 
             Text11.Text = ""
         End While
-        Objdtrsql.Close()
-        Objcnsql.Close()
+        Finally
+            If Objdtrsql IsNot Nothing Then Objdtrsql.Close()
+            Objcnsql.Close()
+        End Try
         For Each column In DataGridView1.Columns
             column.SortMode = DataGridViewColumnSortMode.NotSortable
         Next
