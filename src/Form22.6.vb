@@ -12,8 +12,6 @@ Partial Friend Class Form22
 	''' field resets below start no autocomplete lookups or grid rebuilds.
 	''' </summary>
 	Private Sub MonthView1_DateSelected(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles MonthView1.DateSelected
-		Text1.Text = CStr(MonthView1.SelectionStart.Date)
-		AutoComplete = False
 		' ImgOpt1-3 work as a radio group, where a visible Opt image marks the chosen view and its
 		' UnOpt twin is hidden. Picking a date always returns to the Opt1 view and selects Opt4 in
 		' the second pair.
@@ -27,6 +25,8 @@ Partial Friend Class Form22
 		ImgUnOpt4.Visible = False
 		ImgOpt5.Visible = False
 		ImgUnOpt5.Visible = True
+		Text1.Text = CStr(MonthView1.SelectionStart.Date)
+		AutoComplete = False
 		' Clears the appointment entry fields: the hour and minute boxes go to "00", the employee
 		' combo gets its prompt text, and all four AM/PM check images are unchecked.
 		Text2.Text = "00"
@@ -184,6 +184,7 @@ Partial Friend Class Form22
                                 Text9.Text = Strings.Left(reader2.Item("ToTime"), 2)
                                 Text8.Text = Mid(reader2.Item("ToTime"), 4, 2)
                                 Text4.Text = reader2.Item("Name")
+                                AutoComplete = False
                                 Text6.Text = reader2.Item("phone")
                                 Text5.Text = reader2.Item("Comments")
                                 ' The employee combo is set to the clicked column's employee name.
@@ -224,6 +225,7 @@ Partial Friend Class Form22
                                 Text9.Text = Strings.Left(reader2.Item("ToTime"), 2)
                                 Text8.Text = Mid(reader2.Item("ToTime"), 4, 2)
                                 Text4.Text = reader2.Item("Name")
+                                AutoComplete = False
                                 Text6.Text = reader2.Item("phone")
                                 Text5.Text = reader2.Item("Comments")
                                 Combo1.Text = DataGridView1.Columns(intCurrentCol).HeaderText
@@ -261,6 +263,7 @@ Partial Friend Class Form22
                                 Text9.Text = Strings.Left(reader2.Item("ToTime"), 2)
                                 Text8.Text = Mid(reader2.Item("ToTime"), 4, 2)
                                 Text4.Text = reader2.Item("Name")
+                                AutoComplete = False
                                 Text6.Text = reader2.Item("phone")
                                 Text5.Text = reader2.Item("Comments")
                                 Combo1.Text = DataGridView1.Columns(intCurrentCol).HeaderText
