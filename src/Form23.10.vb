@@ -22,17 +22,20 @@ Partial Class Form23
         Dim cmd6 As New SqlCeCommand("DELETE FROM CouponClass", SDFconn)
         SDFconn.Open()
         ' The reader stays open on the source connection for the whole copy loop.
-        Dim reader5 = cmd5.ExecuteReader
+        Dim reader5 As SqlCeDataReader = Nothing
+        Try
+        reader5 = cmd5.ExecuteReader
 
         ' Targets RM.db3 in the same startup folder. This method does not clear the target table,
         ' so rows already in SQLite stay and the copied rows are added after them.
         conn2 = New SQLiteConnection("Data Source=" & Application.StartupPath + "\RM.db3;Password=rm321")
 
         conn2.Open()
+        Dim tx As SQLiteTransaction = conn2.BeginTransaction()
 
 
-        ' Builds a new insert command for each source row and disposes it through Using. No
-        ' explicit transaction is opened, so SQLite commits each insert on its own.
+        ' Builds a new insert command for each source row and disposes it through Using. All
+        ' inserts run in one transaction that is committed after the loop.
         While reader5.Read
             Using cmd7 As New SQLiteCommand("INSERT INTO CouponClass (cpncode,Class) VALUES (@cpncode,@Class)", conn2)
 
@@ -48,15 +51,18 @@ Partial Class Form23
             k = k + 1
 
         End While
+        tx.Commit()
         ' The label is set only once, after the loop, with the running total of all tables so far.
         Label11.Text = "Status: " & k & " records copied..."
         ' The source rows are removed only after the loop finishes. If any insert throws, the
         ' exception leaves the method before this line, and the source table keeps all its rows.
         cmd6.ExecuteNonQuery()
 
-        reader5.Close()
+        Finally
+        If reader5 IsNot Nothing Then reader5.Close()
         SDFconn.Close()
-        conn2.Close()
+        If conn2 IsNot Nothing Then conn2.Close()
+        End Try
         ' The user must dismiss this message before the next table's copy starts.
         MsgBox("Table 29 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         CouponDateSDF()
@@ -419,6 +425,7 @@ Partial Class Form23
         While reader2.Read()
             db_version = reader2("dbver").ToString
         End While
+        reader2.Close()
 
 
         ' Empties the SQLite Setup table after dbver has been saved, so the copied Access rows
