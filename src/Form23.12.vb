@@ -23,15 +23,17 @@ Partial Friend Class Form23
         Dim Delete As New System.Data.OleDb.OleDbCommand("DELETE FROM timeclock", access2)
 
         access2.Open()
+        Try
         ' The reader streams rows forward only and needs access2 to stay open until the loop has
         ' read the last row.
         reader = select2.ExecuteReader
 
         SQLlite = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         SQLlite.Open()
+        Dim tx As SQLiteTransaction = SQLlite.BeginTransaction()
 
-        ' Each source row becomes one insert. No transaction is opened, so SQLite commits every
-        ' insert on its own as it runs.
+        ' Each source row becomes one insert. All inserts run in one transaction, so SQLite
+        ' commits them together only after the loop has finished.
         Do While reader.Read
 
             ' A new command is built and disposed for every row. The bracketed [Date] quotes that
@@ -60,13 +62,16 @@ Partial Friend Class Form23
         ' Written once per table rather than per row, so the label stays the same while a large
         ' table is copied, then jumps to the new total.
         Label11.Text = "Status: " & k & " records copied..."
-        ' The Access rows are deleted only after the loop has inserted all of them. If an insert
-        ' throws, this line is never reached and the Access table keeps its rows, while the rows
-        ' already inserted stay in SQLite because each one was committed separately.
+        tx.Commit()
+        ' The Access rows are deleted only after all of them have been inserted and committed. If
+        ' an insert throws, this line is never reached and the Access table keeps its rows, while
+        ' the rows already inserted are rolled back when the SQLite connection is closed.
         Delete.ExecuteNonQuery()
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         access2.Close()
-        SQLlite.Close()
+        If SQLlite IsNot Nothing Then SQLlite.Close()
+        End Try
         ' The message box is modal, so the next table is not touched until the user dismisses it;
         ' the step number in the text is fixed in each method.
         MsgBox("Table 10 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
@@ -87,10 +92,12 @@ Partial Friend Class Form23
         Dim Delete As New System.Data.OleDb.OleDbCommand("DELETE FROM accounting", access2)
 
         access2.Open()
+        Try
         reader = select2.ExecuteReader
 
         SQLlite = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         SQLlite.Open()
+        Dim tx As SQLiteTransaction = SQLlite.BeginTransaction()
 
         Do While reader.Read
 
@@ -116,11 +123,14 @@ Partial Friend Class Form23
             k = k + 1
         Loop
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
         ' As in every step, the source is emptied only once all of its rows have been inserted.
         Delete.ExecuteNonQuery()
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         access2.Close()
-        SQLlite.Close()
+        If SQLlite IsNot Nothing Then SQLlite.Close()
+        End Try
         MsgBox("Table 11 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         ' Step 12 runs inside this call.
         cashbalanceACCDB()
