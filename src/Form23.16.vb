@@ -41,6 +41,7 @@ Partial Class Form23
         Dim ReceiptPrinterTF As Boolean
         Dim BarPrinterTF As Boolean
         Dim KitchenPrinterTF As Boolean
+        Dim MarkupCopied As Boolean
 
         ' cmd3 is reassigned for almost every statement: quick-button inserts, sub-menu inserts,
         ' the Markup rename, the duplicate delete and the renumbering update. Only its latest
@@ -139,6 +140,8 @@ Partial Class Form23
         ' The connection must be open before any reader or command below runs. Every command was
         ' created on cn and relies on this single open connection.
         cn.Open()
+
+        Try
 
         ' The reader stays open while the loop runs INSERT commands on the same connection, so the
         ' inserts are interleaved with reading Setup2.
@@ -1303,7 +1306,7 @@ Partial Class Form23
 
         ' The Markup rebuild is prepared as four commands that run later, in order: rename the old
         ' table, create the new one, copy the rows, drop the old one. Each runs in its own Try, so
-        ' one failure does not stop the next.
+        ' one failure does not stop the next, except that the drop runs only after a successful copy.
         cmd3 = New SQLite.SQLiteCommand("ALTER TABLE Markup RENAME TO MarkupOld", cn)
         ' The new Markup keeps Class as its primary key and adds KitchenPrinter, BarPrinter and
         ' ReceiptPrinter columns that default to '0'. Copied rows therefore start with all three
@@ -1379,12 +1382,13 @@ Partial Class Form23
 
         Try
             cmd.ExecuteNonQuery()
+            MarkupCopied = True
         Catch ex As Exception
 
         End Try
 
         Try
-            cmd2.ExecuteNonQuery()
+            If MarkupCopied Then cmd2.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
@@ -1463,17 +1467,23 @@ Partial Class Form23
             cmd3.Parameters.AddWithValue("@ButtonOrder", ButtonOrderInt)
             cmd3.Parameters.AddWithValue("@IdentityColumn", dr7.Item("IdentityColumn"))
             ' Unlike every other statement here, this update is not wrapped in Try. An error ends
-            ' the method before the reader and connection are closed and before the form refresh
-            ' calls.
+            ' the method before the form refresh calls; the reader and connection are still
+            ' closed below.
             cmd3.ExecuteNonQuery()
             ButtonOrderInt = ButtonOrderInt + 1
         Loop
 
         dr7.Close()
 
-        ' The connection is closed only after the renumbering reader has been closed, so all
-        ' changes above are done before it closes.
-        cn.Close()
+        Finally
+            ' The connection is closed only after the renumbering reader has been closed, so all
+            ' changes above are done before it closes.
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
+            If dr9 IsNot Nothing AndAlso Not dr9.IsClosed Then dr9.Close()
+            If dr8 IsNot Nothing AndAlso Not dr8.IsClosed Then dr8.Close()
+            If dr7 IsNot Nothing AndAlso Not dr7.IsClosed Then dr7.Close()
+            cn.Close()
+        End Try
 
         ' The two refresh calls on Form1 run after the connection is closed, once every write
         ' above has finished.
