@@ -25,6 +25,7 @@ Partial Friend Class Form23
 		cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
 		Dim cmd1 As New SQLiteCommand("SELECT * FROM Markup", cn)
 		cn.Open()
+		Try
 		dr1 = cmd1.ExecuteReader()
 
 		' DSN-less ODBC string: the relative Dbq file name rm229.mdb is looked up in DefaultDir
@@ -63,12 +64,14 @@ Partial Friend Class Form23
 		' Reached only when every insert succeeded. An exception in the loop skips this delete,
 		' and the Access rows stay in place.
 		recordSet = rs1.Execute("DELETE FROM Markup")
-		rs1.Close()
+		Finally
+		If rs1.State <> ADODB.ObjectStateEnum.adStateClosed Then rs1.Close()
+		If dr1 IsNot Nothing Then dr1.Close()
+		cn.Close()
+		End Try
 		recordSet = Nothing
 		cmd = Nothing
 		rs1 = Nothing
-		dr1.Close()
-		cn.Close()
 
 
 		' The MsgBox blocks until the user dismisses it. The next table's copy starts only after
@@ -105,10 +108,6 @@ Partial Friend Class Form23
 		While dr1.Read
 			dbver = dr1("dbver").ToString
 		End While
-		' Runs while dr1 is still open on the same connection. This wipes the existing SQLite
-		' Setup rows, so the copied Access rows replace them rather than adding to them.
-		cmd1 = New SQLiteCommand("DELETE FROM Setup", cn)
-		cmd1.ExecuteNonQuery()
 
 		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 		'Open the Access Database..........
@@ -121,6 +120,10 @@ Partial Friend Class Form23
 		Using da As New OleDbDataAdapter
 			da.Fill(table, recordSet)
 		End Using
+		' Runs while dr1 is still open on the same connection. This wipes the existing SQLite
+		' Setup rows, so the copied Access rows replace them rather than adding to them.
+		cmd1 = New SQLiteCommand("DELETE FROM Setup", cn)
+		cmd1.ExecuteNonQuery()
 		For Each r As DataRow In table.Rows
 			' Every column comes from the Access row except dbver, which carries over the value
 			' read from SQLite above. The SQLite schema version therefore survives the
@@ -289,10 +292,6 @@ Partial Friend Class Form23
 		Dim cmd1 As New SQLiteCommand("SELECT * FROM setup2", cn)
 		cn.Open()
 		dr1 = cmd1.ExecuteReader()
-		' Clears SQLite Setup2 before the copy, so running this step twice yields the Access rows
-		' once rather than duplicates.
-		cmd1 = New SQLiteCommand("DELETE FROM Setup2", cn)
-		cmd1.ExecuteNonQuery()
 
 		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 		'Open the Access Database..........
@@ -305,6 +304,10 @@ Partial Friend Class Form23
 		Using da As New OleDbDataAdapter
 			da.Fill(table, recordSet)
 		End Using
+		' Clears SQLite Setup2 before the copy, so running this step twice yields the Access rows
+		' once rather than duplicates.
+		cmd1 = New SQLiteCommand("DELETE FROM Setup2", cn)
+		cmd1.ExecuteNonQuery()
 		For Each r As DataRow In table.Rows
 			' Column names match one-to-one between the two databases. Adding a button slot means
 			' extending the column list, the VALUES list and the parameter calls below together.
@@ -386,6 +389,7 @@ Partial Friend Class Form23
 		cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
 		Dim cmd1 As New SQLiteCommand("SELECT * FROM waitlist", cn)
 		cn.Open()
+		Try
 		dr1 = cmd1.ExecuteReader()
 
 		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
@@ -421,12 +425,14 @@ Partial Friend Class Form23
 		' Skipped if any insert threw, which leaves the Access waiting list intact for another
 		' attempt.
 		recordSet = rs1.Execute("DELETE FROM waitlist")
-		rs1.Close()
+		Finally
+		If rs1.State <> ADODB.ObjectStateEnum.adStateClosed Then rs1.Close()
+		If dr1 IsNot Nothing Then dr1.Close()
+		cn.Close()
+		End Try
 		recordSet = Nothing
 		cmd = Nothing
 		rs1 = Nothing
-		dr1.Close()
-		cn.Close()
 
 
 		MsgBox("Table 9 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")

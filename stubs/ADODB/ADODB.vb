@@ -15,7 +15,15 @@ Namespace Global.ADODB
 
         Public Sub Close()
         End Sub
+
+        ''' <summary>Open never succeeds here, so a connection is always closed.</summary>
+        Public ReadOnly Property State As ObjectStateEnum = ObjectStateEnum.adStateClosed
     End Class
+
+    Public Enum ObjectStateEnum
+        adStateClosed = 0
+        adStateOpen = 1
+    End Enum
 
     Public Class Command
     End Class
