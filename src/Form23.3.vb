@@ -34,6 +34,7 @@ Partial Friend Class Form23
         myConnection = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;" &
              "Password=rm321")
         Dim sc As New SQLiteCommand("SELECT * FROM modifierbuttons", myConnection)
+        Try
         myConnection.Open()
         reader = sc.ExecuteReader()
 
@@ -57,9 +58,9 @@ Partial Friend Class Form23
             da.Fill(dt, rs)
         End Using
 
-        ' Each row gets its own parameterized INSERT with no surrounding transaction, so every row
-        ' is committed on its own; if one insert throws, the rows before it stay in SQLite and the
-        ' step stops.
+        ' Each row gets its own parameterized INSERT inside one transaction that is committed after
+        ' the loop; if one insert throws, none of the rows stay in SQLite and the step stops.
+        Dim tx As SQLiteTransaction = myConnection.BeginTransaction()
         For Each row In dt.Rows
             com = New SQLiteCommand("INSERT INTO modifierbuttons (Button1,Button2,Button3,Button4,Button5,Button6,Button7,Button8,Button9,Button10) VALUES (@Button1, @Button2, @Button3, @Button4, @Button5, @Button6, @Button7, @Button8, @Button9, @Button10)", myConnection)
             Using com
@@ -81,6 +82,7 @@ Partial Friend Class Form23
             ' throw.
             k = k + 1
         Next
+        tx.Commit()
         ' Set once after the loop, so the label does not change while rows are being inserted.
         Label11.Text = "Status: " & k & " records copied..."
 
@@ -94,6 +96,11 @@ Partial Friend Class Form23
 
         reader.Close()
         myConnection.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            myConnection.Close()
+            If adocn IsNot Nothing AndAlso adocn.State <> ADODB.ObjectStateEnum.adStateClosed Then adocn.Close()
+        End Try
 
         ' The message box blocks until the user dismisses it, so the chain waits here before the
         ' next table is copied.
@@ -119,6 +126,7 @@ Partial Friend Class Form23
         myConnection = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;" &
              "Password=rm321")
         Dim sc As New SQLiteCommand("SELECT * FROM modifiers", myConnection)
+        Try
         myConnection.Open()
         reader = sc.ExecuteReader()
 
@@ -157,6 +165,11 @@ Partial Friend Class Form23
 
         reader.Close()
         myConnection.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            myConnection.Close()
+            If adocn IsNot Nothing AndAlso adocn.State <> ADODB.ObjectStateEnum.adStateClosed Then adocn.Close()
+        End Try
 
         MsgBox("Table 11 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
@@ -179,6 +192,7 @@ Partial Friend Class Form23
         myConnection = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;" &
              "Password=rm321")
         Dim sc As New SQLiteCommand("SELECT * FROM submenubuttons", myConnection)
+        Try
         myConnection.Open()
         reader = sc.ExecuteReader()
 
@@ -229,6 +243,11 @@ Partial Friend Class Form23
 
         reader.Close()
         myConnection.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            myConnection.Close()
+            If adocn IsNot Nothing AndAlso adocn.State <> ADODB.ObjectStateEnum.adStateClosed Then adocn.Close()
+        End Try
 
         MsgBox("Table 12 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
@@ -251,6 +270,7 @@ Partial Friend Class Form23
         myConnection = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;" &
              "Password=rm321")
         Dim sc As New SQLiteCommand("SELECT * FROM XCHARGE", myConnection)
+        Try
         myConnection.Open()
         reader = sc.ExecuteReader()
 
@@ -291,6 +311,11 @@ Partial Friend Class Form23
 
         reader.Close()
         myConnection.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            myConnection.Close()
+            If adocn IsNot Nothing AndAlso adocn.State <> ADODB.ObjectStateEnum.adStateClosed Then adocn.Close()
+        End Try
 
         MsgBox("Table 13 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
@@ -313,6 +338,7 @@ Partial Friend Class Form23
         myConnection = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;" &
              "Password=rm321")
         Dim sc As New SQLiteCommand("SELECT * FROM Employee", myConnection)
+        Try
         myConnection.Open()
         reader = sc.ExecuteReader()
 
@@ -386,6 +412,11 @@ Partial Friend Class Form23
 
         reader.Close()
         myConnection.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            myConnection.Close()
+            If adocn IsNot Nothing AndAlso adocn.State <> ADODB.ObjectStateEnum.adStateClosed Then adocn.Close()
+        End Try
 
         MsgBox("Table 14 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
@@ -408,6 +439,7 @@ Partial Friend Class Form23
         myConnection = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;" &
              "Password=rm321")
         Dim sc As New SQLiteCommand("SELECT * FROM timeclock", myConnection)
+        Try
         myConnection.Open()
         reader = sc.ExecuteReader()
 
@@ -453,6 +485,11 @@ Partial Friend Class Form23
 
         reader.Close()
         myConnection.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            myConnection.Close()
+            If adocn IsNot Nothing AndAlso adocn.State <> ADODB.ObjectStateEnum.adStateClosed Then adocn.Close()
+        End Try
 
         MsgBox("Table 15 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
