@@ -31,6 +31,7 @@ Partial Friend Class Form23
         dbcon = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
 
         Dim MyCommand As System.Data.SQLite.SQLiteCommand = New System.Data.SQLite.SQLiteCommand("SELECT * FROM floor", dbcon)
+        Try
         dbcon.Open()
         ' The reader over SELECT * stays open for the whole method and is closed near the end,
         ' just before the SQLite connection.
@@ -156,6 +157,11 @@ Partial Friend Class Form23
         cn = Nothing
         lreader.Close()
         dbcon.Close()
+        Finally
+            If lreader IsNot Nothing Then lreader.Close()
+            dbcon.Close()
+            If cn IsNot Nothing AndAlso cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
+        End Try
 
         ' MsgBox is modal, so the next table does not start until the user dismisses this box. "16
         ' of 28" is fixed text, not computed.
@@ -186,6 +192,7 @@ Partial Friend Class Form23
         dbcon = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
 
         Dim MyCommand As System.Data.SQLite.SQLiteCommand = New System.Data.SQLite.SQLiteCommand("SELECT * FROM accounting", dbcon)
+        Try
         dbcon.Open()
         lreader = MyCommand.ExecuteReader()
 
@@ -199,6 +206,9 @@ Partial Friend Class Form23
             da.Fill(dt, rs)
         End Using
 
+        ' One transaction for the whole table: if an insert throws, none of the rows stay in SQLite
+        ' and the Access rows stay for the next run.
+        Dim tx As System.Data.SQLite.SQLiteTransaction = dbcon.BeginTransaction()
         For Each row As DataRow In dt.Rows
 
             ' Date is written in brackets, an identifier quoting form SQLite accepts, so it is
@@ -219,6 +229,7 @@ Partial Friend Class Form23
             ' 5 accounting rows shows "Status: 17 records copied...".
             k = k + 1
         Next
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
 
         ' As in floor, the source is emptied only once every row is in SQLite, so a failed insert
@@ -232,6 +243,11 @@ Partial Friend Class Form23
         cn = Nothing
         lreader.Close()
         dbcon.Close()
+        Finally
+            If lreader IsNot Nothing Then lreader.Close()
+            dbcon.Close()
+            If cn IsNot Nothing AndAlso cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
+        End Try
 
         MsgBox("Table 17 of 28 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         accountingtemp()
