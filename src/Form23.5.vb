@@ -20,6 +20,7 @@ Partial Class Form23
         mycnn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sdr = New SQLiteCommand("SELECT * FROM Refunds", mycnn)
         mycnn.Open()
+        Try
         ' This reader stays open on the same connection through all the inserts and is closed only
         ' just before the connection itself.
         myDR = sdr.ExecuteReader
@@ -61,6 +62,12 @@ Partial Class Form23
         access_cn = Nothing
         myDR.Close()
         mycnn.Close()
+        Catch
+            If myDR IsNot Nothing Then myDR.Close()
+            If access_cn IsNot Nothing AndAlso access_cn.State <> ADODB.ObjectStateEnum.adStateClosed Then access_cn.Close()
+            mycnn.Close()
+            Throw
+        End Try
         ' MsgBox blocks until the user clicks OK, so the copy pauses between tables. The "21 of
         ' 28" is fixed text and is not computed from k.
         MsgBox("Table 21 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Information")
