@@ -42,6 +42,7 @@ Partial Friend Class Form23
         ' ODBC connection string for the Access driver. The database file is found through the
         ' given default directory, not through the application folder.
         src = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
+        Try
         Access.Open(src)
         ' Execute returns an ADO Recordset of the source rows, which is consumed only by the
         ' adapter below.
@@ -79,12 +80,14 @@ Partial Friend Class Form23
         ' already written to SQLite stay there.
         dtr = Access.Execute("DELETE FROM MerchantWare")
 
-        Access.Close()
+        Finally
+        If Access.State = ADODB.ObjectStateEnum.adStateOpen Then Access.Close()
         dtr = Nothing
         adoCommand = Nothing
         Access = Nothing
         SDFReader.Close()
         con1.Close()
+        End Try
         ' MsgBox is modal, so the next table's copy does not start until the user closes this
         ' message.
         MsgBox("Table 26 of 28 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
@@ -128,6 +131,7 @@ Partial Friend Class Form23
         While reader.Read()
             dbver = reader.Item("dbver").ToString()
         End While
+        reader.Close()
 
         ' Clearing the target Setup table must come after the dbver read above, or the version
         ' would be lost. It also means the source rows replace the target's settings instead of
