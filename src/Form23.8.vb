@@ -22,6 +22,7 @@ Partial Friend Class Form23
         ' ExecuteReader needs the connection opened on the line above. The reader then stays open
         ' for the whole copy loop and yields one row per Read call.
         Dim reader As SqlServerCe.SqlCeDataReader = sqlcommand.ExecuteReader()
+        Try
 
 
 
@@ -31,6 +32,7 @@ Partial Friend Class Form23
         Dim sqliteconnectionString As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321"
         Dim sqliteConnection As New SQLite.SQLiteConnection(sqliteconnectionString)
         sqliteConnection.Open()
+        Try
 
         ' Read returns False at once on an empty table, so zero rows is a valid case. The loop is
         ' skipped, k is unchanged, and the source table is still cleared and the step still
@@ -69,9 +71,13 @@ Partial Friend Class Form23
         ' Clears the old PCCharge table only after every row was inserted. From here on, those
         ' rows exist only in RM.db3.
         sqlcommand2.ExecuteNonQuery()
-        reader.Close()
-        sdfConnection.Close()
-        sqliteConnection.Close()
+        Finally
+            sqliteConnection.Close()
+        End Try
+        Finally
+            reader.Close()
+            sdfConnection.Close()
+        End Try
         ' The modal box pauses the chain until the user dismisses it. The table numbers are fixed
         ' text in each step, so reordering or adding steps means editing these messages as well.
         MsgBox("Table 15 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
@@ -96,6 +102,7 @@ Partial Friend Class Form23
         Dim sqlcommand2 As New SqlServerCe.SqlCeCommand("DELETE FROM Refunds", sdfConnection)
         sdfConnection.Open()
         Dim reader As SqlServerCe.SqlCeDataReader = sqlcommand.ExecuteReader()
+        Try
 
 
 
@@ -103,6 +110,7 @@ Partial Friend Class Form23
         Dim sqliteconnectionString As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321"
         Dim sqliteConnection As New SQLite.SQLiteConnection(sqliteconnectionString)
         sqliteConnection.Open()
+        Try
 
         Do While reader.Read = True
             ' Date is bracketed as a column name. Each value is passed through with the type
@@ -124,9 +132,13 @@ Partial Friend Class Form23
 
         Label11.Text = "Status: " & k & " records copied..."
         sqlcommand2.ExecuteNonQuery()
-        reader.Close()
-        sdfConnection.Close()
-        sqliteConnection.Close()
+        Finally
+            sqliteConnection.Close()
+        End Try
+        Finally
+            reader.Close()
+            sdfConnection.Close()
+        End Try
         MsgBox("Table 16 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
         ' Control reaches XCHARGESDF only after the Refunds source rows are deleted and the dialog
@@ -148,6 +160,7 @@ Partial Friend Class Form23
         Dim sqlcommand2 As New SqlServerCe.SqlCeCommand("DELETE FROM XCHARGE", sdfConnection)
         sdfConnection.Open()
         Dim reader As SqlServerCe.SqlCeDataReader = sqlcommand.ExecuteReader()
+        Try
 
 
 
@@ -155,6 +168,7 @@ Partial Friend Class Form23
         Dim sqliteconnectionString As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321"
         Dim sqliteConnection As New SQLite.SQLiteConnection(sqliteconnectionString)
         sqliteConnection.Open()
+        Try
 
         Do While reader.Read = True
             ' Only these four columns are written. SELECT * reads every source column, but any
@@ -175,9 +189,13 @@ Partial Friend Class Form23
 
         Label11.Text = "Status: " & k & " records copied..."
         sqlcommand2.ExecuteNonQuery()
-        reader.Close()
-        sdfConnection.Close()
-        sqliteConnection.Close()
+        Finally
+            sqliteConnection.Close()
+        End Try
+        Finally
+            reader.Close()
+            sdfConnection.Close()
+        End Try
         MsgBox("Table 17 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
         ' setup2SDF begins the run of setup-table steps that empty the target table before
@@ -197,6 +215,7 @@ Partial Friend Class Form23
         Dim sqlcommand2 As New SqlServerCe.SqlCeCommand("DELETE FROM setup2", sdfConnection)
         sdfConnection.Open()
         Dim reader As SqlServerCe.SqlCeDataReader = sqlcommand.ExecuteReader()
+        Try
 
 
 
@@ -204,6 +223,7 @@ Partial Friend Class Form23
         Dim sqliteconnectionString As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321"
         Dim sqliteConnection As New SQLite.SQLiteConnection(sqliteconnectionString)
         sqliteConnection.Open()
+        Try
 
 
         ' Unlike the first three steps, the setup tables in RM.db3 are emptied before copying, so
@@ -267,9 +287,13 @@ Partial Friend Class Form23
         ' The source is cleared last and the target first. So if this step is run again after a
         ' successful run, it finds no rows in rm.sdf and leaves setup2 in RM.db3 empty too.
         sqlcommand2.ExecuteNonQuery()
-        reader.Close()
-        sdfConnection.Close()
-        sqliteConnection.Close()
+        Finally
+            sqliteConnection.Close()
+        End Try
+        Finally
+            reader.Close()
+            sdfConnection.Close()
+        End Try
         MsgBox("Table 18 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
 
@@ -287,6 +311,7 @@ Partial Friend Class Form23
         Dim sqlcommand2 As New SqlServerCe.SqlCeCommand("DELETE FROM setup3", sdfConnection)
         sdfConnection.Open()
         Dim reader As SqlServerCe.SqlCeDataReader = sqlcommand.ExecuteReader()
+        Try
 
 
 
@@ -294,6 +319,7 @@ Partial Friend Class Form23
         Dim sqliteconnectionString As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321"
         Dim sqliteConnection As New SQLite.SQLiteConnection(sqliteconnectionString)
         sqliteConnection.Open()
+        Try
 
 
         ' Wipes setup3 in RM.db3 before the loop, so only the rows read from rm.sdf remain
@@ -338,9 +364,13 @@ Partial Friend Class Form23
         ' Runs while the reader is still open and before the connections close. The order of these
         ' closing steps is the same in every method of the chain.
         sqlcommand2.ExecuteNonQuery()
-        reader.Close()
-        sdfConnection.Close()
-        sqliteConnection.Close()
+        Finally
+            sqliteConnection.Close()
+        End Try
+        Finally
+            reader.Close()
+            sdfConnection.Close()
+        End Try
         MsgBox("Table 19 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
         setup4SDF()
@@ -357,6 +387,7 @@ Partial Friend Class Form23
         Dim sqlcommand2 As New SqlServerCe.SqlCeCommand("DELETE FROM setup4", sdfConnection)
         sdfConnection.Open()
         Dim reader As SqlServerCe.SqlCeDataReader = sqlcommand.ExecuteReader()
+        Try
 
 
 
@@ -364,6 +395,7 @@ Partial Friend Class Form23
         Dim sqliteconnectionString As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321"
         Dim sqliteConnection As New SQLite.SQLiteConnection(sqliteconnectionString)
         sqliteConnection.Open()
+        Try
 
 
         ' Same reasoning as in the other setup steps: the target is emptied so that the copy
@@ -414,9 +446,13 @@ Partial Friend Class Form23
 
         Label11.Text = "Status: " & k & " records copied..."
         sqlcommand2.ExecuteNonQuery()
-        reader.Close()
-        sdfConnection.Close()
-        sqliteConnection.Close()
+        Finally
+            sqliteConnection.Close()
+        End Try
+        Finally
+            reader.Close()
+            sdfConnection.Close()
+        End Try
         ' Shown only after the source delete has run, so by the time the user sees this message,
         ' setup4 is already gone from rm.sdf.
         MsgBox("Table 20 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
@@ -437,6 +473,7 @@ Partial Friend Class Form23
         Dim sqlcommand2 As New SqlServerCe.SqlCeCommand("DELETE FROM setup5", sdfConnection)
         sdfConnection.Open()
         Dim reader As SqlServerCe.SqlCeDataReader = sqlcommand.ExecuteReader()
+        Try
 
 
 
@@ -444,6 +481,7 @@ Partial Friend Class Form23
         Dim sqliteconnectionString As String = "Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321"
         Dim sqliteConnection As New SQLite.SQLiteConnection(sqliteconnectionString)
         sqliteConnection.Open()
+        Try
 
 
         ' Empties setup5 in RM.db3 so the loop below rebuilds it entirely from the source rows.
@@ -476,9 +514,13 @@ Partial Friend Class Form23
         ' setup5's own row count.
         Label11.Text = "Status: " & k & " records copied..."
         sqlcommand2.ExecuteNonQuery()
-        reader.Close()
-        sdfConnection.Close()
-        sqliteConnection.Close()
+        Finally
+            sqliteConnection.Close()
+        End Try
+        Finally
+            reader.Close()
+            sdfConnection.Close()
+        End Try
         MsgBox("Table 21 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
         ' The chain continues past this step. Any exception from here on propagates back up
