@@ -156,6 +156,7 @@ Partial Class Form23
         Using da As New System.Data.OleDb.OleDbDataAdapter
             da.Fill(dt, myrecordset)
         End Using
+        Try
         For Each row As DataRow In dt.Rows
             ' With no explicit transaction, SQLite commits each INSERT on its own, so large tables
             ' copy slowly. Each row item is looked up by column name, and a name missing from the
@@ -174,6 +175,12 @@ Partial Class Form23
             ' Counts each inserted row toward the shared total.
             k += 1
         Next
+        Catch
+            reader.Close()
+            cn.Close()
+            connection.Close()
+            Throw
+        End Try
         ' The label is set once, after the loop. The loop runs on the UI thread, so the form does
         ' not repaint while rows are inserted.
         Label11.Text = "Status: " & k & " records copied..."
@@ -211,6 +218,7 @@ Partial Class Form23
         Using da As New System.Data.OleDb.OleDbDataAdapter
             da.Fill(dt, myrecordset)
         End Using
+        Try
         For Each row As DataRow In dt.Rows
             ' Work is bracketed in the column list so the name is read as a column. The parameter
             ' name @work matches by name, so the mixed case does not matter.
@@ -242,6 +250,12 @@ Partial Class Form23
             End Using
             k += 1
         Next
+        Catch
+            reader.Close()
+            cn.Close()
+            connection.Close()
+            Throw
+        End Try
         Label11.Text = "Status: " & k & " records copied..."
         myrecordset = connection.Execute("DELETE FROM Customer")
         connection.Close()
