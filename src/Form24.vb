@@ -234,6 +234,7 @@ Friend Class Form24
 				' Each listed item gets one inventory query and one markup query, each on its own
 				' connection opened and closed inside the loop.
 				For Index4 = 0 To List1.Items.Count - 1
+					itemclass = ""
 					
 					' Called on every pass rather than once before the loop. Module1.OpenMarkup
 					' runs between one item query and the next, and both queries build on the same
@@ -296,6 +297,9 @@ Friend Class Form24
                     Loop
                     SQLDataReader2.Close()
                     SQLConnection2.Close()
+                    ' Keeps List3 and List4 level with List1 when no row was found.
+                    If List3.Items.Count <= Index4 Then List3.Items.Add("")
+                    If List4.Items.Count <= Index4 Then List4.Items.Add("")
                 Next Index4
                 List3.EndUpdate()
                 List4.EndUpdate()
@@ -358,6 +362,7 @@ Friend Class Form24
                         FileOpen(1, Application.StartupPath + "\BCMM.txt", OpenMode.Append, OpenAccess.Default)
                         FileClose(1)
                         FileOpen(1, Application.StartupPath + "\BCMM.txt", OpenMode.Output, OpenAccess.Default)
+                        Try
                         ' Tab-separated header row whose three names are the merge field names
                         ' that BarcodeMerge inserts. Renaming a column here means renaming the
                         ' field there too.
@@ -386,7 +391,9 @@ Friend Class Form24
                             Next Index11
                         Next Index10
 
-                        FileClose(1)
+                        Finally
+                            FileClose(1)
+                        End Try
                         ' Called only after FileClose, because Word then opens BCMM.txt as its
                         ' data source.
                         Call BarcodeMerge()
@@ -1074,6 +1081,7 @@ Friend Class Form24
             Label5.Visible = True
             Text11.Visible = True
         End If
+        DirectCast(oApp, Microsoft.Office.Interop.Word._Application).Quit(False)
 	End Sub
 
 	''' <summary>

@@ -22,9 +22,14 @@ Namespace Global.Microsoft.Office.Interop.Word
         wdSendToNewDocument = 0
     End Enum
 
+    Public Interface _Application
+        Sub Quit(Optional ByRef SaveChanges As Object = Nothing)
+    End Interface
+
     <ComVisible(True), ProgId("Word.Application")>
     Public Class Application
-        ''' <summary>Every Application started in this process, the latest last.</summary>
+        Implements _Application
+        ''' <summary>Every Application running in this process (started, not quit), the latest last.</summary>
         Public Shared ReadOnly Instances As New List(Of Application)
 
         Public ReadOnly Property Version As String = "14.0"
@@ -38,6 +43,13 @@ Namespace Global.Microsoft.Office.Interop.Word
             _MailingLabel = New MailingLabel(Me)
             SyncLock Instances
                 Instances.Add(Me)
+            End SyncLock
+        End Sub
+
+        ''' <summary>Ends this Word: it is no longer among the Instances.</summary>
+        Public Sub Quit(Optional ByRef SaveChanges As Object = Nothing) Implements _Application.Quit
+            SyncLock Instances
+                Instances.Remove(Me)
             End SyncLock
         End Sub
 
