@@ -358,16 +358,21 @@ Friend Class Form26
             SQLEmployeesCommand = New SQLiteCommand("SELECT * FROM " + TableString + " WHERE empnumber = @empnumber", SQLEmployeesConnection)
             SQLEmployeesCommand.Parameters.AddWithValue("@empnumber", Trim(Text1.Text))
             SQLEmployeesConnection.Open()
-            employeereader = SQLEmployeesCommand.ExecuteReader()
-            ' Every matching row is read and the last one supplies the names. Any row at all marks
-            ' the employee as found.
-            While employeereader.Read()
-                Text2.Text = employeereader("empfn")
-                Text10.Text = employeereader("empln")
-                employeefound = True
-            End While
-            employeereader.Close()
-            SQLEmployeesConnection.Close()
+            Try
+                employeereader = SQLEmployeesCommand.ExecuteReader()
+                ' Every matching row is read and the last one supplies the names. Any row at all marks
+                ' the employee as found.
+                While employeereader.Read()
+                    Text2.Text = employeereader("empfn")
+                    Text10.Text = employeereader("empln")
+                    employeefound = True
+                End While
+            Finally
+                If employeereader IsNot Nothing Then
+                    employeereader.Close()
+                End If
+                SQLEmployeesConnection.Close()
+            End Try
 
             ' Names shown by an earlier lookup stay on screen when this number is not found,
             ' because nothing clears them here.
@@ -383,8 +388,14 @@ Friend Class Form26
             SQLTimeClockCommand.Parameters.AddWithValue("@date", tempdate)
             SQLTimeClockConnection.Open()
             timeclockreader = SQLTimeClockCommand.ExecuteReader()
-            ' A time column is copied only when its text is non-empty, so a blank column leaves
-            ' the box showing what it held before; only Clear All resets the boxes. When several
+            Text3.Text = ""
+            Text4.Text = ""
+            Text5.Text = ""
+            Text6.Text = ""
+            Text7.Text = ""
+            Text8.Text = ""
+            ' The time boxes are emptied first and a time column is copied only when its text is
+            ' non-empty, so a blank column leaves its box empty. When several
             ' rows share the same day, later rows overwrite earlier ones slot by slot.
             While timeclockreader.Read()
                 timeentryfound = True
