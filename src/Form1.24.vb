@@ -188,9 +188,8 @@ Partial Class Form1
         printY = printY + PrintFont.Height
 
         e.Graphics.DrawString(line8 & register, PrintFont, Brushes.Black, 0, printY)
-        ' The location is right-aligned. The text is measured with an extra space that is not
-        ' drawn, so it ends one space width short of the right edge.
-        cm1 = ((DocWidth - ((DocWidth * Hpm) / 100) - (e.Graphics.MeasureString(line6 & " " & CompanyLocation, PrintFont).Width)))
+        ' The location is right-aligned, so it ends at the right edge.
+        cm1 = ((DocWidth - ((DocWidth * Hpm) / 100) - (e.Graphics.MeasureString(line6 & CompanyLocation, PrintFont).Width)))
         e.Graphics.DrawString(line6 & CompanyLocation, PrintFont, Brushes.Black, cm1, printY)
         printY = printY + PrintFont.Height
 
