@@ -117,11 +117,13 @@ Partial Friend Class Form1
         ' The invoice number is wrapped in asterisks, drawn centred in BarcodeFont1, and then the
         ' receipt font is restored with one blank line after it.
         If BarcodeReceipt Then
+            Font.Dispose()
             Font = New Font(BarcodeFont1, ReceiptFontSize)
             Dim l3 As Single = CType(PaperWidth - PaperWidth * Hpm / 100 - CType(e.Graphics.MeasureString("*" & invoiceid & "*", Font).Width(), Single), Single)
             l3 = l3 / 2
             e.Graphics.DrawString("*" & invoiceid & "*", Font, Brushes.Black, l3, l)
             l = l + Font.Height
+            Font.Dispose()
             Font = New Font(ReceiptFontName, ReceiptFontSize)
             l = l + Font.Height
 
@@ -370,6 +372,7 @@ Partial Friend Class Form1
                 e.Graphics.DrawString(endmsg3, Font, Brushes.Black, New Rectangle(0, CInt(l), CInt(msgsize.Width), CInt(msgsize.Height)), sf)
             End If
         End If
+        Font.Dispose()
 
     End Sub
     '''''''''''''''''''''''''''''''''       /DRAW FUNCTIONS''''''''''''''''''''''''''''''''''''''
