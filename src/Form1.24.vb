@@ -156,11 +156,13 @@ Partial Class Form1
         ' that the receipt font is restored and one extra blank line is added.
         If BarcodeReceipt Then
 
+            PrintFont.Dispose()
             PrintFont = New Font(BarcodeFont1, ReceiptFontSize)
             cm1 = ((DocWidth - ((DocWidth * Hpm) / 100) - (e.Graphics.MeasureString("*" & invoiceid & "*", PrintFont).Width)) / 2)
             e.Graphics.DrawString("*" & invoiceid & "*", PrintFont, Brushes.Black, cm1, printY)
             printY = printY + PrintFont.Height
 
+            PrintFont.Dispose()
             PrintFont = New Font(ReceiptFontName, ReceiptFontSize)
             printY = printY + PrintFont.Height
         End If
@@ -330,6 +332,7 @@ Partial Class Form1
 
             e.Graphics.DrawString(endmsg3, PrintFont, Brushes.Black, New Rectangle(0, printY, stringSize.Width, stringSize.Height), cs1)
         End If
+        PrintFont.Dispose()
     End Sub
 
     Private Sub PrintDocument3_QueryPageSettings(sender As System.Object, e As System.Drawing.Printing.QueryPageSettingsEventArgs) Handles PrintDocument3.QueryPageSettings
@@ -440,6 +443,7 @@ Partial Class Form1
         Loop
         printY = printY + PrintFont.Height
         printY = printY + PrintFont.Height
+        PrintFont.Dispose()
 
 
     End Sub
@@ -544,6 +548,7 @@ Partial Class Form1
         Loop
         printY = printY + PrintFont.Height
         printY = printY + PrintFont.Height
+        PrintFont.Dispose()
 
 
     End Sub
