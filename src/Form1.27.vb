@@ -33,9 +33,8 @@ Partial Friend Class Form1
         Dim cn As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\rm.db3;Password=rm321")
         Dim dr, dr2, dr3, dr4 As SQLite.SQLiteDataReader
         ' a8 turns True when a layout row belongs to the menu "Sub Menu 1". It is cleared the
-        ' first time a sub-menu row whose first label is "Sub Menu 1" is copied. Both branches of
-        ' that check insert the same row, so the flag changes only its own value, not what is
-        ' written.
+        ' first time a sub-menu row whose first label is "Sub Menu 1" is copied. A first label
+        ' still reading "Sub Menu 1" is copied only while a8 is True.
         Dim KitchenPrinter, a8 As Boolean
         Dim Menu1 As String
         ' counter is the running ButtonOrder for QuickButtons and is not reset between the setup2
@@ -436,10 +435,9 @@ Partial Friend Class Form1
                 But8 = dr2.Item("button8").ToString
 
 
-                ' The first label is inserted whichever branch runs. The only difference is that
-                ' the first branch clears a8, so later rows starting with "Sub Menu 1" take the
-                ' Else branch. Unlike labels 2 to 8, the first label is never checked against its
-                ' default text.
+                ' The first label is inserted by either branch. A first label still reading
+                ' "Sub Menu 1" is copied only while a8 is True; the first branch clears a8, so
+                ' later rows starting with "Sub Menu 1" are skipped.
                 If Trim(But1) = "Sub Menu 1" And a8 = True Then
                     a8 = False
                     CMD3 = New SQLite.SQLiteCommand("INSERT INTO QuickSubMenuButtons (ButtonName,ButtonOrder) VALUES (@ButtonName,@ButtonOrder)", cn)
@@ -451,7 +449,7 @@ Partial Friend Class Form1
 
                     End Try
                     counter2 = counter2 + 1
-                Else
+                ElseIf Trim(But1) <> "Sub Menu 1" Then
                     CMD3 = New SQLite.SQLiteCommand("INSERT INTO QuickSubMenuButtons (ButtonName,ButtonOrder) VALUES (@ButtonName,@ButtonOrder)", cn)
                     CMD3.Parameters.AddWithValue("@ButtonName", Trim(But1))
                     CMD3.Parameters.AddWithValue("@ButtonOrder", counter2 + 1)
@@ -991,8 +989,8 @@ Partial Friend Class Form1
                 But8 = dr4.Item("button8").ToString
 
                 ' a8 is True here only if a layout row was on "Sub Menu 1" and the first sub-menu
-                ' copy did not clear it afterwards. As above, both branches insert the first
-                ' label.
+                ' copy did not clear it afterwards. As above, a first label still reading
+                ' "Sub Menu 1" is skipped while a8 is False.
                 If Trim(But1) = "Sub Menu 1" And a8 = True Then
                     a8 = False
                     CMD3 = New SQLite.SQLiteCommand("INSERT INTO QuickSubMenuButtons (ButtonName,ButtonOrder) VALUES (@ButtonName,@ButtonOrder)", cn)
@@ -1004,7 +1002,7 @@ Partial Friend Class Form1
 
                     End Try
                     counter = counter + 1
-                Else
+                ElseIf Trim(But1) <> "Sub Menu 1" Then
                     CMD3 = New SQLite.SQLiteCommand("INSERT INTO QuickSubMenuButtons (ButtonName,ButtonOrder) VALUES (@ButtonName,@ButtonOrder)", cn)
                     CMD3.Parameters.AddWithValue("@ButtonName", Trim(But1))
                     CMD3.Parameters.AddWithValue("@ButtonOrder", counter + 1)
