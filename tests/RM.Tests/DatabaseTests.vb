@@ -63,4 +63,24 @@ Public Class DatabaseTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Step 2.347 rebuilds Markup with the printer flags. Where the old table holds a Class twice the
+    ''' copy fails, and the old tax classes must then stay in MarkupOld rather than be dropped.
+    ''' </summary>
+    <Fact>
+    Public Sub Upgrade2347_AMarkupCopyThatFails_KeepsTheOldTaxClasses()
+        FormsCTestData.MakePlainDatabase()
+        Using cn As New SQLiteConnection("Data Source=" & DbFile)
+            cn.Open()
+            Call New SQLiteCommand("DROP TABLE Markup; CREATE TABLE Markup (Class text, Tax real, Tax2 real); INSERT INTO Markup VALUES ('FOOD', 8, 0), ('FOOD', 8, 0)", cn).ExecuteNonQuery()
+            cn.ChangePassword("rm321")
+        End Using
+        Dim main As New RM.Form1()
+        FormsCTestData.DialogsShownBy(Sub() GetType(RM.Form1).GetMethod("ExecuteUpgradeDB2347", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main, Nothing))
+        Using cn As New SQLiteConnection("Data Source=" & DbFile & ";Password=rm321")
+            cn.Open()
+            Assert.Equal(2L, New SQLiteCommand("SELECT COUNT(*) FROM MarkupOld WHERE Class = 'FOOD'", cn).ExecuteScalar())
+        End Using
+    End Sub
+
 End Class
