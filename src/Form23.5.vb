@@ -90,10 +90,6 @@ Partial Class Form23
         sdr = New SQLiteCommand("SELECT * FROM setup3", mycnn)
         mycnn.Open()
         myDR = sdr.ExecuteReader
-        ' The clear runs before the Access connection is opened. If opening or reading the source
-        ' then fails, setup3 in SQLite is left empty rather than keeping its previous rows.
-        sdr = New SQLiteCommand("DELETE FROM Setup3", mycnn)
-        sdr.ExecuteNonQuery()
         stmt = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         access_cn.Open(stmt)
         rs = access_cn.Execute("SELECT * FROM setup3")
@@ -101,6 +97,10 @@ Partial Class Form23
         Using DA As New OleDbDataAdapter
             DA.Fill(DT, rs)
         End Using
+        ' The clear runs once the Access rows are read. If opening or reading the source fails,
+        ' setup3 in SQLite keeps its previous rows.
+        sdr = New SQLiteCommand("DELETE FROM Setup3", mycnn)
+        sdr.ExecuteNonQuery()
         Dim MR As DataRow
         For Each MR In DT.Rows
             ' menu and page plus bp1 through bp16 are copied one to one. The column list, the
@@ -156,10 +156,6 @@ Partial Class Form23
         sdr = New SQLiteCommand("SELECT * FROM setup4", mycnn)
         mycnn.Open()
         myDR = sdr.ExecuteReader
-        ' Clearing the target first means a rerun replaces the setup4 rows instead of duplicating
-        ' them.
-        sdr = New SQLiteCommand("DELETE FROM Setup4", mycnn)
-        sdr.ExecuteNonQuery()
         stmt = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         access_cn.Open(stmt)
         rs = access_cn.Execute("SELECT * FROM setup4")
@@ -167,6 +163,10 @@ Partial Class Form23
         Using DA As New OleDbDataAdapter
             DA.Fill(DT, rs)
         End Using
+        ' Clearing the target first means a rerun replaces the setup4 rows instead of duplicating
+        ' them.
+        sdr = New SQLiteCommand("DELETE FROM Setup4", mycnn)
+        sdr.ExecuteNonQuery()
         Dim MR As DataRow
         For Each MR In DT.Rows
             ' Twenty-six values per row. A source row lacking any Button column throws at its MR
@@ -227,9 +227,6 @@ Partial Class Form23
         sdr = New SQLiteCommand("SELECT * FROM setup5", mycnn)
         mycnn.Open()
         myDR = sdr.ExecuteReader
-        ' After this delete, only rows that come from the Access table will exist in setup5.
-        sdr = New SQLiteCommand("DELETE FROM Setup5", mycnn)
-        sdr.ExecuteNonQuery()
         stmt = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         access_cn.Open(stmt)
         rs = access_cn.Execute("SELECT * FROM setup5")
@@ -237,6 +234,9 @@ Partial Class Form23
         Using DA As New OleDbDataAdapter
             DA.Fill(DT, rs)
         End Using
+        ' After this delete, only rows that come from the Access table will exist in setup5.
+        sdr = New SQLiteCommand("DELETE FROM Setup5", mycnn)
+        sdr.ExecuteNonQuery()
         Dim MR As DataRow
         For Each MR In DT.Rows
             ' AddWithValue takes its type from the source value, and a DBNull from Access is
@@ -281,8 +281,6 @@ Partial Class Form23
         sdr = New SQLiteCommand("SELECT * FROM setup6", mycnn)
         mycnn.Open()
         myDR = sdr.ExecuteReader
-        sdr = New SQLiteCommand("DELETE FROM Setup6", mycnn)
-        sdr.ExecuteNonQuery()
         stmt = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         access_cn.Open(stmt)
         rs = access_cn.Execute("SELECT * FROM setup6")
@@ -290,6 +288,8 @@ Partial Class Form23
         Using DA As New OleDbDataAdapter
             DA.Fill(DT, rs)
         End Using
+        sdr = New SQLiteCommand("DELETE FROM Setup6", mycnn)
+        sdr.ExecuteNonQuery()
         Dim MR As DataRow
         For Each MR In DT.Rows
             ' ReceiptLogo and the other receipt fields are passed through as whatever objects the
