@@ -8,10 +8,9 @@ Partial Friend Class Form23
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Copies the floor table. It opens the SQLite target and empties its floor table, then reads
-    ''' every floor row from the Access file into a DataTable and inserts each row with all 67
-    ''' columns (t1 to t54 and b1 to b13). Finally it empties the Access floor table and hands
-    ''' control to accounting.
+    ''' Copies the floor table. It reads every floor row from the Access file into a DataTable,
+    ''' then empties the SQLite floor table and inserts each row with all 67 columns (t1 to t54 and
+    ''' b1 to b13). Finally it empties the Access floor table and hands control to accounting.
     ''' </summary>
     Private Sub floor()
 
@@ -36,10 +35,6 @@ Partial Friend Class Form23
         ' The reader over SELECT * stays open for the whole method and is closed near the end,
         ' just before the SQLite connection.
         lreader = MyCommand.ExecuteReader()
-        ' Clearing the target first means a rerun replaces the floor rows instead of adding a
-        ' second copy. Any floor rows that exist only in SQLite are lost.
-        MyCommand = New System.Data.SQLite.SQLiteCommand("DELETE FROM Floor", dbcon)
-        MyCommand.ExecuteNonQuery()
 
         ' The Access file is named without a folder, and C:\POS is passed as the driver's default
         ' directory.
@@ -55,6 +50,10 @@ Partial Friend Class Form23
         Using da As New OleDbDataAdapter()
             da.Fill(dt, rs)
         End Using
+        ' Clearing the target first means a rerun replaces the floor rows instead of adding a
+        ' second copy. Any floor rows that exist only in SQLite are lost.
+        MyCommand = New System.Data.SQLite.SQLiteCommand("DELETE FROM Floor", dbcon)
+        MyCommand.ExecuteNonQuery()
 
         ' If the Access table is empty the loop never runs and k is unchanged, and SQLite floor
         ' stays empty because it was cleared above.
@@ -284,10 +283,6 @@ Partial Friend Class Form23
         Dim MyCommand As System.Data.SQLite.SQLiteCommand = New System.Data.SQLite.SQLiteCommand("SELECT * FROM cashbalance", dbcon)
         dbcon.Open()
         lreader = MyCommand.ExecuteReader()
-        ' The target is cleared before any Access row is read, so if opening or reading the Access
-        ' file fails, SQLite cashbalance is left empty.
-        MyCommand = New System.Data.SQLite.SQLiteCommand("DELETE FROM cashbalance", dbcon)
-        MyCommand.ExecuteNonQuery()
 
         temppass = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 
@@ -298,6 +293,10 @@ Partial Friend Class Form23
         Using da As New OleDbDataAdapter()
             da.Fill(dt, rs)
         End Using
+        ' The target is cleared only once the Access rows are read, so if opening or reading the
+        ' Access file fails, SQLite cashbalance keeps its rows.
+        MyCommand = New System.Data.SQLite.SQLiteCommand("DELETE FROM cashbalance", dbcon)
+        MyCommand.ExecuteNonQuery()
 
         For Each row As DataRow In dt.Rows
 
@@ -373,10 +372,6 @@ Partial Friend Class Form23
         Dim MyCommand As System.Data.SQLite.SQLiteCommand = New System.Data.SQLite.SQLiteCommand("SELECT * FROM mainsubmenubuttons", dbcon)
         dbcon.Open()
         lreader = MyCommand.ExecuteReader()
-        ' Clearing the target first means the SQLite table ends up holding exactly the Access rows
-        ' after each run.
-        MyCommand = New System.Data.SQLite.SQLiteCommand("DELETE FROM mainsubmenubuttons", dbcon)
-        MyCommand.ExecuteNonQuery()
 
         temppass = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 
@@ -387,6 +382,10 @@ Partial Friend Class Form23
         Using da As New OleDbDataAdapter()
             da.Fill(dt, rs)
         End Using
+        ' Clearing the target first means the SQLite table ends up holding exactly the Access rows
+        ' after each run.
+        MyCommand = New System.Data.SQLite.SQLiteCommand("DELETE FROM mainsubmenubuttons", dbcon)
+        MyCommand.ExecuteNonQuery()
 
         For Each row As DataRow In dt.Rows
 
