@@ -196,11 +196,6 @@ Partial Friend Class Form23
         myConnection.Open()
         reader = sc.ExecuteReader()
 
-        ' The DELETE runs on the same SQLite connection before any insert, so the new table holds
-        ' only the rows copied below.
-        sc = New SQLiteCommand("DELETE FROM submenubuttons", myConnection)
-        sc.ExecuteNonQuery()
-
         str = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         adocn.Open(str)
         rs = adocn.Execute("SELECT * FROM submenubuttons")
@@ -213,6 +208,10 @@ Partial Friend Class Form23
         Using da
             da.Fill(dt, rs)
         End Using
+        ' The DELETE runs on the same SQLite connection once the Access rows are read and before any
+        ' insert, so the new table holds only the rows copied below.
+        sc = New SQLiteCommand("DELETE FROM submenubuttons", myConnection)
+        sc.ExecuteNonQuery()
 
         For Each row In dt.Rows
             com = New SQLiteCommand("INSERT INTO submenubuttons (Button1,Button2,Button3,Button4,Button5,Button6,Button7,Button8) VALUES (@button1, @button2, @button3, @button4, @button5, @button6, @button7, @button8)", myConnection)
