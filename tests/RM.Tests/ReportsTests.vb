@@ -309,4 +309,19 @@ Public Class ReportsTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' The 2.29 import reads rm229.mdb through the Access ODBC driver, which isn't here, so each
+    ''' step stops at the open: the settings, button pages and floor plan stay as they were.
+    ''' </summary>
+    <Fact>
+    Public Sub Form23_UpgradeFrom229_OldDatabaseUnreadable_KeepsTheSettings()
+        Start("INSERT INTO Setup2 (Menu, Page, bp1) VALUES ('DRINKS', 1, 'COLA')", "INSERT INTO Setup3 (Menu, Page, Bp1) VALUES ('DRINKS', 1, 'TEA')")
+        Dim f = RM.My.MyProject.Forms.Form23
+        For Each [step] In {"setup", "setup2", "setup3", "floor"}
+            Assert.Throws(Of TargetInvocationException)(Sub() f.GetType().GetMethod([step], BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, Nothing))
+        Next
+        SQLiteConnection.ClearAllPools()
+        Assert.Equal({"Your Company's Name Goes Here|DRINKS|COLA|TEA|1"}, FormsCTestData.Rows("SELECT CompanyName, (SELECT Menu || '|' || bp1 FROM Setup2), (SELECT Bp1 FROM Setup3), (SELECT COUNT(*) FROM Floor) FROM Setup"))
+    End Sub
+
 End Class
