@@ -289,6 +289,7 @@ Partial Class Form23
         Using da As New System.Data.OleDb.OleDbDataAdapter
             da.Fill(dt, myrecordset)
         End Using
+        Try
         For Each row As DataRow In dt.Rows
             ' Fourteen columns are listed, and each row of the old table must have all of them by
             ' name or the lookup throws.
@@ -311,6 +312,12 @@ Partial Class Form23
             End Using
             k += 1
         Next
+        Catch
+            reader.Close()
+            cn.Close()
+            connection.Close()
+            Throw
+        End Try
         Label11.Text = "Status: " & k & " records copied..."
         ' Empties Inventory in the old file only after every insert above has finished.
         myrecordset = connection.Execute("DELETE FROM Inventory")
@@ -343,6 +350,7 @@ Partial Class Form23
         Using da As New System.Data.OleDb.OleDbDataAdapter
             da.Fill(dt, myrecordset)
         End Using
+        Try
         For Each row As DataRow In dt.Rows
             ' Date and Time are bracketed so those names are read as column names in the SQLite
             ' statement.
@@ -363,6 +371,12 @@ Partial Class Form23
             End Using
             k += 1
         Next
+        Catch
+            reader.Close()
+            cn.Close()
+            connection.Close()
+            Throw
+        End Try
         Label11.Text = "Status: " & k & " records copied..."
         ' Clears invoice in the old file only after every row has been inserted.
         myrecordset = connection.Execute("DELETE FROM invoice")
