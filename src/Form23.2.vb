@@ -102,6 +102,7 @@ Partial Friend Class Form23
 		cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
 		Dim cmd1 As New SQLiteCommand("SELECT * FROM Setup", cn)
 		cn.Open()
+		Try
 		dr1 = cmd1.ExecuteReader()
 		' If SQLite Setup has several rows, the dbver of the last one read wins. With no rows,
 		' dbver keeps its initial value.
@@ -188,6 +189,12 @@ Partial Friend Class Form23
 
 		dr1.Close()
 		cn.Close()
+		Catch
+			If dr1 IsNot Nothing Then dr1.Close()
+			If rs1 IsNot Nothing AndAlso rs1.State <> ADODB.ObjectStateEnum.adStateClosed Then rs1.Close()
+			cn.Close()
+			Throw
+		End Try
 
 		' Table 1 of 28. The counter in this text is fixed per method, not computed from k.
 		MsgBox("Table 1 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
@@ -213,6 +220,7 @@ Partial Friend Class Form23
 		cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
 		Dim cmd1 As New SQLiteCommand("SELECT * FROM Supplier", cn)
 		cn.Open()
+		Try
 		dr1 = cmd1.ExecuteReader()
 
 		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
@@ -250,6 +258,12 @@ Partial Friend Class Form23
 		rs1 = Nothing
 		dr1.Close()
 		cn.Close()
+		Catch
+			If dr1 IsNot Nothing Then dr1.Close()
+			If rs1 IsNot Nothing AndAlso rs1.State <> ADODB.ObjectStateEnum.adStateClosed Then rs1.Close()
+			cn.Close()
+			Throw
+		End Try
 
 
 		' Table 4 of 28, followed by markup as table 5.
@@ -291,6 +305,7 @@ Partial Friend Class Form23
 		cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
 		Dim cmd1 As New SQLiteCommand("SELECT * FROM setup2", cn)
 		cn.Open()
+		Try
 		dr1 = cmd1.ExecuteReader()
 
 		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
@@ -362,6 +377,12 @@ Partial Friend Class Form23
 		rs1 = Nothing
 		dr1.Close()
 		cn.Close()
+		Catch
+			If dr1 IsNot Nothing Then dr1.Close()
+			If rs1 IsNot Nothing AndAlso rs1.State <> ADODB.ObjectStateEnum.adStateClosed Then rs1.Close()
+			cn.Close()
+			Throw
+		End Try
 
 
 		' Table 8 of 28. waitlist follows as table 9.
