@@ -282,6 +282,7 @@ Partial Friend Class Form23
 
         Dim MyCommand As System.Data.SQLite.SQLiteCommand = New System.Data.SQLite.SQLiteCommand("SELECT * FROM cashbalance", dbcon)
         dbcon.Open()
+        Try
         lreader = MyCommand.ExecuteReader()
 
         temppass = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
@@ -346,6 +347,12 @@ Partial Friend Class Form23
         ' table methods.
         lreader.Close()
         dbcon.Close()
+        Catch
+            If lreader IsNot Nothing Then lreader.Close()
+            If cn IsNot Nothing AndAlso cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
+            dbcon.Close()
+            Throw
+        End Try
 
         MsgBox("Table 19 of 28 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         mainsubmenubuttons()
@@ -371,6 +378,7 @@ Partial Friend Class Form23
 
         Dim MyCommand As System.Data.SQLite.SQLiteCommand = New System.Data.SQLite.SQLiteCommand("SELECT * FROM mainsubmenubuttons", dbcon)
         dbcon.Open()
+        Try
         lreader = MyCommand.ExecuteReader()
 
         temppass = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
@@ -420,6 +428,12 @@ Partial Friend Class Form23
         cn = Nothing
         lreader.Close()
         dbcon.Close()
+        Catch
+            If lreader IsNot Nothing Then lreader.Close()
+            If cn IsNot Nothing AndAlso cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
+            dbcon.Close()
+            Throw
+        End Try
 
         ' Like the other confirmations, this box blocks until dismissed, and only then does the
         ' chain continue.
