@@ -89,6 +89,7 @@ Partial Class Form23
         mycnn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sdr = New SQLiteCommand("SELECT * FROM setup3", mycnn)
         mycnn.Open()
+        Try
         myDR = sdr.ExecuteReader
         stmt = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         access_cn.Open(stmt)
@@ -138,6 +139,12 @@ Partial Class Form23
         access_cn = Nothing
         myDR.Close()
         mycnn.Close()
+        Catch
+            If myDR IsNot Nothing Then myDR.Close()
+            If access_cn IsNot Nothing AndAlso access_cn.State <> ADODB.ObjectStateEnum.adStateClosed Then access_cn.Close()
+            mycnn.Close()
+            Throw
+        End Try
         MsgBox("Table 22 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Information")
         setup4()
     End Sub
@@ -155,6 +162,7 @@ Partial Class Form23
         mycnn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sdr = New SQLiteCommand("SELECT * FROM setup4", mycnn)
         mycnn.Open()
+        Try
         myDR = sdr.ExecuteReader
         stmt = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         access_cn.Open(stmt)
@@ -209,6 +217,12 @@ Partial Class Form23
         access_cn = Nothing
         myDR.Close()
         mycnn.Close()
+        Catch
+            If myDR IsNot Nothing Then myDR.Close()
+            If access_cn IsNot Nothing AndAlso access_cn.State <> ADODB.ObjectStateEnum.adStateClosed Then access_cn.Close()
+            mycnn.Close()
+            Throw
+        End Try
         MsgBox("Table 23 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Information")
         setup5()
     End Sub
@@ -226,6 +240,7 @@ Partial Class Form23
         mycnn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sdr = New SQLiteCommand("SELECT * FROM setup5", mycnn)
         mycnn.Open()
+        Try
         myDR = sdr.ExecuteReader
         stmt = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         access_cn.Open(stmt)
@@ -263,6 +278,12 @@ Partial Class Form23
         access_cn = Nothing
         myDR.Close()
         mycnn.Close()
+        Catch
+            If myDR IsNot Nothing Then myDR.Close()
+            If access_cn IsNot Nothing AndAlso access_cn.State <> ADODB.ObjectStateEnum.adStateClosed Then access_cn.Close()
+            mycnn.Close()
+            Throw
+        End Try
         MsgBox("Table 24 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Information")
         setup6()
     End Sub
@@ -280,6 +301,7 @@ Partial Class Form23
         mycnn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sdr = New SQLiteCommand("SELECT * FROM setup6", mycnn)
         mycnn.Open()
+        Try
         myDR = sdr.ExecuteReader
         stmt = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         access_cn.Open(stmt)
@@ -317,6 +339,12 @@ Partial Class Form23
         access_cn = Nothing
         myDR.Close()
         mycnn.Close()
+        Catch
+            If myDR IsNot Nothing Then myDR.Close()
+            If access_cn IsNot Nothing AndAlso access_cn.State <> ADODB.ObjectStateEnum.adStateClosed Then access_cn.Close()
+            mycnn.Close()
+            Throw
+        End Try
         MsgBox("Table 25 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Information")
         ' After table 25 the chain continues in MerchantWare.
         MerchantWare()
@@ -336,6 +364,7 @@ Partial Class Form23
         mycnn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sdr = New SQLiteCommand("SELECT * FROM Appointments", mycnn)
         mycnn.Open()
+        Try
         myDR = sdr.ExecuteReader
         stmt = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         access_cn.Open(stmt)
@@ -371,6 +400,12 @@ Partial Class Form23
         access_cn = Nothing
         myDR.Close()
         mycnn.Close()
+        Catch
+            If myDR IsNot Nothing Then myDR.Close()
+            If access_cn IsNot Nothing AndAlso access_cn.State <> ADODB.ObjectStateEnum.adStateClosed Then access_cn.Close()
+            mycnn.Close()
+            Throw
+        End Try
         ' The button and supply-price upgrades run only after the connections are closed and every
         ' table in the chain has been copied. If the copy fails part way, they are skipped.
         UpgradeToNewButtons()
