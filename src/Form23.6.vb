@@ -126,6 +126,7 @@ Partial Friend Class Form23
         Dim SQLiteCom1 As New System.Data.SQLite.SQLiteCommand("SELECT * FROM Setup", connection)
         Dim dbver As String = Nothing
         connection.Open()
+        Try
         Dim reader As System.Data.SQLite.SQLiteDataReader = SQLiteCom1.ExecuteReader()
         ' With several Setup rows the last row read wins, and with none dbver stays Nothing.
         While reader.Read()
@@ -196,6 +197,12 @@ Partial Friend Class Form23
         SDFReader.Close()
         con.Close()
         connection.Close()
+        Catch
+            SDFReader.Close()
+            con.Close()
+            connection.Close()
+            Throw
+        End Try
         MsgBox("Table 1 of 36 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         ' Continues the chain. Everything after this call finishes before SetupSDF itself returns,
         ' so the whole compact-file copy runs as one nested call stack.
@@ -218,6 +225,7 @@ Partial Friend Class Form23
         'insert data
         Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
+        Try
         ' Rows are read and inserted one at a time while the source reader stays open. No
         ' transaction is opened, so SQLite commits each insert separately.
         While SDFReader.Read()
@@ -243,6 +251,12 @@ Partial Friend Class Form23
         SDFReader.Close()
         con.Close()
         connection.Close()
+        Catch
+            SDFReader.Close()
+            con.Close()
+            connection.Close()
+            Throw
+        End Try
         MsgBox("Table 2 of 36 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         inventorySDF()
     End Sub
@@ -264,6 +278,7 @@ Partial Friend Class Form23
         'insert data
         Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
+        Try
         While SDFReader.Read()
             ' The fourteen columns are copied one to one under the same names. If a column is
             ' missing from the source, the reader's lookup by name throws before this row is
@@ -293,6 +308,12 @@ Partial Friend Class Form23
         SDFReader.Close()
         con.Close()
         connection.Close()
+        Catch
+            SDFReader.Close()
+            con.Close()
+            connection.Close()
+            Throw
+        End Try
         MsgBox("Table 3 of 36 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         supplierSDF()
 
@@ -313,6 +334,7 @@ Partial Friend Class Form23
         'insert data
         Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
+        Try
         While SDFReader.Read()
             Using cmdInsertRow As New System.Data.SQLite.SQLiteCommand("INSERT INTO supplier (supplierweb,supplierservice,Comments,supplierid) VALUES (@supplierweb, @supplierservice, @Comments, @supplierid)", connection)
                 cmdInsertRow.Parameters.AddWithValue("@supplierweb", SDFReader("supplierweb"))
@@ -330,6 +352,12 @@ Partial Friend Class Form23
         SDFReader.Close()
         con.Close()
         connection.Close()
+        Catch
+            SDFReader.Close()
+            con.Close()
+            connection.Close()
+            Throw
+        End Try
         MsgBox("Table 4 of 36 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         markupSDF()
     End Sub
@@ -350,6 +378,7 @@ Partial Friend Class Form23
         'insert data
         Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
+        Try
         While SDFReader.Read()
             Using cmdInsertRow As New System.Data.SQLite.SQLiteCommand("INSERT INTO Markup (Class,tax,tax2) VALUES (@Class, @tax, @tax2)", connection)
                 cmdInsertRow.Parameters.AddWithValue("@Class", SDFReader("Class"))
@@ -366,6 +395,12 @@ Partial Friend Class Form23
         SDFReader.Close()
         con.Close()
         connection.Close()
+        Catch
+            SDFReader.Close()
+            con.Close()
+            connection.Close()
+            Throw
+        End Try
         MsgBox("Table 5 of 36 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         customerSDF()
     End Sub
@@ -386,6 +421,7 @@ Partial Friend Class Form23
         'insert data
         Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
+        Try
         ' Runs before any insert, so customers already in SQLite are replaced rather than mixed
         ' with the copied ones.
         Dim SQLDelete1 As New System.Data.SQLite.SQLiteCommand("DELETE FROM Customer", connection)
@@ -423,6 +459,12 @@ Partial Friend Class Form23
         SDFReader.Close()
         con.Close()
         connection.Close()
+        Catch
+            SDFReader.Close()
+            con.Close()
+            connection.Close()
+            Throw
+        End Try
         MsgBox("Table 6 of 36 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         ' Hands off to the next table in the chain once the customer copy and its message are
         ' done.
