@@ -157,10 +157,11 @@ Partial Class Form23
             da.Fill(dt, myrecordset)
         End Using
         Try
+        Dim tx As SQLite.SQLiteTransaction = cn.BeginTransaction()
         For Each row As DataRow In dt.Rows
-            ' With no explicit transaction, SQLite commits each INSERT on its own, so large tables
-            ' copy slowly. Each row item is looked up by column name, and a name missing from the
-            ' old table throws, which stops the method before the delete below.
+            ' The INSERTs share one transaction, committed after the loop, so a failed row leaves
+            ' none of them behind. Each row item is looked up by column name, and a name missing
+            ' from the old table throws, which stops the method before the delete below.
             Using insertqry As New SQLite.SQLiteCommand("INSERT INTO [Cross] (invoiceid,lineid,itemid,qty,price,tax,tax2,customerid) VALUES (@invoiceid, @lineid, @itemid, @qty, @price, @tax, @tax2, @customerid)", cn)
                 insertqry.Parameters.AddWithValue("@invoiceid", row.Item("invoiceid"))
                 insertqry.Parameters.AddWithValue("@lineid", row.Item("lineid"))
@@ -175,6 +176,7 @@ Partial Class Form23
             ' Counts each inserted row toward the shared total.
             k += 1
         Next
+        tx.Commit()
         Catch
             reader.Close()
             cn.Close()
@@ -219,6 +221,7 @@ Partial Class Form23
             da.Fill(dt, myrecordset)
         End Using
         Try
+        Dim tx As SQLite.SQLiteTransaction = cn.BeginTransaction()
         For Each row As DataRow In dt.Rows
             ' Work is bracketed in the column list so the name is read as a column. The parameter
             ' name @work matches by name, so the mixed case does not matter.
@@ -250,6 +253,7 @@ Partial Class Form23
             End Using
             k += 1
         Next
+        tx.Commit()
         Catch
             reader.Close()
             cn.Close()
@@ -290,6 +294,7 @@ Partial Class Form23
             da.Fill(dt, myrecordset)
         End Using
         Try
+        Dim tx As SQLite.SQLiteTransaction = cn.BeginTransaction()
         For Each row As DataRow In dt.Rows
             ' Fourteen columns are listed, and each row of the old table must have all of them by
             ' name or the lookup throws.
@@ -312,6 +317,7 @@ Partial Class Form23
             End Using
             k += 1
         Next
+        tx.Commit()
         Catch
             reader.Close()
             cn.Close()
@@ -351,6 +357,7 @@ Partial Class Form23
             da.Fill(dt, myrecordset)
         End Using
         Try
+        Dim tx As SQLite.SQLiteTransaction = cn.BeginTransaction()
         For Each row As DataRow In dt.Rows
             ' Date and Time are bracketed so those names are read as column names in the SQLite
             ' statement.
@@ -371,6 +378,7 @@ Partial Class Form23
             End Using
             k += 1
         Next
+        tx.Commit()
         Catch
             reader.Close()
             cn.Close()
