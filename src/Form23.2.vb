@@ -43,10 +43,10 @@ Partial Friend Class Form23
 		Using da As New OleDbDataAdapter
 			da.Fill(table, recordSet)
 		End Using
+		Dim tx As SQLiteTransaction = cn.BeginTransaction()
 		For Each r As DataRow In table.Rows
-			' A new command is built for each row and disposed by the Using block. No transaction
-			' wraps the loop, so each insert commits on its own. If row 3 of 10 fails, rows 1 and
-			' 2 stay in SQLite.
+			' A new command is built for each row and disposed by the Using block. One transaction
+			' wraps the loop, so if row 3 of 10 fails, rows 1 and 2 do not stay in SQLite.
 			Dim cmds As New SQLiteCommand("INSERT INTO Markup (Class,tax,tax2) VALUES (@Class, @tax, @tax2)", cn)
 			Using cmds
 				cmds.Parameters.AddWithValue("@Class", r("Class"))
@@ -56,6 +56,7 @@ Partial Friend Class Form23
 			End Using
 			k = k + 1
 		Next
+		tx.Commit()
 
 		' Set once, after the loop. With k at 12 before this table and 4 Markup rows copied, it
 		' reads "Status: 16 records copied...".
@@ -234,6 +235,7 @@ Partial Friend Class Form23
 		Using da As New OleDbDataAdapter
 			da.Fill(table, recordSet)
 		End Using
+		Dim tx As SQLiteTransaction = cn.BeginTransaction()
 		For Each r As DataRow In table.Rows
 			' Only supplierweb, supplierservice, Comments and supplierid are copied. Any other
 			' SQLite supplier columns are left to their defaults.
@@ -247,6 +249,7 @@ Partial Friend Class Form23
 			End Using
 			k = k + 1
 		Next
+		tx.Commit()
 
 		Label11.Text = "Status: " & k & " records copied..."
 
@@ -424,6 +427,7 @@ Partial Friend Class Form23
 		Using da As New OleDbDataAdapter
 			da.Fill(table, recordSet)
 		End Using
+		Dim tx As SQLiteTransaction = cn.BeginTransaction()
 		For Each r As DataRow In table.Rows
 			' SQLite waitlist is not cleared first, so any rows already there remain alongside the
 			' copied ones.
@@ -440,6 +444,7 @@ Partial Friend Class Form23
 			End Using
 			k = k + 1
 		Next
+		tx.Commit()
 
 		Label11.Text = "Status: " & k & " records copied..."
 
