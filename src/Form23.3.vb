@@ -143,6 +143,7 @@ Partial Friend Class Form23
             da.Fill(dt, rs)
         End Using
 
+        Dim tx As SQLiteTransaction = myConnection.BeginTransaction()
         For Each row In dt.Rows
             com = New SQLiteCommand("INSERT INTO modifiers (Modifier,Menu) VALUES (@Modifier, @Menu)", myConnection)
             Using com
@@ -153,6 +154,7 @@ Partial Friend Class Form23
             End Using
             k = k + 1
         Next
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
 
         ' The old modifiers table is emptied only after the loop has finished without an
@@ -286,6 +288,7 @@ Partial Friend Class Form23
             da.Fill(dt, rs)
         End Using
 
+        Dim tx As SQLiteTransaction = myConnection.BeginTransaction()
         For Each row In dt.Rows
             ' The square brackets quote password as a column identifier; SQLite accepts bracket
             ' quoting.
@@ -299,6 +302,7 @@ Partial Friend Class Form23
             End Using
             k = k + 1
         Next
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
 
         ' Old settings are removed from Access only after every row has been inserted into SQLite.
@@ -354,6 +358,7 @@ Partial Friend Class Form23
             da.Fill(dt, rs)
         End Using
 
+        Dim tx As SQLiteTransaction = myConnection.BeginTransaction()
         For Each row In dt.Rows
             ' The 33 columns in the list and the 33 parameters below must stay in the same set; a
             ' name in VALUES with no matching AddWithValue leaves that parameter unbound.
@@ -399,6 +404,7 @@ Partial Friend Class Form23
             End Using
             k = k + 1
         Next
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
 
         ' The Access employee table is cleared only once the whole loop has finished without an
@@ -455,6 +461,7 @@ Partial Friend Class Form23
             da.Fill(dt, rs)
         End Using
 
+        Dim tx As SQLiteTransaction = myConnection.BeginTransaction()
         For Each row In dt.Rows
             ' Date is bracket-quoted so it is read as a column name; each row keeps all three
             ' in/out pairs, and a missing punch that is DBNull in Access is stored as NULL.
@@ -472,6 +479,7 @@ Partial Friend Class Form23
             End Using
             k = k + 1
         Next
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
 
         ' The old time-clock rows are deleted from Access only after all of them have been
