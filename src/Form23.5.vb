@@ -38,6 +38,7 @@ Partial Class Form23
             DA.Fill(DT, rs)
         End Using
         Dim MR As DataRow
+        Dim tx As SQLiteTransaction = mycnn.BeginTransaction()
         For Each MR In DT.Rows
             ' A new parameterised command is built for each row. MR("Date") and the other lookups
             ' use the Access column names, so a renamed or missing source column throws at that
@@ -46,12 +47,11 @@ Partial Class Form23
                 insertCmd.Parameters.AddWithValue("@Date", MR("Date"))
                 insertCmd.Parameters.AddWithValue("@Amount", MR("Amount"))
                 insertCmd.Parameters.AddWithValue("@invoiceid", MR("invoiceid"))
-                ' With no transaction, each insert commits on its own, so rows already copied stay
-                ' in SQLite if a later row fails.
                 insertCmd.ExecuteNonQuery()
             End Using
             k += 1
         Next
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         ' Empties the Access Refunds table only after every row has been inserted. Once this
         ' succeeds, a second run of this step finds nothing left to copy from the source.
@@ -374,6 +374,7 @@ Partial Class Form23
             DA.Fill(DT, rs)
         End Using
         Dim MR As DataRow
+        Dim tx As SQLiteTransaction = mycnn.BeginTransaction()
         For Each MR In DT.Rows
             ' Both FromTime and FromTime1 are copied along with ToTime, so all three time values
             ' reach the new row unchanged. Date is bracketed as in refunds.
@@ -390,6 +391,7 @@ Partial Class Form23
             End Using
             k += 1
         Next
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         ' As in refunds, the source table is emptied only after the copy loop has finished without
         ' error.
