@@ -56,6 +56,7 @@ Partial Friend Class Form23
         End Using
 
         ' loop through each row in MerchantWare and copy into db
+        Dim tx As System.Data.SQLite.SQLiteTransaction = con1.BeginTransaction()
         For Each dtrOW In dt.Rows
             ' A new command is built for each row so it carries only that row's four parameters,
             ' and the Using block disposes it before the next row.
@@ -72,12 +73,13 @@ Partial Friend Class Form23
             End Using
             k += 1
         Next
+        tx.Commit()
         ' Written once after the loop, for example "Status: 12 records copied..." when k has
         ' reached 12.
         Label11.Text = "Status: " + CStr(k) + " records copied..."
         ' The Access table is emptied only after every row has been inserted. If any insert
-        ' throws, the method leaves before this line, so the source keeps all its rows while rows
-        ' already written to SQLite stay there.
+        ' throws, the method leaves before this line, so the source keeps all its rows and none
+        ' stay in SQLite.
         dtr = Access.Execute("DELETE FROM MerchantWare")
 
         Finally
@@ -226,8 +228,9 @@ Partial Friend Class Form23
         Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
         Try
-        ' Rows are read and inserted one at a time while the source reader stays open. No
-        ' transaction is opened, so SQLite commits each insert separately.
+        ' Rows are read and inserted one at a time while the source reader stays open, in one
+        ' transaction committed after the loop.
+        Dim tx As System.Data.SQLite.SQLiteTransaction = connection.BeginTransaction()
         While SDFReader.Read()
             ' Date and Time are wrapped in square brackets, which SQLite accepts as identifier
             ' quoting, so both are read as column names.
@@ -245,6 +248,7 @@ Partial Friend Class Form23
             End Using
             k += 1
         End While
+        tx.Commit()
         Label11.Text = "Status: " + CStr(k) + " records copied..."
         ' Source invoices are removed only once the loop has finished without an exception.
         SQLDelete.ExecuteNonQuery()
@@ -279,6 +283,7 @@ Partial Friend Class Form23
         Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
         Try
+        Dim tx As System.Data.SQLite.SQLiteTransaction = connection.BeginTransaction()
         While SDFReader.Read()
             ' The fourteen columns are copied one to one under the same names. If a column is
             ' missing from the source, the reader's lookup by name throws before this row is
@@ -302,6 +307,7 @@ Partial Friend Class Form23
             End Using
             k += 1
         End While
+        tx.Commit()
         Label11.Text = "Status: " + CStr(k) + " records copied..."
         ' Source inventory is cleared only after every item has been written to SQLite.
         SQLDelete.ExecuteNonQuery()
@@ -335,6 +341,7 @@ Partial Friend Class Form23
         Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
         Try
+        Dim tx As System.Data.SQLite.SQLiteTransaction = connection.BeginTransaction()
         While SDFReader.Read()
             Using cmdInsertRow As New System.Data.SQLite.SQLiteCommand("INSERT INTO supplier (supplierweb,supplierservice,Comments,supplierid) VALUES (@supplierweb, @supplierservice, @Comments, @supplierid)", connection)
                 cmdInsertRow.Parameters.AddWithValue("@supplierweb", SDFReader("supplierweb"))
@@ -346,6 +353,7 @@ Partial Friend Class Form23
             End Using
             k += 1
         End While
+        tx.Commit()
         Label11.Text = "Status: " + CStr(k) + " records copied..."
         ' Runs after the loop, so the source suppliers survive any failed insert.
         SQLDelete.ExecuteNonQuery()
@@ -379,6 +387,7 @@ Partial Friend Class Form23
         Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
         Try
+        Dim tx As System.Data.SQLite.SQLiteTransaction = connection.BeginTransaction()
         While SDFReader.Read()
             Using cmdInsertRow As New System.Data.SQLite.SQLiteCommand("INSERT INTO Markup (Class,tax,tax2) VALUES (@Class, @tax, @tax2)", connection)
                 cmdInsertRow.Parameters.AddWithValue("@Class", SDFReader("Class"))
@@ -389,6 +398,7 @@ Partial Friend Class Form23
             End Using
             k += 1
         End While
+        tx.Commit()
         Label11.Text = "Status: " + CStr(k) + " records copied..."
         ' The source Markup table is emptied only after all its rows have been copied.
         SQLDelete.ExecuteNonQuery()
