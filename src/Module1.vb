@@ -1706,16 +1706,16 @@ L0:
 
 
                 End If
-                ' Tests two-letter windows that start within the first Len-3 characters. For "CC
-                ' Visa" (length 7), positions 1 to 4 are checked and the match at 1 is found.
+                ' Tests two-letter windows that start within the first Len-1 characters. For "CC
+                ' Visa" (length 7), positions 1 to 6 are checked and the match at 1 is found.
                 Dim LenSTR As Integer = 1
-                For LenSTR = 1 To Len(Trim(payment)) - 3
+                For LenSTR = 1 To Len(Trim(payment)) - 1
                     If Trim(UCase(Mid(payment, LenSTR, 2))) = "CC" Then
                         'signature line for a credit card payment
                         frm6.Label13.Text = "X____________________________"
-                        ' Moving the loop variable to Len-2 makes Next step past the upper bound,
+                        ' Moving the loop variable to Len-1 makes Next step past the upper bound,
                         ' so the loop ends after the first match.
-                        LenSTR = Len(Trim(payment)) - 2
+                        LenSTR = Len(Trim(payment)) - 1
                     End If
                 Next
 
@@ -2360,7 +2360,7 @@ L0:
         'signature line for a credit card payment
         '*********************************
 
-        For c2 = 1 To Len(Trim(payment)) - 3
+        For c2 = 1 To Len(Trim(payment)) - 1
             ' Same "CC" scan as FinishSale, but here it prints a centred signature line with blank
             ' lines around it.
             If Trim(UCase(Mid(payment, c2, 2))) = "CC" Then
@@ -2368,7 +2368,7 @@ L0:
                 SharePrinter.Printer.CurrentX = ((SharePrinter.Printer.ScaleWidth - (SharePrinter.Printer.ScaleWidth * Hpm / 100) - 86) - SharePrinter.Printer.TextWidth("X____________________________")) / 2
                 SharePrinter.Printer.Print("X____________________________")
                 SharePrinter.Printer.Print()
-                c2 = Len(Trim(payment)) - 2
+                c2 = Len(Trim(payment)) - 1
             End If
         Next
 
