@@ -2060,7 +2060,7 @@ L0:
         currY = SharePrinter.Printer.CurrentY
         SharePrinter.Printer.Print(a2 & register)
         'If available, print location to the right hand corner
-        SharePrinter.Printer.CurrentX = SharePrinter.Printer.ScaleWidth - (SharePrinter.Printer.ScaleWidth * Hpm / 100) - 86 - SharePrinter.Printer.TextWidth(a3 & " " & CompanyLocation)
+        SharePrinter.Printer.CurrentX = SharePrinter.Printer.ScaleWidth - (SharePrinter.Printer.ScaleWidth * Hpm / 100) - 86 - SharePrinter.Printer.TextWidth(a3 & CompanyLocation)
         SharePrinter.Printer.CurrentY = currY
         SharePrinter.Printer.Print(a3 & CompanyLocation)
 
@@ -2204,7 +2204,7 @@ L0:
         currY = SharePrinter.Printer.CurrentY
         SharePrinter.Printer.Print(a2 & register)
         'If available, print location to the right hand corner
-        SharePrinter.Printer.CurrentX = SharePrinter.Printer.ScaleWidth - (SharePrinter.Printer.ScaleWidth * Hpm / 100) - 86 - SharePrinter.Printer.TextWidth(a3 & " " & CompanyLocation)
+        SharePrinter.Printer.CurrentX = SharePrinter.Printer.ScaleWidth - (SharePrinter.Printer.ScaleWidth * Hpm / 100) - 86 - SharePrinter.Printer.TextWidth(a3 & CompanyLocation)
         SharePrinter.Printer.CurrentY = currY
         SharePrinter.Printer.Print(a3 & CompanyLocation)
 
