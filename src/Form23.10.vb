@@ -79,11 +79,14 @@ Partial Class Form23
         Dim cmd5 As New SqlCeCommand("SELECT * FROM CouponDate", SDFconn)
         Dim cmd6 As New SqlCeCommand("DELETE FROM CouponDate", SDFconn)
         SDFconn.Open()
-        Dim reader5 = cmd5.ExecuteReader
+        Dim reader5 As SqlCeDataReader = Nothing
+        Try
+        reader5 = cmd5.ExecuteReader
 
         conn2 = New SQLiteConnection("Data Source=" & Application.StartupPath + "\RM.db3;Password=rm321")
 
         conn2.Open()
+        Dim tx As SQLiteTransaction = conn2.BeginTransaction()
 
 
         While reader5.Read
@@ -98,13 +101,16 @@ Partial Class Form23
             k = k + 1
 
         End While
+        tx.Commit()
         ' The total shown includes the rows counted by every earlier method in the chain.
         Label11.Text = "Status: " & k & " records copied..."
         cmd6.ExecuteNonQuery()
 
-        reader5.Close()
+        Finally
+        If reader5 IsNot Nothing Then reader5.Close()
         SDFconn.Close()
-        conn2.Close()
+        If conn2 IsNot Nothing Then conn2.Close()
+        End Try
         MsgBox("Table 30 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         CouponDaySDF()
     End Sub
@@ -120,11 +126,14 @@ Partial Class Form23
         Dim cmd5 As New SqlCeCommand("SELECT * FROM CouponDay", SDFconn)
         Dim cmd6 As New SqlCeCommand("DELETE FROM CouponDay", SDFconn)
         SDFconn.Open()
-        Dim reader5 = cmd5.ExecuteReader
+        Dim reader5 As SqlCeDataReader = Nothing
+        Try
+        reader5 = cmd5.ExecuteReader
 
         conn2 = New SQLiteConnection("Data Source=" & Application.StartupPath + "\RM.db3;Password=rm321")
 
         conn2.Open()
+        Dim tx As SQLiteTransaction = conn2.BeginTransaction()
 
 
         While reader5.Read
@@ -139,13 +148,16 @@ Partial Class Form23
             k = k + 1
 
         End While
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         ' Empties CouponDay in rm.sdf once all its rows are in SQLite.
         cmd6.ExecuteNonQuery()
 
-        reader5.Close()
+        Finally
+        If reader5 IsNot Nothing Then reader5.Close()
         SDFconn.Close()
-        conn2.Close()
+        If conn2 IsNot Nothing Then conn2.Close()
+        End Try
         MsgBox("Table 31 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         CouponItemSDF()
     End Sub
@@ -161,11 +173,14 @@ Partial Class Form23
         Dim cmd5 As New SqlCeCommand("SELECT * FROM CouponItem", SDFconn)
         Dim cmd6 As New SqlCeCommand("DELETE FROM CouponItem", SDFconn)
         SDFconn.Open()
-        Dim reader5 = cmd5.ExecuteReader
+        Dim reader5 As SqlCeDataReader = Nothing
+        Try
+        reader5 = cmd5.ExecuteReader
 
         conn2 = New SQLiteConnection("Data Source=" & Application.StartupPath + "\RM.db3;Password=rm321")
 
         conn2.Open()
+        Dim tx As SQLiteTransaction = conn2.BeginTransaction()
 
 
         While reader5.Read
@@ -180,13 +195,16 @@ Partial Class Form23
             k = k + 1
 
         End While
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         ' Empties CouponItem in rm.sdf after the copy loop.
         cmd6.ExecuteNonQuery()
 
-        reader5.Close()
+        Finally
+        If reader5 IsNot Nothing Then reader5.Close()
         SDFconn.Close()
-        conn2.Close()
+        If conn2 IsNot Nothing Then conn2.Close()
+        End Try
         MsgBox("Table 32 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         CouponLinesSDF()
     End Sub
@@ -202,11 +220,14 @@ Partial Class Form23
         Dim cmd5 As New SqlCeCommand("SELECT * FROM CouponLines", SDFconn)
         Dim cmd6 As New SqlCeCommand("DELETE FROM CouponLines", SDFconn)
         SDFconn.Open()
-        Dim reader5 = cmd5.ExecuteReader
+        Dim reader5 As SqlCeDataReader = Nothing
+        Try
+        reader5 = cmd5.ExecuteReader
 
         conn2 = New SQLiteConnection("Data Source=" & Application.StartupPath + "\RM.db3;Password=rm321")
 
         conn2.Open()
+        Dim tx As SQLiteTransaction = conn2.BeginTransaction()
 
 
         While reader5.Read
@@ -234,12 +255,15 @@ Partial Class Form23
             k = k + 1
 
         End While
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         cmd6.ExecuteNonQuery()
 
-        reader5.Close()
+        Finally
+        If reader5 IsNot Nothing Then reader5.Close()
         SDFconn.Close()
-        conn2.Close()
+        If conn2 IsNot Nothing Then conn2.Close()
+        End Try
         MsgBox("Table 33 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         CouponsSDF()
     End Sub
@@ -255,7 +279,9 @@ Partial Class Form23
         Dim cmd5 As New SqlCeCommand("SELECT * FROM Coupons", SDFconn)
         Dim cmd6 As New SqlCeCommand("DELETE FROM Coupons", SDFconn)
         SDFconn.Open()
-        Dim reader5 = cmd5.ExecuteReader
+        Dim reader5 As SqlCeDataReader = Nothing
+        Try
+        reader5 = cmd5.ExecuteReader
 
         conn2 = New SQLiteConnection("Data Source=" & Application.StartupPath + "\RM.db3;Password=rm321")
         conn2.Open()
@@ -284,9 +310,11 @@ Partial Class Form23
         ' Empties Coupons in rm.sdf only after all its rows were inserted.
         cmd6.ExecuteNonQuery()
 
-        reader5.Close()
+        Finally
+        If reader5 IsNot Nothing Then reader5.Close()
         SDFconn.Close()
-        conn2.Close()
+        If conn2 IsNot Nothing Then conn2.Close()
+        End Try
         MsgBox("Table 34 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         CouponTimeSDF()
     End Sub
@@ -302,11 +330,14 @@ Partial Class Form23
         Dim cmd5 As New SqlCeCommand("SELECT * FROM CouponTime", SDFconn)
         Dim cmd6 As New SqlCeCommand("DELETE FROM CouponTime", SDFconn)
         SDFconn.Open()
-        Dim reader5 = cmd5.ExecuteReader
+        Dim reader5 As SqlCeDataReader = Nothing
+        Try
+        reader5 = cmd5.ExecuteReader
 
         conn2 = New SQLiteConnection("Data Source=" & Application.StartupPath + "\RM.db3;Password=rm321")
 
         conn2.Open()
+        Dim tx As SQLiteTransaction = conn2.BeginTransaction()
 
 
         While reader5.Read
@@ -321,13 +352,16 @@ Partial Class Form23
             k = k + 1
 
         End While
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         ' Empties CouponTime in rm.sdf after the copy loop.
         cmd6.ExecuteNonQuery()
 
-        reader5.Close()
+        Finally
+        If reader5 IsNot Nothing Then reader5.Close()
         SDFconn.Close()
-        conn2.Close()
+        If conn2 IsNot Nothing Then conn2.Close()
+        End Try
         MsgBox("Table 35 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         AppointmentsSetupSDF()
     End Sub
@@ -344,7 +378,9 @@ Partial Class Form23
         Dim cmd5 As New SqlCeCommand("SELECT * FROM AppointmentsSetup", SDFconn)
         Dim cmd6 As New SqlCeCommand("DELETE FROM AppointmentsSetup", SDFconn)
         SDFconn.Open()
-        Dim reader5 = cmd5.ExecuteReader
+        Dim reader5 As SqlCeDataReader = Nothing
+        Try
+        reader5 = cmd5.ExecuteReader
 
         conn2 = New SQLiteConnection("Data Source=" & Application.StartupPath + "\RM.db3;Password=rm321")
         conn2.Open()
@@ -369,9 +405,11 @@ Partial Class Form23
         ' Empties AppointmentsSetup in rm.sdf once the copy loop completes.
         cmd6.ExecuteNonQuery()
 
-        reader5.Close()
+        Finally
+        If reader5 IsNot Nothing Then reader5.Close()
         SDFconn.Close()
-        conn2.Close()
+        If conn2 IsNot Nothing Then conn2.Close()
+        End Try
 
         ' These two upgrade steps run only after every table has been copied, because this method
         ' is the end of the call chain.
@@ -410,7 +448,9 @@ Partial Class Form23
         Dim cmd As New OleDbCommand("SELECT * FROM Setup", conn)
         Dim cmd2 As New OleDbCommand("DELETE FROM Setup", conn)
         conn.Open()
-        Dim reader = cmd.ExecuteReader
+        Dim reader As OleDbDataReader = Nothing
+        Try
+        reader = cmd.ExecuteReader
 
         conn2 = New SQLiteConnection("Data Source=" & Application.StartupPath + "\RM.db3;Password=rm321")
 
@@ -499,9 +539,11 @@ Partial Class Form23
         ' before this line and leaves Access untouched.
         cmd2.ExecuteNonQuery()
 
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         conn.Close()
-        conn2.Close()
+        If conn2 IsNot Nothing Then conn2.Close()
+        End Try
 
         ' The user must dismiss this message before invoiceACCDB starts.
         MsgBox("Table 1 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
