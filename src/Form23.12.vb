@@ -149,6 +149,7 @@ Partial Friend Class Form23
         Dim Delete As New System.Data.OleDb.OleDbCommand("DELETE FROM cashbalance", access2)
 
         access2.Open()
+        Try
         reader = select2.ExecuteReader
 
         SQLlite = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
@@ -196,9 +197,11 @@ Partial Friend Class Form23
         ' Unlike the target, which was cleared at the start, the Access table is cleared only at
         ' the end.
         Delete.ExecuteNonQuery()
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         access2.Close()
-        SQLlite.Close()
+        If SQLlite IsNot Nothing Then SQLlite.Close()
+        End Try
         MsgBox("Table 12 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         mainsubmenubuttonsACCDB()
     End Sub
@@ -216,6 +219,7 @@ Partial Friend Class Form23
         Dim Delete As New System.Data.OleDb.OleDbCommand("DELETE FROM mainsubmenubuttons", access2)
 
         access2.Open()
+        Try
         reader = select2.ExecuteReader
 
         SQLlite = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
@@ -247,9 +251,11 @@ Partial Friend Class Form23
         ' k now also includes every row copied by the steps before this one.
         Label11.Text = "Status: " & k & " records copied..."
         Delete.ExecuteNonQuery()
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         access2.Close()
-        SQLlite.Close()
+        If SQLlite IsNot Nothing Then SQLlite.Close()
+        End Try
         MsgBox("Table 13 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         MerchantWareACCDB()
     End Sub
@@ -265,10 +271,12 @@ Partial Friend Class Form23
         Dim Delete As New System.Data.OleDb.OleDbCommand("DELETE FROM MerchantWare", access2)
 
         access2.Open()
+        Try
         reader = select2.ExecuteReader
 
         SQLlite = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         SQLlite.Open()
+        Dim tx As SQLiteTransaction = SQLlite.BeginTransaction()
 
         Do While reader.Read
 
@@ -288,13 +296,16 @@ Partial Friend Class Form23
 
             k = k + 1
         Loop
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         ' With an empty source table nothing is inserted, the delete removes nothing, and the step
         ' still reports success.
         Delete.ExecuteNonQuery()
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         access2.Close()
-        SQLlite.Close()
+        If SQLlite IsNot Nothing Then SQLlite.Close()
+        End Try
         MsgBox("Table 14 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         PCChargeACCDB()
     End Sub
@@ -310,10 +321,12 @@ Partial Friend Class Form23
         Dim Delete As New System.Data.OleDb.OleDbCommand("DELETE FROM PCCharge", access2)
 
         access2.Open()
+        Try
         reader = select2.ExecuteReader
 
         SQLlite = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         SQLlite.Open()
+        Dim tx As SQLiteTransaction = SQLlite.BeginTransaction()
 
         Do While reader.Read
 
@@ -338,12 +351,15 @@ Partial Friend Class Form23
 
             k = k + 1
         Loop
+        tx.Commit()
         ' The same cumulative label update as in the other steps.
         Label11.Text = "Status: " & k & " records copied..."
         Delete.ExecuteNonQuery()
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         access2.Close()
-        SQLlite.Close()
+        If SQLlite IsNot Nothing Then SQLlite.Close()
+        End Try
         MsgBox("Table 15 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         refundsACCDB()
     End Sub
@@ -360,10 +376,12 @@ Partial Friend Class Form23
         Dim Delete As New System.Data.OleDb.OleDbCommand("DELETE FROM Refunds", access2)
 
         access2.Open()
+        Try
         reader = select2.ExecuteReader
 
         SQLlite = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         SQLlite.Open()
+        Dim tx As SQLiteTransaction = SQLlite.BeginTransaction()
 
         Do While reader.Read
 
@@ -380,12 +398,15 @@ Partial Friend Class Form23
 
             k = k + 1
         Loop
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         ' Refund rows leave the Access file only after all of them have been written to SQLite.
         Delete.ExecuteNonQuery()
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         access2.Close()
-        SQLlite.Close()
+        If SQLlite IsNot Nothing Then SQLlite.Close()
+        End Try
         MsgBox("Table 16 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         XCHARGEACCDB()
     End Sub
@@ -402,10 +423,12 @@ Partial Friend Class Form23
         Dim Delete As New System.Data.OleDb.OleDbCommand("DELETE FROM XCHARGE", access2)
 
         access2.Open()
+        Try
         reader = select2.ExecuteReader
 
         SQLlite = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         SQLlite.Open()
+        Dim tx As SQLiteTransaction = SQLlite.BeginTransaction()
 
         Do While reader.Read
 
@@ -424,13 +447,16 @@ Partial Friend Class Form23
 
             k = k + 1
         Loop
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         Delete.ExecuteNonQuery()
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         access2.Close()
         ' Both connections are closed before the next step runs, so the chain never holds two
         ' steps' connections open at once.
-        SQLlite.Close()
+        If SQLlite IsNot Nothing Then SQLlite.Close()
+        End Try
         MsgBox("Table 17 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         ' When setup2ACCDB returns, each earlier step returns in turn back to whoever called
         ' timeclockACCDB.
