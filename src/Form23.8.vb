@@ -33,6 +33,7 @@ Partial Friend Class Form23
         Dim sqliteConnection As New SQLite.SQLiteConnection(sqliteconnectionString)
         sqliteConnection.Open()
         Try
+        Dim tx As SQLite.SQLiteTransaction = sqliteConnection.BeginTransaction()
 
         ' Read returns False at once on an empty table, so zero rows is a valid case. The loop is
         ' skipped, k is unchanged, and the source table is still cleared and the step still
@@ -63,6 +64,7 @@ Partial Friend Class Form23
             k = k + 1
 
         Loop
+        tx.Commit()
 
 
         ' Shows the cumulative total across all steps so far, not the number of PCCharge rows
@@ -111,6 +113,7 @@ Partial Friend Class Form23
         Dim sqliteConnection As New SQLite.SQLiteConnection(sqliteconnectionString)
         sqliteConnection.Open()
         Try
+        Dim tx As SQLite.SQLiteTransaction = sqliteConnection.BeginTransaction()
 
         Do While reader.Read = True
             ' Date is bracketed as a column name. Each value is passed through with the type
@@ -128,6 +131,7 @@ Partial Friend Class Form23
             k = k + 1
 
         Loop
+        tx.Commit()
 
 
         Label11.Text = "Status: " & k & " records copied..."
@@ -169,6 +173,7 @@ Partial Friend Class Form23
         Dim sqliteConnection As New SQLite.SQLiteConnection(sqliteconnectionString)
         sqliteConnection.Open()
         Try
+        Dim tx As SQLite.SQLiteTransaction = sqliteConnection.BeginTransaction()
 
         Do While reader.Read = True
             ' Only these four columns are written. SELECT * reads every source column, but any
@@ -185,6 +190,7 @@ Partial Friend Class Form23
             k = k + 1
 
         Loop
+        tx.Commit()
 
 
         Label11.Text = "Status: " & k & " records copied..."
