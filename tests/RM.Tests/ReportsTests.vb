@@ -324,4 +324,36 @@ Public Class ReportsTests
         Assert.Equal({"Your Company's Name Goes Here|DRINKS|COLA|TEA|1"}, FormsCTestData.Rows("SELECT CompanyName, (SELECT Menu || '|' || bp1 FROM Setup2), (SELECT Bp1 FROM Setup3), (SELECT COUNT(*) FROM Floor) FROM Setup"))
     End Sub
 
+    ''' <summary>
+    ''' A coupon row without a code stops the 2.3 import at CouponClass: the row copied before it
+    ''' is taken back out of RM.db3 and rm.sdf is free again, so the user can mend the row and
+    ''' import once more without copying the first row twice.
+    ''' </summary>
+    <Fact>
+    Public Sub Form23_UpgradeFrom23_AFailedTableLeavesNoHalfCopy()
+        Dim sdf = Path.Combine(Application.StartupPath, "rm.sdf")
+        FormsCTestData.MakePlainDatabase()
+        File.Copy(Path.Combine(Application.StartupPath, "RM.db3"), sdf, True)
+        Using cn As New SQLiteConnection("Data Source=" & sdf)
+            cn.Open()
+            Call New SQLiteCommand("DROP TABLE CouponClass; CREATE TABLE CouponClass (cpncode, Class); INSERT INTO CouponClass VALUES ('SPRING', 'CAKES'), (NULL, 'BREAD')", cn).ExecuteNonQuery()
+        End Using
+        Start()
+        RM.Module1.UpgradeFrom = 23
+        Dialogs.Press(Of RM.Form44)("Button9")
+        Dialogs.Clock.Start()
+        Dim stopped = Assert.Throws(Of TargetInvocationException)(Sub() RM.My.MyProject.Forms.Form23.GetType().GetMethod("Button25_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(RM.My.MyProject.Forms.Form23, {Nothing, EventArgs.Empty}))
+        Dialogs.Clock.Stop()
+        Assert.Contains("CouponClass.cpncode", stopped.InnerException.Message)
+        Assert.Equal(0L, CLng(FormsCTestData.Scalar("SELECT COUNT(*) FROM CouponClass")))
+        Using cn As New SQLiteConnection("Data Source=" & sdf & ";Default Timeout=1")
+            cn.Open()
+            Assert.Equal(1, New SQLiteCommand("UPDATE CouponClass SET cpncode = 'FALL' WHERE cpncode IS NULL", cn).ExecuteNonQuery())
+        End Using
+        SQLiteConnection.ClearAllPools()
+        For Each copy In Directory.GetFiles(Application.StartupPath, "rmSDF_Upgrade_*.sdf").Concat({sdf})
+            File.Delete(copy)
+        Next
+    End Sub
+
 End Class
