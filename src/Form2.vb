@@ -283,7 +283,7 @@ Partial Friend Class Form2
                 AutoComplete = False
                 Dim i As Short
                 For i = 0 To ComboCount - 1
-                    If UCase(Combo2.Text) = UCase(VB.Left(VB6.GetItemString(Combo2, i), Len(Trim(Combo2.Text)))) Then
+                    If UCase(Combo2.Text) = UCase(VB.Left(VB6.GetItemString(Combo2, i), Len(Combo2.Text))) Then
                         Dim origLen As Short
                         Dim diffLen As Short
                         Dim ComboLen As Short
