@@ -245,7 +245,7 @@ Partial Friend Class Form2
             Dim sqlconnection1 As SQLiteConnection
             Dim sqlcommand1 As SQLiteCommand
             Dim sqlquery1 As String
-            Dim sqlreader1 As SQLiteDataReader
+            Dim sqlreader1 As SQLiteDataReader = Nothing
 
             ' TableString is read into the query only after OpenSupplier has run.
             OpenSupplier()
@@ -256,6 +256,7 @@ Partial Friend Class Form2
             sqlcommand1 = New SQLiteCommand(sqlquery1, sqlconnection1)
             sqlcommand1.Parameters.AddWithValue("@supplierid", Trim(UCase(Combo2.Text)))
             sqlconnection1.Open()
+            Try
             sqlreader1 = sqlcommand1.ExecuteReader()
 
             ' As with classes, the last matching row wins, and no match leaves the three boxes
@@ -265,9 +266,12 @@ Partial Friend Class Form2
                 Text17.Text = sqlreader1("supplierservice")
                 Text18.Text = sqlreader1("Comments")
             Loop
-            sqlreader1.Close()
-            sqlconnection1.Close()
-            If AutoCompleteSetting = True Then AutoComplete = True
+            Finally
+                If sqlreader1 IsNot Nothing Then sqlreader1.Close()
+                sqlconnection1.Close()
+                If AutoCompleteSetting = True Then AutoComplete = True
+                Timer1.Enabled = True
+            End Try
         End If
         Timer1.Enabled = True
     End Sub
