@@ -228,7 +228,7 @@ Partial Friend Class Form2
             ' TableString on this same open connection. Each later block reads TableString and
             ' SQLConnectionString only after its own Module1.Open call.
             Dim SQLconnect2 As New SQLiteConnection(SQLConnectionString)
-            Dim comminv = New SQLiteCommand("SELECT * FROM Inventory WHERE itemid = @itemid", SQLconnect2)
+            Dim comminv = New SQLiteCommand("SELECT * FROM Inventory WHERE upper(itemid) = @itemid", SQLconnect2)
             ' Item ids are trimmed and upper-cased in the same way here, in the UPDATE and in the
             ' recipe and modifier keys. All of these lookups depend on that shared form of the id.
             comminv.Parameters.AddWithValue("@itemid", Microsoft.VisualBasic.Trim(UCase(Text1.Text)))
@@ -392,7 +392,7 @@ Partial Friend Class Form2
                                                                         " comm = @comm," & _
                                                                         " weighed = @weighed ," & _
                                                                         "markup = @markup" & _
-                                                                        " WHERE itemid= @itemid", SQLconnect2)
+                                                                        " WHERE upper(itemid) = @itemid", SQLconnect2)
 
             sqlComm.Parameters.AddWithValue("@itemdescription", Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Trim(itemdescriptiontruncated), 50))
             sqlComm.Parameters.AddWithValue("@supplyprice", Text3.Text)
