@@ -272,8 +272,8 @@ Partial Class Form22
                         cnnMS = New SQLiteConnection(SQLConnectionString)
                         ' Both sides are upper-cased, so the match ignores case. Any returned row
                         ' sets Found.
-                        cmdMS = New SQLiteCommand("SELECT (FName || ' ' || Lname) AS FullName FROM " & TableString & " WHERE upper(FullName) = @name", cnnMS)
-                        cmdMS.Parameters.AddWithValue("@name", Trim(UCase(Text4.Text)))
+                        cmdMS = New SQLiteCommand("SELECT (FName || ' ' || Lname) AS FullName FROM " & TableString & " WHERE upper(FullName) = upper(@name)", cnnMS)
+                        cmdMS.Parameters.AddWithValue("@name", Trim(Text4.Text))
 
                         cnnMS.Open()
 
@@ -302,10 +302,10 @@ Partial Class Form22
                     ElseIf intCount = 2 Then
                         OpenCustomer()
                         cnnMS = New SQLiteConnection(SQLConnectionString)
-                        cmdMS = New SQLiteCommand("SELECT (FName || ' ' || Lname) AS FullName FROM " & TableString & " WHERE upper(FullName) = @name OR upper(FullName) = @name2", cnnMS)
+                        cmdMS = New SQLiteCommand("SELECT (FName || ' ' || Lname) AS FullName FROM " & TableString & " WHERE upper(FullName) = upper(@name) OR upper(FullName) = upper(@name2)", cnnMS)
 
-                        cmdMS.Parameters.AddWithValue("@name", Trim(UCase(Text4.Text)))
-                        cmdMS.Parameters.AddWithValue("@name2", UCase(strName(0) & " " & strName(2)))
+                        cmdMS.Parameters.AddWithValue("@name", Trim(Text4.Text))
+                        cmdMS.Parameters.AddWithValue("@name2", strName(0) & " " & strName(2))
 
                         cnnMS.Open()
 

@@ -46,8 +46,8 @@ Partial Class Form22
             ' The query reads its table from TableString after OpenCustomer runs. Both sides are
             ' compared in upper case, so "john smith" matches "John Smith"; the parameter also
             ' keeps the typed text out of the SQL.
-            Dim Objcmdsql As New SQLiteCommand("SELECT (FName || ' ' || Lname) AS FullName FROM " & TableString & " WHERE upper(FullName) = @name", Objcnsql)
-            Objcmdsql.Parameters.AddWithValue("@name", Trim(UCase(Tname)))
+            Dim Objcmdsql As New SQLiteCommand("SELECT (FName || ' ' || Lname) AS FullName FROM " & TableString & " WHERE upper(FullName) = upper(@name)", Objcnsql)
+            Objcmdsql.Parameters.AddWithValue("@name", Tname)
 
 
             Dim Objdtrsql As SQLiteDataReader
@@ -80,8 +80,8 @@ Partial Class Form22
             OpenCustomer()
             'build SQL command for cusomter file
             Dim Objcnsql As New SQLiteConnection(SQLConnectionString)
-            Dim Objcmdsql As New SQLiteCommand("SELECT (FName || ' ' || Lname) AS FullName FROM " & TableString & " WHERE upper(FullName) = @name", Objcnsql)
-            Objcmdsql.Parameters.AddWithValue("@name", Trim(UCase(Tname)))
+            Dim Objcmdsql As New SQLiteCommand("SELECT (FName || ' ' || Lname) AS FullName FROM " & TableString & " WHERE upper(FullName) = upper(@name)", Objcnsql)
+            Objcmdsql.Parameters.AddWithValue("@name", Tname)
 
 
             Dim Objdtrsql As SQLiteDataReader

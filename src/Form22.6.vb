@@ -525,11 +525,11 @@ Partial Friend Class Form22
             conn = New SQLiteConnection(SQLConnectionString)
             Dim cmd As New SQLiteCommand("SELECT (FName || ' ' || Lname) " & _
                                         "AS FullName, home, birthdate  " & _
-                                        "FROM " & TableString & " WHERE upper(FullName) = @name", conn)
+                                        "FROM " & TableString & " WHERE upper(FullName) = upper(@name)", conn)
             Dim reader As SQLiteDataReader
             ' Both sides are upper-cased and the typed name is trimmed. An exact name is needed
             ' here, unlike the prefix match in Text4_TextChanged.
-            cmd.Parameters.AddWithValue("@name", Trim(UCase(Text4.Text)))
+            cmd.Parameters.AddWithValue("@name", Trim(Text4.Text))
             conn.Open()
             reader = cmd.ExecuteReader()
             ' Every customer with this name is processed. Duplicates leave the phone of the last
