@@ -85,9 +85,9 @@ Partial Class Form21
                         End If
                         If Trim(rowv.Row("birthdate")) <> "none" Then Text16.Text = rowv.Row("birthdate")
                         If Trim(rowv.Row("Picture")) <> "none" Then Text17.Text = rowv.Row("Picture")
-                        If Trim(rowv.Row("Comments")) <> "none" Then Text6.Text = rowv.Row("Comments")
-                        If Trim(rowv.Row("Comment2")) <> "none" Then Text10.Text = rowv.Row("Comment2")
-                        If Trim(rowv.Row("Comment3")) <> "none" Then Text11.Text = rowv.Row("Comment3")
+                        If Trim(rowv.Row("Comments")) <> "none" Then Text6.Text = rowv.Row("Comments") Else Text6.Text = ""
+                        If Trim(rowv.Row("Comment2")) <> "none" Then Text10.Text = rowv.Row("Comment2") Else Text10.Text = ""
+                        If Trim(rowv.Row("Comment3")) <> "none" Then Text11.Text = rowv.Row("Comment3") Else Text11.Text = ""
                         Button18.Visible = False
                         Button19.Visible = True
                         Button21.Visible = True
