@@ -314,7 +314,7 @@ Partial Friend Class Form21
                         Combo1.Items.Clear()
                         If Trim(Rst("Email")) <> "none" Then
 
-
+                            m = 1
                             For i = 1 To Len(Trim(Rst("Email")))
                                 If Mid(Trim(Rst("Email")), i, 1) = ";" Then
                                     Combo1.Items.Add(Mid(Trim(Rst("Email")), m, i - m))
@@ -400,6 +400,7 @@ Partial Friend Class Form21
                     End If
                     Combo1.Items.Clear()
                     If Trim(Rst("Email")) <> "none" Then
+                        m = 1
                         For i = 1 To Len(Trim(Rst("Email")))
                             If Mid(Trim(Rst("Email")), i, 1) = ";" Then
                                 Combo1.Items.Add(Mid(Trim(Rst("Email")), m, i - m))
