@@ -117,6 +117,25 @@ Public Class FormsATests
         Assert.Equal({"FOOD|8"}, FormsCTestData.Rows("SELECT Class, Tax FROM Markup"))
     End Sub
 
+    ''' <summary>
+    ''' Edit Supplier to its own name in other letters (ACME to "acme") keeps the supplier.
+    ''' </summary>
+    <Fact>
+    Public Sub Form2_RenameASupplierToItsOwnNameInOtherCase_KeepsIt()
+        FreshStart("INSERT INTO Supplier (supplierid) VALUES ('ACME')", "INSERT INTO Inventory (ItemID, ItemDescription, SupplierID) VALUES ('A1', 'Apple', 'ACME')")
+        RM.My.MyProject.Forms.Form1.FInv_Click(Nothing, EventArgs.Empty)
+        Dim f = RM.My.MyProject.Forms.Form2
+        f.Combo2.Text = "ACME"
+        Using dialogs As New DialogsTests()
+            dialogs.Type(Of RM.Form43)("acme")
+            dialogs.Press(Of RM.Form44)("Button9")
+            dialogs.Clock.Start()
+            FormsCTestData.Click(f.Button8)
+        End Using
+        Assert.Equal({"ACME"}, FormsCTestData.Rows("SELECT supplierid FROM Supplier"))
+        Assert.Equal({"ACME"}, FormsCTestData.Rows("SELECT SupplierID FROM Inventory"))
+    End Sub
+
     Private Shared ReadOnly Sale As String() = {
         "INSERT INTO Invoice (invoiceid, [Date], [Time], salesperson, register, locationorsource, payment) VALUES (5, '2024-03-04 00:00:00', '0001-01-01 13:14:15', '1', 'R1', 'NY', 'Cash')",
         "INSERT INTO Customer (customerid, FName, Lname, mi, Address, city, State, Zip, Country, home, Cell, [Work], Email, birthdate, Picture, Comments, comment2, comment3, specialssent, Carrier) VALUES (9, 'ANN', 'LEE', 'none', 'none', 'none', 'none', 'none', 'none', '555-0101', 'none', 'none', 'none', 'none', 'none', 'none', 'none', 'none', 0, 'none')",
@@ -217,6 +236,23 @@ Public Class FormsATests
             FormsCTestData.Click(RM.My.MyProject.Forms.Form21.Button2)
         End Using
         Assert.Equal({"1|555-0303|555-0202|ann@new.com;ann@old.com;|555-0101"}, FormsCTestData.Rows("SELECT CustomerID, home, cell, email, comment2 FROM Customer WHERE CustomerID > 0"))
+    End Sub
+
+    ''' <summary>
+    ''' Merge Profiles with an older id that is not on file merges nothing and keeps the newer row.
+    ''' </summary>
+    <Fact>
+    Public Sub Form21_MergeProfiles_WithNoOlderProfile_KeepsTheNewer()
+        FreshStart("INSERT INTO Customer (CustomerID, FName, LName, cell, email, home) VALUES (2, 'Ann', 'Lee', '555-0202', 'ann@new.com;', '555-0303')")
+        RM.My.MyProject.Forms.Form1.ci_Click(Nothing, EventArgs.Empty)
+        Using dialogs As New DialogsTests()
+            dialogs.Press(Of RM.Form44)("Button9")
+            dialogs.Type(Of RM.Form43)("1")
+            dialogs.Type(Of RM.Form43)("2")
+            dialogs.Clock.Start()
+            FormsCTestData.Click(RM.My.MyProject.Forms.Form21.Button2)
+        End Using
+        Assert.Equal({"2|Ann|Lee|555-0202"}, FormsCTestData.Rows("SELECT CustomerID, FName, LName, cell FROM Customer WHERE CustomerID > 0"))
     End Sub
 
     ''' <summary>

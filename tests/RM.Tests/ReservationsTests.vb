@@ -57,6 +57,22 @@ Public Class ReservationsTests
         Assert.Equal("Haircut", f.DataGridView1.Rows(row.Index + 1).Cells(1).Value)
     End Sub
 
+    ''' <summary>
+    ''' Times typed end first, from 1:00 PM to 11:00 AM, are stored swapped with their AM and PM.
+    ''' </summary>
+    <Fact>
+    Public Sub AnAppointmentTypedEndFirst_IsStoredWithItsTimesSwapped()
+        Dim f = OpenFromMenu()
+        f.Text2.Text = "1" : f.Text7.Text = "00"
+        FormsCTestData.Click(f.ImgUnChk2)
+        f.Text9.Text = "11" : f.Text8.Text = "00"
+        FormsCTestData.Click(f.ImgUnChk3)
+        f.Combo1.Text = "Bob Stone"
+        f.Text4.Text = "Mary Jones" : f.Text6.Text = "555-9876" : f.Text5.Text = "Haircut"
+        Assert.Empty(FormsCTestData.DialogsShownBy(AddressOf f.Button17.PerformClick))
+        Assert.Equal({"11:00 AM|01:00 PM"}, FormsCTestData.Rows("SELECT FromTime, ToTime FROM Appointments"))
+    End Sub
+
     <Fact>
     Public Sub LeavingThePhoneBox_FillsTheNameOfTheCustomerWithThatPhone()
         Dim f = OpenFromMenu()
