@@ -229,11 +229,11 @@ Partial Class Form1
                     OpenSalesGrid()
                     cn = New SQLiteConnection(SQLConnectionString)
                     cmd = New SQLiteCommand(SqlCommandString, cn)
-                    cn.Open()
                     Dim pprice1 As Single = array1(1) * Text7.Text
                     Dim pprice2 As Single = array1(7) * pprice1 / 100
 
                     vatm = (pprice1 + pprice2) * no / 100
+                    cn.Open()
                     ' The price is computed and rounded once as mbiabani, and that same rounded
                     ' value is both inserted and added to the running totals.
                     Dim mbiabani As Single = FormatNumber(pprice1 + pprice2 - vatm, Decimals1)
