@@ -360,14 +360,16 @@ Partial Class Form1
 
         End Try
 
+        Dim mwCopied As Boolean = False
         Try
             cmdinsertnewmw.ExecuteNonQuery()
+            mwCopied = True
         Catch ex As Exception
 
         End Try
 
         Try
-            cmdkillmwog.ExecuteNonQuery()
+            If mwCopied Then cmdkillmwog.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
