@@ -152,6 +152,17 @@ Public Class SaleTests
         Assert.Equal("4.50", Main.Text5.Text)
     End Sub
 
+    ''' <summary>A tip added while the NONE supplier exists leaves the other suppliers' details alone.</summary>
+    <Fact>
+    Public Sub TipReceipt_WithTheNoneSupplier_KeepsTheOtherSuppliersDetails()
+        Start("INSERT INTO Supplier (supplierid) VALUES ('NONE')")
+        Ring("APL1")
+        Dialogs.Type(Of RM.Form43)("1.50")
+        Key(Keys.F9)
+        Assert.Equal({"APL1 3.00", "TIP 1.50"}, Ticket())
+        Assert.Equal({"888-888-8888"}, FormsCTestData.Rows("SELECT supplierservice FROM Supplier WHERE supplierid = 'ACME'"))
+    End Sub
+
     ''' <summary>
     ''' Discount: a percentage off the selected line, then an amount off the ticket spread over
     ''' its lines; a value that is not a number is refused.
