@@ -83,4 +83,14 @@ Public Class DatabaseTests
         End Using
     End Sub
 
+    ''' <summary>The 2.337 rebuild of Cross keeps a sold line whose item is no longer in inventory.</summary>
+    <Fact>
+    Public Sub Upgrade2337_KeepsInvoiceLinesOfItemsGoneFromInventory()
+        FormsCTestData.MakeDatabase()
+        FormsCTestData.Run("INSERT INTO Inventory (ItemID, SupplyPrice) VALUES ('APL1', 2)",
+                           "INSERT INTO [Cross] (InvoiceID, LineID, ItemID, Price, Qty) VALUES (1, 1, 'APL1', 3, 1), (1, 2, 'GONE', 5, 1)")
+        GetType(RM.Form1).GetMethod("ExecuteUpgradeDB2337", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(New RM.Form1(), Nothing)
+        Assert.Equal({"1|APL1|2|3", "2|GONE|0|5"}, FormsCTestData.Rows("SELECT LineID, ItemID, Supply, Price FROM [Cross] ORDER BY LineID"))
+    End Sub
+
 End Class
