@@ -254,7 +254,7 @@ Partial Class Form1
                 ' Otherwise the picture box is hidden.
                 If (logo <> "none") And FExists(logo) Then
                     Image8.Visible = True
-                    Image8.Image = Image.FromFile(logo)
+                    LoadLogoImage()
                 Else
                     Image8.Visible = False
                 End If
@@ -455,7 +455,7 @@ Partial Class Form1
 
             If (logo <> "none") And FExists(logo) Then
                 Image8.Visible = True
-                Image8.Image = Image.FromFile(logo)
+                LoadLogoImage()
             Else
                 Image8.Visible = False
             End If
@@ -508,7 +508,7 @@ Partial Class Form1
 
         If (logo <> "none") And FExists(logo) Then
             Image8.Visible = True
-            Image8.Image = Image.FromFile(logo)
+            LoadLogoImage()
         Else
             Image8.Visible = False
         End If
