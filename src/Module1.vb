@@ -1411,6 +1411,7 @@ L0:
                     ' is on.
                     If logo <> "none" And FExists(logo) = True And ReceiptLogo = True Then
                         frm6.Image8.Visible = True
+                        If frm6.Image8.Image IsNot Nothing Then frm6.Image8.Image.Dispose()
                         frm6.Image8.Image = Image.FromFile(logo)
                     Else
                         frm6.Image8.Visible = False
@@ -1946,8 +1947,8 @@ L0:
             Dim imagewidthroundup, imageheightroundup As Integer
             Dim retry As Boolean
             ' Logo size converted to twips so it can be compared with the printer's ScaleWidth.
-            h = VB6.PixelsToTwipsY(Image.FromFile(logo).Height)
-            w = VB6.PixelsToTwipsX(Image.FromFile(logo).Width)
+            h = VB6.PixelsToTwipsY(myImage.Height)
+            w = VB6.PixelsToTwipsX(myImage.Width)
             ' wnt is the width left after the Hpm margin. With ScaleWidth 4000 and Hpm 5 it is
             ' 3800, so a 3000-wide logo is centred at (3800-3000)/2 = 400, and a 5000-wide logo is
             ' scaled by 0.76 to 3800.
@@ -1998,6 +1999,7 @@ L0:
                 End Try
 
             Loop
+            myImage.Dispose()
 
 
             ' Moves the print cursor below the logo so the text does not overlap it.
@@ -2117,8 +2119,8 @@ L0:
             Dim scl As Single
             Dim imagewidthroundup, imageheightroundup As Integer
             Dim retry As Boolean
-            h = VB6.PixelsToTwipsY(Image.FromFile(logo).Height)
-            w = VB6.PixelsToTwipsX(Image.FromFile(logo).Width)
+            h = VB6.PixelsToTwipsY(myImage.Height)
+            w = VB6.PixelsToTwipsX(myImage.Width)
             ' Same margin-reduced width and centring rule as in ReceiptHeaderNoKick.
             wnt = SharePrinter.Printer.ScaleWidth - (SharePrinter.Printer.ScaleWidth * Hpm / 100)
             If w <= wnt Then
@@ -2165,6 +2167,7 @@ L0:
                 End Try
 
             Loop
+            myImage.Dispose()
 
 
             SharePrinter.Printer.CurrentY = h1
