@@ -20,11 +20,13 @@ Partial Class Form23
         Dim cmd4 As New System.Data.SqlServerCe.SqlCeCommand("DELETE FROM [Cross]", SQLCE)
         Dim reader3 As System.Data.SqlServerCe.SqlCeDataReader
         SQLCE.Open()
+        Try
         ' The forward-only reader streams rows one at a time instead of loading the table into
         ' memory. It stays open through the loop and the source delete.
         reader3 = cmd3.ExecuteReader
         SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         SQLITE.Open()
+        Dim tx As System.Data.SQLite.SQLiteTransaction = SQLITE.BeginTransaction()
         ' An empty source table skips the loop entirely. Nothing is inserted and k is unchanged,
         ' and the delete below still runs and affects no rows.
         While reader3.Read
@@ -47,18 +49,21 @@ Partial Class Form23
             ' counted.
             k = k + 1
         End While
+        tx.Commit()
         ' Updated once per table rather than per row. For example, if k was 500 on entry and Cross
         ' held 120 rows, the label reads Status: 620 records copied...
         Label11.Text = "Status: " & k & " records copied..."
         ' Emptying the source comes only after every row has been inserted. If any insert throws,
         ' this line is never reached and the source keeps all its rows. The rows already written
-        ' to RM.db3 stay there, and no later step runs.
+        ' to RM.db3 are rolled back, and no later step runs.
         cmd4.ExecuteNonQuery()
-        reader3.Close()
+        Finally
+        If reader3 IsNot Nothing Then reader3.Close()
         SQLCE.Close()
         ' Closed before the message box, so neither file is held open while the program waits on
         ' the user.
-        SQLITE.Close()
+        If SQLITE IsNot Nothing Then SQLITE.Close()
+        End Try
         ' The modal message box pauses the chain until the user dismisses it, so each table needs
         ' one click to continue.
         MsgBox("Table 7 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
@@ -78,9 +83,11 @@ Partial Class Form23
         Dim cmd4 As New System.Data.SqlServerCe.SqlCeCommand("DELETE FROM Appointments", SQLCE)
         Dim reader3 As System.Data.SqlServerCe.SqlCeDataReader
         SQLCE.Open()
+        Try
         reader3 = cmd3.ExecuteReader
         SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         SQLITE.Open()
+        Dim tx As System.Data.SQLite.SQLiteTransaction = SQLITE.BeginTransaction()
         While reader3.Read
             ' Only Date needs brackets in this column list. The @Date parameter name and the
             ' reader key Date are used plain.
@@ -97,11 +104,14 @@ Partial Class Form23
             End Using
             k = k + 1
         End While
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         cmd4.ExecuteNonQuery()
-        reader3.Close()
+        Finally
+        If reader3 IsNot Nothing Then reader3.Close()
         SQLCE.Close()
-        SQLITE.Close()
+        If SQLITE IsNot Nothing Then SQLITE.Close()
+        End Try
         MsgBox("Table 8 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         employeeSDF()
     End Sub
@@ -117,9 +127,11 @@ Partial Class Form23
         Dim cmd4 As New System.Data.SqlServerCe.SqlCeCommand("DELETE FROM Employee", SQLCE)
         Dim reader3 As System.Data.SqlServerCe.SqlCeDataReader
         SQLCE.Open()
+        Try
         reader3 = cmd3.ExecuteReader
         SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         SQLITE.Open()
+        Dim tx As System.Data.SQLite.SQLiteTransaction = SQLITE.BeginTransaction()
         While reader3.Read
             ' The column list, the VALUES list and the AddWithValue calls below must all name the
             ' same 33 fields for every placeholder to receive a value. A name that differs in any
@@ -164,13 +176,16 @@ Partial Class Form23
             End Using
             k = k + 1
         End While
+        tx.Commit()
         ' As in the other steps, this shows the cumulative count, not the number of employees
         ' alone.
         Label11.Text = "Status: " & k & " records copied..."
         cmd4.ExecuteNonQuery()
-        reader3.Close()
+        Finally
+        If reader3 IsNot Nothing Then reader3.Close()
         SQLCE.Close()
-        SQLITE.Close()
+        If SQLITE IsNot Nothing Then SQLITE.Close()
+        End Try
         MsgBox("Table 9 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         ' Continues with the time clock step, which copies rows keyed by the same empnumber
         ' column.
@@ -188,9 +203,11 @@ Partial Class Form23
         Dim cmd4 As New System.Data.SqlServerCe.SqlCeCommand("DELETE FROM timeclock", SQLCE)
         Dim reader3 As System.Data.SqlServerCe.SqlCeDataReader
         SQLCE.Open()
+        Try
         reader3 = cmd3.ExecuteReader
         SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         SQLITE.Open()
+        Dim tx As System.Data.SQLite.SQLiteTransaction = SQLITE.BeginTransaction()
         While reader3.Read
             ' Source NULLs in unused in/out pairs arrive as DBNull and are written as NULL, so
             ' empty pairs stay empty in RM.db3.
@@ -207,11 +224,14 @@ Partial Class Form23
             End Using
             k = k + 1
         End While
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         cmd4.ExecuteNonQuery()
-        reader3.Close()
+        Finally
+        If reader3 IsNot Nothing Then reader3.Close()
         SQLCE.Close()
-        SQLITE.Close()
+        If SQLITE IsNot Nothing Then SQLITE.Close()
+        End Try
         MsgBox("Table 10 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         accountingSDF()
     End Sub
@@ -227,9 +247,11 @@ Partial Class Form23
         Dim cmd4 As New System.Data.SqlServerCe.SqlCeCommand("DELETE FROM accounting", SQLCE)
         Dim reader3 As System.Data.SqlServerCe.SqlCeDataReader
         SQLCE.Open()
+        Try
         reader3 = cmd3.ExecuteReader
         SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         SQLITE.Open()
+        Dim tx As System.Data.SQLite.SQLiteTransaction = SQLITE.BeginTransaction()
         While reader3.Read
             ' Values are bound as parameters rather than concatenated into the SQL, so text in
             ' Description or payee that contains quotes is stored unchanged.
@@ -247,11 +269,14 @@ Partial Class Form23
             End Using
             k = k + 1
         End While
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         cmd4.ExecuteNonQuery()
-        reader3.Close()
+        Finally
+        If reader3 IsNot Nothing Then reader3.Close()
         SQLCE.Close()
-        SQLITE.Close()
+        If SQLITE IsNot Nothing Then SQLITE.Close()
+        End Try
         MsgBox("Table 11 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         cashbalanceSDF()
     End Sub
@@ -270,6 +295,7 @@ Partial Class Form23
         Dim cmd4 As New System.Data.SqlServerCe.SqlCeCommand("DELETE FROM cashbalance", SQLCE)
         Dim reader3 As System.Data.SqlServerCe.SqlCeDataReader
         SQLCE.Open()
+        Try
         reader3 = cmd3.ExecuteReader
         SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         SQLITE.Open()
@@ -310,9 +336,11 @@ Partial Class Form23
         ' The source table is emptied only after the destination has been cleared and refilled, so
         ' both deletes bracket the copy.
         cmd4.ExecuteNonQuery()
-        reader3.Close()
+        Finally
+        If reader3 IsNot Nothing Then reader3.Close()
         SQLCE.Close()
-        SQLITE.Close()
+        If SQLITE IsNot Nothing Then SQLITE.Close()
+        End Try
         MsgBox("Table 12 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         mainsubmenubuttonsSDF()
     End Sub
@@ -329,6 +357,7 @@ Partial Class Form23
         Dim cmd4 As New System.Data.SqlServerCe.SqlCeCommand("DELETE FROM mainsubmenubuttons", SQLCE)
         Dim reader3 As System.Data.SqlServerCe.SqlCeDataReader
         SQLCE.Open()
+        Try
         reader3 = cmd3.ExecuteReader
         SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         SQLITE.Open()
@@ -352,9 +381,11 @@ Partial Class Form23
         End While
         Label11.Text = "Status: " & k & " records copied..."
         cmd4.ExecuteNonQuery()
-        reader3.Close()
+        Finally
+        If reader3 IsNot Nothing Then reader3.Close()
         SQLCE.Close()
-        SQLITE.Close()
+        If SQLITE IsNot Nothing Then SQLITE.Close()
+        End Try
         MsgBox("Table 13 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         MerchantWareSDF()
     End Sub
@@ -370,9 +401,11 @@ Partial Class Form23
         Dim cmd4 As New System.Data.SqlServerCe.SqlCeCommand("DELETE FROM MerchantWare", SQLCE)
         Dim reader3 As System.Data.SqlServerCe.SqlCeDataReader
         SQLCE.Open()
+        Try
         reader3 = cmd3.ExecuteReader
         SQLITE = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         SQLITE.Open()
+        Dim tx As System.Data.SQLite.SQLiteTransaction = SQLITE.BeginTransaction()
         While reader3.Read
             ' The destination column is Key1 while the source column read below is Key. This is
             ' the one step where the names on the two sides differ.
@@ -387,11 +420,14 @@ Partial Class Form23
             End Using
             k = k + 1
         End While
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         cmd4.ExecuteNonQuery()
-        reader3.Close()
+        Finally
+        If reader3 IsNot Nothing Then reader3.Close()
         SQLCE.Close()
-        SQLITE.Close()
+        If SQLITE IsNot Nothing Then SQLITE.Close()
+        End Try
         ' Reports table 14 of 36. The counter is fixed text in each message, so adding or removing
         ' a step means editing the numbers in every later message.
         MsgBox("Table 14 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
