@@ -28,6 +28,7 @@ Partial Friend Class Form23
         command = New SqlCeCommand("SELECT * FROM setup6", SCEcn)
         command3 = New SqlCeCommand("DELETE FROM setup6", SCEcn)
         SCEcn.Open()
+        Try
         ' The reader streams rows one at a time while the loop below writes them, so the SqlCe
         ' connection has to stay open until the loop ends.
         reader = command.ExecuteReader()
@@ -75,9 +76,11 @@ Partial Friend Class Form23
         ' Runs only after every row was copied, so the old table keeps its data if the loop threw.
         command3.ExecuteNonQuery()
 
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         SCEcn.Close()
-        SQLcn.Close()
+        If SQLcn IsNot Nothing Then SQLcn.Close()
+        End Try
 
         ' MsgBox is modal, so the next table is not started until the user dismisses this box. The
         ' "22 of 36" text is fixed in the string and is not computed from the chain.
@@ -104,11 +107,13 @@ Partial Friend Class Form23
         command = New SqlCeCommand("SELECT * FROM waitlist", SCEcn)
         command3 = New SqlCeCommand("DELETE FROM waitlist", SCEcn)
         SCEcn.Open()
+        Try
         reader = command.ExecuteReader()
 
 
         SQLcn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         SQLcn.Open()
+        Dim tx As SQLiteTransaction = SQLcn.BeginTransaction()
 
         ' Each row read here becomes one INSERT. An empty source table skips the loop and leaves k
         ' unchanged, but the DELETE, the status text and the message below still run.
@@ -128,13 +133,16 @@ Partial Friend Class Form23
             k += 1
 
         End While
+        tx.Commit()
         ' The count now includes the waitlist rows on top of those from every earlier table.
         Label11.Text = "Status: " & k & " records copied..."
         command3.ExecuteNonQuery()
 
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         SCEcn.Close()
-        SQLcn.Close()
+        If SQLcn IsNot Nothing Then SQLcn.Close()
+        End Try
 
         MsgBox("Table 23 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         ' Hands over to the floor table, shown as table 24 in the message sequence.
@@ -157,6 +165,7 @@ Partial Friend Class Form23
         command = New SqlCeCommand("SELECT * FROM floor", SCEcn)
         command3 = New SqlCeCommand("DELETE FROM floor", SCEcn)
         SCEcn.Open()
+        Try
         reader = command.ExecuteReader()
 
 
@@ -252,9 +261,11 @@ Partial Friend Class Form23
         ' The source floor rows are deleted only after every insert above has succeeded.
         command3.ExecuteNonQuery()
 
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         SCEcn.Close()
-        SQLcn.Close()
+        If SQLcn IsNot Nothing Then SQLcn.Close()
+        End Try
 
         MsgBox("Table 24 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         modifierbuttonsSDF()
@@ -275,11 +286,13 @@ Partial Friend Class Form23
         command = New SqlCeCommand("SELECT * FROM modifierbuttons", SCEcn)
         command3 = New SqlCeCommand("DELETE FROM modifierbuttons", SCEcn)
         SCEcn.Open()
+        Try
         reader = command.ExecuteReader()
 
 
         SQLcn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         SQLcn.Open()
+        Dim tx As SQLiteTransaction = SQLcn.BeginTransaction()
 
         While reader.Read()
 
@@ -300,12 +313,15 @@ Partial Friend Class Form23
             k += 1
 
         End While
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         command3.ExecuteNonQuery()
 
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         SCEcn.Close()
-        SQLcn.Close()
+        If SQLcn IsNot Nothing Then SQLcn.Close()
+        End Try
 
         MsgBox("Table 25 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         modifiersSDF()
@@ -326,11 +342,13 @@ Partial Friend Class Form23
         command = New SqlCeCommand("SELECT * FROM modifiers", SCEcn)
         command3 = New SqlCeCommand("DELETE FROM modifiers", SCEcn)
         SCEcn.Open()
+        Try
         reader = command.ExecuteReader()
 
 
         SQLcn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         SQLcn.Open()
+        Dim tx As SQLiteTransaction = SQLcn.BeginTransaction()
 
         While reader.Read()
 
@@ -344,12 +362,15 @@ Partial Friend Class Form23
             k += 1
 
         End While
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         command3.ExecuteNonQuery()
 
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         SCEcn.Close()
-        SQLcn.Close()
+        If SQLcn IsNot Nothing Then SQLcn.Close()
+        End Try
 
         MsgBox("Table 26 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         submenubuttonsSDF()
@@ -371,6 +392,7 @@ Partial Friend Class Form23
         command = New SqlCeCommand("SELECT * FROM submenubuttons", SCEcn)
         command3 = New SqlCeCommand("DELETE FROM submenubuttons", SCEcn)
         SCEcn.Open()
+        Try
         reader = command.ExecuteReader()
 
 
@@ -402,9 +424,11 @@ Partial Friend Class Form23
         Label11.Text = "Status: " & k & " records copied..."
         command3.ExecuteNonQuery()
 
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         SCEcn.Close()
-        SQLcn.Close()
+        If SQLcn IsNot Nothing Then SQLcn.Close()
+        End Try
 
         MsgBox("Table 27 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         ChargeItProSDF()
@@ -425,11 +449,13 @@ Partial Friend Class Form23
         command = New SqlCeCommand("SELECT * FROM ChargeItPro", SCEcn)
         command3 = New SqlCeCommand("DELETE FROM ChargeItPro", SCEcn)
         SCEcn.Open()
+        Try
         reader = command.ExecuteReader()
 
 
         SQLcn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         SQLcn.Open()
+        Dim tx As SQLiteTransaction = SQLcn.BeginTransaction()
 
         While reader.Read()
 
@@ -446,14 +472,17 @@ Partial Friend Class Form23
             k += 1
 
         End While
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         ' Removes the old ChargeItPro rows from rm.sdf once every one of them has been written to
         ' RM.db3.
         command3.ExecuteNonQuery()
 
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         SCEcn.Close()
-        SQLcn.Close()
+        If SQLcn IsNot Nothing Then SQLcn.Close()
+        End Try
 
         MsgBox("Table 28 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         ' Continues the chain with the next table. This method returns only after CouponClassSDF
