@@ -20,6 +20,7 @@ Partial Friend Class Form23
         Dim deleteCmd As New OleDbCommand("DELETE FROM invoice", accessConn)
 
         accessConn.Open()
+        Try
         ' The reader holds this Access connection until it is closed after the delete.
         reader = readerCmd.ExecuteReader()
 
@@ -27,6 +28,7 @@ Partial Friend Class Form23
         ' it must match the key the file was created with.
         sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteConn.Open()
+        Dim tx As SQLiteTransaction = sqliteConn.BeginTransaction()
 
         ' On an empty source table the loop body never runs, k stays unchanged, and the delete and
         ' the success message still follow.
@@ -46,22 +48,25 @@ Partial Friend Class Form23
                 Command.Parameters.AddWithValue("@payment", reader("payment"))
                 Command.Parameters.AddWithValue("@MultiPayAmnts", reader("MultiPayAmnts"))
                 Command.Parameters.AddWithValue("@Refunded", reader("Refunded"))
-                ' No transaction wraps the loop, so each INSERT commits on its own. If a row
-                ' throws, the rows before it stay in RM.db3 while rm.pos still holds the whole
-                ' table, because the DELETE below has not been reached.
+                ' One transaction wraps the loop, so if a row throws, the rows before it are
+                ' rolled back from RM.db3 while rm.pos still holds the whole table, because the
+                ' DELETE below has not been reached.
                 Command.ExecuteNonQuery()
             End Using
             ' Counted only after ExecuteNonQuery returns, so k reflects rows actually inserted.
             k = k + 1
         End While
+        tx.Commit()
         ' Updated once per table, after the loop, rather than per row.
         Label11.Text = "Status: " & k & " records copied..."
         ' Empties the source table on the same Access connection. A later run of the chain
         ' therefore finds already-moved tables empty and copies nothing from them a second time.
         deleteCmd.ExecuteNonQuery()
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         accessConn.Close()
-        sqliteConn.Close()
+        If sqliteConn IsNot Nothing Then sqliteConn.Close()
+        End Try
 
         ' The message is modal, so the next table starts only after the user dismisses it.
         MsgBox("Table 2 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
@@ -83,10 +88,12 @@ Partial Friend Class Form23
         Dim deleteCmd As New OleDbCommand("DELETE FROM inventory", accessConn)
 
         accessConn.Open()
+        Try
         reader = readerCmd.ExecuteReader()
 
         sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteConn.Open()
+        Dim tx As SQLiteTransaction = sqliteConn.BeginTransaction()
         While reader.Read() = True
             ' Values are bound by parameter name, not by position. Each @name in VALUES must have
             ' a matching AddWithValue below, but the order in which they are added does not
@@ -113,12 +120,15 @@ Partial Friend Class Form23
             End Using
             k = k + 1
         End While
+        tx.Commit()
         ' The total now includes the invoice rows as well as these inventory rows.
         Label11.Text = "Status: " & k & " records copied..."
         deleteCmd.ExecuteNonQuery()
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         accessConn.Close()
-        sqliteConn.Close()
+        If sqliteConn IsNot Nothing Then sqliteConn.Close()
+        End Try
 
         MsgBox("Table 3 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         ' Moves on to suppliers only after inventory has been fully copied and cleared.
@@ -138,10 +148,12 @@ Partial Friend Class Form23
         Dim deleteCmd As New OleDbCommand("DELETE FROM supplier", accessConn)
 
         accessConn.Open()
+        Try
         reader = readerCmd.ExecuteReader()
 
         sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteConn.Open()
+        Dim tx As SQLiteTransaction = sqliteConn.BeginTransaction()
         While reader.Read() = True
             ' supplierid comes last in the column list, but binding by name keeps each value in
             ' its own column.
@@ -154,11 +166,14 @@ Partial Friend Class Form23
             End Using
             k = k + 1
         End While
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         deleteCmd.ExecuteNonQuery()
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         accessConn.Close()
-        sqliteConn.Close()
+        If sqliteConn IsNot Nothing Then sqliteConn.Close()
+        End Try
 
         MsgBox("Table 4 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         Call Me.markupACCDB()
@@ -177,10 +192,12 @@ Partial Friend Class Form23
         Dim deleteCmd As New OleDbCommand("DELETE FROM Markup", accessConn)
 
         accessConn.Open()
+        Try
         reader = readerCmd.ExecuteReader()
 
         sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteConn.Open()
+        Dim tx As SQLiteTransaction = sqliteConn.BeginTransaction()
         While reader.Read() = True
             ' Class is the same field inventory rows carry, so both tables keep the same class
             ' values after the move.
@@ -192,11 +209,14 @@ Partial Friend Class Form23
             End Using
             k = k + 1
         End While
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         deleteCmd.ExecuteNonQuery()
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         accessConn.Close()
-        sqliteConn.Close()
+        If sqliteConn IsNot Nothing Then sqliteConn.Close()
+        End Try
 
         ' Markup is table 5; customers follow.
         MsgBox("Table 5 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
@@ -218,6 +238,7 @@ Partial Friend Class Form23
         Dim deleteCmd1 As New OleDbCommand("DELETE FROM Customer", accessConn)
 
         accessConn.Open()
+        Try
         reader = readerCmd.ExecuteReader()
 
         sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
@@ -261,9 +282,11 @@ Partial Friend Class Form23
         Label11.Text = "Status: " & k & " records copied..."
         ' Clears the source Customer table only after every row has been inserted.
         deleteCmd1.ExecuteNonQuery()
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         accessConn.Close()
-        sqliteConn.Close()
+        If sqliteConn IsNot Nothing Then sqliteConn.Close()
+        End Try
 
         MsgBox("Table 6 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         Call Me.crossACCDB()
@@ -282,10 +305,12 @@ Partial Friend Class Form23
         Dim deleteCmd As New OleDbCommand("DELETE FROM [Cross]", accessConn)
 
         accessConn.Open()
+        Try
         reader = readerCmd.ExecuteReader()
 
         sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteConn.Open()
+        Dim tx As SQLiteTransaction = sqliteConn.BeginTransaction()
         While reader.Read() = True
             ' invoiceid, itemid and customerid are copied as stored, with no check that the
             ' matching invoice, item or customer rows exist in RM.db3.
@@ -302,11 +327,14 @@ Partial Friend Class Form23
             End Using
             k = k + 1
         End While
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         deleteCmd.ExecuteNonQuery()
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         accessConn.Close()
-        sqliteConn.Close()
+        If sqliteConn IsNot Nothing Then sqliteConn.Close()
+        End Try
 
         MsgBox("Table 7 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         Call Me.appointmentsACCDB()
@@ -323,10 +351,12 @@ Partial Friend Class Form23
         Dim deleteCmd As New OleDbCommand("DELETE FROM Appointments", accessConn)
 
         accessConn.Open()
+        Try
         reader = readerCmd.ExecuteReader()
 
         sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteConn.Open()
+        Dim tx As SQLiteTransaction = sqliteConn.BeginTransaction()
         While reader.Read() = True
             ' Date needs brackets as a column name. FromTime, FromTime1 and ToTime are copied as
             ' three separate values, unchanged.
@@ -343,13 +373,16 @@ Partial Friend Class Form23
             End Using
             k = k + 1
         End While
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         ' Runs even when no appointments were read, which leaves the source table empty either
         ' way.
         deleteCmd.ExecuteNonQuery()
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         accessConn.Close()
-        sqliteConn.Close()
+        If sqliteConn IsNot Nothing Then sqliteConn.Close()
+        End Try
 
         MsgBox("Table 8 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         Call Me.employeeACCDB()
@@ -367,10 +400,12 @@ Partial Friend Class Form23
         Dim deleteCmd As New OleDbCommand("DELETE FROM Employee", accessConn)
 
         accessConn.Open()
+        Try
         reader = readerCmd.ExecuteReader()
 
         sqliteConn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteConn.Open()
+        Dim tx As SQLiteTransaction = sqliteConn.BeginTransaction()
         While reader.Read() = True
             ' Each column appears three times: in the column list, in VALUES and in an
             ' AddWithValue call. Adding or renaming one means changing all three together.
@@ -413,12 +448,15 @@ Partial Friend Class Form23
             End Using
             k = k + 1
         End While
+        tx.Commit()
         ' After this table the label shows the total for all tables copied so far in the chain.
         Label11.Text = "Status: " & k & " records copied..."
         deleteCmd.ExecuteNonQuery()
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         accessConn.Close()
-        sqliteConn.Close()
+        If sqliteConn IsNot Nothing Then sqliteConn.Close()
+        End Try
 
         MsgBox("Table 9 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         ' Hands off to timeclockACCDB, the next table in the chain.
