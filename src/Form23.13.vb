@@ -16,15 +16,16 @@ Partial Friend Class Form23
         ' Prepared now but only run after the insert loop has finished, so the Access rows are
         ' removed only once every row has been written to SQLite.
         Dim Deletecmd As New System.Data.OleDb.OleDbCommand("DELETE FROM setup2", connection)
+        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
 
         connection.Open()
 
+        Try
         ' A forward-only reader: each row is visible only during its own loop pass and must be
         ' copied before the next Read call.
         ReaderX = cmd.ExecuteReader
 
 
-        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         connection2.Open()
         ' Clearing the SQLite table before inserting means a rerun replaces setup2 instead of
         ' adding a second set of rows beside the first.
@@ -96,9 +97,11 @@ Partial Friend Class Form23
         ' Empties the Access setup2 table, so once a run has finished, running it again reads no
         ' rows from it.
         Deletecmd.ExecuteNonQuery()
-        ReaderX.Close()
+        Finally
+        If ReaderX IsNot Nothing Then ReaderX.Close()
         connection.Close()
         connection2.Close()
+        End Try
 
 
         ' The next table does not start until the user closes this box.
@@ -120,13 +123,14 @@ Partial Friend Class Form23
         Dim ReaderX As System.Data.OleDb.OleDbDataReader
         ' As in every method here, this runs only after the whole table has been copied.
         Dim Deletecmd As New System.Data.OleDb.OleDbCommand("DELETE FROM setup3", connection)
+        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
 
         connection.Open()
 
+        Try
         ReaderX = cmd.ExecuteReader
 
 
-        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         connection2.Open()
         ' Clears the SQLite setup3 table first, so only the rows copied now remain in it.
         Dim cmd2 = New SQLite.SQLiteCommand("DELETE FROM setup3", connection2)
@@ -167,9 +171,11 @@ Partial Friend Class Form23
 
         ' Runs on the same OLE DB connection that the reader is still open on.
         Deletecmd.ExecuteNonQuery()
-        ReaderX.Close()
+        Finally
+        If ReaderX IsNot Nothing Then ReaderX.Close()
         connection.Close()
         connection2.Close()
+        End Try
 
         MsgBox("Table 19 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         ' Continues the chain with setup4.
@@ -189,13 +195,14 @@ Partial Friend Class Form23
         Dim cmd As New System.Data.OleDb.OleDbCommand("SELECT * FROM setup4", connection)
         Dim ReaderX As System.Data.OleDb.OleDbDataReader
         Dim Deletecmd As New System.Data.OleDb.OleDbCommand("DELETE FROM setup4", connection)
+        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
 
         connection.Open()
 
+        Try
         ReaderX = cmd.ExecuteReader
 
 
-        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         connection2.Open()
         ' A rerun leaves only this run's rows in the SQLite setup4 table.
         Dim cmd2 = New SQLite.SQLiteCommand("DELETE FROM setup4", connection2)
@@ -243,9 +250,11 @@ Partial Friend Class Form23
 
         ' Clears setup4 in the Access file once its rows are in RM.db3.
         Deletecmd.ExecuteNonQuery()
-        ReaderX.Close()
+        Finally
+        If ReaderX IsNot Nothing Then ReaderX.Close()
         connection.Close()
         connection2.Close()
+        End Try
 
         MsgBox("Table 20 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         ' Moves on to setup5.
@@ -264,13 +273,14 @@ Partial Friend Class Form23
         Dim cmd As New System.Data.OleDb.OleDbCommand("SELECT * FROM setup5", connection)
         Dim ReaderX As System.Data.OleDb.OleDbDataReader
         Dim Deletecmd As New System.Data.OleDb.OleDbCommand("DELETE FROM setup5", connection)
+        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
 
         connection.Open()
 
+        Try
         ReaderX = cmd.ExecuteReader
 
 
-        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         connection2.Open()
         ' The SQLite setup5 table is emptied before the copy.
         Dim cmd2 = New SQLite.SQLiteCommand("DELETE FROM setup5", connection2)
@@ -303,9 +313,11 @@ Partial Friend Class Form23
 
         ' Deletes the copied rows from the Access setup5 table.
         Deletecmd.ExecuteNonQuery()
-        ReaderX.Close()
+        Finally
+        If ReaderX IsNot Nothing Then ReaderX.Close()
         connection.Close()
         connection2.Close()
+        End Try
 
         MsgBox("Table 21 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         ' Hands off to setup6.
@@ -324,13 +336,14 @@ Partial Friend Class Form23
         Dim cmd As New System.Data.OleDb.OleDbCommand("SELECT * FROM setup6", connection)
         Dim ReaderX As System.Data.OleDb.OleDbDataReader
         Dim Deletecmd As New System.Data.OleDb.OleDbCommand("DELETE FROM setup6", connection)
+        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
 
         connection.Open()
 
+        Try
         ReaderX = cmd.ExecuteReader
 
 
-        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         connection2.Open()
         ' Emptied first so the target ends up with only the rows read from Access.
         Dim cmd2 = New SQLite.SQLiteCommand("DELETE FROM setup6", connection2)
@@ -364,9 +377,11 @@ Partial Friend Class Form23
 
         ' Clears setup6 in rm.pos after the copy.
         Deletecmd.ExecuteNonQuery()
-        ReaderX.Close()
+        Finally
+        If ReaderX IsNot Nothing Then ReaderX.Close()
         connection.Close()
         connection2.Close()
+        End Try
 
         MsgBox("Table 22 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         ' The waiting list is copied next.
@@ -386,16 +401,18 @@ Partial Friend Class Form23
         Dim cmd As New System.Data.OleDb.OleDbCommand("SELECT * FROM waitlist", connection)
         Dim ReaderX As System.Data.OleDb.OleDbDataReader
         Dim Deletecmd As New System.Data.OleDb.OleDbCommand("DELETE FROM waitlist", connection)
+        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
 
         connection.Open()
 
+        Try
         ReaderX = cmd.ExecuteReader
 
 
         ' No DELETE is run on this connection, so rows that RM.db3 already holds in waitlist are
         ' kept.
-        Dim connection2 As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         connection2.Open()
+        Dim tx As SQLite.SQLiteTransaction = connection2.BeginTransaction()
 
 
         ' Every Access row is appended to the SQLite waitlist table, after any rows it already
@@ -417,13 +434,16 @@ Partial Friend Class Form23
             k += 1
 
         End While
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
 
         ' Once this runs, the waiting list exists only in RM.db3.
         Deletecmd.ExecuteNonQuery()
-        ReaderX.Close()
+        Finally
+        If ReaderX IsNot Nothing Then ReaderX.Close()
         connection.Close()
         connection2.Close()
+        End Try
 
         MsgBox("Table 23 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         ' Continues the chain with the floor table.
