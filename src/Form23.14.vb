@@ -22,6 +22,7 @@ Partial Class Form23
         access.Open()
 
         Dim reader As cod.OleDbDataReader
+        Try
         ' A forward-only reader that stays open on the Access connection for the whole loop below;
         ' it is closed only near the end of the method.
         reader = oledbcmd.ExecuteReader
@@ -131,9 +132,11 @@ Partial Class Form23
         ' on the same connection is still open at this point.
         delete.ExecuteNonQuery()
 
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         access.Close()
-        sqlite.Close()
+        If sqlite IsNot Nothing Then sqlite.Close()
+        End Try
 
         ' MsgBox is modal, so the next table is not touched until the user dismisses this message.
         MsgBox("Table 24 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
@@ -154,10 +157,12 @@ Partial Class Form23
         access.Open()
 
         Dim reader As cod.OleDbDataReader
+        Try
         reader = oledbcmd.ExecuteReader
 
         sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         sqlite.Open()
+        Dim tx As SQL.SQLiteTransaction = sqlite.BeginTransaction()
 
         Do While reader.Read = True
             ' Ten columns, Button1 to Button10, each matched by name to a parameter and to a
@@ -179,15 +184,18 @@ Partial Class Form23
             ' includes the floor rows.
             k += 1
         Loop
+        tx.Commit()
 
         Label11.Text = "Status: " & k & " records copied..."
         ' Runs after the loop; if any insert threw, control never gets here and the Access rows
         ' stay in place.
         delete.ExecuteNonQuery()
 
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         access.Close()
-        sqlite.Close()
+        If sqlite IsNot Nothing Then sqlite.Close()
+        End Try
 
         MsgBox("Table 25 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         ' Moves on to the modifiers table once the message is dismissed.
@@ -205,10 +213,12 @@ Partial Class Form23
         access.Open()
 
         Dim reader As cod.OleDbDataReader
+        Try
         reader = oledbcmd.ExecuteReader
 
         sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         sqlite.Open()
+        Dim tx As SQL.SQLiteTransaction = sqlite.BeginTransaction()
 
         Do While reader.Read = True
             ' Modifier and Menu are copied as a pair in the same row, so the link between a
@@ -220,15 +230,18 @@ Partial Class Form23
             End Using
             k += 1
         Loop
+        tx.Commit()
 
         Label11.Text = "Status: " & k & " records copied..."
         ' Deleting only after the loop means a failed run can be repeated against the same Access
         ' data.
         delete.ExecuteNonQuery()
 
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         access.Close()
-        sqlite.Close()
+        If sqlite IsNot Nothing Then sqlite.Close()
+        End Try
 
         MsgBox("Table 26 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         submenubuttonsACCDB()
@@ -247,6 +260,7 @@ Partial Class Form23
         access.Open()
 
         Dim reader As cod.OleDbDataReader
+        Try
         reader = oledbcmd.ExecuteReader
 
         sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
@@ -277,9 +291,11 @@ Partial Class Form23
         ' Source rows are removed only after all eight-column inserts have completed.
         delete.ExecuteNonQuery()
 
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         access.Close()
-        sqlite.Close()
+        If sqlite IsNot Nothing Then sqlite.Close()
+        End Try
 
         MsgBox("Table 27 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         ' Continues with the card processing setup table.
@@ -297,10 +313,12 @@ Partial Class Form23
         access.Open()
 
         Dim reader As cod.OleDbDataReader
+        Try
         reader = oledbcmd.ExecuteReader
 
         sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         sqlite.Open()
+        Dim tx As SQL.SQLiteTransaction = sqlite.BeginTransaction()
 
         Do While reader.Read = True
             ' The password column name is written in square brackets, a form of identifier quoting
@@ -315,14 +333,17 @@ Partial Class Form23
             End Using
             k += 1
         Loop
+        tx.Commit()
 
         Label11.Text = "Status: " & k & " records copied..."
         ' After this runs, the setup rows exist only in the SQLite table.
         delete.ExecuteNonQuery()
 
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         access.Close()
-        sqlite.Close()
+        If sqlite IsNot Nothing Then sqlite.Close()
+        End Try
 
         MsgBox("Table 28 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         ' Continues with the first of the coupon rule tables.
@@ -341,10 +362,12 @@ Partial Class Form23
         access.Open()
 
         Dim reader As cod.OleDbDataReader
+        Try
         reader = oledbcmd.ExecuteReader
 
         sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         sqlite.Open()
+        Dim tx As SQL.SQLiteTransaction = sqlite.BeginTransaction()
 
         Do While reader.Read = True
             ' cpncode is copied together with Class in each row, which keeps the two values of
@@ -356,15 +379,18 @@ Partial Class Form23
             End Using
             k += 1
         Loop
+        tx.Commit()
 
         ' The label shows the running total across all tables copied so far, not only the
         ' CouponClass rows.
         Label11.Text = "Status: " & k & " records copied..."
         delete.ExecuteNonQuery()
 
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         access.Close()
-        sqlite.Close()
+        If sqlite IsNot Nothing Then sqlite.Close()
+        End Try
 
         ' The table numbers in these messages run in step with the calls, from 24 at floor to 32
         ' at CouponItem.
@@ -384,10 +410,12 @@ Partial Class Form23
         access.Open()
 
         Dim reader As cod.OleDbDataReader
+        Try
         reader = oledbcmd.ExecuteReader
 
         sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         sqlite.Open()
+        Dim tx As SQL.SQLiteTransaction = sqlite.BeginTransaction()
 
         Do While reader.Read = True
             Using insertcmd As New SQL.SQLiteCommand("INSERT INTO CouponDate (cpncode,CpnDate) VALUES (@cpncode,@CpnDate)", sqlite)
@@ -399,14 +427,17 @@ Partial Class Form23
             End Using
             k += 1
         Loop
+        tx.Commit()
 
         Label11.Text = "Status: " & k & " records copied..."
         ' The Access rows are removed once every date row has been inserted.
         delete.ExecuteNonQuery()
 
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         access.Close()
-        sqlite.Close()
+        If sqlite IsNot Nothing Then sqlite.Close()
+        End Try
 
         MsgBox("Table 30 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         CouponDayACCDB()
@@ -423,10 +454,12 @@ Partial Class Form23
         access.Open()
 
         Dim reader As cod.OleDbDataReader
+        Try
         reader = oledbcmd.ExecuteReader
 
         sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         sqlite.Open()
+        Dim tx As SQL.SQLiteTransaction = sqlite.BeginTransaction()
 
         Do While reader.Read = True
             Using insertcmd As New SQL.SQLiteCommand("INSERT INTO CouponDay (cpncode,CpnDay) VALUES (@cpncode,@CpnDay)", sqlite)
@@ -437,15 +470,18 @@ Partial Class Form23
             End Using
             k += 1
         Loop
+        tx.Commit()
 
         Label11.Text = "Status: " & k & " records copied..."
         ' As in the other methods, the delete runs while the reader on the same connection is
         ' still open, and the reader is closed only afterwards.
         delete.ExecuteNonQuery()
 
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         access.Close()
-        sqlite.Close()
+        If sqlite IsNot Nothing Then sqlite.Close()
+        End Try
 
         MsgBox("Table 31 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         CouponItemACCDB()
@@ -463,10 +499,12 @@ Partial Class Form23
 
         access.Open()
 
+        Try
         reader = oledbcmd.ExecuteReader
 
         sqlite = New SQL.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
         sqlite.Open()
+        Dim tx As SQL.SQLiteTransaction = sqlite.BeginTransaction()
 
         Do While reader.Read = True
             ' Any number of rows can share a cpncode; each row is inserted separately, without
@@ -478,13 +516,16 @@ Partial Class Form23
             End Using
             k += 1
         Loop
+        tx.Commit()
         ' After the loop, k also includes the rows copied by every earlier method in the chain.
         Label11.Text = "Status: " & k & " records copied..."
         ' Clears CouponItem in Access once its rows are in SQLite.
         delete.ExecuteNonQuery()
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         access.Close()
-        sqlite.Close()
+        If sqlite IsNot Nothing Then sqlite.Close()
+        End Try
 
         ' Shown before the next table starts, so the user confirms each step in turn.
         MsgBox("Table 32 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
