@@ -29,11 +29,13 @@ Partial Friend Class Form23
         Dim mycmd2 As OleDbCommand = New OleDbCommand("DELETE FROM CouponLines", myaccessconn4)
 
         myaccessconn4.Open()
+        Try
         ' The reader stays open for the whole copy and is closed only after the Access DELETE
         ' below has run on the same connection.
         dr = mycmd.ExecuteReader()
         sqliteconn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteconn.Open()
+        Dim tx As SQLiteTransaction = sqliteconn.BeginTransaction()
 
         While dr.Read
 
@@ -58,6 +60,7 @@ Partial Friend Class Form23
             ' Counted only after ExecuteNonQuery returns, so a failed insert is never counted.
             k += 1
         End While
+        tx.Commit()
 
         ' The label is set once, after the loop ends, so it shows no progress while rows are being
         ' copied.
@@ -67,9 +70,11 @@ Partial Friend Class Form23
         ' The Access rows are deleted only after every row has been inserted. If an insert throws,
         ' this line is never reached and the old table keeps its data.
         mycmd2.ExecuteNonQuery()
-        dr.Close()
+        Finally
+        If dr IsNot Nothing Then dr.Close()
         myaccessconn4.Close()
-        sqliteconn.Close()
+        If sqliteconn IsNot Nothing Then sqliteconn.Close()
+        End Try
 
         MsgBox("Table 33 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
@@ -91,6 +96,7 @@ Partial Friend Class Form23
         Dim mycmd2 As OleDbCommand = New OleDbCommand("DELETE FROM Coupons", myaccessconn4)
 
         myaccessconn4.Open()
+        Try
         dr = mycmd.ExecuteReader()
         sqliteconn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteconn.Open()
@@ -118,9 +124,11 @@ Partial Friend Class Form23
         Label11.Text = "Status: " & k & " records copied..."
 
         mycmd2.ExecuteNonQuery()
-        dr.Close()
+        Finally
+        If dr IsNot Nothing Then dr.Close()
         myaccessconn4.Close()
-        sqliteconn.Close()
+        If sqliteconn IsNot Nothing Then sqliteconn.Close()
+        End Try
 
         MsgBox("Table 34 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
@@ -139,9 +147,11 @@ Partial Friend Class Form23
         Dim mycmd2 As OleDbCommand = New OleDbCommand("DELETE FROM CouponTime", myaccessconn4)
 
         myaccessconn4.Open()
+        Try
         dr = mycmd.ExecuteReader()
         sqliteconn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteconn.Open()
+        Dim tx As SQLiteTransaction = sqliteconn.BeginTransaction()
 
         While dr.Read
 
@@ -152,13 +162,16 @@ Partial Friend Class Form23
             End Using
             k += 1
         End While
+        tx.Commit()
 
         Label11.Text = "Status: " & k & " records copied..."
 
         mycmd2.ExecuteNonQuery()
-        dr.Close()
+        Finally
+        If dr IsNot Nothing Then dr.Close()
         myaccessconn4.Close()
-        sqliteconn.Close()
+        If sqliteconn IsNot Nothing Then sqliteconn.Close()
+        End Try
 
         MsgBox("Table 35 of 36 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         AppointmentsSetupACCDB()
@@ -179,6 +192,7 @@ Partial Friend Class Form23
         Dim mycmd2 As OleDbCommand = New OleDbCommand("DELETE FROM AppointmentsSetup", myaccessconn4)
 
         myaccessconn4.Open()
+        Try
         dr = mycmd.ExecuteReader()
         sqliteconn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteconn.Open()
@@ -202,9 +216,11 @@ Partial Friend Class Form23
         Label11.Text = "Status: " & k & " records copied..."
 
         mycmd2.ExecuteNonQuery()
-        dr.Close()
+        Finally
+        If dr IsNot Nothing Then dr.Close()
         myaccessconn4.Close()
-        sqliteconn.Close()
+        If sqliteconn IsNot Nothing Then sqliteconn.Close()
+        End Try
 
 
         ' Both routines run only after every table has been copied and all the connections above
