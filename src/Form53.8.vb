@@ -478,7 +478,7 @@ Partial Friend Class Form53
                     ' m=3. Text1 becomes "BEER1" with characters 3 to 5 selected, so the next
                     ' keystroke replaces the suggested tail. The appended part keeps the stored
                     ' ItemID's case.
-                    If UCase(Text1.Text) = UCase(Strings.Left(ds2("ItemID").ToString, Len(Trim(Text1.Text)))) Then
+                    If UCase(Text1.Text) = UCase(Strings.Left(ds2("ItemID").ToString, Len(Text1.Text))) Then
                         n = Len(ds2("ItemID").ToString)
                         i = Len(Text1.Text)
                         m = n - i
