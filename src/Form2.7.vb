@@ -43,8 +43,8 @@ Partial Friend Class Form2
                     ImgChk2.Visible = True
                     ImgUnChk2.Visible = False
                 Else
-                    ImgChk1.Visible = False
-                    ImgUnChk1.Visible = True
+                    ImgChk2.Visible = False
+                    ImgUnChk2.Visible = True
                 End If
                 If sqliteReader("dtq") Then
                     ImgChk1.Visible = True
