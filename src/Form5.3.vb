@@ -290,17 +290,17 @@ EventExitSub:
             ' SQLConnectionString as it stands at that point.
             Dim SQLConnection1 As New System.Data.SQLite.SQLiteConnection(SQLConnectionString)
             Dim iAmount As Integer
-            ' Trimmed, upper-cased inputs are compared with upper() of the stored names. Stored
+            ' The trimmed inputs and the stored names are both upper-cased by the database. Stored
             ' values are not trimmed, so a stored name with trailing spaces does not match. Rows
             ' with customerid 0 are excluded.
-            Dim command1 As New System.Data.SQLite.SQLiteCommand("SELECT * FROM Customer WHERE upper(Lname) = @Text2 and upper(FName) = @Text1 and customerid <> 0", SQLConnection1)
-            command1.Parameters.AddWithValue("@Text1", UCase(Trim(Text1.Text)))
-            command1.Parameters.AddWithValue("@Text2", UCase(Trim(Text2.Text)))
+            Dim command1 As New System.Data.SQLite.SQLiteCommand("SELECT * FROM Customer WHERE upper(Lname) = upper(@Text2) and upper(FName) = upper(@Text1) and customerid <> 0", SQLConnection1)
+            command1.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
+            command1.Parameters.AddWithValue("@Text2", Trim(Text2.Text))
             ' The count uses the same filter and is read before the rows, so a duplicate warning
             ' can be shown before anything is loaded.
-            Dim command2 As New System.Data.SQLite.SQLiteCommand("SELECT COUNT(*) FROM Customer WHERE upper(Lname) = @Text2 and upper(FName) = @Text1 and customerid <> 0", SQLConnection1)
-            command2.Parameters.AddWithValue("@Text1", UCase(Trim(Text1.Text)))
-            command2.Parameters.AddWithValue("@Text2", UCase(Trim(Text2.Text)))
+            Dim command2 As New System.Data.SQLite.SQLiteCommand("SELECT COUNT(*) FROM Customer WHERE upper(Lname) = upper(@Text2) and upper(FName) = upper(@Text1) and customerid <> 0", SQLConnection1)
+            command2.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
+            command2.Parameters.AddWithValue("@Text2", Trim(Text2.Text))
             SQLConnection1.Open()
             iAmount = CInt(command2.ExecuteScalar)
             Dim reader As System.Data.SQLite.SQLiteDataReader = command1.ExecuteReader()
