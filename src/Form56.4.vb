@@ -24,15 +24,15 @@ Partial Friend Class Form56
             ' OpenCustomer runs before SQLConnectionString is read on the next line.
             OpenCustomer()
             Dim cnnDB As New SQLite.SQLiteConnection(SQLConnectionString)
-            Dim cmdDB As New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE upper(Lname) = @Text2 and upper(FName) = @Text1 and customerid <> 0", cnnDB)
-            cmdDB.Parameters.AddWithValue("@Text1", UCase(Trim(Text1.Text)))
-            cmdDB.Parameters.AddWithValue("@Text2", UCase(Trim(Text2.Text)))
+            Dim cmdDB As New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE upper(Lname) = upper(@Text2) and upper(FName) = upper(@Text1) and customerid <> 0", cnnDB)
+            cmdDB.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
+            cmdDB.Parameters.AddWithValue("@Text2", Trim(Text2.Text))
 
             ' A second query counts the same matches, because the reader cannot report its row
             ' count before it is read.
-            Dim cmdNameDB As New SQLite.SQLiteCommand("SELECT COUNT(*) FROM Customer WHERE upper(Lname) = @Text2 and upper(FName) = @Text1 and customerid <> 0", cnnDB)
-            cmdNameDB.Parameters.AddWithValue("@Text1", UCase(Trim(Text1.Text)))
-            cmdNameDB.Parameters.AddWithValue("@Text2", UCase(Trim(Text2.Text)))
+            Dim cmdNameDB As New SQLite.SQLiteCommand("SELECT COUNT(*) FROM Customer WHERE upper(Lname) = upper(@Text2) and upper(FName) = upper(@Text1) and customerid <> 0", cnnDB)
+            cmdNameDB.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
+            cmdNameDB.Parameters.AddWithValue("@Text2", Trim(Text2.Text))
 
             cnnDB.Open()
 

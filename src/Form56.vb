@@ -97,11 +97,11 @@ Partial Friend Class Form56
             OpenCustomer()
             Dim SQLConnection As New SQLiteConnection(SQLConnectionString)
             ' The table name is joined into the SQL text from TableString, while the three values
-            ' go in as parameters; both sides are upper-cased, so "lee" matches "Lee".
-            Dim SQLQuery As New SQLiteCommand("SELECT COUNT(*) FROM " & TableString & " WHERE upper(Lname) = @Lname And upper(mi)= @mi And upper(FName)= @FName", SQLConnection)
-            SQLQuery.Parameters.AddWithValue("@Lname", UCase(Trim(Text2.Text)))
-            SQLQuery.Parameters.AddWithValue("@mi", UCase(Trim(temp_mi)))
-            SQLQuery.Parameters.AddWithValue("@FName", UCase(Trim(Text1.Text)))
+            ' go in as parameters; both sides are upper-cased by the database, so "lee" matches "Lee".
+            Dim SQLQuery As New SQLiteCommand("SELECT COUNT(*) FROM " & TableString & " WHERE upper(Lname) = upper(@Lname) And upper(mi)= upper(@mi) And upper(FName)= upper(@FName)", SQLConnection)
+            SQLQuery.Parameters.AddWithValue("@Lname", Trim(Text2.Text))
+            SQLQuery.Parameters.AddWithValue("@mi", Trim(temp_mi))
+            SQLQuery.Parameters.AddWithValue("@FName", Trim(Text1.Text))
             SQLConnection.Open()
             Dim count As Integer = SQLQuery.ExecuteScalar()
             ' A count of zero leaves ExistingCustomer unchanged rather than clearing it.
