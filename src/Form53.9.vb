@@ -688,9 +688,9 @@ Partial Friend Class Form53
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
                 ' Image.FromFile reads the path as given; a relative path resolves against the
                 ' process's current directory.
-                PicCom1.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom1, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom1.Image = Nothing
+                SetQuickPicture(PicCom1, Nothing)
             End If
 
             ' The label text is set before ShowQuickButton1 makes it visible, so the slot never
@@ -700,9 +700,9 @@ Partial Friend Class Form53
         ElseIf LblCom2.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom2.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom2, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom2.Image = Nothing
+                SetQuickPicture(PicCom2, Nothing)
             End If
 
             LblCom2.Text = ButtonName
@@ -710,9 +710,9 @@ Partial Friend Class Form53
         ElseIf LblCom3.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom3.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom3, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom3.Image = Nothing
+                SetQuickPicture(PicCom3, Nothing)
             End If
 
             LblCom3.Text = ButtonName
@@ -720,9 +720,9 @@ Partial Friend Class Form53
         ElseIf LblCom4.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom4.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom4, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom4.Image = Nothing
+                SetQuickPicture(PicCom4, Nothing)
             End If
 
             LblCom4.Text = ButtonName
@@ -730,9 +730,9 @@ Partial Friend Class Form53
         ElseIf LblCom5.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom5.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom5, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom5.Image = Nothing
+                SetQuickPicture(PicCom5, Nothing)
             End If
 
             LblCom5.Text = ButtonName
@@ -740,9 +740,9 @@ Partial Friend Class Form53
         ElseIf LblCom6.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom6.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom6, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom6.Image = Nothing
+                SetQuickPicture(PicCom6, Nothing)
             End If
 
             LblCom6.Text = ButtonName
@@ -750,9 +750,9 @@ Partial Friend Class Form53
         ElseIf LblCom7.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom7.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom7, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom7.Image = Nothing
+                SetQuickPicture(PicCom7, Nothing)
             End If
 
             LblCom7.Text = ButtonName
@@ -760,9 +760,9 @@ Partial Friend Class Form53
         ElseIf LblCom8.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom8.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom8, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom8.Image = Nothing
+                SetQuickPicture(PicCom8, Nothing)
             End If
 
             LblCom8.Text = ButtonName
@@ -770,9 +770,9 @@ Partial Friend Class Form53
         ElseIf LblCom9.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom9.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom9, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom9.Image = Nothing
+                SetQuickPicture(PicCom9, Nothing)
             End If
 
             LblCom9.Text = ButtonName
@@ -780,9 +780,9 @@ Partial Friend Class Form53
         ElseIf LblCom10.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom10.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom10, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom10.Image = Nothing
+                SetQuickPicture(PicCom10, Nothing)
             End If
 
             LblCom10.Text = ButtonName
@@ -790,9 +790,9 @@ Partial Friend Class Form53
         ElseIf LblCom11.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom11.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom11, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom11.Image = Nothing
+                SetQuickPicture(PicCom11, Nothing)
             End If
 
             LblCom11.Text = ButtonName
@@ -800,9 +800,9 @@ Partial Friend Class Form53
         ElseIf LblCom12.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom12.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom12, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom12.Image = Nothing
+                SetQuickPicture(PicCom12, Nothing)
             End If
 
             LblCom12.Text = ButtonName
@@ -810,9 +810,9 @@ Partial Friend Class Form53
         ElseIf LblCom13.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom13.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom13, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom13.Image = Nothing
+                SetQuickPicture(PicCom13, Nothing)
             End If
 
             LblCom13.Text = ButtonName
@@ -820,9 +820,9 @@ Partial Friend Class Form53
         ElseIf LblCom14.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom14.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom14, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom14.Image = Nothing
+                SetQuickPicture(PicCom14, Nothing)
             End If
 
             LblCom14.Text = ButtonName
@@ -830,9 +830,9 @@ Partial Friend Class Form53
         ElseIf LblCom15.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom15.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom15, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom15.Image = Nothing
+                SetQuickPicture(PicCom15, Nothing)
             End If
 
             LblCom15.Text = ButtonName
@@ -840,9 +840,9 @@ Partial Friend Class Form53
         ElseIf LblCom16.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom16.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom16, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom16.Image = Nothing
+                SetQuickPicture(PicCom16, Nothing)
             End If
 
             LblCom16.Text = ButtonName
@@ -850,9 +850,9 @@ Partial Friend Class Form53
         ElseIf LblCom17.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom17.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom17, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom17.Image = Nothing
+                SetQuickPicture(PicCom17, Nothing)
             End If
 
             LblCom17.Text = ButtonName
@@ -860,9 +860,9 @@ Partial Friend Class Form53
         ElseIf LblCom18.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom18.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom18, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom18.Image = Nothing
+                SetQuickPicture(PicCom18, Nothing)
             End If
 
             LblCom18.Text = ButtonName
@@ -870,9 +870,9 @@ Partial Friend Class Form53
         ElseIf LblCom19.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom19.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom19, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom19.Image = Nothing
+                SetQuickPicture(PicCom19, Nothing)
             End If
 
             LblCom19.Text = ButtonName
@@ -880,9 +880,9 @@ Partial Friend Class Form53
         ElseIf LblCom20.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom20.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom20, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom20.Image = Nothing
+                SetQuickPicture(PicCom20, Nothing)
             End If
 
             LblCom20.Text = ButtonName
@@ -890,9 +890,9 @@ Partial Friend Class Form53
         ElseIf LblCom21.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom21.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom21, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom21.Image = Nothing
+                SetQuickPicture(PicCom21, Nothing)
             End If
 
             LblCom21.Text = ButtonName
@@ -900,9 +900,9 @@ Partial Friend Class Form53
         ElseIf LblCom22.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom22.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom22, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom22.Image = Nothing
+                SetQuickPicture(PicCom22, Nothing)
             End If
 
             LblCom22.Text = ButtonName
@@ -910,9 +910,9 @@ Partial Friend Class Form53
         ElseIf LblCom23.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom23.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom23, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom23.Image = Nothing
+                SetQuickPicture(PicCom23, Nothing)
             End If
 
             LblCom23.Text = ButtonName
@@ -920,9 +920,9 @@ Partial Friend Class Form53
         ElseIf LblCom24.Visible = False Then
 
             If ButtonPicture <> "none" And FExists(ButtonPicture) = True Then
-                PicCom24.Image = System.Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom24, System.Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom24.Image = Nothing
+                SetQuickPicture(PicCom24, Nothing)
             End If
 
             LblCom24.Text = ButtonName
@@ -936,6 +936,12 @@ Partial Friend Class Form53
         End If
 
     End Function
+
+    Private Sub SetQuickPicture(ByVal Pic As System.Windows.Forms.PictureBox, ByVal NewImage As System.Drawing.Image)
+        Dim OldImage As System.Drawing.Image = Pic.Image
+        Pic.Image = NewImage
+        If OldImage IsNot Nothing Then OldImage.Dispose()
+    End Sub
 
     ''' <summary>
     ''' Uses the same first-free-slot scheme for modifier buttons, in the order Button6, Button7,
