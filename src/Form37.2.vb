@@ -316,148 +316,148 @@ Partial Class Form37
             ' "none". An image is loaded only when both conditions hold; otherwise any picture
             ' left from an earlier page is cleared.
             If ButtonPicture <> "none" And FExists(ButtonPicture) Then
-                PicCom1.Image = Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom1, Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom1.Image = Nothing
+                SetQuickPicture(PicCom1, Nothing)
             End If
             ' The name is set before the slot is shown, so it never appears with stale text.
             LblCom1.Text = ButtonName
             ShowQuickButton1()
         ElseIf LblCom2.Visible = False Then
             If ButtonPicture <> "none" And FExists(ButtonPicture) Then
-                PicCom2.Image = Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom2, Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom2.Image = Nothing
+                SetQuickPicture(PicCom2, Nothing)
             End If
             LblCom2.Text = ButtonName
             ShowQuickButton2()
         ElseIf LblCom3.Visible = False Then
             If ButtonPicture <> "none" And FExists(ButtonPicture) Then
-                PicCom3.Image = Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom3, Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom3.Image = Nothing
+                SetQuickPicture(PicCom3, Nothing)
             End If
             LblCom3.Text = ButtonName
             ShowQuickButton3()
         ElseIf LblCom4.Visible = False Then
             If ButtonPicture <> "none" And FExists(ButtonPicture) Then
-                PicCom4.Image = Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom4, Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom4.Image = Nothing
+                SetQuickPicture(PicCom4, Nothing)
             End If
             LblCom4.Text = ButtonName
             ShowQuickButton4()
         ElseIf LblCom5.Visible = False Then
             If ButtonPicture <> "none" And FExists(ButtonPicture) Then
-                PicCom5.Image = Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom5, Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom5.Image = Nothing
+                SetQuickPicture(PicCom5, Nothing)
             End If
             LblCom5.Text = ButtonName
             ShowQuickButton5()
         ElseIf LblCom6.Visible = False Then
             If ButtonPicture <> "none" And FExists(ButtonPicture) Then
-                PicCom6.Image = Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom6, Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom6.Image = Nothing
+                SetQuickPicture(PicCom6, Nothing)
             End If
             LblCom6.Text = ButtonName
             ShowQuickButton6()
         ElseIf LblCom7.Visible = False Then
             If ButtonPicture <> "none" And FExists(ButtonPicture) Then
-                PicCom7.Image = Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom7, Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom7.Image = Nothing
+                SetQuickPicture(PicCom7, Nothing)
             End If
             LblCom7.Text = ButtonName
             ShowQuickButton7()
 
         ElseIf LblCom8.Visible = False Then
             If ButtonPicture <> "none" And FExists(ButtonPicture) Then
-                PicCom8.Image = Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom8, Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom8.Image = Nothing
+                SetQuickPicture(PicCom8, Nothing)
             End If
             LblCom8.Text = ButtonName
             ShowQuickButton8()
 
         ElseIf LblCom9.Visible = False Then
             If ButtonPicture <> "none" And FExists(ButtonPicture) Then
-                PicCom9.Image = Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom9, Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom9.Image = Nothing
+                SetQuickPicture(PicCom9, Nothing)
             End If
             LblCom9.Text = ButtonName
             ShowQuickButton9()
 
         ElseIf LblCom10.Visible = False Then
             If ButtonPicture <> "none" And FExists(ButtonPicture) Then
-                PicCom10.Image = Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom10, Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom10.Image = Nothing
+                SetQuickPicture(PicCom10, Nothing)
             End If
             LblCom10.Text = ButtonName
             ShowQuickButton10()
 
         ElseIf LblCom11.Visible = False Then
             If ButtonPicture <> "none" And FExists(ButtonPicture) Then
-                PicCom11.Image = Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom11, Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom11.Image = Nothing
+                SetQuickPicture(PicCom11, Nothing)
             End If
             LblCom11.Text = ButtonName
             ShowQuickButton11()
 
         ElseIf LblCom12.Visible = False Then
             If ButtonPicture <> "none" And FExists(ButtonPicture) Then
-                PicCom12.Image = Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom12, Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom12.Image = Nothing
+                SetQuickPicture(PicCom12, Nothing)
             End If
             LblCom12.Text = ButtonName
             ShowQuickButton12()
 
         ElseIf LblCom13.Visible = False Then
             If ButtonPicture <> "none" And FExists(ButtonPicture) Then
-                PicCom13.Image = Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom13, Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom13.Image = Nothing
+                SetQuickPicture(PicCom13, Nothing)
             End If
             LblCom13.Text = ButtonName
             ShowQuickButton13()
 
         ElseIf LblCom14.Visible = False Then
             If ButtonPicture <> "none" And FExists(ButtonPicture) Then
-                PicCom14.Image = Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom14, Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom14.Image = Nothing
+                SetQuickPicture(PicCom14, Nothing)
             End If
             LblCom14.Text = ButtonName
             ShowQuickButton14()
 
         ElseIf LblCom15.Visible = False Then
             If ButtonPicture <> "none" And FExists(ButtonPicture) Then
-                PicCom15.Image = Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom15, Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom15.Image = Nothing
+                SetQuickPicture(PicCom15, Nothing)
             End If
             LblCom15.Text = ButtonName
             ShowQuickButton15()
 
         ElseIf LblCom16.Visible = False Then
             If ButtonPicture <> "none" And FExists(ButtonPicture) Then
-                PicCom16.Image = Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom16, Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom16.Image = Nothing
+                SetQuickPicture(PicCom16, Nothing)
             End If
             LblCom16.Text = ButtonName
             ShowQuickButton16()
 
         ElseIf LblCom17.Visible = False Then
             If ButtonPicture <> "none" And FExists(ButtonPicture) Then
-                PicCom17.Image = Drawing.Image.FromFile(ButtonPicture)
+                SetQuickPicture(PicCom17, Drawing.Image.FromFile(ButtonPicture))
             Else
-                PicCom17.Image = Nothing
+                SetQuickPicture(PicCom17, Nothing)
             End If
             LblCom17.Text = ButtonName
             ShowQuickButton17()
@@ -470,6 +470,12 @@ Partial Class Form37
             AddQuickButton = True
         End If
     End Function
+
+    Private Sub SetQuickPicture(ByVal Pic As PictureBox, ByVal NewImage As Drawing.Image)
+        Dim OldImage As Drawing.Image = Pic.Image
+        Pic.Image = NewImage
+        If OldImage IsNot Nothing Then OldImage.Dispose()
+    End Sub
 
     ''' <summary>
     ''' Lets the user browse for a button image and copies the chosen path into Text18.
