@@ -344,16 +344,16 @@ Partial Friend Class Form5
             OpenCustomer()
 
             ' Both commands share one connection and the SQLConnectionString set elsewhere.
-            ' Comparing upper() of the columns with the trimmed, upper-cased text makes the match
+            ' Comparing upper() of the columns with upper() of the trimmed text makes the match
             ' exact but case-blind. Rows with customerid 0 are left out.
             Dim cn1 As New SQLiteConnection(SQLConnectionString)
-            Dim cmd1 As New SQLiteCommand("SELECT * FROM Customer WHERE upper(Lname) = @Text2 and upper(FName) = @Text1 and customerid <> 0", cn1)
-            cmd1.Parameters.AddWithValue("@Text1", UCase(Trim(Text1.Text)))
-            cmd1.Parameters.AddWithValue("@Text2", UCase(Trim(Text2.Text)))
+            Dim cmd1 As New SQLiteCommand("SELECT * FROM Customer WHERE upper(Lname) = upper(@Text2) and upper(FName) = upper(@Text1) and customerid <> 0", cn1)
+            cmd1.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
+            cmd1.Parameters.AddWithValue("@Text2", Trim(Text2.Text))
 
-            Dim cmd2 As New SQLiteCommand("SELECT COUNT(*) FROM Customer WHERE upper(Lname) = @Text2 and upper(FName) = @Text1 and customerid <> 0", cn1)
-            cmd2.Parameters.AddWithValue("@Text1", UCase(Trim(Text1.Text)))
-            cmd2.Parameters.AddWithValue("@Text2", UCase(Trim(Text2.Text)))
+            Dim cmd2 As New SQLiteCommand("SELECT COUNT(*) FROM Customer WHERE upper(Lname) = upper(@Text2) and upper(FName) = upper(@Text1) and customerid <> 0", cn1)
+            cmd2.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
+            cmd2.Parameters.AddWithValue("@Text2", Trim(Text2.Text))
 
             cn1.Open()
 

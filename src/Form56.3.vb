@@ -27,16 +27,16 @@ Partial Friend Class Form56
             Dim y As SQLite.SQLiteDataReader
             Dim z As SQLite.SQLiteCommand
             Dim c As SQLite.SQLiteCommand
-            ' Rows with customerid 0 are excluded. Columns are upper-cased in SQL and parameters
-            ' in code, so a typed "smith" matches a stored "Smith".
-            z = New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE upper(Lname) = @Text2 and upper(FName) = @Text1 and customerid <> 0", x)
-            z.Parameters.AddWithValue("@Text1", UCase(Trim(Text1.Text)))
-            z.Parameters.AddWithValue("@Text2", UCase(Trim(Text2.Text)))
+            ' Rows with customerid 0 are excluded. Columns and parameters are both upper-cased in
+            ' SQL, so a typed "smith" matches a stored "Smith".
+            z = New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE upper(Lname) = upper(@Text2) and upper(FName) = upper(@Text1) and customerid <> 0", x)
+            z.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
+            z.Parameters.AddWithValue("@Text2", Trim(Text2.Text))
             ' Uses the same filter as z but only counts, so duplicates can be reported before any
             ' row is read.
-            c = New SQLite.SQLiteCommand("SELECT COUNT(*) FROM Customer WHERE upper(Lname) = @Text2 and upper(FName) = @Text1 and customerid <> 0", x)
-            c.Parameters.AddWithValue("@Text1", UCase(Trim(Text1.Text)))
-            c.Parameters.AddWithValue("@Text2", UCase(Trim(Text2.Text)))
+            c = New SQLite.SQLiteCommand("SELECT COUNT(*) FROM Customer WHERE upper(Lname) = upper(@Text2) and upper(FName) = upper(@Text1) and customerid <> 0", x)
+            c.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
+            c.Parameters.AddWithValue("@Text2", Trim(Text2.Text))
 
             x.Open()
 
