@@ -270,7 +270,8 @@ Public Sub PrintToBarPrinter()
         CMDNUpgradeDBf.Parameters.AddWithValue("@dbver", "2.3481")
         CNUpgradeDB.Open()
         ' As in the dbpath routine, each step is caught separately, so the version is written
-        ' whether or not the earlier steps succeeded.
+        ' whether or not the earlier steps succeeded, and EmployeeOld is dropped only once its
+        ' rows were copied.
         Try
             CMDNUpgradeDB.ExecuteNonQuery()
         Catch ex As Exception
@@ -281,16 +282,20 @@ Public Sub PrintToBarPrinter()
         Catch ex As Exception
 
         End Try
+        Dim employeesCopied As Boolean = False
         Try
             CMDNUpgradeDBc.ExecuteNonQuery()
+            employeesCopied = True
         Catch ex As Exception
 
         End Try
-        Try
-            CMDNUpgradeDBd.ExecuteNonQuery()
-        Catch ex As Exception
+        If employeesCopied Then
+            Try
+                CMDNUpgradeDBd.ExecuteNonQuery()
+            Catch ex As Exception
 
-        End Try
+            End Try
+        End If
         Try
             CMDNUpgradeDBe.ExecuteNonQuery()
         Catch ex As Exception
