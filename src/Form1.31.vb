@@ -109,12 +109,14 @@ Partial Class Form1
             createNewSetup.ExecuteNonQuery()
         Catch ex As Exception
         End Try
+        Dim setupCopied As Boolean = False
         Try
             populateSetup.ExecuteNonQuery()
+            setupCopied = True
         Catch ex As Exception
         End Try
         Try
-            dropOldSetup.ExecuteNonQuery()
+            If setupCopied Then dropOldSetup.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
