@@ -172,12 +172,14 @@ Partial Class Form1
             createNewSetup.ExecuteNonQuery()
         Catch ex As Exception
         End Try
+        Dim setupCopied As Boolean = False
         Try
             populateSetup.ExecuteNonQuery()
+            setupCopied = True
         Catch ex As Exception
         End Try
         Try
-            dropOldSetup.ExecuteNonQuery()
+            If setupCopied Then dropOldSetup.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
@@ -190,12 +192,14 @@ Partial Class Form1
             createNewCashbalance.ExecuteNonQuery()
         Catch ex As Exception
         End Try
+        Dim cashBalanceCopied As Boolean = False
         Try
             populateNewCashbalance.ExecuteNonQuery()
+            cashBalanceCopied = True
         Catch ex As Exception
         End Try
         Try
-            dropOldCashbalance.ExecuteNonQuery()
+            If cashBalanceCopied Then dropOldCashbalance.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
@@ -243,12 +247,14 @@ Partial Class Form1
             createNewSetup.ExecuteNonQuery()
         Catch ex As Exception
         End Try
+        Dim setupCopied As Boolean = False
         Try
             populateSetup.ExecuteNonQuery()
+            setupCopied = True
         Catch ex As Exception
         End Try
         Try
-            dropOldSetup.ExecuteNonQuery()
+            If setupCopied Then dropOldSetup.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
@@ -259,14 +265,16 @@ Partial Class Form1
             createNewCashbalance.ExecuteNonQuery()
         Catch ex As Exception
         End Try
+        Dim cashBalanceCopied As Boolean = False
         Try
             ' Uses the same column list as the dbpath variant, so BalanceDate and BalanceAmount
             ' again take their defaults.
             populateNewCashbalance.ExecuteNonQuery()
+            cashBalanceCopied = True
         Catch ex As Exception
         End Try
         Try
-            dropOldCashbalance.ExecuteNonQuery()
+            If cashBalanceCopied Then dropOldCashbalance.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
