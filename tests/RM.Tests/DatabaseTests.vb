@@ -93,4 +93,52 @@ Public Class DatabaseTests
         Assert.Equal({"1|APL1|2|3", "2|GONE|0|5"}, FormsCTestData.Rows("SELECT LineID, ItemID, Supply, Price FROM [Cross] ORDER BY LineID"))
     End Sub
 
+    ''' <summary>
+    ''' A 2.352 database whose Inventory, from before ItemID was its key, lists an item twice: the
+    ''' 2.356 step cannot copy it into the keyed table, and the item's rows must not be dropped.
+    ''' </summary>
+    <Fact>
+    Public Sub Upgrade2356_ItemListedTwice_KeepsItsRows()
+        FormsCTestData.MakePlainDatabase()
+        Using cn As New SQLiteConnection("Data Source=" & DbFile)
+            cn.Open()
+            For Each q In {"UPDATE Setup SET dbver = '2.352'", "INSERT INTO Inventory (ItemID, ItemDescription) VALUES ('A1', 'Apple')",
+                             "ALTER TABLE Inventory RENAME TO Keyed", "CREATE TABLE Inventory AS SELECT * FROM Keyed", "DROP TABLE Keyed",
+                             "INSERT INTO Inventory SELECT * FROM Inventory"}
+                Call New SQLiteCommand(q, cn).ExecuteNonQuery()
+            Next
+            cn.ChangePassword("rm321")
+        End Using
+        GetType(RM.Form1).GetMethod("ExecuteUpgradeDB2352", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(New RM.Form1(), Nothing)
+        Using cn As New SQLiteConnection("Data Source=" & DbFile & ";Password=rm321")
+            cn.Open()
+            Assert.Equal(2L, New SQLiteCommand("SELECT COUNT(*) FROM InventoryOld WHERE ItemDescription = 'Apple'", cn).ExecuteScalar())
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A database below 2.358 whose DeletedOrders, from before its columns were NOT NULL, holds an
+    ''' order cancelled with no employee: RepairDatabase cannot copy it into the new table, says so,
+    ''' and the cancelled order must still be in DeletedOrders.
+    ''' </summary>
+    <Fact>
+    Public Sub Repair_DeletedOrderWithoutEmployee_StaysInTheLog()
+        FormsCTestData.MakeDatabase()
+        Using cn As New SQLiteConnection("Data Source=" & DbFile & ";Password=rm321")
+            cn.Open()
+            For Each q In {"UPDATE Setup SET dbver = '2.3483'", "DROP TABLE DeletedOrders",
+                             "CREATE TABLE DeletedOrders (DT datetime DEFAULT current_timestamp, Employee nvarchar(50) DEFAULT 'none', Table1 nvarchar(50) DEFAULT 'none', Item nvarchar(50) DEFAULT 'none', Reason nvarchar(50) DEFAULT 'none')",
+                             "INSERT INTO DeletedOrders (Employee, Table1, Item, Reason) VALUES (NULL, 'Invoice#: ', 'Apple', 'changed mind')"}
+                Call New SQLiteCommand(q, cn).ExecuteNonQuery()
+            Next
+        End Using
+        Dim main As New RM.Form1()
+        Dim shown = FormsCTestData.DialogsShownBy(Sub() main.RepairDatabase())
+        Assert.Equal({"Database Repair"}, shown)
+        Using cn As New SQLiteConnection("Data Source=" & DbFile & ";Password=rm321")
+            cn.Open()
+            Assert.Equal(1L, New SQLiteCommand("SELECT COUNT(*) FROM DeletedOrders WHERE Item = 'Apple'", cn).ExecuteScalar())
+        End Using
+    End Sub
+
 End Class
