@@ -113,6 +113,18 @@ Public Class ReportsTests
         w.Close()
     End Sub
 
+    ''' <summary>Reset empties the totals; Print then still prints (empty totals as zero) and leaves the timer running.</summary>
+    <Fact>
+    Public Sub Form13_CloseRegister_PrintAfterReset()
+        Start(Shop)
+        RM.My.MyProject.Forms.Form1.mr_Click(Nothing, EventArgs.Empty)
+        Dim f = RM.My.MyProject.Forms.Form13
+        FormsCTestData.Click(f.Button5)
+        Assert.Equal("", f.Text8.Text)
+        Dim shown = FormsCTestData.DialogsShownBy(Sub() FormsCTestData.Click(f.Button4))
+        Assert.True(f.Timer1.Enabled, String.Join(",", shown))
+    End Sub
+
     ''' <summary>Profit per invoice: sale price less tax, less supply cost; an empty date is refused.</summary>
     <Fact>
     Public Sub Form28_ProfitReport_FromTodaysSale()
