@@ -25,11 +25,12 @@ Partial Friend Class Form13
         Button9.Top = Button9.Top + 1
         Call Pause(0.04)
         Button9.Top = Button9.Top - 1
-        ' CSng fails on text that is not a number, so Text4 and Text5 must hold numbers.
+        ' CSng fails on text that is not a number, so Text4 and Text5 must hold numbers; an empty
+        ' box, as after Reset, counts as zero, and so does every empty total written below.
         ' FormatNumber rounds to Decimals1 places and the result is stored back as Single; with
         ' two decimals, 12.346 becomes 12.35.
-        total_invoice = FormatNumber(CSng(Text4.Text), Decimals1)
-        total_tax = FormatNumber(CSng(Text5.Text), Decimals1)
+        total_invoice = FormatNumber(If(Trim(Text4.Text) = "", 0!, CSng(Text4.Text)), Decimals1)
+        total_tax = FormatNumber(If(Trim(Text5.Text) = "", 0!, CSng(Text5.Text)), Decimals1)
         tmp = CreateObject("Excel.application")
         ' Showing Excel first lets the user watch the sheet fill, and it keeps the workbook open
         ' after tmp is released.
@@ -61,38 +62,38 @@ Partial Friend Class Form13
         tmp.Cells(a + 6, 1).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
         ' Summary values go through FormatNumber, so the cells receive the rounded, formatted
         ' figure rather than the raw box text.
-        tmp.Cells(a + 6, 2).Formula = FormatNumber(Text8.Text, Decimals1)
+        tmp.Cells(a + 6, 2).Formula = FormatNumber(If(Trim(Text8.Text) = "", "0", Text8.Text), Decimals1)
         tmp.Cells(a + 6, 2).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
         tmp.Cells(a + 7, 1).Formula = "CASH:"
         tmp.Cells(a + 7, 1).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
-        tmp.Cells(a + 7, 2).Formula = FormatNumber(Text9.Text, Decimals1)
+        tmp.Cells(a + 7, 2).Formula = FormatNumber(If(Trim(Text9.Text) = "", "0", Text9.Text), Decimals1)
         tmp.Cells(a + 7, 2).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
         tmp.Cells(a + 8, 1).Formula = Label15.Text
         tmp.Cells(a + 8, 1).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
-        tmp.Cells(a + 8, 2).Formula = FormatNumber(Text10.Text, Decimals1)
+        tmp.Cells(a + 8, 2).Formula = FormatNumber(If(Trim(Text10.Text) = "", "0", Text10.Text), Decimals1)
         tmp.Cells(a + 8, 2).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
         tmp.Cells(a + 9, 1).Formula = Label16.Text
         tmp.Cells(a + 9, 1).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
-        tmp.Cells(a + 9, 2).Formula = FormatNumber(Text11.Text, Decimals1)
+        tmp.Cells(a + 9, 2).Formula = FormatNumber(If(Trim(Text11.Text) = "", "0", Text11.Text), Decimals1)
         tmp.Cells(a + 9, 2).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
         tmp.Cells(a + 10, 1).Formula = Label8.Text
         tmp.Cells(a + 10, 1).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
-        tmp.Cells(a + 10, 2).Formula = FormatNumber(Text3.Text, Decimals1)
+        tmp.Cells(a + 10, 2).Formula = FormatNumber(If(Trim(Text3.Text) = "", "0", Text3.Text), Decimals1)
         tmp.Cells(a + 10, 2).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
         'Adding the tax earings
         'Report total
         If Label12.Visible = True Then
             tmp.Cells(a + 11, 1).Formula = Label12.Text
             tmp.Cells(a + 11, 1).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
-            tmp.Cells(a + 11, 2).Formula = FormatNumber(Text7.Text, Decimals1)
+            tmp.Cells(a + 11, 2).Formula = FormatNumber(If(Trim(Text7.Text) = "", "0", Text7.Text), Decimals1)
             tmp.Cells(a + 11, 2).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
             tmp.Cells(a + 12, 1).Formula = "Taxed total for this register: "
             tmp.Cells(a + 12, 1).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
-            tmp.Cells(a + 12, 2).Formula = FormatNumber(Text4.Text, Decimals1)
+            tmp.Cells(a + 12, 2).Formula = FormatNumber(If(Trim(Text4.Text) = "", "0", Text4.Text), Decimals1)
             tmp.Cells(a + 12, 2).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
             tmp.Cells(a + 13, 1).Formula = "Untaxed total for this register: "
             tmp.Cells(a + 13, 1).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
-            tmp.Cells(a + 13, 2).Formula = FormatNumber(Text5.Text, Decimals1)
+            tmp.Cells(a + 13, 2).Formula = FormatNumber(If(Trim(Text5.Text) = "", "0", Text5.Text), Decimals1)
             tmp.Cells(a + 13, 2).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
             tmp.Cells(a + 14, 1).Formula = "Grand total without taxes for this register: "
             tmp.Cells(a + 14, 1).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
@@ -102,16 +103,16 @@ Partial Friend Class Form13
             tmp.Cells(a + 14, 2).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
             tmp.Cells(a + 15, 1).Formula = "Grand total for this register: "
             tmp.Cells(a + 15, 1).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
-            tmp.Cells(a + 15, 2).Formula = FormatNumber(Text2.Text, Decimals1)
+            tmp.Cells(a + 15, 2).Formula = FormatNumber(If(Trim(Text2.Text) = "", "0", Text2.Text), Decimals1)
             tmp.Cells(a + 15, 2).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
         Else
             tmp.Cells(a + 11, 1).Formula = "Taxed total for this register: "
             tmp.Cells(a + 11, 1).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
-            tmp.Cells(a + 11, 2).Formula = FormatNumber(Text4.Text, Decimals1)
+            tmp.Cells(a + 11, 2).Formula = FormatNumber(If(Trim(Text4.Text) = "", "0", Text4.Text), Decimals1)
             tmp.Cells(a + 11, 2).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
             tmp.Cells(a + 12, 1).Formula = "Untaxed total for this register: "
             tmp.Cells(a + 12, 1).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
-            tmp.Cells(a + 12, 2).Formula = FormatNumber(Text5.Text, Decimals1)
+            tmp.Cells(a + 12, 2).Formula = FormatNumber(If(Trim(Text5.Text) = "", "0", Text5.Text), Decimals1)
             tmp.Cells(a + 12, 2).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
             tmp.Cells(a + 13, 1).Formula = "Grand total without taxes for this register: "
             tmp.Cells(a + 13, 1).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
@@ -119,7 +120,7 @@ Partial Friend Class Form13
             tmp.Cells(a + 13, 2).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
             tmp.Cells(a + 14, 1).Formula = "Grand total for this register: "
             tmp.Cells(a + 14, 1).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
-            tmp.Cells(a + 14, 2).Formula = FormatNumber(Text2.Text, Decimals1)
+            tmp.Cells(a + 14, 2).Formula = FormatNumber(If(Trim(Text2.Text) = "", "0", Text2.Text), Decimals1)
             tmp.Cells(a + 14, 2).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
         End If
         ' AutoFit runs after all text is written, so the widths fit the longest label and amount.
