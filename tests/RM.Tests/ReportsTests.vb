@@ -113,7 +113,7 @@ Public Class ReportsTests
         w.Close()
     End Sub
 
-    ''' <summary>Reset empties the totals; Print then still prints (empty totals as zero) and leaves the timer running.</summary>
+    ''' <summary>Reset empties the totals; Print and the Excel export then still run (empty totals as zero), the timer left running.</summary>
     <Fact>
     Public Sub Form13_CloseRegister_PrintAfterReset()
         Start(Shop)
@@ -123,6 +123,9 @@ Public Class ReportsTests
         Assert.Equal("", f.Text8.Text)
         Dim shown = FormsCTestData.DialogsShownBy(Sub() FormsCTestData.Click(f.Button4))
         Assert.True(f.Timer1.Enabled, String.Join(",", shown))
+        FormsCTestData.Click(f.Button9)
+        Assert.Equal(FormatNumber(0, 2), CStr(Sheet().Cells(6, 2).Formula))
+        f.Close()
     End Sub
 
     ''' <summary>Profit per invoice: sale price less tax, less supply cost; an empty date is refused.</summary>
