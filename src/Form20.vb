@@ -462,9 +462,9 @@ Partial Friend Class Form20
 
                 While (reader.Read())
                     ' An invoice qualifies when its date lies from d1 to d2 inclusive and its
-                    ' salesperson equals the employee number after trimming.
+                    ' salesperson equals the employee number after trimming and case folding.
                     If CDate(reader.Item("Date").ToString()) >= d1 And CDate(reader.Item("Date").ToString()) <= d2 _
-                        And VB.Trim(reader.Item("salesperson").ToString()) = VB.Trim(Text3.Text) Then
+                        And VB.Trim(UCase(reader.Item("salesperson").ToString())) = VB.Trim(UCase(Text3.Text)) Then
                         List2.Items.Add(reader.Item("invoiceid").ToString())
                     End If
                 End While
