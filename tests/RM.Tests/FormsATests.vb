@@ -162,6 +162,23 @@ Public Class FormsATests
     End Sub
 
     ''' <summary>
+    ''' Split lines with two rows selected, both with quantity 2: each becomes two lines of one,
+    ''' numbered 1 to 4 with no number used twice.
+    ''' </summary>
+    <Fact>
+    Public Sub Form15_SplitTwoSelectedLines_NumbersEachNewLineOnce()
+        FreshStart(Sale.Concat({"UPDATE [Cross] SET Qty = 2, Price = 5 WHERE LineID = 1"}).ToArray())
+        RM.My.MyProject.Forms.Form1.pi_Click(Nothing, EventArgs.Empty)
+        Dim f = RM.My.MyProject.Forms.Form15
+        f.Text1.Text = "5"
+        f.Button25_Click(Nothing, EventArgs.Empty)
+        f.DataGridView1.Rows(0).Selected = True
+        f.DataGridView1.Rows(1).Selected = True
+        FormsCTestData.Click(f.Button4)
+        Assert.Equal({"1|B2", "2|B2", "3|A1", "4|A1"}, FormsCTestData.Rows("SELECT LineID, ItemID FROM [Cross] WHERE InvoiceID = 5 ORDER BY LineID, ItemID"))
+    End Sub
+
+    ''' <summary>
     ''' A card slip reprint (CreditReprint) runs Find on the hidden form with creprint set: Find
     ''' loads the invoice and prints it at once, which clears creprint and keeps the form open.
     ''' </summary>
