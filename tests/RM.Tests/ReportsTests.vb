@@ -257,6 +257,25 @@ Public Class ReportsTests
         End Using
     End Sub
 
+    ''' <summary>Two calls; the second row chosen, Pckp/Dlvry pressed twice opens that call's number both times.</summary>
+    <Fact>
+    Public Sub CallerID_PickupPressedTwice_KeepsTheChosenCall()
+        Start()
+        Using f As New RM.CallerID()
+            f.DataGridView1.ColumnCount = 5
+            For Each number In {"555-0101", "555-0202"}
+                f.GetType().GetMethod("AddCIDNumber", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {number})
+            Next
+            f.DataGridView1.CurrentCell = f.DataGridView1.Item(0, 1)
+            f.GetType().GetMethod("DataGridView1_CellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.DataGridView1, New DataGridViewCellEventArgs(0, 1)})
+            For press = 1 To 2
+                FormsCTestData.Click(f.Button3)
+                Assert.Equal("555-0202", RM.My.MyProject.Forms.Form55.Text3.Text)
+            Next
+            RM.My.MyProject.Forms.Form55.Close()
+        End Using
+    End Sub
+
     ''' <summary>
     ''' The 2.3 import reads rm.sdf through the SQL CE stand-in and copies it table by table; this
     ''' old file ends after [Cross], so the chain stops at Appointments, before the restart.
