@@ -10,7 +10,7 @@ Partial Class Form13
     ''' <summary>
     ''' Adds every Tax1 item and then every Tax2 item to GeneralGridWindow's grid, sorts them by
     ''' invoice number, then fits the grid and the window to the columns and centres the window.
-    ''' Rows are written by index from 0, so the grid is expected to hold no rows when this starts.
+    ''' Rows are written by index from 0, so the grid's rows from an earlier list are cleared first.
     ''' </summary>
     Private Sub Label17_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label17.Click
         ' Any runtime error, such as UBound on an array that is Nothing, jumps to ErrHandler,
@@ -29,6 +29,7 @@ Partial Class Form13
             .DataGridView1.Columns(0).HeaderText = "Invoice Number"
             .DataGridView1.Columns(1).HeaderText = "Line#"
             .DataGridView1.Columns(2).HeaderText = "Item Price"
+            .DataGridView1.Rows.Clear()
         End With
 
         ' When this loop ends, N is one past the last index, which is the number of Tax1 rows
@@ -122,6 +123,7 @@ ErrHandler:
             .DataGridView1.Columns(0).HeaderText = "Invoice Number"
             .DataGridView1.Columns(1).HeaderText = "Line#"
             .DataGridView1.Columns(2).HeaderText = "Item Price"
+            .DataGridView1.Rows.Clear()
         End With
 
         For N = 0 To UBound(NonTaxedExplainedArray, 2)
