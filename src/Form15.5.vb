@@ -195,7 +195,7 @@ Partial Friend Class Form15
         'Print location
         Dim VisibleClipBoundsWidth_location As Single
         VisibleClipBoundsWidth_location = (VisibleClipBoundsWidth - (VisibleClipBoundsWidth * Hpm / 100))
-        Dim locationinsize As SizeF = e.Graphics.MeasureString(location & " " & CompanyLocation, printFont)
+        Dim locationinsize As SizeF = e.Graphics.MeasureString(location & CompanyLocation, printFont)
         Dim locationinx As Single = (VisibleClipBoundsWidth_location - locationinsize.Width)
         e.Graphics.DrawString(location & CompanyLocation, printFont, Brushes.Black, locationinx, y)
         y = y + printFont.Height
