@@ -125,6 +125,8 @@ Partial Class Form1
                 End If
             End If
 
+            b.Dispose()
+
             ' One blank font line separates the logo from the text below.
             printY = printY + PrintFont.Height
 
@@ -154,11 +156,13 @@ Partial Class Form1
         ' that the receipt font is restored and one extra blank line is added.
         If BarcodeReceipt Then
 
+            PrintFont.Dispose()
             PrintFont = New Font(BarcodeFont1, ReceiptFontSize)
             cm1 = ((DocWidth - ((DocWidth * Hpm) / 100) - (e.Graphics.MeasureString("*" & invoiceid & "*", PrintFont).Width)) / 2)
             e.Graphics.DrawString("*" & invoiceid & "*", PrintFont, Brushes.Black, cm1, printY)
             printY = printY + PrintFont.Height
 
+            PrintFont.Dispose()
             PrintFont = New Font(ReceiptFontName, ReceiptFontSize)
             printY = printY + PrintFont.Height
         End If
@@ -186,9 +190,8 @@ Partial Class Form1
         printY = printY + PrintFont.Height
 
         e.Graphics.DrawString(line8 & register, PrintFont, Brushes.Black, 0, printY)
-        ' The location is right-aligned. The text is measured with an extra space that is not
-        ' drawn, so it ends one space width short of the right edge.
-        cm1 = ((DocWidth - ((DocWidth * Hpm) / 100) - (e.Graphics.MeasureString(line6 & " " & CompanyLocation, PrintFont).Width)))
+        ' The location is right-aligned, so it ends at the right edge.
+        cm1 = ((DocWidth - ((DocWidth * Hpm) / 100) - (e.Graphics.MeasureString(line6 & CompanyLocation, PrintFont).Width)))
         e.Graphics.DrawString(line6 & CompanyLocation, PrintFont, Brushes.Black, cm1, printY)
         printY = printY + PrintFont.Height
 
@@ -329,6 +332,7 @@ Partial Class Form1
 
             e.Graphics.DrawString(endmsg3, PrintFont, Brushes.Black, New Rectangle(0, printY, stringSize.Width, stringSize.Height), cs1)
         End If
+        PrintFont.Dispose()
     End Sub
 
     Private Sub PrintDocument3_QueryPageSettings(sender As System.Object, e As System.Drawing.Printing.QueryPageSettingsEventArgs) Handles PrintDocument3.QueryPageSettings
@@ -439,6 +443,7 @@ Partial Class Form1
         Loop
         printY = printY + PrintFont.Height
         printY = printY + PrintFont.Height
+        PrintFont.Dispose()
 
 
     End Sub
@@ -478,7 +483,7 @@ Partial Class Form1
 
         line1 = "Invoice #: "
         line4 = "Bar Copy"
-        line5 = "Employee"
+        line5 = "Employee: "
 
 
         OpenSetup6()
@@ -543,6 +548,7 @@ Partial Class Form1
         Loop
         printY = printY + PrintFont.Height
         printY = printY + PrintFont.Height
+        PrintFont.Dispose()
 
 
     End Sub

@@ -85,16 +85,20 @@ Partial Class Form1
             createNewInventory.ExecuteNonQuery()
         Catch ex As Exception
         End Try
+        Dim inventoryCopied As Boolean = False
         Try
             ' Must come after the new table exists and before InventoryOld is dropped, since it
             ' reads from one and writes to the other.
             populateNewInventory.ExecuteNonQuery()
+            inventoryCopied = True
         Catch ex As Exception
         End Try
-        Try
-            dropOldInventory.ExecuteNonQuery()
-        Catch ex As Exception
-        End Try
+        If inventoryCopied Then
+            Try
+                dropOldInventory.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+        End If
         Try
             ' The Setup rebuild follows the Inventory one. The two touch different tables, so
             ' their relative order does not change the result.
@@ -105,12 +109,14 @@ Partial Class Form1
             createNewSetup.ExecuteNonQuery()
         Catch ex As Exception
         End Try
+        Dim setupCopied As Boolean = False
         Try
             populateSetup.ExecuteNonQuery()
+            setupCopied = True
         Catch ex As Exception
         End Try
         Try
-            dropOldSetup.ExecuteNonQuery()
+            If setupCopied Then dropOldSetup.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
@@ -166,12 +172,14 @@ Partial Class Form1
             createNewSetup.ExecuteNonQuery()
         Catch ex As Exception
         End Try
+        Dim setupCopied As Boolean = False
         Try
             populateSetup.ExecuteNonQuery()
+            setupCopied = True
         Catch ex As Exception
         End Try
         Try
-            dropOldSetup.ExecuteNonQuery()
+            If setupCopied Then dropOldSetup.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
@@ -184,12 +192,14 @@ Partial Class Form1
             createNewCashbalance.ExecuteNonQuery()
         Catch ex As Exception
         End Try
+        Dim cashBalanceCopied As Boolean = False
         Try
             populateNewCashbalance.ExecuteNonQuery()
+            cashBalanceCopied = True
         Catch ex As Exception
         End Try
         Try
-            dropOldCashbalance.ExecuteNonQuery()
+            If cashBalanceCopied Then dropOldCashbalance.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
@@ -237,12 +247,14 @@ Partial Class Form1
             createNewSetup.ExecuteNonQuery()
         Catch ex As Exception
         End Try
+        Dim setupCopied As Boolean = False
         Try
             populateSetup.ExecuteNonQuery()
+            setupCopied = True
         Catch ex As Exception
         End Try
         Try
-            dropOldSetup.ExecuteNonQuery()
+            If setupCopied Then dropOldSetup.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
@@ -253,14 +265,16 @@ Partial Class Form1
             createNewCashbalance.ExecuteNonQuery()
         Catch ex As Exception
         End Try
+        Dim cashBalanceCopied As Boolean = False
         Try
             ' Uses the same column list as the dbpath variant, so BalanceDate and BalanceAmount
             ' again take their defaults.
             populateNewCashbalance.ExecuteNonQuery()
+            cashBalanceCopied = True
         Catch ex As Exception
         End Try
         Try
-            dropOldCashbalance.ExecuteNonQuery()
+            If cashBalanceCopied Then dropOldCashbalance.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try

@@ -47,7 +47,7 @@ Partial Friend Class Form2
             ' back only when AutoCompleteSetting is True.
             Timer1.Enabled = False
             AutoComplete = False
-            NewID = inputbox1("Please enter the new item ID (to replace """ & OldID & """):", "")
+            NewID = Trim(inputbox1("Please enter the new item ID (to replace """ & OldID & """):", ""))
 
             OpenInventory()
             connection = New SQLiteConnection(SQLConnectionString)
@@ -122,7 +122,7 @@ Partial Friend Class Form2
                         connection = New SQLiteConnection(SQLConnectionString)
                         command = New SQLiteCommand(SqlCommandString, connection)
                         connection.Open()
-                        updateCommand = New SQLiteCommand("UPDATE " & TableString & " SET itemid = @itemid WHERE itemid = @itemid2", connection)
+                        updateCommand = New SQLiteCommand("UPDATE " & TableString & " SET itemid = @itemid WHERE upper(itemid) = @itemid2", connection)
                         updateCommand.Parameters.AddWithValue("@itemid", UCase(NewID))
                         updateCommand.Parameters.AddWithValue("@itemid2", Trim(OldID))
                         updateCommand.ExecuteNonQuery()
@@ -132,7 +132,7 @@ Partial Friend Class Form2
                         connection = New SQLiteConnection(SQLConnectionString)
                         command = New SQLiteCommand(SqlCommandString, connection)
                         connection.Open()
-                        updateCommand2 = New SQLiteCommand("UPDATE " & TableString & " SET itemid = @itemid WHERE itemid = @itemid2", connection)
+                        updateCommand2 = New SQLiteCommand("UPDATE " & TableString & " SET itemid = @itemid WHERE upper(itemid) = @itemid2", connection)
                         updateCommand2.Parameters.AddWithValue("@itemid", UCase(NewID))
                         updateCommand2.Parameters.AddWithValue("@itemid2", Trim(OldID))
                         updateCommand2.ExecuteNonQuery()
@@ -144,7 +144,7 @@ Partial Friend Class Form2
                         connection = New SQLiteConnection(SQLConnectionString)
                         command = New SQLiteCommand(SqlCommandString, connection)
                         connection.Open()
-                        updateCommand3 = New SQLiteCommand("UPDATE " & TableString & " SET itemid = @itemid WHERE itemid = @itemid2", connection)
+                        updateCommand3 = New SQLiteCommand("UPDATE " & TableString & " SET itemid = @itemid WHERE upper(itemid) = @itemid2", connection)
                         updateCommand3.Parameters.AddWithValue("@itemid", UCase(NewID))
                         updateCommand3.Parameters.AddWithValue("@itemid2", Trim(OldID))
                         updateCommand3.ExecuteNonQuery()

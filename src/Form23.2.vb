@@ -25,6 +25,7 @@ Partial Friend Class Form23
 		cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
 		Dim cmd1 As New SQLiteCommand("SELECT * FROM Markup", cn)
 		cn.Open()
+		Try
 		dr1 = cmd1.ExecuteReader()
 
 		' DSN-less ODBC string: the relative Dbq file name rm229.mdb is looked up in DefaultDir
@@ -42,10 +43,10 @@ Partial Friend Class Form23
 		Using da As New OleDbDataAdapter
 			da.Fill(table, recordSet)
 		End Using
+		Dim tx As SQLiteTransaction = cn.BeginTransaction()
 		For Each r As DataRow In table.Rows
-			' A new command is built for each row and disposed by the Using block. No transaction
-			' wraps the loop, so each insert commits on its own. If row 3 of 10 fails, rows 1 and
-			' 2 stay in SQLite.
+			' A new command is built for each row and disposed by the Using block. One transaction
+			' wraps the loop, so if row 3 of 10 fails, rows 1 and 2 do not stay in SQLite.
 			Dim cmds As New SQLiteCommand("INSERT INTO Markup (Class,tax,tax2) VALUES (@Class, @tax, @tax2)", cn)
 			Using cmds
 				cmds.Parameters.AddWithValue("@Class", r("Class"))
@@ -55,6 +56,7 @@ Partial Friend Class Form23
 			End Using
 			k = k + 1
 		Next
+		tx.Commit()
 
 		' Set once, after the loop. With k at 12 before this table and 4 Markup rows copied, it
 		' reads "Status: 16 records copied...".
@@ -63,12 +65,14 @@ Partial Friend Class Form23
 		' Reached only when every insert succeeded. An exception in the loop skips this delete,
 		' and the Access rows stay in place.
 		recordSet = rs1.Execute("DELETE FROM Markup")
-		rs1.Close()
+		Finally
+		If rs1.State <> ADODB.ObjectStateEnum.adStateClosed Then rs1.Close()
+		If dr1 IsNot Nothing Then dr1.Close()
+		cn.Close()
+		End Try
 		recordSet = Nothing
 		cmd = Nothing
 		rs1 = Nothing
-		dr1.Close()
-		cn.Close()
 
 
 		' The MsgBox blocks until the user dismisses it. The next table's copy starts only after
@@ -99,16 +103,13 @@ Partial Friend Class Form23
 		cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
 		Dim cmd1 As New SQLiteCommand("SELECT * FROM Setup", cn)
 		cn.Open()
+		Try
 		dr1 = cmd1.ExecuteReader()
 		' If SQLite Setup has several rows, the dbver of the last one read wins. With no rows,
 		' dbver keeps its initial value.
 		While dr1.Read
 			dbver = dr1("dbver").ToString
 		End While
-		' Runs while dr1 is still open on the same connection. This wipes the existing SQLite
-		' Setup rows, so the copied Access rows replace them rather than adding to them.
-		cmd1 = New SQLiteCommand("DELETE FROM Setup", cn)
-		cmd1.ExecuteNonQuery()
 
 		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 		'Open the Access Database..........
@@ -121,6 +122,10 @@ Partial Friend Class Form23
 		Using da As New OleDbDataAdapter
 			da.Fill(table, recordSet)
 		End Using
+		' Runs while dr1 is still open on the same connection. This wipes the existing SQLite
+		' Setup rows, so the copied Access rows replace them rather than adding to them.
+		cmd1 = New SQLiteCommand("DELETE FROM Setup", cn)
+		cmd1.ExecuteNonQuery()
 		For Each r As DataRow In table.Rows
 			' Every column comes from the Access row except dbver, which carries over the value
 			' read from SQLite above. The SQLite schema version therefore survives the
@@ -185,6 +190,12 @@ Partial Friend Class Form23
 
 		dr1.Close()
 		cn.Close()
+		Catch
+			If dr1 IsNot Nothing Then dr1.Close()
+			If rs1 IsNot Nothing AndAlso rs1.State <> ADODB.ObjectStateEnum.adStateClosed Then rs1.Close()
+			cn.Close()
+			Throw
+		End Try
 
 		' Table 1 of 28. The counter in this text is fixed per method, not computed from k.
 		MsgBox("Table 1 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
@@ -210,6 +221,7 @@ Partial Friend Class Form23
 		cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
 		Dim cmd1 As New SQLiteCommand("SELECT * FROM Supplier", cn)
 		cn.Open()
+		Try
 		dr1 = cmd1.ExecuteReader()
 
 		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
@@ -223,6 +235,7 @@ Partial Friend Class Form23
 		Using da As New OleDbDataAdapter
 			da.Fill(table, recordSet)
 		End Using
+		Dim tx As SQLiteTransaction = cn.BeginTransaction()
 		For Each r As DataRow In table.Rows
 			' Only supplierweb, supplierservice, Comments and supplierid are copied. Any other
 			' SQLite supplier columns are left to their defaults.
@@ -236,6 +249,7 @@ Partial Friend Class Form23
 			End Using
 			k = k + 1
 		Next
+		tx.Commit()
 
 		Label11.Text = "Status: " & k & " records copied..."
 
@@ -247,6 +261,12 @@ Partial Friend Class Form23
 		rs1 = Nothing
 		dr1.Close()
 		cn.Close()
+		Catch
+			If dr1 IsNot Nothing Then dr1.Close()
+			If rs1 IsNot Nothing AndAlso rs1.State <> ADODB.ObjectStateEnum.adStateClosed Then rs1.Close()
+			cn.Close()
+			Throw
+		End Try
 
 
 		' Table 4 of 28, followed by markup as table 5.
@@ -288,11 +308,8 @@ Partial Friend Class Form23
 		cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
 		Dim cmd1 As New SQLiteCommand("SELECT * FROM setup2", cn)
 		cn.Open()
+		Try
 		dr1 = cmd1.ExecuteReader()
-		' Clears SQLite Setup2 before the copy, so running this step twice yields the Access rows
-		' once rather than duplicates.
-		cmd1 = New SQLiteCommand("DELETE FROM Setup2", cn)
-		cmd1.ExecuteNonQuery()
 
 		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 		'Open the Access Database..........
@@ -305,6 +322,10 @@ Partial Friend Class Form23
 		Using da As New OleDbDataAdapter
 			da.Fill(table, recordSet)
 		End Using
+		' Clears SQLite Setup2 before the copy, so running this step twice yields the Access rows
+		' once rather than duplicates.
+		cmd1 = New SQLiteCommand("DELETE FROM Setup2", cn)
+		cmd1.ExecuteNonQuery()
 		For Each r As DataRow In table.Rows
 			' Column names match one-to-one between the two databases. Adding a button slot means
 			' extending the column list, the VALUES list and the parameter calls below together.
@@ -359,6 +380,12 @@ Partial Friend Class Form23
 		rs1 = Nothing
 		dr1.Close()
 		cn.Close()
+		Catch
+			If dr1 IsNot Nothing Then dr1.Close()
+			If rs1 IsNot Nothing AndAlso rs1.State <> ADODB.ObjectStateEnum.adStateClosed Then rs1.Close()
+			cn.Close()
+			Throw
+		End Try
 
 
 		' Table 8 of 28. waitlist follows as table 9.
@@ -386,6 +413,7 @@ Partial Friend Class Form23
 		cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
 		Dim cmd1 As New SQLiteCommand("SELECT * FROM waitlist", cn)
 		cn.Open()
+		Try
 		dr1 = cmd1.ExecuteReader()
 
 		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
@@ -399,6 +427,7 @@ Partial Friend Class Form23
 		Using da As New OleDbDataAdapter
 			da.Fill(table, recordSet)
 		End Using
+		Dim tx As SQLiteTransaction = cn.BeginTransaction()
 		For Each r As DataRow In table.Rows
 			' SQLite waitlist is not cleared first, so any rows already there remain alongside the
 			' copied ones.
@@ -415,18 +444,21 @@ Partial Friend Class Form23
 			End Using
 			k = k + 1
 		Next
+		tx.Commit()
 
 		Label11.Text = "Status: " & k & " records copied..."
 
 		' Skipped if any insert threw, which leaves the Access waiting list intact for another
 		' attempt.
 		recordSet = rs1.Execute("DELETE FROM waitlist")
-		rs1.Close()
+		Finally
+		If rs1.State <> ADODB.ObjectStateEnum.adStateClosed Then rs1.Close()
+		If dr1 IsNot Nothing Then dr1.Close()
+		cn.Close()
+		End Try
 		recordSet = Nothing
 		cmd = Nothing
 		rs1 = Nothing
-		dr1.Close()
-		cn.Close()
 
 
 		MsgBox("Table 9 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")

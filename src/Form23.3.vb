@@ -34,6 +34,7 @@ Partial Friend Class Form23
         myConnection = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;" &
              "Password=rm321")
         Dim sc As New SQLiteCommand("SELECT * FROM modifierbuttons", myConnection)
+        Try
         myConnection.Open()
         reader = sc.ExecuteReader()
 
@@ -57,9 +58,9 @@ Partial Friend Class Form23
             da.Fill(dt, rs)
         End Using
 
-        ' Each row gets its own parameterized INSERT with no surrounding transaction, so every row
-        ' is committed on its own; if one insert throws, the rows before it stay in SQLite and the
-        ' step stops.
+        ' Each row gets its own parameterized INSERT inside one transaction that is committed after
+        ' the loop; if one insert throws, none of the rows stay in SQLite and the step stops.
+        Dim tx As SQLiteTransaction = myConnection.BeginTransaction()
         For Each row In dt.Rows
             com = New SQLiteCommand("INSERT INTO modifierbuttons (Button1,Button2,Button3,Button4,Button5,Button6,Button7,Button8,Button9,Button10) VALUES (@Button1, @Button2, @Button3, @Button4, @Button5, @Button6, @Button7, @Button8, @Button9, @Button10)", myConnection)
             Using com
@@ -81,6 +82,7 @@ Partial Friend Class Form23
             ' throw.
             k = k + 1
         Next
+        tx.Commit()
         ' Set once after the loop, so the label does not change while rows are being inserted.
         Label11.Text = "Status: " & k & " records copied..."
 
@@ -94,6 +96,11 @@ Partial Friend Class Form23
 
         reader.Close()
         myConnection.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            myConnection.Close()
+            If adocn IsNot Nothing AndAlso adocn.State <> ADODB.ObjectStateEnum.adStateClosed Then adocn.Close()
+        End Try
 
         ' The message box blocks until the user dismisses it, so the chain waits here before the
         ' next table is copied.
@@ -119,6 +126,7 @@ Partial Friend Class Form23
         myConnection = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;" &
              "Password=rm321")
         Dim sc As New SQLiteCommand("SELECT * FROM modifiers", myConnection)
+        Try
         myConnection.Open()
         reader = sc.ExecuteReader()
 
@@ -135,6 +143,7 @@ Partial Friend Class Form23
             da.Fill(dt, rs)
         End Using
 
+        Dim tx As SQLiteTransaction = myConnection.BeginTransaction()
         For Each row In dt.Rows
             com = New SQLiteCommand("INSERT INTO modifiers (Modifier,Menu) VALUES (@Modifier, @Menu)", myConnection)
             Using com
@@ -145,6 +154,7 @@ Partial Friend Class Form23
             End Using
             k = k + 1
         Next
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
 
         ' The old modifiers table is emptied only after the loop has finished without an
@@ -157,6 +167,11 @@ Partial Friend Class Form23
 
         reader.Close()
         myConnection.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            myConnection.Close()
+            If adocn IsNot Nothing AndAlso adocn.State <> ADODB.ObjectStateEnum.adStateClosed Then adocn.Close()
+        End Try
 
         MsgBox("Table 11 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
@@ -179,13 +194,9 @@ Partial Friend Class Form23
         myConnection = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;" &
              "Password=rm321")
         Dim sc As New SQLiteCommand("SELECT * FROM submenubuttons", myConnection)
+        Try
         myConnection.Open()
         reader = sc.ExecuteReader()
-
-        ' The DELETE runs on the same SQLite connection before any insert, so the new table holds
-        ' only the rows copied below.
-        sc = New SQLiteCommand("DELETE FROM submenubuttons", myConnection)
-        sc.ExecuteNonQuery()
 
         str = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         adocn.Open(str)
@@ -199,6 +210,10 @@ Partial Friend Class Form23
         Using da
             da.Fill(dt, rs)
         End Using
+        ' The DELETE runs on the same SQLite connection once the Access rows are read and before any
+        ' insert, so the new table holds only the rows copied below.
+        sc = New SQLiteCommand("DELETE FROM submenubuttons", myConnection)
+        sc.ExecuteNonQuery()
 
         For Each row In dt.Rows
             com = New SQLiteCommand("INSERT INTO submenubuttons (Button1,Button2,Button3,Button4,Button5,Button6,Button7,Button8) VALUES (@button1, @button2, @button3, @button4, @button5, @button6, @button7, @button8)", myConnection)
@@ -229,6 +244,11 @@ Partial Friend Class Form23
 
         reader.Close()
         myConnection.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            myConnection.Close()
+            If adocn IsNot Nothing AndAlso adocn.State <> ADODB.ObjectStateEnum.adStateClosed Then adocn.Close()
+        End Try
 
         MsgBox("Table 12 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
@@ -251,6 +271,7 @@ Partial Friend Class Form23
         myConnection = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;" &
              "Password=rm321")
         Dim sc As New SQLiteCommand("SELECT * FROM XCHARGE", myConnection)
+        Try
         myConnection.Open()
         reader = sc.ExecuteReader()
 
@@ -267,6 +288,7 @@ Partial Friend Class Form23
             da.Fill(dt, rs)
         End Using
 
+        Dim tx As SQLiteTransaction = myConnection.BeginTransaction()
         For Each row In dt.Rows
             ' The square brackets quote password as a column identifier; SQLite accepts bracket
             ' quoting.
@@ -280,6 +302,7 @@ Partial Friend Class Form23
             End Using
             k = k + 1
         Next
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
 
         ' Old settings are removed from Access only after every row has been inserted into SQLite.
@@ -291,6 +314,11 @@ Partial Friend Class Form23
 
         reader.Close()
         myConnection.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            myConnection.Close()
+            If adocn IsNot Nothing AndAlso adocn.State <> ADODB.ObjectStateEnum.adStateClosed Then adocn.Close()
+        End Try
 
         MsgBox("Table 13 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
@@ -313,6 +341,7 @@ Partial Friend Class Form23
         myConnection = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;" &
              "Password=rm321")
         Dim sc As New SQLiteCommand("SELECT * FROM Employee", myConnection)
+        Try
         myConnection.Open()
         reader = sc.ExecuteReader()
 
@@ -329,6 +358,7 @@ Partial Friend Class Form23
             da.Fill(dt, rs)
         End Using
 
+        Dim tx As SQLiteTransaction = myConnection.BeginTransaction()
         For Each row In dt.Rows
             ' The 33 columns in the list and the 33 parameters below must stay in the same set; a
             ' name in VALUES with no matching AddWithValue leaves that parameter unbound.
@@ -374,6 +404,7 @@ Partial Friend Class Form23
             End Using
             k = k + 1
         Next
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
 
         ' The Access employee table is cleared only once the whole loop has finished without an
@@ -386,6 +417,11 @@ Partial Friend Class Form23
 
         reader.Close()
         myConnection.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            myConnection.Close()
+            If adocn IsNot Nothing AndAlso adocn.State <> ADODB.ObjectStateEnum.adStateClosed Then adocn.Close()
+        End Try
 
         MsgBox("Table 14 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
@@ -408,6 +444,7 @@ Partial Friend Class Form23
         myConnection = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;" &
              "Password=rm321")
         Dim sc As New SQLiteCommand("SELECT * FROM timeclock", myConnection)
+        Try
         myConnection.Open()
         reader = sc.ExecuteReader()
 
@@ -424,6 +461,7 @@ Partial Friend Class Form23
             da.Fill(dt, rs)
         End Using
 
+        Dim tx As SQLiteTransaction = myConnection.BeginTransaction()
         For Each row In dt.Rows
             ' Date is bracket-quoted so it is read as a column name; each row keeps all three
             ' in/out pairs, and a missing punch that is DBNull in Access is stored as NULL.
@@ -441,6 +479,7 @@ Partial Friend Class Form23
             End Using
             k = k + 1
         Next
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
 
         ' The old time-clock rows are deleted from Access only after all of them have been
@@ -453,6 +492,11 @@ Partial Friend Class Form23
 
         reader.Close()
         myConnection.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            myConnection.Close()
+            If adocn IsNot Nothing AndAlso adocn.State <> ADODB.ObjectStateEnum.adStateClosed Then adocn.Close()
+        End Try
 
         MsgBox("Table 15 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 

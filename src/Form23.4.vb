@@ -8,10 +8,9 @@ Partial Friend Class Form23
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Copies the floor table. It opens the SQLite target and empties its floor table, then reads
-    ''' every floor row from the Access file into a DataTable and inserts each row with all 67
-    ''' columns (t1 to t54 and b1 to b13). Finally it empties the Access floor table and hands
-    ''' control to accounting.
+    ''' Copies the floor table. It reads every floor row from the Access file into a DataTable,
+    ''' then empties the SQLite floor table and inserts each row with all 67 columns (t1 to t54 and
+    ''' b1 to b13). Finally it empties the Access floor table and hands control to accounting.
     ''' </summary>
     Private Sub floor()
 
@@ -31,14 +30,11 @@ Partial Friend Class Form23
         dbcon = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
 
         Dim MyCommand As System.Data.SQLite.SQLiteCommand = New System.Data.SQLite.SQLiteCommand("SELECT * FROM floor", dbcon)
+        Try
         dbcon.Open()
         ' The reader over SELECT * stays open for the whole method and is closed near the end,
         ' just before the SQLite connection.
         lreader = MyCommand.ExecuteReader()
-        ' Clearing the target first means a rerun replaces the floor rows instead of adding a
-        ' second copy. Any floor rows that exist only in SQLite are lost.
-        MyCommand = New System.Data.SQLite.SQLiteCommand("DELETE FROM Floor", dbcon)
-        MyCommand.ExecuteNonQuery()
 
         ' The Access file is named without a folder, and C:\POS is passed as the driver's default
         ' directory.
@@ -54,6 +50,10 @@ Partial Friend Class Form23
         Using da As New OleDbDataAdapter()
             da.Fill(dt, rs)
         End Using
+        ' Clearing the target first means a rerun replaces the floor rows instead of adding a
+        ' second copy. Any floor rows that exist only in SQLite are lost.
+        MyCommand = New System.Data.SQLite.SQLiteCommand("DELETE FROM Floor", dbcon)
+        MyCommand.ExecuteNonQuery()
 
         ' If the Access table is empty the loop never runs and k is unchanged, and SQLite floor
         ' stays empty because it was cleared above.
@@ -156,6 +156,11 @@ Partial Friend Class Form23
         cn = Nothing
         lreader.Close()
         dbcon.Close()
+        Finally
+            If lreader IsNot Nothing Then lreader.Close()
+            dbcon.Close()
+            If cn IsNot Nothing AndAlso cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
+        End Try
 
         ' MsgBox is modal, so the next table does not start until the user dismisses this box. "16
         ' of 28" is fixed text, not computed.
@@ -186,6 +191,7 @@ Partial Friend Class Form23
         dbcon = New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath + "\RM.db3;Password=rm321")
 
         Dim MyCommand As System.Data.SQLite.SQLiteCommand = New System.Data.SQLite.SQLiteCommand("SELECT * FROM accounting", dbcon)
+        Try
         dbcon.Open()
         lreader = MyCommand.ExecuteReader()
 
@@ -199,6 +205,9 @@ Partial Friend Class Form23
             da.Fill(dt, rs)
         End Using
 
+        ' One transaction for the whole table: if an insert throws, none of the rows stay in SQLite
+        ' and the Access rows stay for the next run.
+        Dim tx As System.Data.SQLite.SQLiteTransaction = dbcon.BeginTransaction()
         For Each row As DataRow In dt.Rows
 
             ' Date is written in brackets, an identifier quoting form SQLite accepts, so it is
@@ -219,6 +228,7 @@ Partial Friend Class Form23
             ' 5 accounting rows shows "Status: 17 records copied...".
             k = k + 1
         Next
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
 
         ' As in floor, the source is emptied only once every row is in SQLite, so a failed insert
@@ -232,6 +242,11 @@ Partial Friend Class Form23
         cn = Nothing
         lreader.Close()
         dbcon.Close()
+        Finally
+            If lreader IsNot Nothing Then lreader.Close()
+            dbcon.Close()
+            If cn IsNot Nothing AndAlso cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
+        End Try
 
         MsgBox("Table 17 of 28 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         accountingtemp()
@@ -267,11 +282,8 @@ Partial Friend Class Form23
 
         Dim MyCommand As System.Data.SQLite.SQLiteCommand = New System.Data.SQLite.SQLiteCommand("SELECT * FROM cashbalance", dbcon)
         dbcon.Open()
+        Try
         lreader = MyCommand.ExecuteReader()
-        ' The target is cleared before any Access row is read, so if opening or reading the Access
-        ' file fails, SQLite cashbalance is left empty.
-        MyCommand = New System.Data.SQLite.SQLiteCommand("DELETE FROM cashbalance", dbcon)
-        MyCommand.ExecuteNonQuery()
 
         temppass = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 
@@ -282,6 +294,10 @@ Partial Friend Class Form23
         Using da As New OleDbDataAdapter()
             da.Fill(dt, rs)
         End Using
+        ' The target is cleared only once the Access rows are read, so if opening or reading the
+        ' Access file fails, SQLite cashbalance keeps its rows.
+        MyCommand = New System.Data.SQLite.SQLiteCommand("DELETE FROM cashbalance", dbcon)
+        MyCommand.ExecuteNonQuery()
 
         For Each row As DataRow In dt.Rows
 
@@ -331,6 +347,12 @@ Partial Friend Class Form23
         ' table methods.
         lreader.Close()
         dbcon.Close()
+        Catch
+            If lreader IsNot Nothing Then lreader.Close()
+            If cn IsNot Nothing AndAlso cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
+            dbcon.Close()
+            Throw
+        End Try
 
         MsgBox("Table 19 of 28 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         mainsubmenubuttons()
@@ -356,11 +378,8 @@ Partial Friend Class Form23
 
         Dim MyCommand As System.Data.SQLite.SQLiteCommand = New System.Data.SQLite.SQLiteCommand("SELECT * FROM mainsubmenubuttons", dbcon)
         dbcon.Open()
+        Try
         lreader = MyCommand.ExecuteReader()
-        ' Clearing the target first means the SQLite table ends up holding exactly the Access rows
-        ' after each run.
-        MyCommand = New System.Data.SQLite.SQLiteCommand("DELETE FROM mainsubmenubuttons", dbcon)
-        MyCommand.ExecuteNonQuery()
 
         temppass = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 
@@ -371,6 +390,10 @@ Partial Friend Class Form23
         Using da As New OleDbDataAdapter()
             da.Fill(dt, rs)
         End Using
+        ' Clearing the target first means the SQLite table ends up holding exactly the Access rows
+        ' after each run.
+        MyCommand = New System.Data.SQLite.SQLiteCommand("DELETE FROM mainsubmenubuttons", dbcon)
+        MyCommand.ExecuteNonQuery()
 
         For Each row As DataRow In dt.Rows
 
@@ -405,6 +428,12 @@ Partial Friend Class Form23
         cn = Nothing
         lreader.Close()
         dbcon.Close()
+        Catch
+            If lreader IsNot Nothing Then lreader.Close()
+            If cn IsNot Nothing AndAlso cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
+            dbcon.Close()
+            Throw
+        End Try
 
         ' Like the other confirmations, this box blocks until dismissed, and only then does the
         ' chain continue.

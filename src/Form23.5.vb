@@ -20,6 +20,7 @@ Partial Class Form23
         mycnn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sdr = New SQLiteCommand("SELECT * FROM Refunds", mycnn)
         mycnn.Open()
+        Try
         ' This reader stays open on the same connection through all the inserts and is closed only
         ' just before the connection itself.
         myDR = sdr.ExecuteReader
@@ -37,6 +38,7 @@ Partial Class Form23
             DA.Fill(DT, rs)
         End Using
         Dim MR As DataRow
+        Dim tx As SQLiteTransaction = mycnn.BeginTransaction()
         For Each MR In DT.Rows
             ' A new parameterised command is built for each row. MR("Date") and the other lookups
             ' use the Access column names, so a renamed or missing source column throws at that
@@ -45,12 +47,11 @@ Partial Class Form23
                 insertCmd.Parameters.AddWithValue("@Date", MR("Date"))
                 insertCmd.Parameters.AddWithValue("@Amount", MR("Amount"))
                 insertCmd.Parameters.AddWithValue("@invoiceid", MR("invoiceid"))
-                ' With no transaction, each insert commits on its own, so rows already copied stay
-                ' in SQLite if a later row fails.
                 insertCmd.ExecuteNonQuery()
             End Using
             k += 1
         Next
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         ' Empties the Access Refunds table only after every row has been inserted. Once this
         ' succeeds, a second run of this step finds nothing left to copy from the source.
@@ -61,6 +62,12 @@ Partial Class Form23
         access_cn = Nothing
         myDR.Close()
         mycnn.Close()
+        Catch
+            If myDR IsNot Nothing Then myDR.Close()
+            If access_cn IsNot Nothing AndAlso access_cn.State <> ADODB.ObjectStateEnum.adStateClosed Then access_cn.Close()
+            mycnn.Close()
+            Throw
+        End Try
         ' MsgBox blocks until the user clicks OK, so the copy pauses between tables. The "21 of
         ' 28" is fixed text and is not computed from k.
         MsgBox("Table 21 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Information")
@@ -82,11 +89,8 @@ Partial Class Form23
         mycnn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sdr = New SQLiteCommand("SELECT * FROM setup3", mycnn)
         mycnn.Open()
+        Try
         myDR = sdr.ExecuteReader
-        ' The clear runs before the Access connection is opened. If opening or reading the source
-        ' then fails, setup3 in SQLite is left empty rather than keeping its previous rows.
-        sdr = New SQLiteCommand("DELETE FROM Setup3", mycnn)
-        sdr.ExecuteNonQuery()
         stmt = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         access_cn.Open(stmt)
         rs = access_cn.Execute("SELECT * FROM setup3")
@@ -94,6 +98,10 @@ Partial Class Form23
         Using DA As New OleDbDataAdapter
             DA.Fill(DT, rs)
         End Using
+        ' The clear runs once the Access rows are read. If opening or reading the source fails,
+        ' setup3 in SQLite keeps its previous rows.
+        sdr = New SQLiteCommand("DELETE FROM Setup3", mycnn)
+        sdr.ExecuteNonQuery()
         Dim MR As DataRow
         For Each MR In DT.Rows
             ' menu and page plus bp1 through bp16 are copied one to one. The column list, the
@@ -131,6 +139,12 @@ Partial Class Form23
         access_cn = Nothing
         myDR.Close()
         mycnn.Close()
+        Catch
+            If myDR IsNot Nothing Then myDR.Close()
+            If access_cn IsNot Nothing AndAlso access_cn.State <> ADODB.ObjectStateEnum.adStateClosed Then access_cn.Close()
+            mycnn.Close()
+            Throw
+        End Try
         MsgBox("Table 22 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Information")
         setup4()
     End Sub
@@ -148,11 +162,8 @@ Partial Class Form23
         mycnn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sdr = New SQLiteCommand("SELECT * FROM setup4", mycnn)
         mycnn.Open()
+        Try
         myDR = sdr.ExecuteReader
-        ' Clearing the target first means a rerun replaces the setup4 rows instead of duplicating
-        ' them.
-        sdr = New SQLiteCommand("DELETE FROM Setup4", mycnn)
-        sdr.ExecuteNonQuery()
         stmt = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         access_cn.Open(stmt)
         rs = access_cn.Execute("SELECT * FROM setup4")
@@ -160,6 +171,10 @@ Partial Class Form23
         Using DA As New OleDbDataAdapter
             DA.Fill(DT, rs)
         End Using
+        ' Clearing the target first means a rerun replaces the setup4 rows instead of duplicating
+        ' them.
+        sdr = New SQLiteCommand("DELETE FROM Setup4", mycnn)
+        sdr.ExecuteNonQuery()
         Dim MR As DataRow
         For Each MR In DT.Rows
             ' Twenty-six values per row. A source row lacking any Button column throws at its MR
@@ -202,6 +217,12 @@ Partial Class Form23
         access_cn = Nothing
         myDR.Close()
         mycnn.Close()
+        Catch
+            If myDR IsNot Nothing Then myDR.Close()
+            If access_cn IsNot Nothing AndAlso access_cn.State <> ADODB.ObjectStateEnum.adStateClosed Then access_cn.Close()
+            mycnn.Close()
+            Throw
+        End Try
         MsgBox("Table 23 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Information")
         setup5()
     End Sub
@@ -219,10 +240,8 @@ Partial Class Form23
         mycnn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sdr = New SQLiteCommand("SELECT * FROM setup5", mycnn)
         mycnn.Open()
+        Try
         myDR = sdr.ExecuteReader
-        ' After this delete, only rows that come from the Access table will exist in setup5.
-        sdr = New SQLiteCommand("DELETE FROM Setup5", mycnn)
-        sdr.ExecuteNonQuery()
         stmt = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         access_cn.Open(stmt)
         rs = access_cn.Execute("SELECT * FROM setup5")
@@ -230,6 +249,9 @@ Partial Class Form23
         Using DA As New OleDbDataAdapter
             DA.Fill(DT, rs)
         End Using
+        ' After this delete, only rows that come from the Access table will exist in setup5.
+        sdr = New SQLiteCommand("DELETE FROM Setup5", mycnn)
+        sdr.ExecuteNonQuery()
         Dim MR As DataRow
         For Each MR In DT.Rows
             ' AddWithValue takes its type from the source value, and a DBNull from Access is
@@ -256,6 +278,12 @@ Partial Class Form23
         access_cn = Nothing
         myDR.Close()
         mycnn.Close()
+        Catch
+            If myDR IsNot Nothing Then myDR.Close()
+            If access_cn IsNot Nothing AndAlso access_cn.State <> ADODB.ObjectStateEnum.adStateClosed Then access_cn.Close()
+            mycnn.Close()
+            Throw
+        End Try
         MsgBox("Table 24 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Information")
         setup6()
     End Sub
@@ -273,9 +301,8 @@ Partial Class Form23
         mycnn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sdr = New SQLiteCommand("SELECT * FROM setup6", mycnn)
         mycnn.Open()
+        Try
         myDR = sdr.ExecuteReader
-        sdr = New SQLiteCommand("DELETE FROM Setup6", mycnn)
-        sdr.ExecuteNonQuery()
         stmt = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         access_cn.Open(stmt)
         rs = access_cn.Execute("SELECT * FROM setup6")
@@ -283,6 +310,8 @@ Partial Class Form23
         Using DA As New OleDbDataAdapter
             DA.Fill(DT, rs)
         End Using
+        sdr = New SQLiteCommand("DELETE FROM Setup6", mycnn)
+        sdr.ExecuteNonQuery()
         Dim MR As DataRow
         For Each MR In DT.Rows
             ' ReceiptLogo and the other receipt fields are passed through as whatever objects the
@@ -310,6 +339,12 @@ Partial Class Form23
         access_cn = Nothing
         myDR.Close()
         mycnn.Close()
+        Catch
+            If myDR IsNot Nothing Then myDR.Close()
+            If access_cn IsNot Nothing AndAlso access_cn.State <> ADODB.ObjectStateEnum.adStateClosed Then access_cn.Close()
+            mycnn.Close()
+            Throw
+        End Try
         MsgBox("Table 25 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Information")
         ' After table 25 the chain continues in MerchantWare.
         MerchantWare()
@@ -329,6 +364,7 @@ Partial Class Form23
         mycnn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sdr = New SQLiteCommand("SELECT * FROM Appointments", mycnn)
         mycnn.Open()
+        Try
         myDR = sdr.ExecuteReader
         stmt = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
         access_cn.Open(stmt)
@@ -338,6 +374,7 @@ Partial Class Form23
             DA.Fill(DT, rs)
         End Using
         Dim MR As DataRow
+        Dim tx As SQLiteTransaction = mycnn.BeginTransaction()
         For Each MR In DT.Rows
             ' Both FromTime and FromTime1 are copied along with ToTime, so all three time values
             ' reach the new row unchanged. Date is bracketed as in refunds.
@@ -354,6 +391,7 @@ Partial Class Form23
             End Using
             k += 1
         Next
+        tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         ' As in refunds, the source table is emptied only after the copy loop has finished without
         ' error.
@@ -364,6 +402,12 @@ Partial Class Form23
         access_cn = Nothing
         myDR.Close()
         mycnn.Close()
+        Catch
+            If myDR IsNot Nothing Then myDR.Close()
+            If access_cn IsNot Nothing AndAlso access_cn.State <> ADODB.ObjectStateEnum.adStateClosed Then access_cn.Close()
+            mycnn.Close()
+            Throw
+        End Try
         ' The button and supply-price upgrades run only after the connections are closed and every
         ' table in the chain has been copied. If the copy fails part way, they are skipped.
         UpgradeToNewButtons()

@@ -42,6 +42,7 @@ Partial Friend Class Form23
         ' ODBC connection string for the Access driver. The database file is found through the
         ' given default directory, not through the application folder.
         src = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
+        Try
         Access.Open(src)
         ' Execute returns an ADO Recordset of the source rows, which is consumed only by the
         ' adapter below.
@@ -55,6 +56,7 @@ Partial Friend Class Form23
         End Using
 
         ' loop through each row in MerchantWare and copy into db
+        Dim tx As System.Data.SQLite.SQLiteTransaction = con1.BeginTransaction()
         For Each dtrOW In dt.Rows
             ' A new command is built for each row so it carries only that row's four parameters,
             ' and the Using block disposes it before the next row.
@@ -71,20 +73,23 @@ Partial Friend Class Form23
             End Using
             k += 1
         Next
+        tx.Commit()
         ' Written once after the loop, for example "Status: 12 records copied..." when k has
         ' reached 12.
         Label11.Text = "Status: " + CStr(k) + " records copied..."
         ' The Access table is emptied only after every row has been inserted. If any insert
-        ' throws, the method leaves before this line, so the source keeps all its rows while rows
-        ' already written to SQLite stay there.
+        ' throws, the method leaves before this line, so the source keeps all its rows and none
+        ' stay in SQLite.
         dtr = Access.Execute("DELETE FROM MerchantWare")
 
-        Access.Close()
+        Finally
+        If Access.State = ADODB.ObjectStateEnum.adStateOpen Then Access.Close()
         dtr = Nothing
         adoCommand = Nothing
         Access = Nothing
         SDFReader.Close()
         con1.Close()
+        End Try
         ' MsgBox is modal, so the next table's copy does not start until the user closes this
         ' message.
         MsgBox("Table 26 of 28 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
@@ -123,11 +128,13 @@ Partial Friend Class Form23
         Dim SQLiteCom1 As New System.Data.SQLite.SQLiteCommand("SELECT * FROM Setup", connection)
         Dim dbver As String = Nothing
         connection.Open()
+        Try
         Dim reader As System.Data.SQLite.SQLiteDataReader = SQLiteCom1.ExecuteReader()
         ' With several Setup rows the last row read wins, and with none dbver stays Nothing.
         While reader.Read()
             dbver = reader.Item("dbver").ToString()
         End While
+        reader.Close()
 
         ' Clearing the target Setup table must come after the dbver read above, or the version
         ' would be lost. It also means the source rows replace the target's settings instead of
@@ -192,6 +199,12 @@ Partial Friend Class Form23
         SDFReader.Close()
         con.Close()
         connection.Close()
+        Catch
+            SDFReader.Close()
+            con.Close()
+            connection.Close()
+            Throw
+        End Try
         MsgBox("Table 1 of 36 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         ' Continues the chain. Everything after this call finishes before SetupSDF itself returns,
         ' so the whole compact-file copy runs as one nested call stack.
@@ -214,8 +227,10 @@ Partial Friend Class Form23
         'insert data
         Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
-        ' Rows are read and inserted one at a time while the source reader stays open. No
-        ' transaction is opened, so SQLite commits each insert separately.
+        Try
+        ' Rows are read and inserted one at a time while the source reader stays open, in one
+        ' transaction committed after the loop.
+        Dim tx As System.Data.SQLite.SQLiteTransaction = connection.BeginTransaction()
         While SDFReader.Read()
             ' Date and Time are wrapped in square brackets, which SQLite accepts as identifier
             ' quoting, so both are read as column names.
@@ -233,12 +248,19 @@ Partial Friend Class Form23
             End Using
             k += 1
         End While
+        tx.Commit()
         Label11.Text = "Status: " + CStr(k) + " records copied..."
         ' Source invoices are removed only once the loop has finished without an exception.
         SQLDelete.ExecuteNonQuery()
         SDFReader.Close()
         con.Close()
         connection.Close()
+        Catch
+            SDFReader.Close()
+            con.Close()
+            connection.Close()
+            Throw
+        End Try
         MsgBox("Table 2 of 36 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         inventorySDF()
     End Sub
@@ -260,6 +282,8 @@ Partial Friend Class Form23
         'insert data
         Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
+        Try
+        Dim tx As System.Data.SQLite.SQLiteTransaction = connection.BeginTransaction()
         While SDFReader.Read()
             ' The fourteen columns are copied one to one under the same names. If a column is
             ' missing from the source, the reader's lookup by name throws before this row is
@@ -283,12 +307,19 @@ Partial Friend Class Form23
             End Using
             k += 1
         End While
+        tx.Commit()
         Label11.Text = "Status: " + CStr(k) + " records copied..."
         ' Source inventory is cleared only after every item has been written to SQLite.
         SQLDelete.ExecuteNonQuery()
         SDFReader.Close()
         con.Close()
         connection.Close()
+        Catch
+            SDFReader.Close()
+            con.Close()
+            connection.Close()
+            Throw
+        End Try
         MsgBox("Table 3 of 36 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         supplierSDF()
 
@@ -309,6 +340,8 @@ Partial Friend Class Form23
         'insert data
         Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
+        Try
+        Dim tx As System.Data.SQLite.SQLiteTransaction = connection.BeginTransaction()
         While SDFReader.Read()
             Using cmdInsertRow As New System.Data.SQLite.SQLiteCommand("INSERT INTO supplier (supplierweb,supplierservice,Comments,supplierid) VALUES (@supplierweb, @supplierservice, @Comments, @supplierid)", connection)
                 cmdInsertRow.Parameters.AddWithValue("@supplierweb", SDFReader("supplierweb"))
@@ -320,12 +353,19 @@ Partial Friend Class Form23
             End Using
             k += 1
         End While
+        tx.Commit()
         Label11.Text = "Status: " + CStr(k) + " records copied..."
         ' Runs after the loop, so the source suppliers survive any failed insert.
         SQLDelete.ExecuteNonQuery()
         SDFReader.Close()
         con.Close()
         connection.Close()
+        Catch
+            SDFReader.Close()
+            con.Close()
+            connection.Close()
+            Throw
+        End Try
         MsgBox("Table 4 of 36 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         markupSDF()
     End Sub
@@ -346,6 +386,8 @@ Partial Friend Class Form23
         'insert data
         Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
+        Try
+        Dim tx As System.Data.SQLite.SQLiteTransaction = connection.BeginTransaction()
         While SDFReader.Read()
             Using cmdInsertRow As New System.Data.SQLite.SQLiteCommand("INSERT INTO Markup (Class,tax,tax2) VALUES (@Class, @tax, @tax2)", connection)
                 cmdInsertRow.Parameters.AddWithValue("@Class", SDFReader("Class"))
@@ -356,12 +398,19 @@ Partial Friend Class Form23
             End Using
             k += 1
         End While
+        tx.Commit()
         Label11.Text = "Status: " + CStr(k) + " records copied..."
         ' The source Markup table is emptied only after all its rows have been copied.
         SQLDelete.ExecuteNonQuery()
         SDFReader.Close()
         con.Close()
         connection.Close()
+        Catch
+            SDFReader.Close()
+            con.Close()
+            connection.Close()
+            Throw
+        End Try
         MsgBox("Table 5 of 36 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         customerSDF()
     End Sub
@@ -382,6 +431,7 @@ Partial Friend Class Form23
         'insert data
         Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
+        Try
         ' Runs before any insert, so customers already in SQLite are replaced rather than mixed
         ' with the copied ones.
         Dim SQLDelete1 As New System.Data.SQLite.SQLiteCommand("DELETE FROM Customer", connection)
@@ -419,6 +469,12 @@ Partial Friend Class Form23
         SDFReader.Close()
         con.Close()
         connection.Close()
+        Catch
+            SDFReader.Close()
+            con.Close()
+            connection.Close()
+            Throw
+        End Try
         MsgBox("Table 6 of 36 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         ' Hands off to the next table in the chain once the customer copy and its message are
         ' done.

@@ -156,10 +156,12 @@ Partial Class Form23
         Using da As New System.Data.OleDb.OleDbDataAdapter
             da.Fill(dt, myrecordset)
         End Using
+        Try
+        Dim tx As SQLite.SQLiteTransaction = cn.BeginTransaction()
         For Each row As DataRow In dt.Rows
-            ' With no explicit transaction, SQLite commits each INSERT on its own, so large tables
-            ' copy slowly. Each row item is looked up by column name, and a name missing from the
-            ' old table throws, which stops the method before the delete below.
+            ' The INSERTs share one transaction, committed after the loop, so a failed row leaves
+            ' none of them behind. Each row item is looked up by column name, and a name missing
+            ' from the old table throws, which stops the method before the delete below.
             Using insertqry As New SQLite.SQLiteCommand("INSERT INTO [Cross] (invoiceid,lineid,itemid,qty,price,tax,tax2,customerid) VALUES (@invoiceid, @lineid, @itemid, @qty, @price, @tax, @tax2, @customerid)", cn)
                 insertqry.Parameters.AddWithValue("@invoiceid", row.Item("invoiceid"))
                 insertqry.Parameters.AddWithValue("@lineid", row.Item("lineid"))
@@ -174,6 +176,13 @@ Partial Class Form23
             ' Counts each inserted row toward the shared total.
             k += 1
         Next
+        tx.Commit()
+        Catch
+            reader.Close()
+            cn.Close()
+            connection.Close()
+            Throw
+        End Try
         ' The label is set once, after the loop. The loop runs on the UI thread, so the form does
         ' not repaint while rows are inserted.
         Label11.Text = "Status: " & k & " records copied..."
@@ -211,6 +220,8 @@ Partial Class Form23
         Using da As New System.Data.OleDb.OleDbDataAdapter
             da.Fill(dt, myrecordset)
         End Using
+        Try
+        Dim tx As SQLite.SQLiteTransaction = cn.BeginTransaction()
         For Each row As DataRow In dt.Rows
             ' Work is bracketed in the column list so the name is read as a column. The parameter
             ' name @work matches by name, so the mixed case does not matter.
@@ -242,6 +253,13 @@ Partial Class Form23
             End Using
             k += 1
         Next
+        tx.Commit()
+        Catch
+            reader.Close()
+            cn.Close()
+            connection.Close()
+            Throw
+        End Try
         Label11.Text = "Status: " & k & " records copied..."
         myrecordset = connection.Execute("DELETE FROM Customer")
         connection.Close()
@@ -275,6 +293,8 @@ Partial Class Form23
         Using da As New System.Data.OleDb.OleDbDataAdapter
             da.Fill(dt, myrecordset)
         End Using
+        Try
+        Dim tx As SQLite.SQLiteTransaction = cn.BeginTransaction()
         For Each row As DataRow In dt.Rows
             ' Fourteen columns are listed, and each row of the old table must have all of them by
             ' name or the lookup throws.
@@ -297,6 +317,13 @@ Partial Class Form23
             End Using
             k += 1
         Next
+        tx.Commit()
+        Catch
+            reader.Close()
+            cn.Close()
+            connection.Close()
+            Throw
+        End Try
         Label11.Text = "Status: " & k & " records copied..."
         ' Empties Inventory in the old file only after every insert above has finished.
         myrecordset = connection.Execute("DELETE FROM Inventory")
@@ -329,6 +356,8 @@ Partial Class Form23
         Using da As New System.Data.OleDb.OleDbDataAdapter
             da.Fill(dt, myrecordset)
         End Using
+        Try
+        Dim tx As SQLite.SQLiteTransaction = cn.BeginTransaction()
         For Each row As DataRow In dt.Rows
             ' Date and Time are bracketed so those names are read as column names in the SQLite
             ' statement.
@@ -349,6 +378,13 @@ Partial Class Form23
             End Using
             k += 1
         Next
+        tx.Commit()
+        Catch
+            reader.Close()
+            cn.Close()
+            connection.Close()
+            Throw
+        End Try
         Label11.Text = "Status: " & k & " records copied..."
         ' Clears invoice in the old file only after every row has been inserted.
         myrecordset = connection.Execute("DELETE FROM invoice")

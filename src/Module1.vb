@@ -1411,6 +1411,7 @@ L0:
                     ' is on.
                     If logo <> "none" And FExists(logo) = True And ReceiptLogo = True Then
                         frm6.Image8.Visible = True
+                        If frm6.Image8.Image IsNot Nothing Then frm6.Image8.Image.Dispose()
                         frm6.Image8.Image = Image.FromFile(logo)
                     Else
                         frm6.Image8.Visible = False
@@ -1706,16 +1707,16 @@ L0:
 
 
                 End If
-                ' Tests two-letter windows that start within the first Len-3 characters. For "CC
-                ' Visa" (length 7), positions 1 to 4 are checked and the match at 1 is found.
+                ' Tests two-letter windows that start within the first Len-1 characters. For "CC
+                ' Visa" (length 7), positions 1 to 6 are checked and the match at 1 is found.
                 Dim LenSTR As Integer = 1
-                For LenSTR = 1 To Len(Trim(payment)) - 3
+                For LenSTR = 1 To Len(Trim(payment)) - 1
                     If Trim(UCase(Mid(payment, LenSTR, 2))) = "CC" Then
                         'signature line for a credit card payment
                         frm6.Label13.Text = "X____________________________"
-                        ' Moving the loop variable to Len-2 makes Next step past the upper bound,
+                        ' Moving the loop variable to Len-1 makes Next step past the upper bound,
                         ' so the loop ends after the first match.
-                        LenSTR = Len(Trim(payment)) - 2
+                        LenSTR = Len(Trim(payment)) - 1
                     End If
                 Next
 
@@ -1946,8 +1947,8 @@ L0:
             Dim imagewidthroundup, imageheightroundup As Integer
             Dim retry As Boolean
             ' Logo size converted to twips so it can be compared with the printer's ScaleWidth.
-            h = VB6.PixelsToTwipsY(Image.FromFile(logo).Height)
-            w = VB6.PixelsToTwipsX(Image.FromFile(logo).Width)
+            h = VB6.PixelsToTwipsY(myImage.Height)
+            w = VB6.PixelsToTwipsX(myImage.Width)
             ' wnt is the width left after the Hpm margin. With ScaleWidth 4000 and Hpm 5 it is
             ' 3800, so a 3000-wide logo is centred at (3800-3000)/2 = 400, and a 5000-wide logo is
             ' scaled by 0.76 to 3800.
@@ -1998,6 +1999,7 @@ L0:
                 End Try
 
             Loop
+            myImage.Dispose()
 
 
             ' Moves the print cursor below the logo so the text does not overlap it.
@@ -2060,7 +2062,7 @@ L0:
         currY = SharePrinter.Printer.CurrentY
         SharePrinter.Printer.Print(a2 & register)
         'If available, print location to the right hand corner
-        SharePrinter.Printer.CurrentX = SharePrinter.Printer.ScaleWidth - (SharePrinter.Printer.ScaleWidth * Hpm / 100) - 86 - SharePrinter.Printer.TextWidth(a3 & " " & CompanyLocation)
+        SharePrinter.Printer.CurrentX = SharePrinter.Printer.ScaleWidth - (SharePrinter.Printer.ScaleWidth * Hpm / 100) - 86 - SharePrinter.Printer.TextWidth(a3 & CompanyLocation)
         SharePrinter.Printer.CurrentY = currY
         SharePrinter.Printer.Print(a3 & CompanyLocation)
 
@@ -2117,8 +2119,8 @@ L0:
             Dim scl As Single
             Dim imagewidthroundup, imageheightroundup As Integer
             Dim retry As Boolean
-            h = VB6.PixelsToTwipsY(Image.FromFile(logo).Height)
-            w = VB6.PixelsToTwipsX(Image.FromFile(logo).Width)
+            h = VB6.PixelsToTwipsY(myImage.Height)
+            w = VB6.PixelsToTwipsX(myImage.Width)
             ' Same margin-reduced width and centring rule as in ReceiptHeaderNoKick.
             wnt = SharePrinter.Printer.ScaleWidth - (SharePrinter.Printer.ScaleWidth * Hpm / 100)
             If w <= wnt Then
@@ -2165,6 +2167,7 @@ L0:
                 End Try
 
             Loop
+            myImage.Dispose()
 
 
             SharePrinter.Printer.CurrentY = h1
@@ -2204,7 +2207,7 @@ L0:
         currY = SharePrinter.Printer.CurrentY
         SharePrinter.Printer.Print(a2 & register)
         'If available, print location to the right hand corner
-        SharePrinter.Printer.CurrentX = SharePrinter.Printer.ScaleWidth - (SharePrinter.Printer.ScaleWidth * Hpm / 100) - 86 - SharePrinter.Printer.TextWidth(a3 & " " & CompanyLocation)
+        SharePrinter.Printer.CurrentX = SharePrinter.Printer.ScaleWidth - (SharePrinter.Printer.ScaleWidth * Hpm / 100) - 86 - SharePrinter.Printer.TextWidth(a3 & CompanyLocation)
         SharePrinter.Printer.CurrentY = currY
         SharePrinter.Printer.Print(a3 & CompanyLocation)
 
@@ -2360,7 +2363,7 @@ L0:
         'signature line for a credit card payment
         '*********************************
 
-        For c2 = 1 To Len(Trim(payment)) - 3
+        For c2 = 1 To Len(Trim(payment)) - 1
             ' Same "CC" scan as FinishSale, but here it prints a centred signature line with blank
             ' lines around it.
             If Trim(UCase(Mid(payment, c2, 2))) = "CC" Then
@@ -2368,7 +2371,7 @@ L0:
                 SharePrinter.Printer.CurrentX = ((SharePrinter.Printer.ScaleWidth - (SharePrinter.Printer.ScaleWidth * Hpm / 100) - 86) - SharePrinter.Printer.TextWidth("X____________________________")) / 2
                 SharePrinter.Printer.Print("X____________________________")
                 SharePrinter.Printer.Print()
-                c2 = Len(Trim(payment)) - 2
+                c2 = Len(Trim(payment)) - 1
             End If
         Next
 

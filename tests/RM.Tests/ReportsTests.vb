@@ -113,6 +113,21 @@ Public Class ReportsTests
         w.Close()
     End Sub
 
+    ''' <summary>Reset empties the totals; Print and the Excel export then still run (empty totals as zero), the timer left running.</summary>
+    <Fact>
+    Public Sub Form13_CloseRegister_PrintAfterReset()
+        Start(Shop)
+        RM.My.MyProject.Forms.Form1.mr_Click(Nothing, EventArgs.Empty)
+        Dim f = RM.My.MyProject.Forms.Form13
+        FormsCTestData.Click(f.Button5)
+        Assert.Equal("", f.Text8.Text)
+        Dim shown = FormsCTestData.DialogsShownBy(Sub() FormsCTestData.Click(f.Button4))
+        Assert.True(f.Timer1.Enabled, String.Join(",", shown))
+        FormsCTestData.Click(f.Button9)
+        Assert.Equal(FormatNumber(0, 2), CStr(Sheet().Cells(6, 2).Formula))
+        f.Close()
+    End Sub
+
     ''' <summary>Profit per invoice: sale price less tax, less supply cost; an empty date is refused.</summary>
     <Fact>
     Public Sub Form28_ProfitReport_FromTodaysSale()
@@ -242,6 +257,25 @@ Public Class ReportsTests
         End Using
     End Sub
 
+    ''' <summary>Two calls; the second row chosen, Pckp/Dlvry pressed twice opens that call's number both times.</summary>
+    <Fact>
+    Public Sub CallerID_PickupPressedTwice_KeepsTheChosenCall()
+        Start()
+        Using f As New RM.CallerID()
+            f.DataGridView1.ColumnCount = 5
+            For Each number In {"555-0101", "555-0202"}
+                f.GetType().GetMethod("AddCIDNumber", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {number})
+            Next
+            f.DataGridView1.CurrentCell = f.DataGridView1.Item(0, 1)
+            f.GetType().GetMethod("DataGridView1_CellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.DataGridView1, New DataGridViewCellEventArgs(0, 1)})
+            For press = 1 To 2
+                FormsCTestData.Click(f.Button3)
+                Assert.Equal("555-0202", RM.My.MyProject.Forms.Form55.Text3.Text)
+            Next
+            RM.My.MyProject.Forms.Form55.Close()
+        End Using
+    End Sub
+
     ''' <summary>
     ''' The 2.3 import reads rm.sdf through the SQL CE stand-in and copies it table by table; this
     ''' old file ends after [Cross], so the chain stops at Appointments, before the restart.
@@ -304,6 +338,53 @@ Public Class ReportsTests
         SQLiteConnection.ClearAllPools()
         Assert.Contains("setup6", stopped.InnerException.Message)
         Assert.Equal({"DRINKS|1|COLA|TEA"}, FormsCTestData.Rows("SELECT Menu, Page, Bp17, Bp24 FROM Setup5"))
+        For Each copy In Directory.GetFiles(Application.StartupPath, "rmSDF_Upgrade_*.sdf").Concat({sdf})
+            File.Delete(copy)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The 2.29 import reads rm229.mdb through the Access ODBC driver, which isn't here, so each
+    ''' step stops at the open: the settings, button pages and floor plan stay as they were.
+    ''' </summary>
+    <Fact>
+    Public Sub Form23_UpgradeFrom229_OldDatabaseUnreadable_KeepsTheSettings()
+        Start("INSERT INTO Setup2 (Menu, Page, bp1) VALUES ('DRINKS', 1, 'COLA')", "INSERT INTO Setup3 (Menu, Page, Bp1) VALUES ('DRINKS', 1, 'TEA')")
+        Dim f = RM.My.MyProject.Forms.Form23
+        For Each [step] In {"setup", "setup2", "setup3", "floor"}
+            Assert.Throws(Of TargetInvocationException)(Sub() f.GetType().GetMethod([step], BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, Nothing))
+        Next
+        SQLiteConnection.ClearAllPools()
+        Assert.Equal({"Your Company's Name Goes Here|DRINKS|COLA|TEA|1"}, FormsCTestData.Rows("SELECT CompanyName, (SELECT Menu || '|' || bp1 FROM Setup2), (SELECT Bp1 FROM Setup3), (SELECT COUNT(*) FROM Floor) FROM Setup"))
+    End Sub
+
+    ''' <summary>
+    ''' A coupon row without a code stops the 2.3 import at CouponClass: the row copied before it
+    ''' is taken back out of RM.db3 and rm.sdf is free again, so the user can mend the row and
+    ''' import once more without copying the first row twice.
+    ''' </summary>
+    <Fact>
+    Public Sub Form23_UpgradeFrom23_AFailedTableLeavesNoHalfCopy()
+        Dim sdf = Path.Combine(Application.StartupPath, "rm.sdf")
+        FormsCTestData.MakePlainDatabase()
+        File.Copy(Path.Combine(Application.StartupPath, "RM.db3"), sdf, True)
+        Using cn As New SQLiteConnection("Data Source=" & sdf)
+            cn.Open()
+            Call New SQLiteCommand("DROP TABLE CouponClass; CREATE TABLE CouponClass (cpncode, Class); INSERT INTO CouponClass VALUES ('SPRING', 'CAKES'), (NULL, 'BREAD')", cn).ExecuteNonQuery()
+        End Using
+        Start()
+        RM.Module1.UpgradeFrom = 23
+        Dialogs.Press(Of RM.Form44)("Button9")
+        Dialogs.Clock.Start()
+        Dim stopped = Assert.Throws(Of TargetInvocationException)(Sub() RM.My.MyProject.Forms.Form23.GetType().GetMethod("Button25_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(RM.My.MyProject.Forms.Form23, {Nothing, EventArgs.Empty}))
+        Dialogs.Clock.Stop()
+        Assert.Contains("CouponClass.cpncode", stopped.InnerException.Message)
+        Assert.Equal(0L, CLng(FormsCTestData.Scalar("SELECT COUNT(*) FROM CouponClass")))
+        Using cn As New SQLiteConnection("Data Source=" & sdf & ";Default Timeout=1")
+            cn.Open()
+            Assert.Equal(1, New SQLiteCommand("UPDATE CouponClass SET cpncode = 'FALL' WHERE cpncode IS NULL", cn).ExecuteNonQuery())
+        End Using
+        SQLiteConnection.ClearAllPools()
         For Each copy In Directory.GetFiles(Application.StartupPath, "rmSDF_Upgrade_*.sdf").Concat({sdf})
             File.Delete(copy)
         Next
