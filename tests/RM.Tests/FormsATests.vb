@@ -244,14 +244,7 @@ Public Class FormsATests
     <Fact>
     Public Sub Form21_MergeProfiles_FoldsTheNewerIntoTheOlder()
         FreshStart("INSERT INTO Customer (CustomerID, FName, LName, cell, email, home) VALUES (1, 'Ann', 'Lee', '555-0101', 'ann@old.com;', 'none'), (2, 'Ann', 'Lee', '555-0202', 'ann@new.com;', '555-0303')")
-        RM.My.MyProject.Forms.Form1.ci_Click(Nothing, EventArgs.Empty)
-        Using dialogs As New DialogsTests()
-            dialogs.Press(Of RM.Form44)("Button9")
-            dialogs.Type(Of RM.Form43)("1")
-            dialogs.Type(Of RM.Form43)("2")
-            dialogs.Clock.Start()
-            FormsCTestData.Click(RM.My.MyProject.Forms.Form21.Button2)
-        End Using
+        MergeProfiles1Into2()
         Assert.Equal({"1|555-0303|555-0202|ann@new.com;ann@old.com;|555-0101"}, FormsCTestData.Rows("SELECT CustomerID, home, cell, email, comment2 FROM Customer WHERE CustomerID > 0"))
     End Sub
 
@@ -261,6 +254,12 @@ Public Class FormsATests
     <Fact>
     Public Sub Form21_MergeProfiles_WithNoOlderProfile_KeepsTheNewer()
         FreshStart("INSERT INTO Customer (CustomerID, FName, LName, cell, email, home) VALUES (2, 'Ann', 'Lee', '555-0202', 'ann@new.com;', '555-0303')")
+        MergeProfiles1Into2()
+        Assert.Equal({"2|Ann|Lee|555-0202"}, FormsCTestData.Rows("SELECT CustomerID, FName, LName, cell FROM Customer WHERE CustomerID > 0"))
+    End Sub
+
+    ''' <summary>Customer Info, Merge Profiles, Yes: older id 1, newer id 2.</summary>
+    Private Shared Sub MergeProfiles1Into2()
         RM.My.MyProject.Forms.Form1.ci_Click(Nothing, EventArgs.Empty)
         Using dialogs As New DialogsTests()
             dialogs.Press(Of RM.Form44)("Button9")
@@ -269,7 +268,6 @@ Public Class FormsATests
             dialogs.Clock.Start()
             FormsCTestData.Click(RM.My.MyProject.Forms.Form21.Button2)
         End Using
-        Assert.Equal({"2|Ann|Lee|555-0202"}, FormsCTestData.Rows("SELECT CustomerID, FName, LName, cell FROM Customer WHERE CustomerID > 0"))
     End Sub
 
     ''' <summary>

@@ -295,11 +295,7 @@ Public Class ReportsTests
                 "CREATE TABLE Customer (customerid, FName, Lname, mi, Address, city, State, Zip, Country, home, Cell, work, Email, birthdate, Picture, Comments, comment2, comment3, specialssent);" &
                 "CREATE TABLE [Cross] (invoiceid, lineid, itemid, qty, price, tax, tax2, customerid); INSERT INTO [Cross] VALUES (101, 1, 'C3', 1, 6, 6, 0, 0)", cn).ExecuteNonQuery()
         End Using
-        RM.Module1.UpgradeFrom = 23
-        Dialogs.Press(Of RM.Form44)("Button9")
-        Dialogs.Clock.Start()
-        Dim stopped = Assert.Throws(Of TargetInvocationException)(Sub() RM.My.MyProject.Forms.Form23.GetType().GetMethod("Button25_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(RM.My.MyProject.Forms.Form23, {Nothing, EventArgs.Empty}))
-        Dialogs.Clock.Stop()
+        Dim stopped = ImportFrom23UntilItStops()
         SQLiteConnection.ClearAllPools()
         Assert.Contains("Appointments", stopped.InnerException.Message)
         ' The notice that it may take long, then "Table n of 36" for the seven tables copied.
@@ -330,11 +326,7 @@ Public Class ReportsTests
             Call New SQLiteCommand("DROP TABLE Setup6; INSERT INTO Setup5 (Menu, Page, Bp17, Bp24) VALUES ('DRINKS', 1, 'COLA', 'TEA')", cn).ExecuteNonQuery()
         End Using
         Start()
-        RM.Module1.UpgradeFrom = 23
-        Dialogs.Press(Of RM.Form44)("Button9")
-        Dialogs.Clock.Start()
-        Dim stopped = Assert.Throws(Of TargetInvocationException)(Sub() RM.My.MyProject.Forms.Form23.GetType().GetMethod("Button25_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(RM.My.MyProject.Forms.Form23, {Nothing, EventArgs.Empty}))
-        Dialogs.Clock.Stop()
+        Dim stopped = ImportFrom23UntilItStops()
         SQLiteConnection.ClearAllPools()
         Assert.Contains("setup6", stopped.InnerException.Message)
         Assert.Equal({"DRINKS|1|COLA|TEA"}, FormsCTestData.Rows("SELECT Menu, Page, Bp17, Bp24 FROM Setup5"))
@@ -373,11 +365,7 @@ Public Class ReportsTests
             Call New SQLiteCommand("DROP TABLE CouponClass; CREATE TABLE CouponClass (cpncode, Class); INSERT INTO CouponClass VALUES ('SPRING', 'CAKES'), (NULL, 'BREAD')", cn).ExecuteNonQuery()
         End Using
         Start()
-        RM.Module1.UpgradeFrom = 23
-        Dialogs.Press(Of RM.Form44)("Button9")
-        Dialogs.Clock.Start()
-        Dim stopped = Assert.Throws(Of TargetInvocationException)(Sub() RM.My.MyProject.Forms.Form23.GetType().GetMethod("Button25_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(RM.My.MyProject.Forms.Form23, {Nothing, EventArgs.Empty}))
-        Dialogs.Clock.Stop()
+        Dim stopped = ImportFrom23UntilItStops()
         Assert.Contains("CouponClass.cpncode", stopped.InnerException.Message)
         Assert.Equal(0L, CLng(FormsCTestData.Scalar("SELECT COUNT(*) FROM CouponClass")))
         Using cn As New SQLiteConnection("Data Source=" & sdf & ";Default Timeout=1")
@@ -389,5 +377,15 @@ Public Class ReportsTests
             File.Delete(copy)
         Next
     End Sub
+
+    ''' <summary>Upgrade from 2.3, Yes to its question: runs the import until a step throws, and returns that.</summary>
+    Private Function ImportFrom23UntilItStops() As TargetInvocationException
+        RM.Module1.UpgradeFrom = 23
+        Dialogs.Press(Of RM.Form44)("Button9")
+        Dialogs.Clock.Start()
+        Dim stopped = Assert.Throws(Of TargetInvocationException)(Sub() RM.My.MyProject.Forms.Form23.GetType().GetMethod("Button25_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(RM.My.MyProject.Forms.Form23, {Nothing, EventArgs.Empty}))
+        Dialogs.Clock.Stop()
+        Return stopped
+    End Function
 
 End Class
