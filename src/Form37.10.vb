@@ -86,17 +86,20 @@ Partial Friend Class Form37
                 ' Three-step swap through 0. With current 5 and previous 3, row 5 becomes 0, then
                 ' row 3 becomes 5, then row 0 becomes 3. Setting 5 straight to 3 would leave two
                 ' rows at 3, and the next update could not tell them apart.
-                Dim UpdCmd As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", cn)
+                Dim UpdCmd As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", cn)
+                UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 UpdCmd.Parameters.AddWithValue("@TempButtonOrder", 0)
                 UpdCmd.Parameters.AddWithValue("@CurrentButtonOrder", ButtonOrderValue)
                 UpdCmd.ExecuteNonQuery()
-                UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", cn)
+                UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", cn)
+                UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 UpdCmd.Parameters.AddWithValue("@NewButtonOrder", ButtonOrderValue)
                 UpdCmd.Parameters.AddWithValue("@PreviousButtonOrder", PreviousButtonOrderValue)
                 UpdCmd.ExecuteNonQuery()
-                ' This step moves every row sitting at 0 to the previous value. It relies on 0
+                ' This step moves every row of the submenu sitting at 0 to the previous value. It relies on 0
                 ' being free when the swap starts, so that only the parked row is affected.
-                UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", cn)
+                UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", cn)
+                UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 UpdCmd.Parameters.AddWithValue("@NewButtonOrder", PreviousButtonOrderValue)
                 UpdCmd.Parameters.AddWithValue("@TempButtonOrder", 0)
                 UpdCmd.ExecuteNonQuery()
@@ -153,15 +156,18 @@ Partial Friend Class Form37
             ' The swap happens only when a predecessor exists, so a click on the first button
             ' changes nothing in the table.
             If PreviousButtonOrderValue <> 0 Then
-                Dim UpdCmd As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", cn)
+                Dim UpdCmd As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", cn)
+                UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 UpdCmd.Parameters.AddWithValue("@TempButtonOrder", 0)
                 UpdCmd.Parameters.AddWithValue("@CurrentButtonOrder", ButtonOrderValue)
                 UpdCmd.ExecuteNonQuery()
-                UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", cn)
+                UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", cn)
+                UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 UpdCmd.Parameters.AddWithValue("@NewButtonOrder", ButtonOrderValue)
                 UpdCmd.Parameters.AddWithValue("@PreviousButtonOrder", PreviousButtonOrderValue)
                 UpdCmd.ExecuteNonQuery()
-                UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", cn)
+                UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", cn)
+                UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 UpdCmd.Parameters.AddWithValue("@NewButtonOrder", PreviousButtonOrderValue)
                 UpdCmd.Parameters.AddWithValue("@TempButtonOrder", 0)
                 UpdCmd.ExecuteNonQuery()
@@ -217,15 +223,18 @@ Partial Friend Class Form37
             ' Example: with orders 2, 7 and 9 and this button at 7, the previous order is 2. After
             ' the swap this button holds 2 and the other holds 7.
             If PreviousButtonOrderValue <> 0 Then
-                Dim UpdCmd As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", cn)
+                Dim UpdCmd As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", cn)
+                UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 UpdCmd.Parameters.AddWithValue("@TempButtonOrder", 0)
                 UpdCmd.Parameters.AddWithValue("@CurrentButtonOrder", ButtonOrderValue)
                 UpdCmd.ExecuteNonQuery()
-                UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", cn)
+                UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", cn)
+                UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 UpdCmd.Parameters.AddWithValue("@NewButtonOrder", ButtonOrderValue)
                 UpdCmd.Parameters.AddWithValue("@PreviousButtonOrder", PreviousButtonOrderValue)
                 UpdCmd.ExecuteNonQuery()
-                UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", cn)
+                UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", cn)
+                UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 UpdCmd.Parameters.AddWithValue("@NewButtonOrder", PreviousButtonOrderValue)
                 UpdCmd.Parameters.AddWithValue("@TempButtonOrder", 0)
                 UpdCmd.ExecuteNonQuery()
@@ -277,15 +286,18 @@ Partial Friend Class Form37
             ' The three updates run one after another on the same open connection, and their order
             ' is fixed: park, shift the neighbour, then unpark.
             If PreviousButtonOrderValue <> 0 Then
-                Dim UpdCmd As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", cn)
+                Dim UpdCmd As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", cn)
+                UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 UpdCmd.Parameters.AddWithValue("@TempButtonOrder", 0)
                 UpdCmd.Parameters.AddWithValue("@CurrentButtonOrder", ButtonOrderValue)
                 UpdCmd.ExecuteNonQuery()
-                UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", cn)
+                UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", cn)
+                UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 UpdCmd.Parameters.AddWithValue("@NewButtonOrder", ButtonOrderValue)
                 UpdCmd.Parameters.AddWithValue("@PreviousButtonOrder", PreviousButtonOrderValue)
                 UpdCmd.ExecuteNonQuery()
-                UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", cn)
+                UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", cn)
+                UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 UpdCmd.Parameters.AddWithValue("@NewButtonOrder", PreviousButtonOrderValue)
                 UpdCmd.Parameters.AddWithValue("@TempButtonOrder", 0)
                 UpdCmd.ExecuteNonQuery()
@@ -338,15 +350,18 @@ Partial Friend Class Form37
             ' Example: current 4 and previous 3 give row 4 → 0, row 3 → 4, then row 0 → 3, so
             ' adjacent orders simply trade places.
             If PreviousButtonOrderValue <> 0 Then
-                Dim UpdCmd As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", cn)
+                Dim UpdCmd As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", cn)
+                UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 UpdCmd.Parameters.AddWithValue("@TempButtonOrder", 0)
                 UpdCmd.Parameters.AddWithValue("@CurrentButtonOrder", ButtonOrderValue)
                 UpdCmd.ExecuteNonQuery()
-                UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", cn)
+                UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", cn)
+                UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 UpdCmd.Parameters.AddWithValue("@NewButtonOrder", ButtonOrderValue)
                 UpdCmd.Parameters.AddWithValue("@PreviousButtonOrder", PreviousButtonOrderValue)
                 UpdCmd.ExecuteNonQuery()
-                UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", cn)
+                UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", cn)
+                UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 UpdCmd.Parameters.AddWithValue("@NewButtonOrder", PreviousButtonOrderValue)
                 UpdCmd.Parameters.AddWithValue("@TempButtonOrder", 0)
                 UpdCmd.ExecuteNonQuery()
@@ -404,17 +419,20 @@ Partial Friend Class Form37
         If NextButtonOrderValue <> 0 Then
             ' Example: current 2 and next 6 give row 2 → 0, then row 6 → 2, then row 0 → 6. The
             ' two buttons trade places while every other order stays as it was.
-            Dim UpdCmd As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", cn)
+            Dim UpdCmd As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", cn)
+            UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             UpdCmd.Parameters.AddWithValue("@TempButtonOrder", 0)
             UpdCmd.Parameters.AddWithValue("@CurrentButtonOrder", ButtonOrderValue)
             UpdCmd.ExecuteNonQuery()
-            UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", cn)
+            UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", cn)
+            UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             UpdCmd.Parameters.AddWithValue("@NewButtonOrder", ButtonOrderValue)
             UpdCmd.Parameters.AddWithValue("@NextButtonOrder", NextButtonOrderValue)
             UpdCmd.ExecuteNonQuery()
             ' The parked row leaves 0 only in this step, so 0 is free again once the handler
             ' finishes.
-            UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", cn)
+            UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", cn)
+            UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             UpdCmd.Parameters.AddWithValue("@NewButtonOrder", NextButtonOrderValue)
             UpdCmd.Parameters.AddWithValue("@TempButtonOrder", 0)
             UpdCmd.ExecuteNonQuery()
@@ -465,15 +483,18 @@ Partial Friend Class Form37
         ' Example: with orders 1, 2 and 3 and this button at 3, MIN finds nothing, the value is 0
         ' and nothing is updated.
         If NextButtonOrderValue <> 0 Then
-            Dim UpdCmd As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", cn)
+            Dim UpdCmd As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", cn)
+            UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             UpdCmd.Parameters.AddWithValue("@TempButtonOrder", 0)
             UpdCmd.Parameters.AddWithValue("@CurrentButtonOrder", ButtonOrderValue)
             UpdCmd.ExecuteNonQuery()
-            UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", cn)
+            UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", cn)
+            UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             UpdCmd.Parameters.AddWithValue("@NewButtonOrder", ButtonOrderValue)
             UpdCmd.Parameters.AddWithValue("@NextButtonOrder", NextButtonOrderValue)
             UpdCmd.ExecuteNonQuery()
-            UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", cn)
+            UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", cn)
+            UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             UpdCmd.Parameters.AddWithValue("@NewButtonOrder", NextButtonOrderValue)
             UpdCmd.Parameters.AddWithValue("@TempButtonOrder", 0)
             UpdCmd.ExecuteNonQuery()
@@ -523,15 +544,18 @@ Partial Friend Class Form37
         ' Only a real successor leads to the swap. The 0 from a NULL result means the button is
         ' last.
         If NextButtonOrderValue <> 0 Then
-            Dim UpdCmd As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", cn)
+            Dim UpdCmd As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", cn)
+            UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             UpdCmd.Parameters.AddWithValue("@TempButtonOrder", 0)
             UpdCmd.Parameters.AddWithValue("@CurrentButtonOrder", ButtonOrderValue)
             UpdCmd.ExecuteNonQuery()
-            UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", cn)
+            UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", cn)
+            UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             UpdCmd.Parameters.AddWithValue("@NewButtonOrder", ButtonOrderValue)
             UpdCmd.Parameters.AddWithValue("@NextButtonOrder", NextButtonOrderValue)
             UpdCmd.ExecuteNonQuery()
-            UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", cn)
+            UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", cn)
+            UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             UpdCmd.Parameters.AddWithValue("@NewButtonOrder", NextButtonOrderValue)
             UpdCmd.Parameters.AddWithValue("@TempButtonOrder", 0)
             UpdCmd.ExecuteNonQuery()
@@ -582,15 +606,18 @@ Partial Friend Class Form37
         ' Example: current 5 and next 8 give row 5 → 0, then row 8 → 5, then row 0 → 8. The
         ' parking step keeps the two updates from colliding on the same value.
         If NextButtonOrderValue <> 0 Then
-            Dim UpdCmd As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", cn)
+            Dim UpdCmd As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", cn)
+            UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             UpdCmd.Parameters.AddWithValue("@TempButtonOrder", 0)
             UpdCmd.Parameters.AddWithValue("@CurrentButtonOrder", ButtonOrderValue)
             UpdCmd.ExecuteNonQuery()
-            UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", cn)
+            UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", cn)
+            UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             UpdCmd.Parameters.AddWithValue("@NewButtonOrder", ButtonOrderValue)
             UpdCmd.Parameters.AddWithValue("@NextButtonOrder", NextButtonOrderValue)
             UpdCmd.ExecuteNonQuery()
-            UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", cn)
+            UpdCmd = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", cn)
+            UpdCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             UpdCmd.Parameters.AddWithValue("@NewButtonOrder", NextButtonOrderValue)
             UpdCmd.Parameters.AddWithValue("@TempButtonOrder", 0)
             UpdCmd.ExecuteNonQuery()
