@@ -100,21 +100,24 @@ Partial Friend Class Form37
         ' the moved row is the only one at 0, which lets the third step find it again. Running the
         ' second step first would leave two rows sharing the current order with no way to tell
         ' them apart.
-        Dim Cmd3 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", Con)
+        Dim Cmd3 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", Con)
+        Cmd3.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd3.Parameters.AddWithValue("@TempButtonOrder", 0)
         Cmd3.Parameters.AddWithValue("@CurrentButtonOrder", qCurrentButtonOrder)
         Cmd3.ExecuteNonQuery()
 
         ' The neighbour takes the moved button's old order, which is free because that row is
         ' parked at 0.
-        Dim Cmd4 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", Con)
+        Dim Cmd4 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", Con)
+        Cmd4.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd4.Parameters.AddWithValue("@NewButtonOrder", qCurrentButtonOrder)
         Cmd4.Parameters.AddWithValue("@NextButtonOrder", qPreviousButtonOrder)
         Cmd4.ExecuteNonQuery()
 
         ' The parked row takes the neighbour's old order, which completes the swap and leaves 0
         ' unused again.
-        Dim Cmd5 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", Con)
+        Dim Cmd5 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", Con)
+        Cmd5.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd5.Parameters.AddWithValue("@NewButtonOrder", qPreviousButtonOrder)
         Cmd5.Parameters.AddWithValue("@TempButtonOrder", 0)
         Cmd5.ExecuteNonQuery()
@@ -538,6 +541,8 @@ getout:
                     ' depends on the file staying at that location.
                     qButtonPicture = .FileName
 
+                Else
+                    Exit Sub
                 End If
             End With
 
@@ -554,7 +559,7 @@ getout:
             Cmd.Parameters.AddWithValue("@ButtonPicture", Trim(qButtonPicture))
             Cmd.Parameters.AddWithValue("@ButtonName", Trim(ButtonName1))
             Con.Open()
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
             Con.Close()
             ' Redraws the buttons after the connection closes, so the new picture path is picked
             ' up.
