@@ -523,9 +523,9 @@ Partial Class Form37
 
 
         Do While reader.Read()
-            ' Every row is counted, including "none" rows, so positions line up with pages of
-            ' eight raw rows.
-            RecordCount = RecordCount + 1
+            ' Only rows not named "none" are counted, so positions line up with pages of eight
+            ' placed buttons.
+            If Trim(LCase(reader("ButtonName").ToString())) <> "none" Then RecordCount = RecordCount + 1
             If FoundButtonName Then
                 If FillEmptyButtons = False Then
                     ' Hiding happens only when the first row after the marker arrives. If
@@ -747,9 +747,9 @@ Partial Class Form37
 
 
         Do While ButtonReader.Read()
-            ' "none" rows are counted too, so page boundaries are raw row positions, matching how
-            ' RefreshQuickButtons consumed rows.
-            RecordCount = RecordCount + 1
+            ' Only rows not named "none" are counted, so page boundaries fall every 17 placed
+            ' buttons, matching how RefreshQuickButtons consumed rows.
+            If Trim(LCase(ButtonReader("ButtonName").ToString())) <> "none" Then RecordCount = RecordCount + 1
             If FoundStartButton Then
                 ' Clearing is delayed until a row exists past the marker. On the last page nothing
                 ' is hidden and the current buttons remain.
