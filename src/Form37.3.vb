@@ -98,6 +98,7 @@ Partial Friend Class Form37
                     RefreshQuickButtnosOnly()
                     MsgBox("The button was added successfully.", MsgBoxStyle.Information, "Success")
                 Else
+                    SQLconnect.Close()
                     MsgBox("This button name was already used and this button already exists either in this or another sub-menu." & vbCrLf & "If you must use the same button and the same button name in multiple menus, you need to consider that your button is not for an item under such circumstances, but for a modifier." & vbCrLf & "Please watch our video tutorials and read our knowledge-base to learn what modifiers are and how to create and use them.", MsgBoxStyle.Critical, "Error")
                 End If
             Else
