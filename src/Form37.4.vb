@@ -551,23 +551,25 @@ Partial Class Form37
                 Exit While
             End While
 
-            ' Rows are deleted by ButtonOrder, not by name, so every row holding that order is
-            ' removed.
-            Dim deleteCommand As New SQLite.SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", databaseConnection)
-            deleteCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
-            deleteCommand.ExecuteReader()
+            If myReader.HasRows Then
+                ' Rows are deleted by ButtonOrder, not by name, so every row holding that order is
+                ' removed.
+                Dim deleteCommand As New SQLite.SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", databaseConnection)
+                deleteCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
+                deleteCommand.ExecuteReader()
 
-            ' QuickButtons rows are matched on the caption as shown, without Trim, unlike the
-            ' lookup above.
-            deleteCommand = New SQLite.SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", databaseConnection)
-            deleteCommand.Parameters.AddWithValue("@SubMenu", sSubMenuName)
-            deleteCommand.ExecuteReader()
+                ' QuickButtons rows are matched on the caption as shown, without Trim, unlike the
+                ' lookup above.
+                deleteCommand = New SQLite.SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", databaseConnection)
+                deleteCommand.Parameters.AddWithValue("@SubMenu", sSubMenuName)
+                deleteCommand.ExecuteReader()
 
-            ' Worked case with orders 1 to 5 and order 3 deleted: rows 4 and 5 become 3 and 4,
-            ' giving 1, 2, 3 and 4 with no gap.
-            Dim updateCommand As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", databaseConnection)
-            updateCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
-            updateCommand.ExecuteReader()
+                ' Worked case with orders 1 to 5 and order 3 deleted: rows 4 and 5 become 3 and 4,
+                ' giving 1, 2, 3 and 4 with no gap.
+                Dim updateCommand As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", databaseConnection)
+                updateCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
+                updateCommand.ExecuteReader()
+            End If
 
             ' The reader opened by the lookup is closed only after the deletes and the shift have
             ' run.
