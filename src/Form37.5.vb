@@ -72,19 +72,22 @@ Partial Class Form37
         ' the one that goes.
         SQLCommand1 = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", cnn)
         SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
-        SQLCommand1.ExecuteReader()
+        SQLCommand1.ExecuteNonQuery()
+        SQLCommand1.Dispose()
         ' Quick buttons are matched on the untrimmed button text, unlike the trimmed name used in
         ' the lookup above.
         SQLCommand1 = New SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", cnn)
         SQLCommand1.Parameters.AddWithValue("@SubMenu", tempstr)
-        SQLCommand1.ExecuteReader()
+        SQLCommand1.ExecuteNonQuery()
+        SQLCommand1.Dispose()
         ' Worked example: with sub-menus at ButtonOrder 1, 2, 3 and 4, deleting order 2 leaves 1,
         ' 3 and 4, and this update turns them into 1, 2 and 3, so the positions stay contiguous.
         ' It must run after the delete, because otherwise the row at temp3+1 would be shifted onto
         ' temp3 and the delete would remove it as well.
         SQLCommand1 = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", cnn)
         SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
-        SQLCommand1.ExecuteReader()
+        SQLCommand1.ExecuteNonQuery()
+        SQLCommand1.Dispose()
         ' The reader opened by the first query stays open across the writes and is closed only
         ' here, just before the connection.
         reader.Close()
@@ -237,8 +240,10 @@ Partial Class Form37
             SQLCommand4.Parameters.AddWithValue("@OldButtonName", tempstr1)
             ' Both updates run only after the duplicate check has passed, the sub-menu row first
             ' and then its quick buttons; the refused path writes nothing.
-            SQLCommand2.ExecuteReader()
-            SQLCommand4.ExecuteReader()
+            SQLCommand2.ExecuteNonQuery()
+            SQLCommand4.ExecuteNonQuery()
+            SQLCommand2.Dispose()
+            SQLCommand4.Dispose()
             RefreshSubMenuButtons()
         Else
             MsgBox("This sub-menu button name was already used." & vbNewLine & "A sub-menu button already exists with this name." & vbNewLine _
