@@ -54,15 +54,18 @@ Partial Class Form37
                 ' Doing this in two steps would leave both rows at the same order, and the second
                 ' update could no longer tell them apart. The code relies on no row already
                 ' holding 0.
-                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", SQLConnect)
+                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", SQLConnect)
+                SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
                 SQLCommand.Parameters.AddWithValue("@CurrentButtonOrder", CurrentButtonOrder)
                 SQLCommand.ExecuteNonQuery()
-                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", SQLConnect)
+                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", SQLConnect)
+                SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@NewButtonOrder", CurrentButtonOrder)
                 SQLCommand.Parameters.AddWithValue("@PreviousButtonOrder", NextButtonOrder)
                 SQLCommand.ExecuteNonQuery()
-                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", SQLConnect)
+                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", SQLConnect)
+                SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@NewButtonOrder", NextButtonOrder)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
                 SQLCommand.ExecuteNonQuery()
@@ -115,17 +118,20 @@ Partial Class Form37
             ' NextButtonOrder is a String, so it holds "0" or the text of the MAX result. The
             ' comparison with 0 converts that text back to a number.
             If NextButtonOrder <> 0 Then
-                ' Each of the three UPDATEs matches rows by ButtonOrder alone, with no SubMenu
-                ' condition, so every row whose order equals the value is changed.
-                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", SQLConnect)
+                ' Each of the three UPDATEs matches rows by SubMenu and ButtonOrder, so only rows
+                ' in MainSubMenu whose order equals the value are changed.
+                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", SQLConnect)
+                SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
                 SQLCommand.Parameters.AddWithValue("@CurrentButtonOrder", CurrentButtonOrder)
                 SQLCommand.ExecuteNonQuery()
-                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", SQLConnect)
+                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", SQLConnect)
+                SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@NewButtonOrder", CurrentButtonOrder)
                 SQLCommand.Parameters.AddWithValue("@PreviousButtonOrder", NextButtonOrder)
                 SQLCommand.ExecuteNonQuery()
-                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", SQLConnect)
+                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", SQLConnect)
+                SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@NewButtonOrder", NextButtonOrder)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
                 SQLCommand.ExecuteNonQuery()
@@ -176,20 +182,23 @@ Partial Class Form37
             ' A non-zero predecessor means a real neighbour exists. Zero is reserved for parking,
             ' so it never counts as a valid order to swap with.
             If NextButtonOrder <> 0 Then
-                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", SQLConnect)
+                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", SQLConnect)
+                SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
                 SQLCommand.Parameters.AddWithValue("@CurrentButtonOrder", CurrentButtonOrder)
                 SQLCommand.ExecuteNonQuery()
                 ' At this point the moving row holds 0, so matching on the predecessor's order
-                ' touches only the neighbour (and any same-order rows outside the submenu). The
+                ' touches only the neighbour in this submenu. The
                 ' neighbour takes the current order.
-                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", SQLConnect)
+                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", SQLConnect)
+                SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@NewButtonOrder", CurrentButtonOrder)
                 SQLCommand.Parameters.AddWithValue("@PreviousButtonOrder", NextButtonOrder)
                 SQLCommand.ExecuteNonQuery()
                 ' The parked row is the one that started at CurrentButtonOrder. It now takes the
                 ' neighbour's old order, which completes the exchange.
-                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", SQLConnect)
+                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", SQLConnect)
+                SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@NewButtonOrder", NextButtonOrder)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
                 SQLCommand.ExecuteNonQuery()
@@ -237,15 +246,18 @@ Partial Class Form37
             If NextButtonOrder <> 0 Then
                 ' After this step no row holds CurrentButtonOrder, so the next update cannot catch
                 ' the moving row by mistake.
-                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", SQLConnect)
+                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", SQLConnect)
+                SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
                 SQLCommand.Parameters.AddWithValue("@CurrentButtonOrder", CurrentButtonOrder)
                 SQLCommand.ExecuteNonQuery()
-                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", SQLConnect)
+                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", SQLConnect)
+                SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@NewButtonOrder", CurrentButtonOrder)
                 SQLCommand.Parameters.AddWithValue("@PreviousButtonOrder", NextButtonOrder)
                 SQLCommand.ExecuteNonQuery()
-                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", SQLConnect)
+                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", SQLConnect)
+                SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@NewButtonOrder", NextButtonOrder)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
                 SQLCommand.ExecuteNonQuery()
@@ -294,15 +306,18 @@ Partial Class Form37
             If NextButtonOrder <> 0 Then
                 ' The first of three updates. The row being moved is parked at 0 so that two rows
                 ' never share an order in the middle of the exchange.
-                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", SQLConnect)
+                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", SQLConnect)
+                SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
                 SQLCommand.Parameters.AddWithValue("@CurrentButtonOrder", CurrentButtonOrder)
                 SQLCommand.ExecuteNonQuery()
-                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", SQLConnect)
+                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", SQLConnect)
+                SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@NewButtonOrder", CurrentButtonOrder)
                 SQLCommand.Parameters.AddWithValue("@PreviousButtonOrder", NextButtonOrder)
                 SQLCommand.ExecuteNonQuery()
-                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", SQLConnect)
+                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", SQLConnect)
+                SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@NewButtonOrder", NextButtonOrder)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
                 SQLCommand.ExecuteNonQuery()
@@ -348,15 +363,18 @@ Partial Class Form37
             If NextButtonOrder <> 0 Then
                 ' For example, with current 6 and previous 4: the row at 6 becomes 0, the row at 4
                 ' becomes 6, and the row at 0 becomes 4.
-                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", SQLConnect)
+                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", SQLConnect)
+                SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
                 SQLCommand.Parameters.AddWithValue("@CurrentButtonOrder", CurrentButtonOrder)
                 SQLCommand.ExecuteNonQuery()
-                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", SQLConnect)
+                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", SQLConnect)
+                SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@NewButtonOrder", CurrentButtonOrder)
                 SQLCommand.Parameters.AddWithValue("@PreviousButtonOrder", NextButtonOrder)
                 SQLCommand.ExecuteNonQuery()
-                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", SQLConnect)
+                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", SQLConnect)
+                SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@NewButtonOrder", NextButtonOrder)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
                 SQLCommand.ExecuteNonQuery()
@@ -405,15 +423,18 @@ Partial Class Form37
                 ' The same parked exchange as the other handlers. The @TempButtonOrder value 0
                 ' must match in the first and third statements for the parked row to be found
                 ' again.
-                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", SQLConnect)
+                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", SQLConnect)
+                SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
                 SQLCommand.Parameters.AddWithValue("@CurrentButtonOrder", CurrentButtonOrder)
                 SQLCommand.ExecuteNonQuery()
-                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", SQLConnect)
+                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", SQLConnect)
+                SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@NewButtonOrder", CurrentButtonOrder)
                 SQLCommand.Parameters.AddWithValue("@PreviousButtonOrder", NextButtonOrder)
                 SQLCommand.ExecuteNonQuery()
-                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", SQLConnect)
+                SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", SQLConnect)
+                SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@NewButtonOrder", NextButtonOrder)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
                 SQLCommand.ExecuteNonQuery()
@@ -464,17 +485,20 @@ Partial Class Form37
         ' For example, with current 2 and next 3: the row at 2 becomes 0, the row at 3 becomes 2,
         ' then the row at 0 becomes 3. The button moves one place later.
         If NextButtonOrder <> 0 Then
-            SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", SQLConnect)
+            SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", SQLConnect)
+            SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
             SQLCommand.Parameters.AddWithValue("@CurrentButtonOrder", CurrentButtonOrder)
             SQLCommand.ExecuteNonQuery()
             ' The parameter is named @NextButtonOrder here instead of @PreviousButtonOrder, but
             ' the step plays the same role: the neighbour takes the current order.
-            SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", SQLConnect)
+            SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", SQLConnect)
+            SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             SQLCommand.Parameters.AddWithValue("@NewButtonOrder", CurrentButtonOrder)
             SQLCommand.Parameters.AddWithValue("@NextButtonOrder", NextButtonOrder)
             SQLCommand.ExecuteNonQuery()
-            SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", SQLConnect)
+            SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", SQLConnect)
+            SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             SQLCommand.Parameters.AddWithValue("@NewButtonOrder", NextButtonOrder)
             SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
             SQLCommand.ExecuteNonQuery()
@@ -522,18 +546,21 @@ Partial Class Form37
         End If
         ' A zero result, whether from DBNull or a stored 0, leaves the table untouched.
         If NextButtonOrder <> 0 Then
-            SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", SQLConnect)
+            SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", SQLConnect)
+            SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
             SQLCommand.Parameters.AddWithValue("@CurrentButtonOrder", CurrentButtonOrder)
             SQLCommand.ExecuteNonQuery()
             ' The moving row is parked at 0 before this step, so only the neighbour at
-            ' NextButtonOrder, plus same-order rows that SubMenu does not filter out, takes
+            ' NextButtonOrder in MainSubMenu takes
             ' CurrentButtonOrder.
-            SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", SQLConnect)
+            SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", SQLConnect)
+            SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             SQLCommand.Parameters.AddWithValue("@NewButtonOrder", CurrentButtonOrder)
             SQLCommand.Parameters.AddWithValue("@NextButtonOrder", NextButtonOrder)
             SQLCommand.ExecuteNonQuery()
-            SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", SQLConnect)
+            SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", SQLConnect)
+            SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             SQLCommand.Parameters.AddWithValue("@NewButtonOrder", NextButtonOrder)
             SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
             SQLCommand.ExecuteNonQuery()
