@@ -648,12 +648,12 @@ Partial Class Form37
 
             Dim ExecuteUpdate As SQLiteCommand
             Dim sqlConnection1 As New SQLiteConnection(SQLConnectionString)
-            ' Looks the row up by trimmed name across the whole table, without a SubMenu filter.
-            Dim sqlComm As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", sqlConnection1)
+            ' Looks the row up by trimmed name within the current sub-menu.
+            Dim sqlComm As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", sqlConnection1)
             Dim SQLReader As SQLiteDataReader
+            sqlComm.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             sqlComm.Parameters.AddWithValue("@ButtonName", Trim(selButtonName))
-            ' Stays 0 if no row has this name. The DELETE and the shift below then use 0 as the
-            ' order.
+            ' Stays 0 if no row has this name. The DELETE and the shift below are then skipped.
             Dim iButtonOrder As Integer
 
             sqlConnection1.Open()
@@ -664,17 +664,19 @@ Partial Class Form37
                 Exit Do
             Loop
 
-            ' Deletes by order, not by name, so every row holding that ButtonOrder is removed.
-            ExecuteUpdate = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", sqlConnection1)
-            ExecuteUpdate.Parameters.AddWithValue("@ButtonOrder", iButtonOrder)
-            ExecuteUpdate.ExecuteReader()
+            If iButtonOrder <> 0 Then
+                ' Deletes by order, not by name, so every row holding that ButtonOrder is removed.
+                ExecuteUpdate = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", sqlConnection1)
+                ExecuteUpdate.Parameters.AddWithValue("@ButtonOrder", iButtonOrder)
+                ExecuteUpdate.ExecuteReader()
 
-            ' Closes the gap left by the delete. With orders 1 to 5 and order 2 deleted, orders 3,
-            ' 4 and 5 become 2, 3 and 4, so the move-down lookup still finds consecutive
-            ' neighbours.
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlConnection1)
-            ExecuteUpdate.Parameters.AddWithValue("@ButtonOrder", iButtonOrder)
-            ExecuteUpdate.ExecuteReader()
+                ' Closes the gap left by the delete. With orders 1 to 5 and order 2 deleted, orders 3,
+                ' 4 and 5 become 2, 3 and 4, so the move-down lookup still finds consecutive
+                ' neighbours.
+                ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlConnection1)
+                ExecuteUpdate.Parameters.AddWithValue("@ButtonOrder", iButtonOrder)
+                ExecuteUpdate.ExecuteReader()
+            End If
             ' The reader from the name lookup stays open until both statements have run.
             SQLReader.Close()
             sqlConnection1.Close()
