@@ -57,52 +57,62 @@ Partial Class Form37
             ' the name that gets looked up.
             sCom = LblCom3.Text
 
-            ' Holds 0 until a row is read. If no row has the trimmed name, it is still 0 when the
-            ' DELETE and UPDATE run, so they act on ButtonOrder 0 and on every order above 0.
+            ' Holds 0 until a row is read. If no row has the trimmed name, the DELETE and UPDATE
+            ' are skipped.
             Dim ButtonOrderToDel As Integer
+            Dim found As Boolean = False
 
             ' Called before SQLConnectionString and TableString are read on the next lines, so
             ' whatever state it leaves is in place when the connection and command are built.
             OpenQuickButtons()
-            Dim connection As New SQLiteConnection(SQLConnectionString)
-            ' The table name is joined into the SQL text because SQLite parameters can stand only
-            ' for values, not for table names. The button name goes in through @ButtonName.
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
-            ' Trim drops leading and trailing spaces from the label text, so padding in the label
-            ' does not stop a match on ButtonName.
-            Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
-            connection.Open()
-            Dim reader As SQLiteDataReader = Command.ExecuteReader()
+            Using connection As New SQLiteConnection(SQLConnectionString)
+                ' The table name is joined into the SQL text because SQLite parameters can stand only
+                ' for values, not for table names. The button name goes in through @ButtonName.
+                Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+                Try
+                    ' Trim drops leading and trailing spaces from the label text, so padding in the label
+                    ' does not stop a match on ButtonName.
+                    Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
+                    connection.Open()
+                    Using reader As SQLiteDataReader = Command.ExecuteReader()
 
-            ' Exit While stops after the first row. If several rows share the name, only the
-            ' ButtonOrder of the first one returned is used.
-            While reader.Read()
-                ' The column value comes back as an Object and is converted to Integer implicitly
-                ' on assignment.
-                ButtonOrderToDel = reader("ButtonOrder")
-                Exit While
-            End While
+                        ' Exit While stops after the first row. If several rows share the name, only the
+                        ' ButtonOrder of the first one returned is used.
+                        While reader.Read()
+                            ' The column value comes back as an Object and is converted to Integer implicitly
+                            ' on assignment.
+                            ButtonOrderToDel = reader("ButtonOrder")
+                            found = True
+                            Exit While
+                        End While
+                    End Using
 
+                    If found Then
+                        ' The DELETE must run before the UPDATE. When deleting order 2 from 1 to 5, shifting
+                        ' first would move the row at 3 into slot 2, and the DELETE would then remove both
+                        ' rows.
+                        Command.Dispose()
+                        Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                        Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                        ' No transaction is opened, so SQLite commits this DELETE on its own before the UPDATE
+                        ' runs. If the UPDATE then fails, the row is already gone and the later orders keep
+                        ' their old values.
+                        Command.ExecuteNonQuery()
 
-            ' The DELETE must run before the UPDATE. When deleting order 2 from 1 to 5, shifting
-            ' first would move the row at 3 into slot 2, and the DELETE would then remove both
-            ' rows.
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            ' No transaction is opened, so SQLite commits this DELETE on its own before the UPDATE
-            ' runs. If the UPDATE then fails, the row is already gone and the later orders keep
-            ' their old values.
-            Command.ExecuteReader()
-
-            ' Every order strictly above the deleted one drops by one, so orders 1 to N become 1
-            ' to N-1. Rows below are untouched, and deleting the last button matches no rows here.
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-            ' Both are closed only after the UPDATE, because the SELECT, DELETE and UPDATE all
-            ' reuse this one connection.
-            reader.Close()
-            connection.Close()
+                        ' Every order strictly above the deleted one drops by one, so orders 1 to N become 1
+                        ' to N-1. Rows below are untouched, and deleting the last button matches no rows here.
+                        Command.Dispose()
+                        Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                        Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                        Command.ExecuteNonQuery()
+                    End If
+                    ' The connection is closed only after the UPDATE, because the SELECT, DELETE and
+                    ' UPDATE all reuse this one connection.
+                    connection.Close()
+                Finally
+                    Command.Dispose()
+                End Try
+            End Using
 
 
             ' Runs after the connection is closed, so the redraw happens once the deleted row is
