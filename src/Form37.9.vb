@@ -63,8 +63,11 @@ Partial Friend Class Form37
             cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
             cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
             conDatabase.Open()
-            cmdDatabase.ExecuteReader()
-            conDatabase.Close()
+            Try
+                cmdDatabase.ExecuteNonQuery()
+            Finally
+                conDatabase.Close()
+            End Try
             ' RefreshQuickButtons is called only after the connection is closed, so it sees the
             ' updated row.
             Call RefreshQuickButtons()
@@ -451,9 +454,10 @@ Partial Friend Class Form37
             If belkaOr <> 0 Then
                 ' Step one parks the moving button at 0. Without it, step two would give two rows
                 ' order tempOr and step three could not tell them apart. This relies on no other
-                ' row already holding order 0, since step three moves every row at 0.
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", conDatabase)
+                ' row in the submenu already holding order 0, since step three moves every such row at 0.
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
                 cmdTemp.Parameters.AddWithValue("@CurrentButtonOrder", tempOr)
 
@@ -461,8 +465,9 @@ Partial Friend Class Form37
 
                 ' Step two gives the predecessor the moving button's old order: with tempOr 5 and
                 ' belkaOr 3, rows at 3 become 5.
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@NewButtonOrder", tempOr)
                 cmdTemp.Parameters.AddWithValue("@PreviousButtonOrder", belkaOr)
 
@@ -471,8 +476,9 @@ Partial Friend Class Form37
                 ' Step three gives the parked button the predecessor's old order and completes the
                 ' swap. Rows at 0 become 3, so the moved button now sits at 3 and its former
                 ' predecessor at 5.
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@NewButtonOrder", belkaOr)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
 
