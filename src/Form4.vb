@@ -396,7 +396,9 @@ Partial Friend Class Form4
                     oColumnTypes(nArrayIndex) Is GetType(DataGridViewLinkColumn) Then
 
                         'Draw the cell text
-                        e.Graphics.DrawString(oValue, oDataGridViewCell.InheritedStyle.Font, New SolidBrush(oDataGridViewCell.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(nArrayIndex), nTopMargin, oColumnWidths(nArrayIndex), nRowHeight), oStringFormat)
+                        Using oBrush As New SolidBrush(oDataGridViewCell.InheritedStyle.ForeColor)
+                            e.Graphics.DrawString(oValue, oDataGridViewCell.InheritedStyle.Font, oBrush, New RectangleF(oColumnLefts(nArrayIndex), nTopMargin, oColumnWidths(nArrayIndex), nRowHeight), oStringFormat)
+                        End Using
 
                         'If the cell represents a Button Cell
                     ElseIf oColumnTypes(nArrayIndex) Is GetType(DataGridViewButtonColumn) Then
@@ -416,6 +418,7 @@ Partial Friend Class Form4
 
                         'Draw the bitmap on the page
                         e.Graphics.DrawImage(oBitmap, New Point(oColumnLefts(nArrayIndex), nTopMargin))
+                        oBitmap.Dispose()
 
                         'Check whether the type representing the cell is a checkbox
                     ElseIf oColumnTypes(nArrayIndex) Is GetType(DataGridViewCheckBoxColumn) Then
@@ -436,6 +439,7 @@ Partial Friend Class Form4
 
                         'Fill the background of the checkbox with white color
                         oTempGraphics.FillRectangle(Brushes.White, New Rectangle(0, 0, oBitmap.Width, oBitmap.Height))
+                        oTempGraphics.Dispose()
 
                         'Draw checkbox on the bitmap object in the appropriate location
                         oCheckbox.DrawToBitmap(oBitmap, New System.Drawing.Rectangle(CType(((oBitmap.Width - oCheckbox.Width) / 2), Integer), _
@@ -443,6 +447,7 @@ Partial Friend Class Form4
 
                         'Draw the checkbox representative bitmap onto the graphics of the container
                         e.Graphics.DrawImage(oBitmap, New Point(oColumnLefts(nArrayIndex), nTopMargin))
+                        oBitmap.Dispose()
 
                         'Check whether the type representing the cell is a combobox
                     ElseIf oColumnTypes(nArrayIndex) Is GetType(DataGridViewComboBoxColumn) Then
@@ -458,9 +463,12 @@ Partial Friend Class Form4
 
                         'Draw the combobox on the page
                         e.Graphics.DrawImage(oBitmap, New Point(oColumnLefts(nArrayIndex), nTopMargin))
+                        oBitmap.Dispose()
 
                         'Draw the current item in the combobox
-                        e.Graphics.DrawString(oDataGridViewCell.Value.ToString, oDataGridViewCell.InheritedStyle.Font, New SolidBrush(oDataGridViewCell.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(nArrayIndex) + 1, nTopMargin, oColumnWidths(nArrayIndex) - 16, nRowHeight), oStringFormatComboBox)
+                        Using oBrush As New SolidBrush(oDataGridViewCell.InheritedStyle.ForeColor)
+                            e.Graphics.DrawString(oDataGridViewCell.Value.ToString, oDataGridViewCell.InheritedStyle.Font, oBrush, New RectangleF(oColumnLefts(nArrayIndex) + 1, nTopMargin, oColumnWidths(nArrayIndex) - 16, nRowHeight), oStringFormatComboBox)
+                        End Using
 
                         'Check whether the type representing the cell is an image
                     ElseIf oColumnTypes(nArrayIndex) Is GetType(DataGridViewImageColumn) Then
@@ -518,7 +526,7 @@ Partial Friend Class Form4
             ' The page total comes from the row count of the first page only. With 95 rows and 30
             ' on page one, Math.Ceiling(95 / 30) = 4, so the footers read "1 of 4" up to "4 of 4".
             ' This only holds while every page fits the same number of rows.
-            ToPage = Math.Ceiling(DataGridView1.Rows.Count / RowsPerPage).ToString
+            ToPage = Math.Max(1.0, Math.Ceiling(DataGridView1.Rows.Count / Math.Max(RowsPerPage, 1))).ToString
         End If
 
         'The page text in the form "1 of 10"
