@@ -528,9 +528,9 @@ Partial Friend Class Form5
                     existingCustomer = True
                     'existing customer is found
                 End If
-                ' Only the first row returned is examined. When several customers share the name,
-                ' or the first row's mi does not match the filter, the later rows are not tried.
-                Exit Do
+                ' Reading stops once a row has been loaded. Without a middle initial that is the
+                ' first row; otherwise later rows are tried until one's mi matches the filter.
+                If existingCustomer Then Exit Do
 
             Loop
             Combo1.EndUpdate()
