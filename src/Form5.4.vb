@@ -160,6 +160,7 @@ Partial Friend Class Form5
                 If Trim(reader("work")) <> "none" Then Text7.Text = reader("work")
                 If Trim(reader("Carrier")) <> "none" Then ComboBox1.Text = reader("Carrier")
                 Combo1.Items.Clear()
+                strt = 1
                 If Trim(reader("Email")) <> "none" Then
                     For I = 1 To Len(Trim(reader("Email")))
                         If Mid(Trim(reader("Email")), I, 1) = ";" Then
@@ -314,7 +315,7 @@ Partial Friend Class Form5
                 If Trim(reader("work")) <> "none" Then Text7.Text = reader("work")
                 If Trim(reader("Carrier")) <> "none" Then ComboBox1.Text = reader("Carrier")
                 Combo1.Items.Clear()
-
+                strt = 1
                 If Trim(reader("Email")) <> "none" Then
                     For I = 1 To Len(Trim(reader("Email")))
                         If Mid(Trim(reader("Email")), I, 1) = ";" Then
