@@ -21,10 +21,11 @@ Partial Friend Class Form5
             ' every matching row is read, and each one overwrites the boxes, so the last row wins.
             Dim thisCommand As New SQLiteCommand("SELECT * FROM Customer WHERE upper(work) = @Text7", thisConnection)
             thisCommand.Parameters.AddWithValue("@Text7", UCase(Trim(Text7.Text)))
-            thisConnection.Open()
-            Dim reader As SQLiteDataReader
-            reader = thisCommand.ExecuteReader()
+            Dim reader As SQLiteDataReader = Nothing
             Combo1.BeginUpdate()
+            Try
+            thisConnection.Open()
+            reader = thisCommand.ExecuteReader()
             While reader.Read
                 If Trim(UCase(reader.Item("mi"))) <> "NONE" Then
                     Text12.Text = Trim(reader.Item("mi"))
@@ -41,6 +42,7 @@ Partial Friend Class Form5
                 ' A stored "none" means the field was never given, so the box keeps its current
                 ' text rather than showing the sentinel.
                 If Trim(reader.Item("Address")) <> "none" Then Text9.Text = reader.Item("Address")
+                AutoComplete = False
                 If Trim(reader.Item("city")) <> "none" Then Text8.Text = reader.Item("city")
                 If Trim(reader.Item("State")) <> "none" Then Text13.Text = reader.Item("State")
                 If Trim(reader.Item("Zip")) <> "none" Then Text14.Text = reader.Item("Zip")
@@ -49,6 +51,7 @@ Partial Friend Class Form5
                 If Trim(reader.Item("Cell")) <> "none" Then Text5.Text = reader.Item("Cell")
                 Combo1.Items.Clear()
                 If Trim(reader.Item("Email")) <> "none" Then
+                    i = 1
                     For y = 1 To Len(Trim(reader.Item("Email")))
                         If Mid(Trim(reader.Item("Email")), y, 1) = ";" Then
                             Combo1.Items.Add(Mid(Trim(reader.Item("Email")), i, y - i))
@@ -67,9 +70,11 @@ Partial Friend Class Form5
 
                 found = True
             End While
+            Finally
             Combo1.EndUpdate()
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
             thisConnection.Close()
+            End Try
         End If
         ' After a match, Button19 is hidden and Button18 and Button17 are shown, and Button18
         ' being visible stops further lookups on later leaves.
