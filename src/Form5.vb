@@ -122,7 +122,9 @@ Partial Friend Class Form5
             connection.Open()
             reader = command.ExecuteReader()
             Combo1.BeginUpdate()
+            Try
             While reader.Read()
+                k = 1
                 If Len(Trim(Combo1.Text)) + 1 = Len(Trim(reader("Email"))) Then
                     If Trim(UCase(Combo1.Text)) & ";" = Trim(UCase(reader("Email"))) Then
 
@@ -189,7 +191,7 @@ Partial Friend Class Form5
                 End If
                 If Len(Trim(Combo1.Text)) + 1 < Len(Trim(reader("Email"))) Then
                     For j = 1 To Len(Trim(reader("Email"))) - Len(Trim(Combo1.Text)) + 1
-                        If Trim(UCase(Combo1.Text)) & ";" = Trim(UCase(Mid(reader("Email"), j, Len(Trim(Combo1.Text)) + 1))) Then
+                        If Trim(UCase(Combo1.Text)) & ";" = Trim(UCase(Mid(reader("Email"), j, Len(Trim(Combo1.Text)) + 1))) AndAlso (j = 1 OrElse Trim(Mid(reader("Email"), j - 1, 1)) = "" OrElse Mid(reader("Email"), j - 1, 1) = ";") Then
 
                             If reader("FName") = "BUSINESS" Then
                                 If ImgUnOpt2.Visible = True Then
@@ -246,12 +248,14 @@ Partial Friend Class Form5
                     Next j
                 End If
             End While
+            Finally
             ' Repainting of the combo was suspended by BeginUpdate during the refill and resumes
             ' here.
             Combo1.EndUpdate()
             'Cleanup
             reader.Close()
             connection.Close()
+            End Try
         End If
         ' After a match Button19 is hidden and Button18 and Button17 are shown. This exposes the
         ' commit button and, through the Button18 check, blocks further lookups.
