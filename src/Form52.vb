@@ -1297,6 +1297,7 @@ Partial Friend Class Form52
             b13 = "none"
         End If
         ' The connection opens only now, after every value has been gathered from the controls.
+        Try
         cn.Open()
         ' The table name comes from TableString by concatenation, while the values travel only as
         ' parameters. With no WHERE clause, the statement sets these 67 columns on every row of
@@ -1387,9 +1388,14 @@ Partial Friend Class Form52
         ' statement, not 67 separate ones.
         cmd2.ExecuteNonQuery()
 
+        Finally
         ' The connection closes before the message box appears, so it is not held open while the
         ' dialog waits for the user.
         cn.Close()
+        If cmd2 IsNot Nothing Then cmd2.Dispose()
+        cmd.Dispose()
+        cn.Dispose()
+        End Try
 
         ' The success message appears only after ExecuteNonQuery has returned without throwing;
         ' the title is fixed.
