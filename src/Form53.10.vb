@@ -128,6 +128,7 @@ Partial Class Form53
             OpenInventory()
 
             cn = New SQLiteConnection(SQLConnectionString)
+            Try
             cn.Open()
             ' Update first and insert only when no row changed, so pressing again with the same
             ' percentage rewrites one row instead of adding a duplicate; the match uses
@@ -141,6 +142,7 @@ Partial Class Form53
             If (ra > 0) Then Upd2 = True
 
             If Upd2 = False Then
+                cmd.Dispose()
                 cmd = New SQLiteCommand("INSERT INTO " & TableString & " (itemid, itemdescription, supplyprice, datesupplied, Class, dtq) VALUES (@itemid, @itemdescription, @supplyprice, @datesupplied, @Class, @dtq)", cn)
                 cmd.Parameters.AddWithValue("@itemid", Trim(UCase(Item1)))
                 ' Only the insert cuts the description to 50 characters. New rows get dtq 1, which
@@ -155,7 +157,11 @@ Partial Class Form53
                 cmd.Parameters.AddWithValue("@dtq", 1)
                 cmd.ExecuteNonQuery()
             End If
-            cn.Close()
+            Finally
+                If cmd IsNot Nothing Then cmd.Dispose()
+                cn.Close()
+                cn.Dispose()
+            End Try
 
             OpenMarkup()
             cn = New SQLiteConnection(SQLConnectionString)
