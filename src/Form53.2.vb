@@ -126,9 +126,10 @@ Partial Friend Class Form53
         ' Button16 uses the same ordering, so both handlers agree on row positions. TableString is
         ' joined directly into the SQL text.
         Dim SQLcommand As New SQLiteCommand("SELECT * FROM " & TableString & " ORDER BY ButtonOrder,ButtonName", SQLconnection)
-        Dim SQLreader As SQLiteDataReader
+        Dim SQLreader As SQLiteDataReader = Nothing
         Dim index, startX As Integer
         Dim startI As Boolean
+        Try
         SQLconnection.Open()
         SQLreader = SQLcommand.ExecuteReader()
         While SQLreader.Read()
@@ -181,7 +182,11 @@ Partial Friend Class Form53
             End While
             SQLreader.Close()
         End If
-        SQLconnection.Close()
+        Finally
+            If SQLreader IsNot Nothing Then SQLreader.Close()
+            SQLcommand.Dispose()
+            SQLconnection.Close()
+        End Try
         ' added is True only if at least one non-"none" row at or after startX reached
         ' AddQuickSubMenuButton.
         If added = True Then
@@ -204,9 +209,10 @@ Partial Friend Class Form53
         OpenQuickSubMenuButtons()
         Dim SQLconnection As New SQLiteConnection(SQLConnectionString)
         Dim SQLcommand As New SQLiteCommand("SELECT * FROM " & TableString & " ORDER BY ButtonOrder,ButtonName", SQLconnection)
-        Dim SQLreader As SQLiteDataReader
+        Dim SQLreader As SQLiteDataReader = Nothing
         Dim index As Integer
         Dim start As Boolean
+        Try
         SQLconnection.Open()
         SQLreader = SQLcommand.ExecuteReader()
         While SQLreader.Read()
@@ -214,9 +220,9 @@ Partial Friend Class Form53
             ' start becomes True in the Else branch, so the anchor row itself is never added. Only
             ' rows after it are added.
             If start Then
-                ' The buttons are hidden only once a row after the anchor is read. On the last
-                ' page nothing follows, so the current buttons stay visible.
-                If startBool = False Then
+                ' The buttons are hidden only once a non-"none" row after the anchor is read. On
+                ' the last page nothing follows, so the current buttons stay visible.
+                If startBool = False And Trim(LCase(SQLreader("ButtonName").ToString)) <> "none" Then
                     Call HideSubMenuButton17()
                     Call HideSubMenuButton18()
                     Call HideSubMenuButton19()
@@ -244,8 +250,11 @@ Partial Friend Class Form53
                 End If
             End If
         End While
-        SQLreader.Close()
-        SQLconnection.Close()
+        Finally
+            If SQLreader IsNot Nothing Then SQLreader.Close()
+            SQLcommand.Dispose()
+            SQLconnection.Close()
+        End Try
         ' Without any added row the refresh calls are skipped and the screen is left as it was.
         If added = True Then
             ShowSubMenuButtons()
