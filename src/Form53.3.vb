@@ -377,8 +377,7 @@ Partial Friend Class Form53
     End Sub
     '#############################################################################
     Public Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        ' Timer1 is turned off while the view is built, and it is turned back on only at the end
-        ' of the normal path.
+        ' Timer1 is turned off while the view is built, and it is turned back on at the end.
         Timer1.Enabled = False
 
         Button4.Top = Button4.Top + 1
@@ -506,6 +505,7 @@ Partial Friend Class Form53
                 List3.EndUpdate()
                 List4.EndUpdate()
 
+                Timer1.Enabled = True
                 Exit Sub
             End If
         Next
@@ -661,6 +661,7 @@ Partial Friend Class Form53
                         ' j is recomputed from Text2 in the same way as in the delete branch,
                         ' turning the 1-based number into a 0-based index.
                         j = Trim(Text2.Text) - 1
+                        If j >= 0 And j < List1.Items.Count Then
 
                         Dim Name1 As String
 
@@ -748,13 +749,14 @@ Partial Friend Class Form53
                         Loop
 
                         ' Button9_Click clears the screen and Button4_Click reloads the table, so
-                        ' the view shows the renumbered lines; on its normal path Button4_Click
-                        ' also turns Timer1 back on.
+                        ' the view shows the renumbered lines; Button4_Click also turns Timer1
+                        ' back on.
                         Button9_Click(Button9, New System.EventArgs())
                         Button4_Click(Button4, New System.EventArgs())
 
                         readSqlCommand2a.Close()
                         sqLiteConnection1.Close()
+                        End If
                     Else
                         MsgBox("Access Denied!", MsgBoxStyle.Critical, "Error")
 
