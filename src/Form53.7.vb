@@ -405,7 +405,7 @@ Partial Friend Class Form53
 					' connection that still has rd2 open.
 					If ModFound = False Then
 						Dim cntt As Short
-						For cntt = 0 To CInt(List1.Items.Count - 1)
+						For cntt = cnt2 To cnt2
 							cmd1 = New SQLiteCommand("INSERT INTO " & TableString & " (modifier,Menu) VALUES (@modifier, @Menu)", mycon)
 							cmd1.Parameters.AddWithValue("@modifier", Trim(ModArr(cntt)))
 							cmd1.Parameters.AddWithValue("@Menu", "CUSTOM")
