@@ -560,6 +560,7 @@ Partial Friend Class Form53
                 cn2.Open()
 
                 Dim ds As SQLite.SQLiteDataReader = cm.ExecuteReader
+                Try
 
                 While ds.Read
                     If Trim(UCase(Text1.Text)) = Trim(UCase(ds("ItemID").ToString)) Then
@@ -588,10 +589,11 @@ Partial Friend Class Form53
                             MsgBox("Your stock quantity is " & ds("stock").ToString & " for this item!" & vbNewLine & "Please go to ""Inventory"" and add quantity for" & vbNewLine & "this item or mark it as ""Do not track quantity""!", MsgBoxStyle.Information, "LOW STOCK !")
                         End If
 
-                        Stock = CType(TempArray(4), Single)
-                        LineQty = CType(CType(Text7.Text, String), Single)
+                        Single.TryParse(TempArray(4), Stock)
 
-                        If ds("dtq").ToString Then
+                        If Not Single.TryParse(Text7.Text, LineQty) Then
+                            Ok = True
+                        ElseIf ds("dtq").ToString Then
                             Ok = False
                         Else
                             If Stock < LineQty Then
@@ -639,7 +641,10 @@ Partial Friend Class Form53
 
                 ds2.Close()
 
-                cn2.Close()
+                Finally
+                    ds.Close()
+                    cn2.Close()
+                End Try
 
                 ' A line is added only when the item was found and the stock check passed. All
                 ' five lists receive one entry each, so their indexes stay aligned.
