@@ -609,6 +609,32 @@ Partial Friend Class Form53
         HideQuickbutton23()
         HideQuickbutton24()
 
+        ' Release the pictures the slots held, so their files are unlocked before the rebuild.
+        PicCom1.Image = ReleaseImage(PicCom1.Image)
+        PicCom2.Image = ReleaseImage(PicCom2.Image)
+        PicCom3.Image = ReleaseImage(PicCom3.Image)
+        PicCom4.Image = ReleaseImage(PicCom4.Image)
+        PicCom5.Image = ReleaseImage(PicCom5.Image)
+        PicCom6.Image = ReleaseImage(PicCom6.Image)
+        PicCom7.Image = ReleaseImage(PicCom7.Image)
+        PicCom8.Image = ReleaseImage(PicCom8.Image)
+        PicCom9.Image = ReleaseImage(PicCom9.Image)
+        PicCom10.Image = ReleaseImage(PicCom10.Image)
+        PicCom11.Image = ReleaseImage(PicCom11.Image)
+        PicCom12.Image = ReleaseImage(PicCom12.Image)
+        PicCom13.Image = ReleaseImage(PicCom13.Image)
+        PicCom14.Image = ReleaseImage(PicCom14.Image)
+        PicCom15.Image = ReleaseImage(PicCom15.Image)
+        PicCom16.Image = ReleaseImage(PicCom16.Image)
+        PicCom17.Image = ReleaseImage(PicCom17.Image)
+        PicCom18.Image = ReleaseImage(PicCom18.Image)
+        PicCom19.Image = ReleaseImage(PicCom19.Image)
+        PicCom20.Image = ReleaseImage(PicCom20.Image)
+        PicCom21.Image = ReleaseImage(PicCom21.Image)
+        PicCom22.Image = ReleaseImage(PicCom22.Image)
+        PicCom23.Image = ReleaseImage(PicCom23.Image)
+        PicCom24.Image = ReleaseImage(PicCom24.Image)
+
         ' The paging buttons start hidden and are shown again only at the end, after at least one
         ' row reached AddQuickButton, so an empty category leaves them off.
         Button31.Visible = False
@@ -667,6 +693,14 @@ Partial Friend Class Form53
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' Disposes the given image, if any, and returns Nothing for the slot to hold.
+    ''' </summary>
+    Private Function ReleaseImage(ByVal OldImage As System.Drawing.Image) As System.Drawing.Image
+        If OldImage IsNot Nothing Then OldImage.Dispose()
+        Return Nothing
+    End Function
 
     ''' <summary>
     ''' Fills the first slot, searched from 1 to 24, whose LblCom label is hidden. It loads the
