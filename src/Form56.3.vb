@@ -458,10 +458,14 @@ A0:
 	Private Sub Text17_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text17.TextChanged
         If FExists(Trim(Text17.Text)) = True Then
             ' Image.FromFile keeps the file open for as long as the loaded image exists.
+            Dim previous As Image = Image1.Image
             Image1.Image = Image.FromFile(Trim(Text17.Text))
+            If previous IsNot Nothing Then previous.Dispose()
         End If
         If Trim(Text17.Text) = "" Then
+            Dim previous As Image = Image1.Image
             Image1.Image = Nothing
+            If previous IsNot Nothing Then previous.Dispose()
         End If
 	End Sub
 
