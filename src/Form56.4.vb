@@ -6,8 +6,8 @@ Partial Friend Class Form56
 
     ''' <summary>
     ''' When the last-name field loses focus with both names filled in, this looks up customers by a
-    ''' case-insensitive, trimmed first and last name and copies the first returned row into the
-    ''' form.
+    ''' case-insensitive, trimmed first and last name and copies the first returned row that fits
+    ''' any typed initial into the form.
     ''' </summary>
     Private Sub Text2_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text2.Leave
         ' Completion is off while the fields are filled, so writing Text3 below does not start a
@@ -48,14 +48,13 @@ Partial Friend Class Form56
                 MsgBox("There are more than one records matching this name." & vbLf & "You can view more details in the 'Customer'>'Browse Customer Data'" & vbLf & "menu later and see if the two records need to merged or not. ", MsgBoxStyle.Information, "Information")
             End If
             Combo1.BeginUpdate()
-            ' Because of the Exit Do at the end of the body, at most the first returned row is
-            ' examined.
+            ' The Exit Do at the end of the body stops the loop once a row has been loaded.
             Do While readerDB.Read()
                 ' A typed middle initial narrows the choice; when Text12 is empty or "none", the
                 ' first row is loaded and its initial is written into Text12.
                 If Trim(Text12.Text) <> "" And Trim(Text12.Text) <> "none" Then
-                    ' A trimmed, case-insensitive match on the initial. If the first row's initial
-                    ' differs, no field is filled, because no later row is read.
+                    ' A trimmed, case-insensitive match on the initial. If this row's initial
+                    ' differs, no field is filled and the next row is examined.
                     If UCase(Trim(Text12.Text)) = UCase(Trim(CStr(readerDB("mi")))) Then
 
                         Text4.Text = CStr(readerDB("customerid"))
@@ -205,8 +204,8 @@ Partial Friend Class Form56
                     Button18.Visible = True
                     Button17.Visible = True
                 End If
-                ' Ends the loop after the first row whichever branch ran.
-                Exit Do
+                ' Ends the loop once a row has been loaded.
+                If Button18.Visible Then Exit Do
             Loop
             Combo1.EndUpdate()
             readerDB.Close()
@@ -308,7 +307,16 @@ Partial Friend Class Form56
     End Sub
 
     ''' <summary>
-    ''' When the home-phone field loses focus, this loads every customer whose stored home number
+    ''' Delete does not raise KeyPress, so it turns completion off here in a non-empty field.
+    ''' </summary>
+    Private Sub Text3_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Text3.KeyDown
+        If eventArgs.KeyCode = System.Windows.Forms.Keys.Delete And Trim(Text3.Text) <> "" Then
+            AutoComplete = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' When the home-phone field loses focus, this loads the first customer whose stored home number
     ''' equals the typed one, compared trimmed and in upper case. Unlike the name lookup, no count
     ''' is taken and the initial is not checked.
     ''' </summary>
@@ -331,8 +339,7 @@ Partial Friend Class Form56
             Dim readerDB As SQLite.SQLiteDataReader = cmdDB.ExecuteReader()
 
             Combo1.BeginUpdate()
-            ' No Exit Do here, so each matching row is applied in turn. The last row wins for
-            ' every column it holds, while a "none" column keeps the value an earlier row set.
+            ' The Exit Do at the end of the body stops the loop after the first matching row.
             Do While readerDB.Read()
 
                 If Trim(UCase(readerDB("mi"))) <> "NONE" Then
@@ -373,8 +380,7 @@ Partial Friend Class Form56
 
                 Combo1.Items.Clear()
                 If Trim(CStr(readerDB("Email"))) <> "none" Then
-                    ' startIndex is reset for every row, because this loop can parse several rows'
-                    ' e-mail lists.
+                    ' startIndex is reset before the e-mail list is parsed.
                     startIndex = 1
                     For charIndex = 1 To Len(Trim(CStr(readerDB("Email"))))
                         If Mid(Trim(CStr(readerDB("Email"))), charIndex, 1) = ";" Then
@@ -399,11 +405,11 @@ Partial Friend Class Form56
                 If Trim(CStr(readerDB("comment3"))) <> "none" Then
                     Text11.Text = CStr(readerDB("comment3"))
                 End If
-                ' The first matched row already marks the form as loaded. Later rows repeat the
-                ' same settings.
+                ' The first matched row marks the form as loaded.
                 Button19.Visible = False
                 Button18.Visible = True
                 Button17.Visible = True
+                Exit Do
 
             Loop
             Combo1.EndUpdate()
