@@ -159,7 +159,7 @@ Partial Friend Class Form56
         ' AutoCompleteSetting is true.
         AutoComplete = False
         Dim LetterPosition As Short
-        ' StartPosition is declared once for the whole lookup and is not reset between rows.
+        ' StartPosition is declared once for the whole lookup and is reset for each row.
         Dim StartPosition As Short = 1
 
         ' Skips the lookup for blank text, the sentinel "none", or when Button18 is already
@@ -175,7 +175,9 @@ Partial Friend Class Form56
 
             Dim SQLResult As SQLiteDataReader = SQLQuery.ExecuteReader()
             Combo1.BeginUpdate()
+            Try
             While SQLResult.Read()
+                StartPosition = 1
                 If Len(Trim(Combo1.Text)) + 1 = Len(Trim(SQLResult.Item("Email"))) Then
                     If Trim(UCase(Combo1.Text)) & ";" = Trim(UCase(SQLResult.Item("Email"))) Then
                         ' The layout handler runs before Text1 is filled, because ImgUnOpt1_Click
@@ -259,8 +261,7 @@ Partial Friend Class Form56
                                 End If
                             Next
 
-                            ' Shows the first address, so any rows read after this are compared
-                            ' against that text rather than the typed one.
+                            ' Shows the first address of the matched customer.
                             Combo1.Text = VB6.GetItemString(Combo1, 0)
 
                         End If
@@ -270,6 +271,7 @@ Partial Friend Class Form56
                         Button19.Visible = False
                         Button18.Visible = True
                         Button17.Visible = True
+                        Exit While
 
                     End If
                 End If
@@ -281,7 +283,7 @@ Partial Friend Class Form56
 
                         ' This window is cut from the untrimmed Email, while the loop bound uses
                         ' the trimmed length.
-                        If Trim(UCase(Combo1.Text)) & ";" = Trim(UCase(Mid(SQLResult.Item("Email"), CurrentPosition, Len(Trim(Combo1.Text)) + 1))) Then
+                        If (CurrentPosition = 1 OrElse Mid(SQLResult.Item("Email"), CurrentPosition - 1, 1) = ";" OrElse Trim(Mid(SQLResult.Item("Email"), CurrentPosition - 1, 1)) = "") AndAlso Trim(UCase(Combo1.Text)) & ";" = Trim(UCase(Mid(SQLResult.Item("Email"), CurrentPosition, Len(Trim(Combo1.Text)) + 1))) Then
                             If SQLResult.Item("FName") = "BUSINESS" Then
 
                                 If ImgUnOpt2.Visible = True Then
@@ -364,19 +366,19 @@ Partial Friend Class Form56
                             Button19.Visible = False
                             Button18.Visible = True
                             Button17.Visible = True
-                            ' Stops scanning this row after its first match; the While loop still
-                            ' reads the remaining rows.
-                            Exit For
+                            ' Stops scanning after the first match; no later rows are read.
+                            Exit While
                         End If
                     Next
                 End If
             End While
-            ' The reader and connection are closed only on this path, after every row has been
-            ' read.
+            Finally
+            ' The reader and connection are closed on every path, including when a read throws.
             Combo1.EndUpdate()
 
             SQLResult.Close()
             SQLConnection.Close()
+            End Try
         End If
 
         If AutoCompleteSetting Then
