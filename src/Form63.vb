@@ -127,7 +127,7 @@ Friend Class Form63
     Private Sub DataGridView1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         ' The condition needs RowCount above 1, so a grid holding only its empty new-entry row
         ' leaves Row1 unchanged.
-        If DataGridView1.RowCount - 1 > 0 Then Row1 = DataGridView1.CurrentRow.Index + 1
+        If DataGridView1.RowCount - 1 > 0 Then Row1 = If(DataGridView1.CurrentRow.IsNewRow, 0, DataGridView1.CurrentRow.Index + 1)
     End Sub
 
     Private Sub Form63_Load(eventSender As Object, eventArgs As EventArgs) Handles MyBase.Load
