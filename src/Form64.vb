@@ -44,6 +44,7 @@ Partial Class Form64
 		Dim Item() As Integer
 		Dim ItemCount As Short
 		Cursor = System.Windows.Forms.Cursors.WaitCursor
+		Try
 		
 		' Clearing the box means each click shows only this run's matches. Courier New at size 12
 		' gives a fixed-width listing.
@@ -325,11 +326,10 @@ Partial Class Form64
 										
 										acDay = Today
 										
-										' The first six characters of the stored birthdate are
+										' The month and day of the stored birthdate are
 										' joined to the current year to form this year's
 										' anniversary.
-										ChkString = Strings.Left(ChkString, 6) & Year(Today)
-										MyDate = ChkString
+										MyDate = DateSerial(Year(Today), CDate(ChkString).Month, CDate(ChkString).Day)
 										' Both values are date-only, so the OA-date difference is
 										' a whole number of days; a birthday today gives 0.
 										AM = CShort(MyDate.ToOADate - acDay.ToOADate)
@@ -618,7 +618,7 @@ Partial Class Form64
 										End If
 									End If
 									
-								ElseIf Trim(Text6.Text) <> "" Then 
+								ElseIf ImgOpt1.Visible = False And Trim(Text6.Text) <> "" Then 
 									
 									c = False
 									If Len(Trim(Text6.Text)) = Len(Trim(RowView.Row.Item("Comments"))) Then
@@ -726,16 +726,18 @@ Partial Class Form64
 		Next RowView
 		
 		
+		Finally
 		' Closing releases file number 1, so the next click can open it again.
 		FileClose(1)
 		
 		' The customer reader stayed open after DataTable.Load; it and its connection are closed
 		' only after all output is written.
-		MyReader.Close()
-		MyConnection.Close()
+		If MyReader IsNot Nothing Then MyReader.Close()
+		If MyConnection IsNot Nothing Then MyConnection.Close()
 		
 		' Restores the normal cursor, which was switched to the wait cursor before the queries
 		' ran.
 		Cursor = System.Windows.Forms.Cursors.Default
+		End Try
 	End Sub
 End Class
