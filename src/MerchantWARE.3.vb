@@ -64,23 +64,23 @@ Partial Public Class MerchantWARE
         If CheckBox2.Checked = False Then
 
 
-            ' ASCII encoding turns any non-ASCII character into '?', and values are appended as
-            ' typed with no URL encoding, so a value must not contain '&' or '=' if it is to stay
-            ' in its own field.
+            ' ASCII encoding turns any non-ASCII character left in the body into '?'. The typed
+            ' values are escaped with Uri.EscapeDataString before they are appended, so a '&' or
+            ' '=' in one of them stays in its own field.
             Dim Encoding As New System.Text.ASCIIEncoding
             Dim strParamsMASK As String
 
             strParamsMASK = ""
             strParamsMASK = strParamsMASK & "TransType=" & strTransType
-            strParamsMASK = strParamsMASK & "&Name=" & strName
-            strParamsMASK = strParamsMASK & "&SiteID=" & strMerchantID
-            strParamsMASK = strParamsMASK & "&Key=" & strUserID
+            strParamsMASK = strParamsMASK & "&Name=" & Uri.EscapeDataString(strName)
+            strParamsMASK = strParamsMASK & "&SiteID=" & Uri.EscapeDataString(strMerchantID)
+            strParamsMASK = strParamsMASK & "&Key=" & Uri.EscapeDataString(strUserID)
             ' For example, amount 12.50 and order 1042 add "&Amount=12.50&OrderNumber=1042" to the
             ' body.
-            strParamsMASK = strParamsMASK & "&Amount=" & strAmount
-            strParamsMASK = strParamsMASK & "&OrderNumber=" & strOrderNumber
-            strParamsMASK = strParamsMASK & "&ClerkID=" & strClerkID
-            strParamsMASK = strParamsMASK & "&DBA=" & strCompany
+            strParamsMASK = strParamsMASK & "&Amount=" & Uri.EscapeDataString(strAmount)
+            strParamsMASK = strParamsMASK & "&OrderNumber=" & Uri.EscapeDataString(strOrderNumber)
+            strParamsMASK = strParamsMASK & "&ClerkID=" & Uri.EscapeDataString(strClerkID)
+            strParamsMASK = strParamsMASK & "&DBA=" & Uri.EscapeDataString(strCompany)
             strParamsMASK = strParamsMASK & "&SoftwareName=" & SoftwareName
             strParamsMASK = strParamsMASK & "&SoftwareVersion=" & SoftwareVersion
             strParamsMASK = strParamsMASK & "&ForceDuplicate=" & strForceDuplicate
