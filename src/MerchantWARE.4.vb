@@ -121,7 +121,7 @@ Partial Public Class MerchantWARE
                             AndAlso LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 24)) <> "applicationpreferredname" _
                             AndAlso LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 22)) <> "applicationdisplayname" _
                             AndAlso LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 9)) <> "maskedpan" _
-                            AndAlso LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 16)) <> "pansquencenumber" _
+                            AndAlso LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 17)) <> "pansequencenumber" _
                             AndAlso LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 10)) <> "cvmresults" _
                             AndAlso LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 21)) <> "issuerapplicationdata" _
                             AndAlso LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 27)) <> "terminalverificationresults" _
@@ -166,7 +166,7 @@ Partial Public Class MerchantWARE
                             AndAlso LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 24)) <> "applicationpreferredname" _
                             AndAlso LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 22)) <> "applicationdisplayname" _
                             AndAlso LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 9)) <> "maskedpan" _
-                            AndAlso LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 16)) <> "pansquencenumber" _
+                            AndAlso LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 17)) <> "pansequencenumber" _
                             AndAlso LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 10)) <> "cvmresults" _
                             AndAlso LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 21)) <> "issuerapplicationdata" _
                             AndAlso LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 27)) <> "terminalverificationresults" _
