@@ -97,6 +97,7 @@ Partial Public Class MerchantWARE
                 Dim con As New SQLiteConnection(SQLConnectionString)
                 Dim sql As New SQLiteCommand(SqlCommandString, con)
 
+                Try
                 con.Open()
 
                 ' Both approved and declined results are logged. The reference ID goes into the
@@ -118,10 +119,16 @@ Partial Public Class MerchantWARE
                 sql.ExecuteNonQuery()
 
                 con.Close()
+                Finally
+                    sql.Dispose()
+                    con.Dispose()
+                End Try
 
-                Button18.Visible = True
-                Button9.Visible = True
-                Me.Cursor = Cursors.Default
+                If Not Me.IsDisposed Then
+                    Button18.Visible = True
+                    Button9.Visible = True
+                    Me.Cursor = Cursors.Default
+                End If
 
             End If
 
