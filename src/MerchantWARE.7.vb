@@ -48,7 +48,6 @@ Partial Public Class MerchantWARE
             AmountApproved = GetStringBetween(xmlString, "<AmountApproved>", "</AmountApproved>")
             If Trim(UCase(Status)) = "APPROVED" Then
                 MsgBox("AuthCode: " + AuthorizationCode + vbNewLine + "ReferenceID: " + Approval, MsgBoxStyle.OkOnly, Status)
-                Me.Dispose()
             Else 'NOT Approved
                 MsgBox("Result: " + Status, MsgBoxStyle.Critical, "Declined")
                 MsgBox("The Refund to the customer card failed, but the software labeled this invoice as refunded, so please refund cash to your customer instead.", MsgBoxStyle.Critical, "Error")
@@ -77,6 +76,9 @@ Partial Public Class MerchantWARE
             SQLconnect.Close()
 
             Button18.Visible = True
+            If Trim(UCase(Status)) = "APPROVED" Then
+                Me.Dispose()
+            End If
 
         Else
             If Ticks1 > 35 Then 'Gives up if marker not honored within 30-ish seconds
@@ -130,7 +132,6 @@ Leave:
 
             If Trim(UCase(Status)) = "APPROVED" Then
                 MsgBox("AuthCode: " + AuthorizationCode + vbNewLine + "ReferenceID: " + Approval, MsgBoxStyle.OkOnly, Status)
-                Me.Dispose()
             Else 'NOT Approved
                 MsgBox("Result: " + Status, MsgBoxStyle.Critical, "Declined")
                 MsgBox("The Void to the customer card failed, but the software labeled this invoice as refunded, so please refund cash to your customer instead.", MsgBoxStyle.Critical, "Error")
@@ -159,6 +160,9 @@ Leave:
             SQLconnect.Close()
 
             Button18.Visible = True
+            If Trim(UCase(Status)) = "APPROVED" Then
+                Me.Dispose()
+            End If
 
         Else 'simulated 30 seconds, and answer not growing in
             If Ticks1 > 35 Then 'Gives up if marker not honored within 30-ish seconds
