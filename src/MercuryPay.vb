@@ -1306,8 +1306,8 @@ Public Class MercuryPay
 
     ''' <summary>
     ''' Removes an account. The DELETE needs UserID, password and MerchantID all to equal the stored
-    ''' row; if any differs nothing is deleted and no message appears, yet the list item and fields
-    ''' below are still cleared.
+    ''' row; if any differs nothing is deleted, a message is shown and the list item and fields are
+    ''' left as they are.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click
         Dim i As Integer
@@ -1325,7 +1325,11 @@ Public Class MercuryPay
         Command.Parameters.AddWithValue("@UserID", Trim(Combo1.Text))
         Command.Parameters.AddWithValue("@password", TextBox1.Text)
         Command.Parameters.AddWithValue("@MerchantID", Trim(cmbMerchantIDs.Text))
-        Command.ExecuteNonQuery()
+        If Command.ExecuteNonQuery() = 0 Then
+            Connect.Close()
+            MsgBox("No saved account matches this UserID, Password and MerchantID.", MsgBoxStyle.Critical, "Error")
+            Exit Sub
+        End If
 
         Connect.Close()
         'Now the Combo box delete part!
@@ -1360,10 +1364,10 @@ Public Class MercuryPay
     End Sub
 
     ''' <summary>
-    ''' Credit void. Splits the hidden txtRefNum text, laid out as the credit sale's payment string,
-    ''' e.g. "CC:****1234 Auth:A1 Ref#:R9 Rec#:X7", into the record number, the reference number and
-    ''' the leading part. It then sends a VoidSaleByRecordNo with those values as RecordNo, RefNo
-    ''' and TranInfo AuthCode.
+    ''' Credit void. Splits the hidden txtRefNum text, which the refund screens (Form15) fill with
+    ''' the credit sale's payment string after "Auth:", e.g. "A1 Ref#:R9 Rec#:X7", into the record
+    ''' number, the reference number and the leading auth code. It then sends a VoidSaleByRecordNo
+    ''' with those values as RecordNo, RefNo and TranInfo AuthCode.
     ''' </summary>
     Private Sub Button9_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button9.Click
         Button9.Top = Button9.Top + 1
@@ -1381,10 +1385,9 @@ Public Class MercuryPay
         Dim CreditId As String
         Dim parts As Object
 
-        ' For that 35-character text, CreditId is "X7"; after "Ref#:" comes "R9 Rec#:X7" (10
-        ' characters), and 10 - 2 - 6 = 2 leaves "R9". Then 35 - 2 - 2 - 12 = 19 leaves
-        ' "CC:****1234 Auth:A1". The 6 is the length of " Rec#:" and the 12 covers " Ref#:" plus "
-        ' Rec#:".
+        ' For that 18-character text, CreditId is "X7"; after "Ref#:" comes "R9 Rec#:X7" (10
+        ' characters), and 10 - 2 - 6 = 2 leaves "R9". Then 18 - 2 - 2 - 12 = 2 leaves "A1". The 6
+        ' is the length of " Rec#:" and the 12 covers " Ref#:" plus " Rec#:".
         parts = Split(txtRefNum.Text, "Rec#:")
         ' Text without "Rec#:" makes Split return a single element, so parts(1) raises
         ' IndexOutOfRangeException before any request is built; the same holds for a missing
