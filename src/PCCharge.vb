@@ -391,9 +391,9 @@ Friend Class PCCharge
                    SQLConnection)
         SqlCommand.Parameters.AddWithValue("@UserID", Trim(Combo1.Text))
         SqlCommand.Parameters.AddWithValue("@password", Trim(TextBox1.Text))
-        SqlCommand.ExecuteNonQuery()
+        Dim Deleted As Integer = SqlCommand.ExecuteNonQuery()
         SQLConnection.Close()
-        If Trim(Combo1.Text) <> "" Then
+        If Deleted > 0 And Trim(Combo1.Text) <> "" Then
             For Cnt1 = 0 To Combo1.Items.Count - 1
                 If GetItemString(Combo1, Cnt1) = Combo1.Text Then
                     Combo1.Items.RemoveAt(Cnt1)
