@@ -191,6 +191,7 @@ Partial Friend Class Sales
         ' The form field is reset here so a match left over from an earlier call cannot let this
         ' delete go ahead.
         found = False ' Initially no record has been found
+        Dim saleName As String = Trim(Combo2.Text)
 
         OpenAutomatedSales() ' Automated Sales Database
 
@@ -205,6 +206,7 @@ Partial Friend Class Sales
             ' Sale"; the scan stops at the first match.
             If UCase(Trim(Combo2.Text)) = UCase(Trim(readerSql1("SaleName").ToString)) Then
                 found = True
+                saleName = readerSql1("SaleName").ToString
                 Exit While
             End If
 
@@ -226,7 +228,7 @@ Partial Friend Class Sales
             Dim cmd6 As New SQLiteCommand("UPDATE " & TableString & " SET AutomatedSale = 'none' WHERE AutomatedSale = @SaleName", cn2)
             ' The sale name goes in as a parameter, while the table name is joined into the SQL
             ' text from TableString.
-            cmd6.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
+            cmd6.Parameters.AddWithValue("@SaleName", saleName)
             cmd6.ExecuteNonQuery()
             cn2.Close()
 
@@ -239,7 +241,7 @@ Partial Friend Class Sales
             ' Deletes every row with this SaleName, not only the first one found by the scan
             ' above.
             Dim cmd1a As New SQLiteCommand("DELETE FROM " & TableString & " WHERE SaleName = @SaleName", cn3)
-            cmd1a.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
+            cmd1a.Parameters.AddWithValue("@SaleName", saleName)
             cmd1a.ExecuteNonQuery()
             cn3.Close()
 
@@ -250,7 +252,7 @@ Partial Friend Class Sales
             cn5.Open()
 
             Dim cmd2a As New SQLiteCommand("DELETE FROM " & TableString & " WHERE SaleName = @SaleName", cn5)
-            cmd2a.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
+            cmd2a.Parameters.AddWithValue("@SaleName", saleName)
             cmd2a.ExecuteNonQuery()
             cn5.Close()
 
@@ -261,7 +263,7 @@ Partial Friend Class Sales
             cn6.Open()
 
             Dim cmd3a As New SQLiteCommand("DELETE FROM " & TableString & " WHERE SaleName = @SaleName", cn6)
-            cmd3a.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
+            cmd3a.Parameters.AddWithValue("@SaleName", saleName)
             cmd3a.ExecuteNonQuery()
             cn6.Close()
 
@@ -271,13 +273,13 @@ Partial Friend Class Sales
             cn7.Open()
 
             Dim cmd4a As New SQLiteCommand("DELETE FROM " & TableString & " WHERE SaleName = @SaleName", cn7)
-            cmd4a.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
+            cmd4a.Parameters.AddWithValue("@SaleName", saleName)
             cmd4a.ExecuteNonQuery()
             cn7.Close()
 
             ' Removes the matching entry from the list so the deleted sale stops appearing without
             ' reloading the form.
-            Combo2.Items.Remove(Combo2.Text)
+            Combo2.Items.Remove(saleName)
 
             MsgBox("Data Deleted Succesfully!", MsgBoxStyle.Information, "Information")
         End If
