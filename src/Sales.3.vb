@@ -178,7 +178,7 @@ Partial Class Sales
 				
 				
 				' Deleting before inserting keeps one header row per sale name.
-				Dim insertSQL As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SaleName = @SaleName", Connection)
+				Dim insertSQL As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE UPPER(TRIM(SaleName)) = UPPER(@SaleName)", Connection)
 				insertSQL.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
 				
 				insertSQL.ExecuteNonQuery()
@@ -198,7 +198,7 @@ Partial Class Sales
 				' First releases every item still tagged with this sale by setting it to 'none'.
 				' Items dropped from the lists no longer carry the sale after the re-tagging
 				' below.
-				Dim insertSQL3 As SQLiteCommand = New SQLiteCommand("UPDATE " & TableString & " SET AutomatedSale = 'none' WHERE AutomatedSale = @SaleName", Connection)
+				Dim insertSQL3 As SQLiteCommand = New SQLiteCommand("UPDATE " & TableString & " SET AutomatedSale = 'none' WHERE UPPER(TRIM(AutomatedSale)) = UPPER(@SaleName)", Connection)
 				insertSQL3.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
 				insertSQL3.ExecuteNonQuery()
 				
@@ -227,7 +227,7 @@ Partial Class Sales
 				Next NUMLOOPS
 				Call OpenAutomatedSalesDate()
 				
-				Dim insertSQL4 As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SaleName = @SaleName", Connection)
+				Dim insertSQL4 As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE UPPER(TRIM(SaleName)) = UPPER(@SaleName)", Connection)
 				insertSQL4.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
 				insertSQL4.ExecuteNonQuery()
 				
@@ -244,7 +244,7 @@ Partial Class Sales
 				Call OpenAutomatedSalesTime()
 				
 				
-				Dim insertSQL5 As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SaleName = @SaleName", Connection)
+				Dim insertSQL5 As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE UPPER(TRIM(SaleName)) = UPPER(@SaleName)", Connection)
 				insertSQL5.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
 				insertSQL5.ExecuteNonQuery()
 				
@@ -259,7 +259,7 @@ Partial Class Sales
 					
 				Next NUMLOOPS
 				Call OpenAutomatedSalesDay()
-				Dim insertSQL7 As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SaleName = @SaleName", Connection)
+				Dim insertSQL7 As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE UPPER(TRIM(SaleName)) = UPPER(@SaleName)", Connection)
 				insertSQL7.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
 				insertSQL7.ExecuteNonQuery()
 				
