@@ -491,6 +491,7 @@ Partial Friend Class Sales
             Dim reader As SQLiteDataReader
             Dim commandwh As New SQLiteCommand(SqlCommandString, conn)
             conn.Open()
+            Try
             reader = commandwh.ExecuteReader()
             While reader.Read
                 If UCase(Trim(Combo2.Text)) = UCase(Trim(reader("SaleName").ToString)) Then
@@ -607,6 +608,9 @@ Partial Friend Class Sales
 
                 conn.Close()
             End If
+            Finally
+                conn.Close()
+            End Try
         End If
     End Sub
 
