@@ -42,6 +42,10 @@ Partial Public Class emailSetup
                 Text3.Text = reader2("port").ToString '"Your email server port"
                 Text4.Text = reader2("username").ToString  '"Your email account username"
                 Text5.Text = reader2("password").ToString '"Your email account password"
+                Dim sslText As String = Trim(reader2("ssl").ToString)
+                Dim sslOn As Boolean = (sslText = "1" Or String.Compare(sslText, "true", True) = 0)
+                ImgChk3.Visible = sslOn
+                ImgUnChk3.Visible = Not sslOn
 
             Else
                 If ImgOpt1.Visible = True Then
