@@ -138,6 +138,7 @@ Partial Friend Class Form21
                         ' further lookups in this handler.
                         Button20.Visible = False : Button19.Visible = True : Button17.Visible = True
                         Button21.Visible = True
+                        Exit Do
 
 
                     End If
@@ -211,10 +212,8 @@ Partial Friend Class Form21
                             Button21.Visible = True
 
 
-                            ' Stops scanning this row after the first hit. The reader still goes
-                            ' on to later rows, and those are compared against the address now
-                            ' shown in Combo1.
-                            Exit For
+                            ' Stops at the first hit; no later row is read.
+                            Exit Do
                         End If
                     Next A
                 End If
