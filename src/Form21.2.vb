@@ -260,7 +260,7 @@ Partial Friend Class Form21
             Dim Cnt As Integer = Cmd1.ExecuteScalar
             Rst = Cmd.ExecuteReader
             ' A count of 2 or more only shows a message. Loading still goes ahead with the first
-            ' row the reader returns.
+            ' row the reader returns that fits any typed initial.
             If Cnt > 1 Then
                 MsgBox("There are more than one records matching this name." & vbLf & "You can view more details in the 'Customer'>'Browse Customer Data'" & vbLf & "menu later and see if the two records need to merged or not. ", MsgBoxStyle.Information, "Information")
             End If
@@ -434,10 +434,9 @@ Partial Friend Class Form21
                     Button17.Visible = True
                     Button21.Visible = True
                 End If
-                ' The loop always ends after one pass, so only the first row the reader returns is
-                ' ever examined. With a middle initial entered, a first row that does not match
-                ' leaves every field unfilled.
-                Exit Do
+                ' The loop ends once a row has been loaded; with a middle initial entered, rows
+                ' whose initial does not match are passed over.
+                If Trim(Text12.Text) = "" Or Trim(Text12.Text) = "none" Or UCase(Trim(Text12.Text)) = UCase(Trim(Rst("mi"))) Then Exit Do
             Loop
             Combo1.EndUpdate()
             Rst.Close()
