@@ -67,8 +67,7 @@ Partial Friend Class Form21
             Combo1.BeginUpdate()
             Try
 
-            ' Each matching row overwrites the boxes, so when several customers share a work
-            ' number, the last row read is the one left on screen.
+            ' Only the first customer with this work number is loaded.
             While DBReader.Read()
 
                 If Trim(UCase(DBReader("mi"))) <> "NONE" Then
@@ -143,6 +142,7 @@ Partial Friend Class Form21
                 Button19.Visible = True
                 Button17.Visible = True
                 Button21.Visible = True
+                Exit While
 
             End While
             Finally

@@ -107,8 +107,7 @@ Partial Friend Class Form56
 			' Drawing of the e-mail list is suspended while it is cleared and refilled.
 			Combo1.BeginUpdate()
 			
-			' If several customers share the number, each row overwrites the fields in turn, so
-			' the last row read is what remains in the form.
+			' If several customers share the number, only the first row read is loaded.
 			Do While dataReader.Read
 				' "none" marks an empty column. The middle initial is cleared for it, while the
 				' other fields below keep whatever they already showed.
@@ -179,6 +178,7 @@ Partial Friend Class Form56
 				Button19.Visible = False
 				Button18.Visible = True
 				Button17.Visible = True
+				Exit Do
 			Loop 
 			
 			Combo1.EndUpdate()
@@ -331,6 +331,7 @@ Partial Friend Class Form56
 				Button19.Visible = False
 				Button18.Visible = True
 				Button17.Visible = True
+				Exit Do
 			Loop 
 			
 			Combo1.EndUpdate()
