@@ -542,11 +542,9 @@ Partial Friend Class Form22
                     If IsDate(reader.Item("birthdate")) Then
                         tmpBDay = reader.Item("birthdate")
                         tmpToday = Today
-                        ' The first six characters of the stored birthdate are kept and the
-                        ' current year is appended. This gives this year's birthday when the text
-                        ' begins with a two-digit month and day and their separators.
-                        tmpBDay = Strings.Left(tmpBDay, 6) & Year(Today)
-                        tmpBDay2 = CDate(tmpBDay)
+                        ' The month and day of the stored birthdate in the current year give
+                        ' this year's birthday.
+                        tmpBDay2 = DateSerial(Year(Today), CDate(tmpBDay).Month, CDate(tmpBDay).Day)
                         ' The difference between OLE Automation date values is in whole days.
                         bdaydelta = tmpBDay2.ToOADate - tmpToday.ToOADate
                         ' A birthday already past this year is moved 365 days ahead. A birthday 10
