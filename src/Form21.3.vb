@@ -314,4 +314,14 @@ Partial Friend Class Form21
 
     End Sub
 
+    ''' <summary>
+    ''' Delete does not raise KeyPress, so it turns completion off here in a non-empty completing
+    ''' field.
+    ''' </summary>
+    Private Sub Completing_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Text2.KeyDown, Text3.KeyDown, Text8.KeyDown, Text14.KeyDown, Text15.KeyDown
+        If eventArgs.KeyCode = System.Windows.Forms.Keys.Delete And Trim(CType(eventSender, Control).Text) <> "" Then
+            AutoComplete = False
+        End If
+    End Sub
+
 End Class
