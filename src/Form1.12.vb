@@ -1779,4 +1779,14 @@ Partial Class Form1
     End Function
 #End Region
 
+    ''' <summary>
+    ''' Delete does not raise KeyPress, so it turns completion off here in a non-empty completing
+    ''' field.
+    ''' </summary>
+    Private Sub Completing_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Text1.KeyDown
+        If eventArgs.KeyCode = System.Windows.Forms.Keys.Delete And Trim(CType(eventSender, Control).Text) <> "" Then
+            AutoComplete = False
+        End If
+    End Sub
+
 End Class
