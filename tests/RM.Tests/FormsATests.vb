@@ -308,6 +308,44 @@ Public Class FormsATests
         Assert.Equal("9", f.Text4.Text)
     End Sub
 
+    ''' <summary>Two customers share a home phone: the order form takes one of them whole.</summary>
+    <Fact>
+    Public Sub Form56_APhoneTwoCustomersShare_LoadsOneOfThem()
+        FreshStart("INSERT INTO Customer (customerid, FName, Lname, home, Address) VALUES (7, 'John', 'Smith', '555-0101', '1 Main St'), (8, 'Ann', 'Lee', '555-0101', 'none')")
+        Dim f = RM.My.MyProject.Forms.Form56
+        f.Show()
+        f.Text3.Text = "555-0101"
+        f.Text3_Leave(Nothing, EventArgs.Empty)
+        Assert.Equal({"7", "John", "1 Main St"}, {f.Text4.Text, f.Text1.Text, f.Text9.Text})
+    End Sub
+
+    ''' <summary>An e-mail that only ends another customer's address finds no one; the whole address does.</summary>
+    <Fact>
+    Public Sub Form56_AnEmailThatEndsAnotherAddress_FindsNoOne()
+        FreshStart("INSERT INTO Customer (customerid, FName, Lname, Email) VALUES (7, 'John', 'Smith', 'js@home.com;bob@x.com;')")
+        Dim f = RM.My.MyProject.Forms.Form56
+        f.Show()
+        f.Combo1.Text = "b@x.com"
+        FormsCTestData.Raise(f.Combo1, "OnLeave")
+        Assert.Equal("", f.Text4.Text)
+        f.Combo1.Text = "bob@x.com"
+        FormsCTestData.Raise(f.Combo1, "OnLeave")
+        Assert.Equal("7", f.Text4.Text)
+    End Sub
+
+    ''' <summary>Delete on the completion the home phone offers takes it away for good.</summary>
+    <Fact>
+    Public Sub Form56_DeleteOnTheOfferedPhone_RemovesIt()
+        FreshStart(Sale)
+        Dim f = RM.My.MyProject.Forms.Form56
+        f.Show()
+        f.Text3.Text = "555"
+        Assert.Equal("555-0101", f.Text3.Text)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.Text3, {New KeyEventArgs(Keys.Delete)})
+        f.Text3.SelectedText = ""
+        Assert.Equal("555", f.Text3.Text)
+    End Sub
+
     ''' <summary>
     ''' Exit (or the window image) runs the close-and-backup routine once per click: one handler.
     ''' </summary>
