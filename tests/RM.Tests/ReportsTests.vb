@@ -237,6 +237,26 @@ Public Class ReportsTests
         Assert.Equal("Smith", CStr(FormsCTestData.Scalar("SELECT group_concat(Name) FROM WaitList")))
     End Sub
 
+    ''' <summary>Delete with the empty new-entry row chosen asks for an entry and removes none.</summary>
+    <Fact>
+    Public Sub Form63_WaitingList_DeleteOnTheNewEntryRow_RemovesNone()
+        Start("INSERT INTO WaitList (Name, Comments) VALUES ('Smith', 'patio')")
+        RM.My.MyProject.Forms.Form63 = Nothing
+        RM.My.MyProject.Forms.Form1.wwl_Click(Nothing, EventArgs.Empty)
+        Dim f = RM.My.MyProject.Forms.Form63
+        ' Mono's grid throws as it starts the blank row (Date1 may not be null), yet the click lands on it.
+        Try : f.DataGridView1.CurrentCell = f.DataGridView1.Item(0, 1) : Catch ex As NoNullAllowedException : End Try
+        Assert.True(f.DataGridView1.CurrentRow.IsNewRow)
+        f.GetType().GetMethod("DataGridView1_CellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.DataGridView1, New DataGridViewCellEventArgs(0, 1)})
+        Dialogs.CloseMessage()
+        Dialogs.Clock.Start()
+        FormsCTestData.Click(f.Button18)
+        Dialogs.Clock.Stop()
+        f.Close()
+        Assert.Equal({"MsgBox:Restaurant Maid"}, Dialogs.Seen)
+        Assert.Equal("Smith", CStr(FormsCTestData.Scalar("SELECT group_concat(Name) FROM WaitList")))
+    End Sub
+
     ''' <summary>
     ''' With no modem set the caller-ID screen stays closed (no serial port here); a call's NMBR and
     ''' NAME lines fill a row, and Cust.Info finds the caller in Form21 by the number.
