@@ -70,6 +70,22 @@ Public Class MailingListsTests
     End Sub
 
     ''' <summary>
+    ''' Birthdays within the next 366 days: a birthdate written 3/5/1980 is listed, and text left in
+    ''' the comment search box picks no one in this mode.
+    ''' </summary>
+    <Fact>
+    Public Sub Birthdays_ListAShortDate_AndLeaveTheCommentSearchAside()
+        FormsCTestData.Run("UPDATE Customer SET birthdate = '3/5/1980' WHERE FName = 'John'", "UPDATE Customer SET comments = 'VIP' WHERE FName = 'Mary'")
+        Dim f = OpenFromMenu()
+        FormsCTestData.Click(f.ImgUnOpt1)
+        f.Text1.Text = "366"
+        f.Text6.Text = "VIP"
+        f.Button17.PerformClick()
+        Assert.Contains("John Smith", f.Text12.Text)
+        Assert.DoesNotContain("Mary Jones", f.Text12.Text)
+    End Sub
+
+    ''' <summary>
     ''' Labels: option 9 starts Word and lists the label products, the maker and the search box
     ''' narrow them, and Button1 merges the list into a new Word document of labels.
     ''' </summary>
