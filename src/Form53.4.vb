@@ -423,7 +423,7 @@ Partial Friend Class Form53
                     Dim dr6 As SQLiteDataReader = cm6.ExecuteReader
                     While dr6.Read()
                         If Trim(Text3.Text) = Trim(dr6("home").ToString) Then
-                            SharePrinter.Printer.Print(dr6("FName").ToString & dr6("Lname").ToString)
+                            SharePrinter.Printer.Print(dr6("FName").ToString & " " & dr6("Lname").ToString)
                             SharePrinter.Printer.Print(dr6("Address").ToString)
                             If dr6("Comments").ToString <> "none" Then
                                 SharePrinter.Printer.Print(dr6("Comments").ToString)
@@ -452,7 +452,7 @@ Partial Friend Class Form53
                     Dim dr6 As SQLiteDataReader = cm6.ExecuteReader
                     While dr6.Read()
                         If Trim(Text3.Text) = Trim(dr6("home").ToString) Then
-                            SharePrinter.Printer.Print(dr6("FName").ToString & dr6("Lname").ToString)
+                            SharePrinter.Printer.Print(dr6("FName").ToString & " " & dr6("Lname").ToString)
                             SharePrinter.Printer.Print(dr6("home").ToString)
                             Exit While
                         End If
