@@ -111,9 +111,9 @@ Partial Friend Class Form53
             i = i + 1
             ' j is set by the matching row itself, so filling starts with the row after it.
             If j Then ''show next 24 buttons
-                ' Clearing waits for a row after the match, so paging past the last row keeps the
-                ' current page visible.
-                If checkbutton = False Then
+                ' Clearing waits for a row after the match not named none, so paging past the last
+                ' row keeps the current page visible.
+                If checkbutton = False And Trim(LCase(dr("ButtonName").ToString)) <> "none" Then
                     HideQuickButton1()
                     HideQuickButton2()
                     HideQuickButton3()
