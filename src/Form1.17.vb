@@ -183,10 +183,10 @@ Partial Friend Class Form1
 
     ''' <summary>
     ''' Pages quick buttons forward in one pass. Rows are counted until one matches LblCom17's
-    ''' caption at a row number divisible by 11. Every later row is then a candidate: the slots are
-    ''' cleared before the first one, and rows are added until AddQuickButton returns True. Example:
-    ''' a match at row 22 loads from row 23. A match at row 15 is ignored, and if no row qualifies
-    ''' the buttons stay as they are.
+    ''' caption at a row number divisible by 11. Every later row not named none is then a candidate:
+    ''' the slots are cleared before the first one, and rows are added until AddQuickButton returns
+    ''' True. Example: a match at row 22 loads from row 23. A match at row 15 is ignored, and if no
+    ''' row qualifies the buttons stay as they are.
     ''' </summary>
     Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
         Button13.Top += 1
@@ -208,7 +208,7 @@ Partial Friend Class Form1
                 ' value across iterations, so the hide block runs only once per click.
                 Dim updatable As Boolean
 
-                If updatable = False Then
+                If updatable = False And Trim(LCase(dr("ButtonName").ToString)) <> "none" Then
                     Call HideQuickButton5()
                     Call HideQuickButton6()
                     Call HideQuickButton7()
@@ -353,10 +353,10 @@ Partial Friend Class Form1
             row = row + 1
             If StartBool Then
                 ' As in Button13_Click, a loop local with no initializer stays True after the
-                ' first row, so the slots are cleared once.
+                ' first row not named none, so the slots are cleared once.
                 Dim updatable As Boolean
 
-                If updatable = False Then
+                If updatable = False And Trim(LCase(dr("ButtonName").ToString)) <> "none" Then
                     Call HideSubMenuButton17()
                     Call HideSubMenuButton18()
                     Call HideSubMenuButton19()
