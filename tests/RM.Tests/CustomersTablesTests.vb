@@ -156,6 +156,77 @@ Public Class CustomersTablesTests
         Assert.Equal({"555-0101", "PICKUP"}, {table.Text3.Text, table.Label10.Text})
     End Sub
 
+    ''' <summary>The order screen of table 1, opened from the Floor Table View.</summary>
+    Private Function OpenTable() As RM.Form53
+        FormsCTestData.Click(Main.Button4)
+        FormsCTestData.Click(RM.My.MyProject.Forms.Form51.Label1)
+        Return RM.My.MyProject.Forms.Form53
+    End Function
+
+    Private Shared Function Items(list As ListBox) As String()
+        Return list.Items.Cast(Of Object).Select(Function(i) i.ToString()).ToArray()
+    End Function
+
+    ''' <summary>A quantity that is not a number adds no line; the next item is taken as usual.</summary>
+    <Fact>
+    Public Sub TableOrder_AQuantityThatIsNoNumber_AddsNoLine()
+        Dim table = OpenTable()
+        Order(table, "COKE", "two")
+        Order(table, "BURGER", "2")
+        Assert.Equal({"BURGER"}, Items(table.List4))
+    End Sub
+
+    ''' <summary>
+    ''' View Order drops a line whose item is gone from inventory, and the order lists still scroll
+    ''' together afterwards.
+    ''' </summary>
+    <Fact>
+    Public Sub TableOrder_ViewWithAnItemGoneFromInventory_KeepsTheListsScrolledTogether()
+        FormsCTestData.Run("INSERT INTO TableGrid (tablename, itemno, qty, ItemID, waiter) VALUES ('1', 1, 1, 'GONE', '7')")
+        Dim table = OpenTable()
+        FormsCTestData.Click(table.Button4)
+        Assert.Equal(0L, FormsCTestData.Scalar("SELECT COUNT(*) FROM TableGrid"))
+        Assert.True(table.Timer1.Enabled)
+    End Sub
+
+    ''' <summary>Cancel Line with a number past the viewed order's lines cancels nothing.</summary>
+    <Fact>
+    Public Sub TableOrder_CancelALineNumberPastTheOrder_CancelsNothing()
+        FormsCTestData.Run("INSERT INTO TableGrid (tablename, itemno, qty, ItemID, waiter) VALUES ('1', 1, 2, 'COKE', '7'), ('1', 2, 1, 'BURGER', '7')")
+        Dim table = OpenTable()
+        FormsCTestData.Click(table.Button4)
+        table.Text2.Text = "3"
+        FormsCTestData.Click(table.Button28)
+        Assert.Equal({"1", "2"}, Items(table.List1))
+        Assert.Equal(2L, FormsCTestData.Scalar("SELECT COUNT(*) FROM TableGrid"))
+        Assert.Equal(0L, FormsCTestData.Scalar("SELECT COUNT(*) FROM DeletedOrders"))
+    End Sub
+
+    ''' <summary>Next page of sub-menus keeps the page when only unnamed (none) buttons follow.</summary>
+    <Fact>
+    Public Sub TableOrder_NextSubMenuPageOfOnlyUnnamedButtons_KeepsThePage()
+        FormsCTestData.Run("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('A', 1), ('B', 2), ('C', 3), ('D', 4), ('E', 5), ('F', 6), ('G', 7), ('H', 8), ('none', 9)")
+        Dim table = OpenTable()
+        FormsCTestData.Click(table.Button16)
+        Assert.Equal({"A", "H"}, {table.Button17.Text, table.Button24.Text})
+        Assert.True(table.Button17.Visible And table.Button24.Visible)
+    End Sub
+
+    ''' <summary>A custom item with two modifiers lists each modifier once in Modifiers.</summary>
+    <Fact>
+    Public Sub TableOrder_CustomItemWithTwoModifiers_ListsEachModifierOnce()
+        Dim table = OpenTable()
+        Dialogs.Press(Of RM.Form44)("Button9")
+        For Each answer In {"CAKE", "Chocolate cake", "4", "0", "2", "candle", "cream"}
+            Dialogs.Type(Of RM.Form43)(answer)
+        Next
+        ' Each modifier entered on the order is then not found in inventory: No to adding it.
+        Dialogs.Press(Of RM.Form44)("Button7")
+        Dialogs.Press(Of RM.Form44)("Button7")
+        FormsCTestData.Click(table.Button29)
+        Assert.Equal({"- candle|CUSTOM", "- cream|CUSTOM"}, FormsCTestData.Rows("SELECT Modifier, Menu FROM Modifiers ORDER BY Modifier"))
+    End Sub
+
 End Class
 
 ''' <summary>
