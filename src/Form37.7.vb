@@ -74,19 +74,22 @@ Partial Class Form37
         ' not tell them apart. With current 3 and next 4, the steps are 3 to 0, 4 to 3, then 0 to
         ' 4. The steps assume that no real button holds order 0.
         If iButtonOrderNext <> 0 Then
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@TempButtonOrder", 0)
             ExecuteUpdate.Parameters.AddWithValue("@CurrentButtonOrder", iButtonOrderCurrent)
             ExecuteUpdate.ExecuteNonQuery()
 
             ' The neighbour takes the order the current row has just given up.
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@NewButtonOrder", iButtonOrderCurrent)
             ExecuteUpdate.Parameters.AddWithValue("@NextButtonOrder", iButtonOrderNext)
             ExecuteUpdate.ExecuteNonQuery()
 
             ' The row parked at 0 takes the neighbour's old order, which completes the swap.
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@NewButtonOrder", iButtonOrderNext)
             ExecuteUpdate.Parameters.AddWithValue("@TempButtonOrder", 0)
             ExecuteUpdate.ExecuteNonQuery()
@@ -148,17 +151,20 @@ Partial Class Form37
         ' A gap is handled the same way. With current 2 and next 5, the rows go 2 to 0, 5 to 2,
         ' then 0 to 5, so order 3 and order 4 are still unused afterwards.
         If iButtonOrderNext <> 0 Then
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@TempButtonOrder", 0)
             ExecuteUpdate.Parameters.AddWithValue("@CurrentButtonOrder", iButtonOrderCurrent)
             ExecuteUpdate.ExecuteNonQuery()
 
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@NewButtonOrder", iButtonOrderCurrent)
             ExecuteUpdate.Parameters.AddWithValue("@NextButtonOrder", iButtonOrderNext)
             ExecuteUpdate.ExecuteNonQuery()
 
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@NewButtonOrder", iButtonOrderNext)
             ExecuteUpdate.Parameters.AddWithValue("@TempButtonOrder", 0)
             ExecuteUpdate.ExecuteNonQuery()
@@ -217,17 +223,20 @@ Partial Class Form37
 
         ' Order 0 is held only briefly, between the first and third update.
         If iButtonOrderNext <> 0 Then
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@TempButtonOrder", 0)
             ExecuteUpdate.Parameters.AddWithValue("@CurrentButtonOrder", iButtonOrderCurrent)
             ExecuteUpdate.ExecuteNonQuery()
 
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@NewButtonOrder", iButtonOrderCurrent)
             ExecuteUpdate.Parameters.AddWithValue("@NextButtonOrder", iButtonOrderNext)
             ExecuteUpdate.ExecuteNonQuery()
 
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@NewButtonOrder", iButtonOrderNext)
             ExecuteUpdate.Parameters.AddWithValue("@TempButtonOrder", 0)
             ExecuteUpdate.ExecuteNonQuery()
@@ -286,17 +295,20 @@ Partial Class Form37
         ' Skipped when this button is the last in its sub-menu, so a click on the last row writes
         ' nothing.
         If iButtonOrderNext <> 0 Then
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@TempButtonOrder", 0)
             ExecuteUpdate.Parameters.AddWithValue("@CurrentButtonOrder", iButtonOrderCurrent)
             ExecuteUpdate.ExecuteNonQuery()
 
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@NewButtonOrder", iButtonOrderCurrent)
             ExecuteUpdate.Parameters.AddWithValue("@NextButtonOrder", iButtonOrderNext)
             ExecuteUpdate.ExecuteNonQuery()
 
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@NewButtonOrder", iButtonOrderNext)
             ExecuteUpdate.Parameters.AddWithValue("@TempButtonOrder", 0)
             ExecuteUpdate.ExecuteNonQuery()
@@ -354,17 +366,20 @@ Partial Class Form37
         ' Each update opens no connection of its own and uses the connection still open for the
         ' reader.
         If iButtonOrderNext <> 0 Then
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@TempButtonOrder", 0)
             ExecuteUpdate.Parameters.AddWithValue("@CurrentButtonOrder", iButtonOrderCurrent)
             ExecuteUpdate.ExecuteNonQuery()
 
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@NewButtonOrder", iButtonOrderCurrent)
             ExecuteUpdate.Parameters.AddWithValue("@NextButtonOrder", iButtonOrderNext)
             ExecuteUpdate.ExecuteNonQuery()
 
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@NewButtonOrder", iButtonOrderNext)
             ExecuteUpdate.Parameters.AddWithValue("@TempButtonOrder", 0)
             ExecuteUpdate.ExecuteNonQuery()
