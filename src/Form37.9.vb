@@ -545,22 +545,25 @@ Partial Friend Class Form37
             If belkaOr <> 0 Then
                 ' The parking value of 0 keeps the two rows distinct while their orders are
                 ' exchanged.
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
                 cmdTemp.Parameters.AddWithValue("@CurrentButtonOrder", tempOr)
 
                 cmdTemp.ExecuteNonQuery()
 
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@NewButtonOrder", tempOr)
                 cmdTemp.Parameters.AddWithValue("@PreviousButtonOrder", belkaOr)
 
                 cmdTemp.ExecuteNonQuery()
 
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@NewButtonOrder", belkaOr)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
 
@@ -622,22 +625,25 @@ Partial Friend Class Form37
             End If
 
             If belkaOr <> 0 Then
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
                 cmdTemp.Parameters.AddWithValue("@CurrentButtonOrder", tempOr)
 
                 cmdTemp.ExecuteNonQuery()
 
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@NewButtonOrder", tempOr)
                 cmdTemp.Parameters.AddWithValue("@PreviousButtonOrder", belkaOr)
 
                 cmdTemp.ExecuteNonQuery()
 
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@NewButtonOrder", belkaOr)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
 
@@ -697,23 +703,26 @@ Partial Friend Class Form37
             End If
 
             If belkaOr <> 0 Then
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
                 cmdTemp.Parameters.AddWithValue("@CurrentButtonOrder", tempOr)
 
                 ' Each of the three statements is executed separately on the same open connection.
                 cmdTemp.ExecuteNonQuery()
 
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@NewButtonOrder", tempOr)
                 cmdTemp.Parameters.AddWithValue("@PreviousButtonOrder", belkaOr)
 
                 cmdTemp.ExecuteNonQuery()
 
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@NewButtonOrder", belkaOr)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
 
@@ -775,22 +784,25 @@ Partial Friend Class Form37
             ' Nothing is written unless both a current order above 1 and an earlier order were
             ' found.
             If belkaOr <> 0 Then
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
                 cmdTemp.Parameters.AddWithValue("@CurrentButtonOrder", tempOr)
 
                 cmdTemp.ExecuteNonQuery()
 
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@NewButtonOrder", tempOr)
                 cmdTemp.Parameters.AddWithValue("@PreviousButtonOrder", belkaOr)
 
                 cmdTemp.ExecuteNonQuery()
 
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@NewButtonOrder", belkaOr)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
 
