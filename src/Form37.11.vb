@@ -186,17 +186,20 @@ getout:
             GoTo getout
         End If
 
-        Dim Cmd3 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", Con)
+        Dim Cmd3 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", Con)
+        Cmd3.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd3.Parameters.AddWithValue("@TempButtonOrder", 0)
         Cmd3.Parameters.AddWithValue("@CurrentButtonOrder", qCurrentButtonOrder)
         Cmd3.ExecuteNonQuery()
 
-        Dim Cmd4 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", Con)
+        Dim Cmd4 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", Con)
+        Cmd4.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd4.Parameters.AddWithValue("@NewButtonOrder", qCurrentButtonOrder)
         Cmd4.Parameters.AddWithValue("@NextButtonOrder", qPreviousButtonOrder)
         Cmd4.ExecuteNonQuery()
 
-        Dim Cmd5 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", Con)
+        Dim Cmd5 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", Con)
+        Cmd5.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd5.Parameters.AddWithValue("@NewButtonOrder", qPreviousButtonOrder)
         Cmd5.Parameters.AddWithValue("@TempButtonOrder", 0)
         Cmd5.ExecuteNonQuery()
@@ -262,17 +265,20 @@ getout:
             GoTo getout
         End If
 
-        Dim Cmd3 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", Con)
+        Dim Cmd3 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", Con)
+        Cmd3.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd3.Parameters.AddWithValue("@TempButtonOrder", 0)
         Cmd3.Parameters.AddWithValue("@CurrentButtonOrder", qCurrentButtonOrder)
         Cmd3.ExecuteNonQuery()
 
-        Dim Cmd4 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", Con)
+        Dim Cmd4 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", Con)
+        Cmd4.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd4.Parameters.AddWithValue("@NewButtonOrder", qCurrentButtonOrder)
         Cmd4.Parameters.AddWithValue("@NextButtonOrder", qPreviousButtonOrder)
         Cmd4.ExecuteNonQuery()
 
-        Dim Cmd5 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", Con)
+        Dim Cmd5 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", Con)
+        Cmd5.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd5.Parameters.AddWithValue("@NewButtonOrder", qPreviousButtonOrder)
         Cmd5.Parameters.AddWithValue("@TempButtonOrder", 0)
         Cmd5.ExecuteNonQuery()
@@ -337,17 +343,20 @@ getout:
             GoTo getout
         End If
 
-        Dim Cmd3 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", Con)
+        Dim Cmd3 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", Con)
+        Cmd3.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd3.Parameters.AddWithValue("@TempButtonOrder", 0)
         Cmd3.Parameters.AddWithValue("@CurrentButtonOrder", qCurrentButtonOrder)
         Cmd3.ExecuteNonQuery()
 
-        Dim Cmd4 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", Con)
+        Dim Cmd4 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", Con)
+        Cmd4.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd4.Parameters.AddWithValue("@NewButtonOrder", qCurrentButtonOrder)
         Cmd4.Parameters.AddWithValue("@NextButtonOrder", qPreviousButtonOrder)
         Cmd4.ExecuteNonQuery()
 
-        Dim Cmd5 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", Con)
+        Dim Cmd5 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", Con)
+        Cmd5.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd5.Parameters.AddWithValue("@NewButtonOrder", qPreviousButtonOrder)
         Cmd5.Parameters.AddWithValue("@TempButtonOrder", 0)
         Cmd5.ExecuteNonQuery()
@@ -412,17 +421,20 @@ getout:
             GoTo getout
         End If
 
-        Dim Cmd3 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", Con)
+        Dim Cmd3 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", Con)
+        Cmd3.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd3.Parameters.AddWithValue("@TempButtonOrder", 0)
         Cmd3.Parameters.AddWithValue("@CurrentButtonOrder", qCurrentButtonOrder)
         Cmd3.ExecuteNonQuery()
 
-        Dim Cmd4 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", Con)
+        Dim Cmd4 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", Con)
+        Cmd4.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd4.Parameters.AddWithValue("@NewButtonOrder", qCurrentButtonOrder)
         Cmd4.Parameters.AddWithValue("@NextButtonOrder", qPreviousButtonOrder)
         Cmd4.ExecuteNonQuery()
 
-        Dim Cmd5 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", Con)
+        Dim Cmd5 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", Con)
+        Cmd5.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd5.Parameters.AddWithValue("@NewButtonOrder", qPreviousButtonOrder)
         Cmd5.Parameters.AddWithValue("@TempButtonOrder", 0)
         Cmd5.ExecuteNonQuery()
@@ -487,17 +499,20 @@ getout:
             GoTo getout
         End If
 
-        Dim Cmd3 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", Con)
+        Dim Cmd3 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", Con)
+        Cmd3.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd3.Parameters.AddWithValue("@TempButtonOrder", 0)
         Cmd3.Parameters.AddWithValue("@CurrentButtonOrder", qCurrentButtonOrder)
         Cmd3.ExecuteNonQuery()
 
-        Dim Cmd4 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", Con)
+        Dim Cmd4 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", Con)
+        Cmd4.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd4.Parameters.AddWithValue("@NewButtonOrder", qCurrentButtonOrder)
         Cmd4.Parameters.AddWithValue("@NextButtonOrder", qPreviousButtonOrder)
         Cmd4.ExecuteNonQuery()
 
-        Dim Cmd5 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", Con)
+        Dim Cmd5 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", Con)
+        Cmd5.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd5.Parameters.AddWithValue("@NewButtonOrder", qPreviousButtonOrder)
         Cmd5.Parameters.AddWithValue("@TempButtonOrder", 0)
         Cmd5.ExecuteNonQuery()
