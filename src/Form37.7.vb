@@ -678,22 +678,21 @@ Partial Class Form37
                 iButtonOrder = SQLReader("ButtonOrder")
                 Exit Do
             Loop
+            SQLReader.Close()
 
             If iButtonOrder <> 0 Then
                 ' Deletes by order, not by name, so every row holding that ButtonOrder is removed.
                 ExecuteUpdate = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", sqlConnection1)
                 ExecuteUpdate.Parameters.AddWithValue("@ButtonOrder", iButtonOrder)
-                ExecuteUpdate.ExecuteReader()
+                ExecuteUpdate.ExecuteNonQuery()
 
                 ' Closes the gap left by the delete. With orders 1 to 5 and order 2 deleted, orders 3,
                 ' 4 and 5 become 2, 3 and 4, so the move-down lookup still finds consecutive
                 ' neighbours.
                 ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlConnection1)
                 ExecuteUpdate.Parameters.AddWithValue("@ButtonOrder", iButtonOrder)
-                ExecuteUpdate.ExecuteReader()
+                ExecuteUpdate.ExecuteNonQuery()
             End If
-            ' The reader from the name lookup stays open until both statements have run.
-            SQLReader.Close()
             sqlConnection1.Close()
             ' Runs only on the Yes path, so a declined prompt causes no refresh.
             RefreshQuickButtons()
@@ -732,17 +731,19 @@ Partial Class Form37
                 iButtonOrder = SQLReader("ButtonOrder")
                 Exit Do
             Loop
-
-            ' Example: if the name maps to order 4, all rows at 4 are deleted.
-            ExecuteUpdate = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", sqlConnection1)
-            ExecuteUpdate.Parameters.AddWithValue("@ButtonOrder", iButtonOrder)
-            ExecuteUpdate.ExecuteReader()
-
-            ' With order 4 deleted from orders 1 to 6, orders 5 and 6 become 4 and 5.
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlConnection1)
-            ExecuteUpdate.Parameters.AddWithValue("@ButtonOrder", iButtonOrder)
-            ExecuteUpdate.ExecuteReader()
             SQLReader.Close()
+
+            If iButtonOrder <> 0 Then
+                ' Example: if the name maps to order 4, all rows at 4 are deleted.
+                ExecuteUpdate = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", sqlConnection1)
+                ExecuteUpdate.Parameters.AddWithValue("@ButtonOrder", iButtonOrder)
+                ExecuteUpdate.ExecuteNonQuery()
+
+                ' With order 4 deleted from orders 1 to 6, orders 5 and 6 become 4 and 5.
+                ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlConnection1)
+                ExecuteUpdate.Parameters.AddWithValue("@ButtonOrder", iButtonOrder)
+                ExecuteUpdate.ExecuteNonQuery()
+            End If
             sqlConnection1.Close()
             RefreshQuickButtons()
         End If

@@ -153,16 +153,17 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -201,16 +202,17 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -249,16 +251,17 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -295,16 +298,17 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -341,16 +345,17 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -387,16 +392,17 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -433,16 +439,17 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -479,16 +486,17 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -525,16 +533,17 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -571,16 +580,17 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -617,16 +627,17 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -663,16 +674,17 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -709,16 +721,17 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -756,16 +769,17 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
