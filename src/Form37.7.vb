@@ -718,10 +718,11 @@ Partial Class Form37
 
             Dim ExecuteUpdate As SQLiteCommand
             Dim sqlConnection1 As New SQLiteConnection(SQLConnectionString)
-            ' The name is matched after trimming. The first row found supplies the order that is
-            ' removed.
-            Dim sqlComm As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", sqlConnection1)
+            ' The name is matched after trimming within the current sub-menu. The first row found
+            ' supplies the order that is removed.
+            Dim sqlComm As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", sqlConnection1)
             Dim SQLReader As SQLiteDataReader
+            sqlComm.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             sqlComm.Parameters.AddWithValue("@ButtonName", Trim(selButtonName))
             Dim iButtonOrder As Integer
 

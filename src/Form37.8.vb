@@ -68,8 +68,9 @@ Partial Class Form37
             Using connection As New SQLiteConnection(SQLConnectionString)
                 ' The table name is joined into the SQL text because SQLite parameters can stand only
                 ' for values, not for table names. The button name goes in through @ButtonName.
-                Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+                Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
                 Try
+                    Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                     ' Trim drops leading and trailing spaces from the label text, so padding in the label
                     ' does not stop a match on ButtonName.
                     Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
@@ -142,7 +143,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -191,7 +193,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -240,9 +243,10 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
             ' The name is bound as a parameter value, so quotes or other SQL characters in a
             ' button name are compared literally rather than read as SQL.
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -289,7 +293,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -336,7 +341,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -383,7 +389,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -430,7 +437,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -477,7 +485,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -524,7 +533,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -571,7 +581,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -618,7 +629,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -665,7 +677,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -712,7 +725,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -760,7 +774,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
