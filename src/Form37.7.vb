@@ -681,8 +681,10 @@ Partial Class Form37
             SQLReader.Close()
 
             If iButtonOrder <> 0 Then
-                ' Deletes by order, not by name, so every row holding that ButtonOrder is removed.
-                ExecuteUpdate = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", sqlConnection1)
+                ' Deletes by order within the sub-menu, so a button of another sub-menu holding the
+                ' same order stays.
+                ExecuteUpdate = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", sqlConnection1)
+                ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 ExecuteUpdate.Parameters.AddWithValue("@ButtonOrder", iButtonOrder)
                 ExecuteUpdate.ExecuteNonQuery()
 
@@ -735,8 +737,9 @@ Partial Class Form37
             SQLReader.Close()
 
             If iButtonOrder <> 0 Then
-                ' Example: if the name maps to order 4, all rows at 4 are deleted.
-                ExecuteUpdate = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", sqlConnection1)
+                ' Example: if the name maps to order 4, the row at 4 in this sub-menu is deleted.
+                ExecuteUpdate = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", sqlConnection1)
+                ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 ExecuteUpdate.Parameters.AddWithValue("@ButtonOrder", iButtonOrder)
                 ExecuteUpdate.ExecuteNonQuery()
 

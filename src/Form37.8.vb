@@ -93,7 +93,8 @@ Partial Class Form37
                         ' first would move the row at 3 into slot 2, and the DELETE would then remove both
                         ' rows.
                         Command.Dispose()
-                        Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                        Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                        Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                         Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
                         ' No transaction is opened, so SQLite commits this DELETE on its own before the UPDATE
                         ' runs. If the UPDATE then fails, the row is already gone and the later orders keep
@@ -158,7 +159,8 @@ Partial Class Form37
             reader.Close()
 
             If ButtonOrderToDel <> 0 Then
-                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
                 Command.ExecuteNonQuery()
 
@@ -208,7 +210,8 @@ Partial Class Form37
             reader.Close()
 
             If ButtonOrderToDel <> 0 Then
-                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
                 Command.ExecuteNonQuery()
 
@@ -258,7 +261,8 @@ Partial Class Form37
             reader.Close()
 
             If ButtonOrderToDel <> 0 Then
-                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
                 Command.ExecuteNonQuery()
 
@@ -306,7 +310,8 @@ Partial Class Form37
             reader.Close()
 
             If ButtonOrderToDel <> 0 Then
-                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
                 Command.ExecuteNonQuery()
 
@@ -354,7 +359,8 @@ Partial Class Form37
             reader.Close()
 
             If ButtonOrderToDel <> 0 Then
-                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
                 Command.ExecuteNonQuery()
 
@@ -402,7 +408,8 @@ Partial Class Form37
             reader.Close()
 
             If ButtonOrderToDel <> 0 Then
-                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
                 Command.ExecuteNonQuery()
 
@@ -450,7 +457,8 @@ Partial Class Form37
             reader.Close()
 
             If ButtonOrderToDel <> 0 Then
-                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
                 Command.ExecuteNonQuery()
 
@@ -467,7 +475,7 @@ Partial Class Form37
 
     ''' <summary>
     ''' Deletes the button named in LblCom11. The row is found by ButtonName but deleted by
-    ''' ButtonOrder, so any other row that shares the looked-up order is deleted along with it.
+    ''' ButtonOrder within the sub-menu, so another sub-menu's row at that order stays.
     ''' </summary>
     Private Sub PictureBox82_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox82.Click
         PictureBox82.Top = PictureBox82.Top + 1
@@ -498,7 +506,8 @@ Partial Class Form37
             reader.Close()
 
             If ButtonOrderToDel <> 0 Then
-                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
                 Command.ExecuteNonQuery()
 
@@ -546,7 +555,8 @@ Partial Class Form37
             reader.Close()
 
             If ButtonOrderToDel <> 0 Then
-                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
                 Command.ExecuteNonQuery()
 
@@ -594,7 +604,8 @@ Partial Class Form37
             reader.Close()
 
             If ButtonOrderToDel <> 0 Then
-                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
                 Command.ExecuteNonQuery()
 
@@ -642,7 +653,8 @@ Partial Class Form37
             reader.Close()
 
             If ButtonOrderToDel <> 0 Then
-                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
                 Command.ExecuteNonQuery()
 
@@ -690,7 +702,8 @@ Partial Class Form37
             reader.Close()
 
             If ButtonOrderToDel <> 0 Then
-                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
                 Command.ExecuteNonQuery()
 
@@ -738,7 +751,8 @@ Partial Class Form37
             reader.Close()
 
             If ButtonOrderToDel <> 0 Then
-                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
                 Command.ExecuteNonQuery()
 
@@ -787,7 +801,8 @@ Partial Class Form37
             reader.Close()
 
             If ButtonOrderToDel <> 0 Then
-                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
                 Command.ExecuteNonQuery()
 
