@@ -431,9 +431,11 @@ Partial Class Form37
         sqlComm.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
         sqlComm.Parameters.AddWithValue("@OldButtonName", SelButtonName)
         sqlConnection1.Open()
-        ' ExecuteReader runs the UPDATE here. The reader it returns is never read.
-        sqlComm.ExecuteReader()
-        sqlConnection1.Close()
+        Try
+            sqlComm.ExecuteNonQuery()
+        Finally
+            sqlConnection1.Close()
+        End Try
         RefreshQuickButtons()
         ' Gets the name as typed, while the database holds its trimmed form. For example, " Notes
         ' " is stored as "Notes" but passed here as " Notes ".
@@ -470,8 +472,11 @@ Partial Class Form37
         sqlComm.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
         sqlComm.Parameters.AddWithValue("@OldButtonName", SelButtonName)
         sqlConnection1.Open()
-        sqlComm.ExecuteReader()
-        sqlConnection1.Close()
+        Try
+            sqlComm.ExecuteNonQuery()
+        Finally
+            sqlConnection1.Close()
+        End Try
         RefreshQuickButtons()
         ' Runs after the refresh, with the untrimmed input.
         Call ChangePicture(NewButtonName)
@@ -504,8 +509,11 @@ Partial Class Form37
         sqlComm.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
         sqlComm.Parameters.AddWithValue("@OldButtonName", SelButtonName)
         sqlConnection1.Open()
-        sqlComm.ExecuteReader()
-        sqlConnection1.Close()
+        Try
+            sqlComm.ExecuteNonQuery()
+        Finally
+            sqlConnection1.Close()
+        End Try
         RefreshQuickButtons()
         Call ChangePicture(NewButtonName)
     End Sub
@@ -534,10 +542,11 @@ Partial Class Form37
         sqlComm.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
         sqlComm.Parameters.AddWithValue("@OldButtonName", SelButtonName)
         sqlConnection1.Open()
-        ' Running the statement through ExecuteReader still applies the update before the
-        ' connection closes.
-        sqlComm.ExecuteReader()
-        sqlConnection1.Close()
+        Try
+            sqlComm.ExecuteNonQuery()
+        Finally
+            sqlConnection1.Close()
+        End Try
         RefreshQuickButtons()
         Call ChangePicture(NewButtonName)
     End Sub
@@ -568,8 +577,11 @@ Partial Class Form37
         sqlComm.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
         sqlComm.Parameters.AddWithValue("@OldButtonName", SelButtonName)
         sqlConnection1.Open()
-        sqlComm.ExecuteReader()
-        sqlConnection1.Close()
+        Try
+            sqlComm.ExecuteNonQuery()
+        Finally
+            sqlConnection1.Close()
+        End Try
         RefreshQuickButtons()
         Call ChangePicture(NewButtonName)
     End Sub
@@ -598,8 +610,11 @@ Partial Class Form37
         sqlComm.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
         sqlComm.Parameters.AddWithValue("@OldButtonName", SelButtonName)
         sqlConnection1.Open()
-        sqlComm.ExecuteReader()
-        sqlConnection1.Close()
+        Try
+            sqlComm.ExecuteNonQuery()
+        Finally
+            sqlConnection1.Close()
+        End Try
         ' The order is the same as in the other rename handlers: close the connection, refresh,
         ' then ChangePicture.
         RefreshQuickButtons()
@@ -632,8 +647,11 @@ Partial Class Form37
         sqlComm.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
         sqlComm.Parameters.AddWithValue("@OldButtonName", SelButtonName)
         sqlConnection1.Open()
-        sqlComm.ExecuteReader()
-        sqlConnection1.Close()
+        Try
+            sqlComm.ExecuteNonQuery()
+        Finally
+            sqlConnection1.Close()
+        End Try
         RefreshQuickButtons()
         Call ChangePicture(NewButtonName)
     End Sub

@@ -105,8 +105,11 @@ Partial Friend Class Form37
             cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
             cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
             conDatabase.Open()
-            cmdDatabase.ExecuteReader()
-            conDatabase.Close()
+            Try
+                cmdDatabase.ExecuteNonQuery()
+            Finally
+                conDatabase.Close()
+            End Try
             Call RefreshQuickButtons()
             Call ChangePicture(tmps)
         End If
@@ -141,8 +144,11 @@ Partial Friend Class Form37
             cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
             cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
             conDatabase.Open()
-            cmdDatabase.ExecuteReader()
-            conDatabase.Close()
+            Try
+                cmdDatabase.ExecuteNonQuery()
+            Finally
+                conDatabase.Close()
+            End Try
             Call RefreshQuickButtons()
             Call ChangePicture(tmps)
         End If
@@ -177,8 +183,11 @@ Partial Friend Class Form37
             cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
             cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
             conDatabase.Open()
-            cmdDatabase.ExecuteReader()
-            conDatabase.Close()
+            Try
+                cmdDatabase.ExecuteNonQuery()
+            Finally
+                conDatabase.Close()
+            End Try
             Call RefreshQuickButtons()
             Call ChangePicture(tmps)
         End If
@@ -212,8 +221,11 @@ Partial Friend Class Form37
             ' The connection is opened only for this one UPDATE and closed straight after, before
             ' the refresh.
             conDatabase.Open()
-            cmdDatabase.ExecuteReader()
-            conDatabase.Close()
+            Try
+                cmdDatabase.ExecuteNonQuery()
+            Finally
+                conDatabase.Close()
+            End Try
             Call RefreshQuickButtons()
             Call ChangePicture(tmps)
         End If
@@ -247,8 +259,11 @@ Partial Friend Class Form37
             cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
             cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
             conDatabase.Open()
-            cmdDatabase.ExecuteReader()
-            conDatabase.Close()
+            Try
+                cmdDatabase.ExecuteNonQuery()
+            Finally
+                conDatabase.Close()
+            End Try
             Call RefreshQuickButtons()
             Call ChangePicture(tmps)
         End If
@@ -280,8 +295,11 @@ Partial Friend Class Form37
             cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
             cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
             conDatabase.Open()
-            cmdDatabase.ExecuteReader()
-            conDatabase.Close()
+            Try
+                cmdDatabase.ExecuteNonQuery()
+            Finally
+                conDatabase.Close()
+            End Try
             Call RefreshQuickButtons()
             Call ChangePicture(tmps)
         End If
@@ -314,8 +332,11 @@ Partial Friend Class Form37
             cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
             cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
             conDatabase.Open()
-            cmdDatabase.ExecuteReader()
-            conDatabase.Close()
+            Try
+                cmdDatabase.ExecuteNonQuery()
+            Finally
+                conDatabase.Close()
+            End Try
             Call RefreshQuickButtons()
             Call ChangePicture(tmps)
         End If
@@ -348,8 +369,11 @@ Partial Friend Class Form37
             cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
             cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
             conDatabase.Open()
-            cmdDatabase.ExecuteReader()
-            conDatabase.Close()
+            Try
+                cmdDatabase.ExecuteNonQuery()
+            Finally
+                conDatabase.Close()
+            End Try
             Call RefreshQuickButtons()
             Call ChangePicture(tmps)
         End If
@@ -381,8 +405,11 @@ Partial Friend Class Form37
             cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
             cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
             conDatabase.Open()
-            cmdDatabase.ExecuteReader()
-            conDatabase.Close()
+            Try
+                cmdDatabase.ExecuteNonQuery()
+            Finally
+                conDatabase.Close()
+            End Try
             ' RefreshQuickButtons and then ChangePicture run only on the confirmed path; neither
             ' is reached after a cancel.
             Call RefreshQuickButtons()
