@@ -37,6 +37,45 @@ Public Class SetupScreensTests
     End Sub
 
     ''' <summary>
+    ''' Two sub-menus numbered alike (as after a sub-menu was deleted and buttons added): the arrows
+    ''' of rows 3, 8, 10 and 12 move Drinks' buttons, and Food keeps its order.
+    ''' </summary>
+    <Fact>
+    Public Sub QuickMenuButtons_MovingButtons_LeavesTheOtherSubMenusOrder()
+        FormsCTestData.Run("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Drinks', 1), ('Food', 2)",
+                           "INSERT INTO QuickButtons (ButtonPicture, ButtonName, SubMenu, ButtonOrder) VALUES " &
+                           String.Join(",", Enumerable.Range(1, 13).Select(Function(i) $"('none', 'D{i:00}', 'Drinks', {i}), ('none', 'F{i:00}', 'Food', {i})")))
+        Main.qmb_Click(Nothing, EventArgs.Empty)
+        Dim quick = RM.My.MyProject.Forms.Form37
+        For Each arrow In {quick.PictureBox12, quick.PictureBox93, quick.PictureBox84, quick.PictureBox76}
+            FormsCTestData.Click(arrow)
+        Next
+        Assert.Equal(Split("D01 D02 D04 D03 D05 D06 D08 D07 D09 D11 D10 D13 D12"),
+                     FormsCTestData.Rows("SELECT ButtonName FROM QuickButtons WHERE SubMenu = 'Drinks' ORDER BY ButtonOrder"))
+        Assert.Equal(Enumerable.Range(1, 13).Select(Function(i) $"F{i:00}"),
+                     FormsCTestData.Rows("SELECT ButtonName FROM QuickButtons WHERE SubMenu = 'Food' ORDER BY ButtonOrder"))
+    End Sub
+
+    ''' <summary>
+    ''' Deleting Drinks' COKE (row 1), then WATER (row 3), removes just those two, though Food has a
+    ''' COKE too and a button numbered like WATER.
+    ''' </summary>
+    <Fact>
+    Public Sub QuickMenuButtons_DeletingButtons_LeavesTheOtherSubMenusButtons()
+        FormsCTestData.Run("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Drinks', 1), ('Food', 2)",
+                           "INSERT INTO QuickButtons (ButtonPicture, ButtonName, SubMenu, ButtonOrder) VALUES ('none', 'COKE', 'Food', 5), ('none', 'SOUP', 'Food', 3), ('none', 'BREAD', 'Food', 4), " &
+                           "('none', 'COKE', 'Drinks', 1), ('none', 'TEA', 'Drinks', 2), ('none', 'JUICE', 'Drinks', 3), ('none', 'WATER', 'Drinks', 4)")
+        Main.qmb_Click(Nothing, EventArgs.Empty)
+        Dim quick = RM.My.MyProject.Forms.Form37
+        Dialogs.Press(Of RM.Form44)("Button9")
+        FormsCTestData.Click(quick.PictureBox3)
+        Dialogs.Press(Of RM.Form44)("Button9")
+        FormsCTestData.Click(quick.PictureBox14)
+        Assert.Equal({"TEA", "JUICE"}, FormsCTestData.Rows("SELECT ButtonName FROM QuickButtons WHERE SubMenu = 'Drinks' ORDER BY ButtonOrder"))
+        Assert.Equal({"SOUP", "BREAD", "COKE"}, FormsCTestData.Rows("SELECT ButtonName FROM QuickButtons WHERE SubMenu = 'Food' ORDER BY ButtonOrder, ButtonName"))
+    End Sub
+
+    ''' <summary>
     ''' Hardware Setup opens at its designed size and shows the stored printer kind (receipt
     ''' printer), barcode length and pole display width.
     ''' </summary>
