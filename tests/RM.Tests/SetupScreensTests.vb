@@ -76,6 +76,27 @@ Public Class SetupScreensTests
     End Sub
 
     ''' <summary>
+    ''' Renaming a button (row 1), then Yes to a new picture and Cancel in the file dialog, keeps the
+    ''' button's picture.
+    ''' </summary>
+    <Fact>
+    Public Sub QuickMenuButtons_RenameThenCancelledPicture_KeepsThePicture()
+        FormsCTestData.Run("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Drinks', 1)",
+                           "INSERT INTO QuickButtons (ButtonPicture, ButtonName, SubMenu, ButtonOrder) VALUES ('coke.png', 'COKE', 'Drinks', 1)")
+        Main.qmb_Click(Nothing, EventArgs.Empty)
+        Dim quick = RM.My.MyProject.Forms.Form37
+        Dialogs.Type(Of RM.Form43)("COLA")
+        Dialogs.Press(Of RM.Form44)("Button9")
+        Dialogs.Answers.Enqueue(Function(f)
+                                    If f.GetType().Name <> "DialogForm" Then Return False
+                                    f.Close()
+                                    Return True
+                                End Function)
+        FormsCTestData.Click(quick.PictureBox6)
+        Assert.Equal({"COLA|coke.png"}, FormsCTestData.Rows("SELECT ButtonName, ButtonPicture FROM QuickButtons"))
+    End Sub
+
+    ''' <summary>
     ''' Hardware Setup opens at its designed size and shows the stored printer kind (receipt
     ''' printer), barcode length and pole display width.
     ''' </summary>
