@@ -766,12 +766,12 @@ L0:
         While sqlreader.Read
             printerdatareports = sqlreader("ReportsPrinter").ToString()
         End While
+        sqlreader.Close()
+        sql_con.Close()
         If IsNumeric(printerdatareports) Then
             SharePrinter.Printer = Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.GlobalModule.Printers(Val(printerdatareports))
         End If
 
-        sqlreader.Close()
-        sql_con.Close()
         SharePrinter.Printer.FontName = "courier new"
         SharePrinter.Printer.FontSize = ReceiptFontSize
         SharePrinter.Printer.FontBold = True
@@ -800,11 +800,11 @@ L0:
         While sqlreader.Read
             printerdatareports = sqlreader("BarcodePrinter").ToString()
         End While
+        sqlreader.Close()
+        sql_con.Close()
         If IsNumeric(printerdatareports) Then
             SharePrinter.Printer = Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.GlobalModule.Printers(Val(printerdatareports))
         End If
-        sqlreader.Close()
-        sql_con.Close()
         Exit Sub
 L0:
         If Err.Number = CDbl("9") Then
@@ -832,12 +832,12 @@ L0:
         While sqlreader.Read
             printerdatakitchen = sqlreader("KitchenPrinter").ToString()
         End While
+        sqlreader.Close()
+        sql_con.Close()
 
         If IsNumeric(printerdatakitchen) Then
             SharePrinter.Printer = Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.GlobalModule.Printers(Val(printerdatakitchen))
         End If
-        sqlreader.Close()
-        sql_con.Close()
 
         OpenSetup6()
         'Open receipt printer options table
@@ -883,11 +883,11 @@ L0:
         While sqlreader.Read
             printerdatabar = sqlreader("BarPrinter").ToString()
         End While
+        sqlreader.Close()
+        sql_con.Close()
         If IsNumeric(printerdatabar) Then
             SharePrinter.Printer = Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.GlobalModule.Printers(Val(printerdatabar))
         End If
-        sqlreader.Close()
-        sql_con.Close()
 
         OpenSetup6()
         'Open receipt printer options table
