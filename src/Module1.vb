@@ -1974,12 +1974,14 @@ L0:
             ' The logo is then re-centred and drawing is tried again.
             Do While retry = True
                 Try
-                    Dim bmp As New System.Drawing.Bitmap(w1, h1)
-                    Dim g As Graphics = Graphics.FromImage(bmp)
-                    g.DrawImage(myImage, 0, 0, w1, h1)
+                    Using bmp As New System.Drawing.Bitmap(w1, h1)
+                        Using g As Graphics = Graphics.FromImage(bmp)
+                            g.DrawImage(myImage, 0, 0, w1, h1)
 
 
-                    SharePrinter.Printer.PaintPicture(bmp, prwdth, 0, w1, h1)
+                            SharePrinter.Printer.PaintPicture(bmp, prwdth, 0, w1, h1)
+                        End Using
+                    End Using
                     retry = False
                 Catch ex As Exception
                     If Err.Number = 5 Then
@@ -2142,12 +2144,14 @@ L0:
             ' exact before the next attempt.
             Do While retry = True
                 Try
-                    Dim bmp As New System.Drawing.Bitmap(w1, h1)
-                    Dim g As Graphics = Graphics.FromImage(bmp)
-                    g.DrawImage(myImage, 0, 0, w1, h1)
+                    Using bmp As New System.Drawing.Bitmap(w1, h1)
+                        Using g As Graphics = Graphics.FromImage(bmp)
+                            g.DrawImage(myImage, 0, 0, w1, h1)
 
 
-                    SharePrinter.Printer.PaintPicture(bmp, prwdth, 0, w1, h1)
+                            SharePrinter.Printer.PaintPicture(bmp, prwdth, 0, w1, h1)
+                        End Using
+                    End Using
                     retry = False
                 Catch ex As Exception
                     If Err.Number = 5 Then
