@@ -1997,6 +1997,8 @@ L0:
                             h1 = imageheightroundup
                         Loop
                         prwdth = (wnt - w1) / 2
+                    Else
+                        retry = False
                     End If
                 End Try
 
@@ -2167,6 +2169,8 @@ L0:
                             h1 = imageheightroundup
                         Loop
                         prwdth = (wnt - w1) / 2
+                    Else
+                        retry = False
                     End If
                 End Try
 
