@@ -2349,8 +2349,8 @@ L0:
                     End If
 
                     If CustomerPhone = True Then ' SPECIAL SETTINGS FOR ADDITIONAL RECEIPT INFORMATION SETTINGS
-                        ' The Cell and Work lines are reached only when Home is also not "none".
-                        If Not home = "none" Then
+                        ' Each of the Home, Cell and Work lines prints when its number is not "none".
+                        If Not (home = "none" And Cell = "none" And Work = "none") Then
                             If Not home = "none" Then
                                 SharePrinter.Printer.CurrentX = SharePrinter.Printer.ScaleWidth - (SharePrinter.Printer.ScaleWidth * Hpm / 100) - 86 - SharePrinter.Printer.TextWidth(ha & home)
                                 SharePrinter.Printer.Print(ha & home)
