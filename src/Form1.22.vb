@@ -456,9 +456,9 @@ Partial Friend Class Form1
                     Top = Top + font.Height
                 End If
 
-                ' The phone block is entered only when CustomerPhone is set and home is not
-                ' "none". The cell and work lines are then each skipped when they equal "none".
-                If CustomerPhone And Not home = "none" Then
+                ' The phone block is entered when CustomerPhone is set. The home, cell and work
+                ' lines are each skipped when they equal "none".
+                If CustomerPhone Then
 
                     If Not home = "none" Then
 
