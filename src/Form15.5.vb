@@ -589,10 +589,9 @@ Partial Friend Class Form15
 
                     'Print customer phone contact information        
                     If (CustomerPhone = True) Then
-                        ' The phone block prints only when the home number is not "none". The
-                        ' inner check repeats that test, and the cell and work numbers each have
-                        ' their own "none" check.
-                        If (Not home = "none") Then
+                        ' The phone block prints when any of the home, cell and work numbers is
+                        ' not "none", and each number has its own "none" check.
+                        If Not (home = "none" And Cell = "none" And Work = "none") Then
                             If home <> "none" Then
                                 'Print Home phone
                                 Dim VisibleClipBoundsWidth_CustomerHome1 As Single = (VisibleClipBoundsWidth - (VisibleClipBoundsWidth * Hpm / 100))
