@@ -2604,13 +2604,14 @@ L0:
 
     End Sub
     ''' <summary>
-    ''' Busy-waits until Timer, counted in seconds since midnight, passes the target. DoEvents runs
+    ''' Waits until NbSec seconds have elapsed, sleeping briefly between checks. DoEvents runs
     ''' only once before the wait, so the window is not repainted during it.
     ''' </summary>
     Public Sub Pause(ByRef NbSec As Single)
-        Dim tmr As Single = DateAndTime.Timer + NbSec
+        Dim tmr As System.Diagnostics.Stopwatch = System.Diagnostics.Stopwatch.StartNew()
         System.Windows.Forms.Application.DoEvents()
-        Do Until DateAndTime.Timer >= tmr
+        Do Until tmr.Elapsed.TotalSeconds >= NbSec
+            System.Threading.Thread.Sleep(10)
         Loop
     End Sub
     Function FExists(ByRef OrigFile As String) As Boolean
