@@ -29,6 +29,11 @@ Public Class Screens1Tests
         target.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, {Nothing, EventArgs.Empty})
     End Sub
 
+    ''' <summary>Types the text into a drop-down's edit box as a user does (setting Text would pick a listed item that matches but for letter case).</summary>
+    Private Shared Sub TypeInto(box As ComboBox, text As String)
+        CType(GetType(ComboBox).GetField("textbox_ctrl", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box), TextBox).Text = text
+    End Sub
+
     Private Shared Function Column(grid As DataGridView, name As String) As List(Of String)
         Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(name).FormattedValue.ToString()).ToList()
     End Function
@@ -227,6 +232,49 @@ Public Class Screens1Tests
             f.Close()
         End Try
         Assert.Equal({"Summer|0|10"}, FormsCTestData.Rows("SELECT SaleName, BuyQty, GetPercentageOff FROM AutomatedSales"))
+    End Sub
+
+    ''' <summary>A stored sale typed in other letter case is deleted from every sale table and untags its items.</summary>
+    <Fact>
+    Public Sub AutomatedDiscounts_DeletesASaleTypedInOtherLetterCase()
+        FreshDatabase()
+        FormsCTestData.Run("INSERT INTO AutomatedSales (SaleName, BuyQty, GetPercentageOff) VALUES ('Summer', 0, 10)")
+        FormsCTestData.Run("INSERT INTO AutomatedSalesDay (SaleName, SaleDay) VALUES ('Summer', 'Monday')")
+        FormsCTestData.Run("UPDATE Inventory SET AutomatedSale = 'Summer' WHERE ItemID = 'COKE'")
+        Using main As New RM.Form1()
+            main.SalesAutomatedDiscountsToolStripMenuItem.PerformClick()
+        End Using
+        Dim f As RM.Sales = RM.My.MyProject.Forms.Sales
+        Try
+            TypeInto(f.Combo2, "summer")
+            Assert.Equal({"Information"}, FormsCTestData.DialogsShownBy(Sub() Raise(f, "Button17_Click")))
+        Finally
+            f.Close()
+        End Try
+        Assert.Empty(FormsCTestData.Rows("SELECT SaleName FROM AutomatedSales UNION ALL SELECT SaleName FROM AutomatedSalesDay"))
+        Assert.Equal("none", FormsCTestData.Scalar("SELECT AutomatedSale FROM Inventory WHERE ItemID = 'COKE'"))
+    End Sub
+
+    ''' <summary>A stored sale saved again under its name in other letter case is replaced, not doubled.</summary>
+    <Fact>
+    Public Sub AutomatedDiscounts_ResavingASaleInOtherLetterCase_ReplacesIt()
+        FreshDatabase()
+        FormsCTestData.Run("INSERT INTO AutomatedSales (SaleName, BuyQty, GetPercentageOff) VALUES ('Summer', 0, 10)")
+        FormsCTestData.Run("INSERT INTO AutomatedSalesDay (SaleName, SaleDay) VALUES ('Summer', 'Monday')")
+        Using main As New RM.Form1()
+            main.SalesAutomatedDiscountsToolStripMenuItem.PerformClick()
+        End Using
+        Dim f As RM.Sales = RM.My.MyProject.Forms.Sales
+        Try
+            TypeInto(f.Combo2, "summer")
+            Raise(f, "ImgUnOpt5_Click")
+            f.TextBox1.Text = "20"
+            Assert.Equal({"Information"}, FormsCTestData.DialogsShownBy(Sub() Raise(f, "Button18_Click")))
+        Finally
+            f.Close()
+        End Try
+        Assert.Equal({"summer|0|20"}, FormsCTestData.Rows("SELECT SaleName, BuyQty, GetPercentageOff FROM AutomatedSales"))
+        Assert.Empty(FormsCTestData.Rows("SELECT SaleName FROM AutomatedSalesDay"))
     End Sub
 
     ''' <summary>The sale screen looks items up before coupons, so an item's code can't be a coupon's.</summary>
