@@ -149,4 +149,15 @@ Public Class SetupScreensTests
         Assert.Equal({"pos.test", "gmail.com", "127.0.0.1", "2525"}, {mail.Text1.Text, mail.Combo1.Text, mail.Text2.Text, mail.Text3.Text})
     End Sub
 
+    ''' <summary>e-mail and SMS Setup opened on an account saved with SSL off shows SSL unchecked.</summary>
+    <Fact>
+    Public Sub EmailSetup_ShowsTheStoredSslChoice()
+        FormsCTestData.Run("UPDATE emailSetup SET email = 'shop@gmail.com', server = 'smtp.gmail.com', port = '587', username = 'shop', password = 'x', ssl = 0")
+        Main.EmailAndSMSSetupToolStripMenuItem.PerformClick()
+        Dim mail = RM.My.MyProject.Forms.emailSetup
+        Assert.True(mail.ImgUnChk3.Visible)
+        Assert.False(mail.ImgChk3.Visible)
+        mail.Dispose()
+    End Sub
+
 End Class
