@@ -125,6 +125,22 @@ Public Class SaleTests
         Assert.Equal("0.00", Main.Text5.Text)
     End Sub
 
+    ''' <summary>A customer with a cell number and no home number has the cell number on the receipt.</summary>
+    <Fact>
+    Public Sub ReceiptFooter_ACustomerWithNoHomeNumber_GetsTheCellNumber()
+        Start()
+        Dim shown = {RM.Module1.CustomerName, RM.Module1.CustomerPhone}
+        RM.Module1.customerid = 9 : RM.Module1.CustomerName = True : RM.Module1.CustomerPhone = True
+        RM.Module1.FName = "ANN" : RM.Module1.Lname = "LEE" : RM.Module1.home = "none" : RM.Module1.Cell = "555-0102" : RM.Module1.Work = "none"
+        Try
+            RM.Module1.ReceiptFooter()
+            RM.Module1.SharePrinter.Printer.EndDoc()
+        Finally
+            RM.Module1.customerid = 0 : RM.Module1.CustomerName = shown(0) : RM.Module1.CustomerPhone = shown(1)
+        End Try
+        Assert.Contains("Cell: 555-0102", Printed())
+    End Sub
+
     ''' <summary>An unknown code asks whether to add it; Yes opens Edit Inventory with the code.</summary>
     <Fact>
     Public Sub UnknownItemCode_AsksToAddIt_AndYesOpensEditInventoryWithTheCode()
