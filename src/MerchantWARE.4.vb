@@ -340,8 +340,8 @@ Partial Public Class MerchantWARE
             conn.Close()
 
             ' After a processed result the timer stays off, so Button18 is the way to leave the
-            ' form on a decline.
-            Button18.Visible = True
+            ' form on a decline. An approval has already closed the form (JustClose).
+            If Not Me.IsDisposed Then Button18.Visible = True
         Else
             ' No usable file yet. Once Ticks1 passes 35 polls, Button18 is shown so the cashier is
             ' not stuck waiting on an unresponsive terminal.
