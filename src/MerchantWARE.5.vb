@@ -585,8 +585,8 @@ Partial Public Class MerchantWARE
     End Sub
 
     ''' <summary>
-    ''' Deletes stored rows whose name, SiteID and key all match the boxes, then drops the name from
-    ''' the list.
+    ''' Deletes stored rows whose name, SiteID and key all match the boxes; when a row was deleted,
+    ''' drops the name from the list.
     ''' </summary>
     Private Sub Command18_Click(sender As System.Object, e As System.EventArgs) Handles Command18.Click
 
@@ -602,11 +602,11 @@ Partial Public Class MerchantWARE
         sql.Parameters.AddWithValue("@accountname", Trim(Combo1.Text))
         sql.Parameters.AddWithValue("@SiteID", Trim(Me.TextBox1.Text))
         sql.Parameters.AddWithValue("@Key1", Trim(Me.TextBox2.Text))
-        sql.ExecuteNonQuery()
+        Dim Deleted As Integer = sql.ExecuteNonQuery()
 
         myConnection.Close()
 
-        If Trim(Combo1.Text) <> "" Then
+        If Deleted > 0 And Trim(Combo1.Text) <> "" Then
 
             Dim Num2 As Integer
 
