@@ -401,8 +401,8 @@ Friend Class XCHARGE
     End Sub
     ''' <summary>
     ''' Deletes the stored row whose UserID, password and merchant ID all equal the boxes (UserID
-    ''' and merchant ID trimmed, password as typed). It then drops the matching drop-down entry and
-    ''' clears the password and merchant ID boxes.
+    ''' and merchant ID trimmed, password as typed). When a row was deleted it drops the matching
+    ''' drop-down entry; either way it clears the password and merchant ID boxes.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim h As Integer
@@ -416,10 +416,10 @@ Friend Class XCHARGE
         SQLCmd.Parameters.AddWithValue("@UserID", Trim(Combo1.Text))
         SQLCmd.Parameters.AddWithValue("@password", TextBox1.Text)
         SQLCmd.Parameters.AddWithValue("@MerchantID", Trim(TextBox2.Text))
-        SQLCmd.ExecuteNonQuery()
+        Dim Deleted As Integer = SQLCmd.ExecuteNonQuery()
         SQLConn.Close()
 
-        If Trim(Combo1.Text) <> "" Then
+        If Deleted > 0 And Trim(Combo1.Text) <> "" Then
             ' Removes the first item exactly equal to Combo1.Text, with case counting. Setting h
             ' to the new count lets Next carry it past the bound fixed when the loop began: with 3
             ' items and a match at 0, h becomes 2, Next makes it 3, and the loop ends against the
