@@ -281,6 +281,36 @@ Public Class CardTests
         Assert.Single(FormsCTestData.Rows("SELECT * FROM CCTransactionLog"))
     End Sub
 
+    ''' <summary>Remove with a mistyped password deletes no PCCharge account, so it stays in the list.</summary>
+    <Fact>
+    Public Sub PCCharge_RemoveWithWrongPassword_KeepsTheAccountListed()
+        FormsCTestData.MakeDatabase()
+        FormsCTestData.Run("INSERT INTO PCCharge (UserID, password, IPaddress, port, processor, MerchantNum, swipetimeout, usbdevice, activated) VALUES ('shop1', 'pw1', '127.0.0.1', '31419', 'FDC', '4455667788', '120', '', '')")
+        RM.Module1.Refund = True
+        Using f As New RM.PCCharge()
+            f.Show()
+            f.TextBox1.Text = "pw2"
+            FormsCTestData.Click(f.Command18)
+            Assert.Contains("shop1", f.Combo1.Items.Cast(Of String)())
+        End Using
+        Assert.Equal({"shop1"}, FormsCTestData.Rows("SELECT UserID FROM PCCharge"))
+    End Sub
+
+    ''' <summary>Remove with a mistyped password deletes no Mercury account: it says so and keeps it listed.</summary>
+    <Fact>
+    Public Sub Mercury_RemoveWithWrongPassword_SaysSoAndKeepsTheAccountListed()
+        FormsCTestData.MakeDatabase()
+        FormsCTestData.Run("INSERT INTO MercuryPay (UserID, Password, MerchantID, SecureDevice, PADType, COMPort, NETePayHost, GIFTePayHost) VALUES ('shop1', 'pw1', 'MID7', 'EMV_VX805', 'VX805', '1', 'localhost', 'localhost')")
+        RM.Module1.Refund = True
+        Using f As New RM.MercuryPay()
+            f.Show()
+            f.TextBox1.Text = "pw2"
+            Assert.Equal({"Error"}, FormsCTestData.DialogsShownBy(Sub() FormsCTestData.Click(f.Button3)))
+            Assert.Contains("shop1", f.Combo1.Items.Cast(Of String)())
+        End Using
+        Assert.Equal({"shop1"}, FormsCTestData.Rows("SELECT UserID FROM MercuryPay"))
+    End Sub
+
     ''' <summary>Setup > Credit Card Processing Setup: the choice is kept in Setup and in CCProcessing.</summary>
     <Fact>
     Public Sub ChangeProcessor_FromTheSetupMenu_SavesTheChoice()
