@@ -206,10 +206,12 @@ EventExitSub:
     ''' customer shows their photo through this handler.
     ''' </summary>
     Private Sub Text17_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text17.TextChanged
+        Dim OldImage As System.Drawing.Image = Image1.Image
         If FExists(Trim(Text17.Text)) Then Image1.Image = System.Drawing.Image.FromFile(Trim(Text17.Text))
         ' A blank path clears the photo. A non-blank path that FExists rejects leaves whatever
-        ' image was already shown.
+        ' image was already shown. A photo replaced or cleared is disposed, which frees its file.
         If Trim(Text17.Text) = "" Then Image1.Image = Nothing
+        If OldImage IsNot Nothing AndAlso Not OldImage Is Image1.Image Then OldImage.Dispose()
     End Sub
 
     ''' <summary>
