@@ -303,15 +303,18 @@ EventExitSub:
             Dim command2 As New System.Data.SQLite.SQLiteCommand("SELECT COUNT(*) FROM Customer WHERE upper(Lname) = upper(@Text2) and upper(FName) = upper(@Text1) and customerid <> 0", SQLConnection1)
             command2.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
             command2.Parameters.AddWithValue("@Text2", Trim(Text2.Text))
+            Dim reader As System.Data.SQLite.SQLiteDataReader = Nothing
             SQLConnection1.Open()
+            Try
             iAmount = CInt(command2.ExecuteScalar)
-            Dim reader As System.Data.SQLite.SQLiteDataReader = command1.ExecuteReader()
+            reader = command1.ExecuteReader()
             ' This is only a notice: loading carries on with the first row that qualifies below.
             If iAmount > 1 Then
                 MsgBox("There are more than one records matching this name." & vbLf & "You can view more details in the 'Customer'>'Browse Customer Data'" & vbLf & "menu later and see if the two records need to merged or not. ", MsgBoxStyle.Information, "Information")
             End If
             ' Combo1 repainting is suspended while the e-mail list is rebuilt.
             Combo1.BeginUpdate()
+            Try
             Do While reader.Read()
                 ' When an initial is typed, only a row whose mi matches it, ignoring case, is
                 ' loaded. If no row matches, nothing is filled in and the buttons stay as they
@@ -414,10 +417,15 @@ EventExitSub:
                     Exit Do
                 End If
             Loop
-            ' Repainting resumes only after the loop, whichever branch ran or if none did.
+            Finally
+            ' Repainting resumes after the loop, whichever branch ran, if none did, or if reading
+            ' failed.
             Combo1.EndUpdate()
-            reader.Close()
+            End Try
+            Finally
+            If reader IsNot Nothing Then reader.Close()
             SQLConnection1.Close()
+            End Try
         End If
         ' After a load, Button19 is hidden and Button18 and Button17 are shown. Button18 being
         ' visible then blocks a second lookup when the surname box is left again.
