@@ -374,6 +374,7 @@ Partial Friend Class Form5
             ' Repainting of Combo1 is suspended while its items are rebuilt, and it is resumed by
             ' EndUpdate after the loop.
             Combo1.BeginUpdate()
+            Try
             Do While rdr.Read()
                 ' A middle initial that is blank or the literal none means no filter. Any other
                 ' value must equal the row's mi, ignoring case and spaces, before that row is
@@ -533,9 +534,11 @@ Partial Friend Class Form5
                 If existingCustomer Then Exit Do
 
             Loop
+            Finally
             Combo1.EndUpdate()
             rdr.Close()
             cn1.Close()
+            End Try
         End If
         ' A loaded record hides Button19 and shows Button18 and Button17. Showing Button18 also
         ' blocks the lookup on later leaves.

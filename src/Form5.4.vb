@@ -129,6 +129,7 @@ Partial Friend Class Form5
             reader = cmd.ExecuteReader
             ' Pauses Combo1's redrawing until EndUpdate after the loop.
             Combo1.BeginUpdate()
+            Try
             ' If several rows match, each overwrites the fields in turn, so the last row's values
             ' remain, and a field whose column holds "none" keeps whatever it showed before.
             Do While reader.Read()
@@ -178,9 +179,11 @@ Partial Friend Class Form5
 
                 DataInText = True
             Loop
+            Finally
             Combo1.EndUpdate()
             reader.Close()
             sqlConnection1.Close()
+            End Try
         End If
         ' DataInText is set only inside the read loop, so the buttons change only when at least
         ' one row matched.
@@ -286,6 +289,7 @@ Partial Friend Class Form5
             sqlConnection1.Open()
             reader = cmd.ExecuteReader
             Combo1.BeginUpdate()
+            Try
             Do While reader.Read()
 
                 If Trim(UCase(reader("mi"))) <> "NONE" Then
@@ -333,9 +337,11 @@ Partial Friend Class Form5
 
                 DataInText = True
             Loop
+            Finally
             Combo1.EndUpdate()
             reader.Close()
             sqlConnection1.Close()
+            End Try
         End If
         ' The buttons switch only when the loop read at least one row; otherwise Button18 stays
         ' hidden and a later Leave tries again.
