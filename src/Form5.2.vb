@@ -307,7 +307,7 @@ Partial Friend Class Form5
 
         ' The flag is set again only when the user setting allows completion, so with the setting
         ' off it stays False after the first pass.
-        If autocompletesetting Then
+        If autocompletesetting And Not LoadingCustomer Then
             autocomplete = True
         End If
     End Sub

@@ -4,6 +4,11 @@ Partial Friend Class Form5
     Inherits System.Windows.Forms.Form
 
     Public WithEvents Image1 As System.Windows.Forms.PictureBox
+    ''' <summary>
+    ''' True while a lookup copies a stored customer into the boxes: the type-ahead handlers then
+    ''' leave AutoComplete off, so the loaded values are neither completed nor looked up.
+    ''' </summary>
+    Private LoadingCustomer As Boolean
 
     ''' <summary>
     ''' Type-ahead for the state box. It relies on the shared AutoComplete flag: when the flag is
@@ -61,7 +66,7 @@ Partial Friend Class Form5
         End If
         ' The flag comes back on only when AutoCompleteSetting allows it. With the setting off,
         ' the flag stays False after the first change and no further completions happen.
-        If AutoCompleteSetting Then AutoComplete = True
+        If AutoCompleteSetting And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
     ''' <summary>
@@ -126,7 +131,7 @@ EventExitSub:
             End If
         End If
         ' This restores the flag that was cleared on entry, just as the state handler does.
-        If AutoCompleteSetting Then AutoComplete = True
+        If AutoCompleteSetting And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
     ''' <summary>
@@ -184,7 +189,7 @@ EventExitSub:
                 SQLConnection1.Close()
             End If
         End If
-        If AutoCompleteSetting Then AutoComplete = True
+        If AutoCompleteSetting And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
     ''' <summary>
@@ -256,7 +261,7 @@ EventExitSub:
             End If
         End If
         ' The flag is restored so the next surname keystroke can complete again.
-        If AutoCompleteSetting Then AutoComplete = True
+        If AutoCompleteSetting And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
     ''' <summary>
@@ -306,6 +311,7 @@ EventExitSub:
             Dim reader As System.Data.SQLite.SQLiteDataReader = Nothing
             SQLConnection1.Open()
             Try
+            LoadingCustomer = True
             iAmount = CInt(command2.ExecuteScalar)
             reader = command1.ExecuteReader()
             ' This is only a notice: loading carries on with the first row that qualifies below.
@@ -423,6 +429,7 @@ EventExitSub:
             Combo1.EndUpdate()
             End Try
             Finally
+            LoadingCustomer = False
             If reader IsNot Nothing Then reader.Close()
             SQLConnection1.Close()
             End Try

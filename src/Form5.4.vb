@@ -68,7 +68,7 @@ Partial Friend Class Form5
         End If
         ' The flag comes back on only when AutoCompleteSetting is set, so with the setting off
         ' completion stays disabled after this pass.
-        If AutoCompleteSetting Then AutoComplete = True
+        If AutoCompleteSetting And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
     ''' <summary>
@@ -243,7 +243,7 @@ Partial Friend Class Form5
                 sqlConnection1.Close()
             End If
         End If
-        If AutoCompleteSetting = True Then AutoComplete = True
+        If AutoCompleteSetting = True And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
     ''' <summary>
@@ -402,7 +402,7 @@ Partial Friend Class Form5
                 sqlConnection1.Close()
             End If
         End If
-        If AutoCompleteSetting = True Then AutoComplete = True
+        If AutoCompleteSetting = True And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
     ''' <summary>

@@ -135,7 +135,7 @@ Partial Friend Class Form5
                 thisConnection.Close()
             End If
         End If
-        If AutoCompleteSetting = True Then
+        If AutoCompleteSetting = True And Not LoadingCustomer Then
             AutoComplete = True
         End If
     End Sub
