@@ -375,6 +375,7 @@ Partial Friend Class Form5
             ' EndUpdate after the loop.
             Combo1.BeginUpdate()
             Try
+            LoadingCustomer = True
             Do While rdr.Read()
                 ' A middle initial that is blank or the literal none means no filter. Any other
                 ' value must equal the row's mi, ignoring case and spaces, before that row is
@@ -535,6 +536,7 @@ Partial Friend Class Form5
 
             Loop
             Finally
+            LoadingCustomer = False
             Combo1.EndUpdate()
             rdr.Close()
             cn1.Close()

@@ -130,6 +130,7 @@ Partial Friend Class Form5
             ' Pauses Combo1's redrawing until EndUpdate after the loop.
             Combo1.BeginUpdate()
             Try
+            LoadingCustomer = True
             ' If several rows match, each overwrites the fields in turn, so the last row's values
             ' remain, and a field whose column holds "none" keeps whatever it showed before.
             Do While reader.Read()
@@ -180,6 +181,7 @@ Partial Friend Class Form5
                 DataInText = True
             Loop
             Finally
+            LoadingCustomer = False
             Combo1.EndUpdate()
             reader.Close()
             sqlConnection1.Close()
@@ -290,6 +292,7 @@ Partial Friend Class Form5
             reader = cmd.ExecuteReader
             Combo1.BeginUpdate()
             Try
+            LoadingCustomer = True
             Do While reader.Read()
 
                 If Trim(UCase(reader("mi"))) <> "NONE" Then
@@ -338,6 +341,7 @@ Partial Friend Class Form5
                 DataInText = True
             Loop
             Finally
+            LoadingCustomer = False
             Combo1.EndUpdate()
             reader.Close()
             sqlConnection1.Close()

@@ -24,6 +24,7 @@ Partial Friend Class Form5
             Dim reader As SQLiteDataReader = Nothing
             Combo1.BeginUpdate()
             Try
+            LoadingCustomer = True
             thisConnection.Open()
             reader = thisCommand.ExecuteReader()
             While reader.Read
@@ -71,6 +72,7 @@ Partial Friend Class Form5
                 found = True
             End While
             Finally
+            LoadingCustomer = False
             Combo1.EndUpdate()
             If reader IsNot Nothing Then reader.Close()
             thisConnection.Close()

@@ -123,6 +123,7 @@ Partial Friend Class Form5
             reader = command.ExecuteReader()
             Combo1.BeginUpdate()
             Try
+            LoadingCustomer = True
             While reader.Read()
                 k = 1
                 If Len(Trim(Combo1.Text)) + 1 = Len(Trim(reader("Email"))) Then
@@ -249,6 +250,7 @@ Partial Friend Class Form5
                 End If
             End While
             Finally
+            LoadingCustomer = False
             ' Repainting of the combo was suspended by BeginUpdate during the refill and resumes
             ' here.
             Combo1.EndUpdate()
