@@ -72,6 +72,18 @@ Public Class ReportsTests
         Assert.Equal(1, PagesPrinted(f.Button1, f.PrintDocument1))
     End Sub
 
+    ''' <summary>The out-of-stock filter with every item in stock prints one page, footed "1 of 1".</summary>
+    <Fact>
+    Public Sub Form4_PrintAnEmptyFilter_CountsOnePage()
+        Start(Shop(0), Shop(1), "UPDATE Inventory SET Stock = 3")
+        RM.My.MyProject.Forms.Form1.bcid_Click(Nothing, EventArgs.Empty)
+        Dim f = RM.My.MyProject.Forms.Form4
+        FormsCTestData.Click(f.ImgUnOpt3)
+        Assert.Equal(0, f.DataGridView1.RowCount)
+        Assert.Equal(1, PagesPrinted(f.Button1, f.PrintDocument1))
+        Assert.Equal("1", GetType(RM.Form4).GetField("ToPage", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+    End Sub
+
     ''' <summary>Labels for two items, as a Word mail merge of BCMM.txt; a row without an item is refused.</summary>
     <Fact>
     Public Sub Form24_BarcodeLabelsFromEditInventory_MergeInWord()
