@@ -49,6 +49,61 @@ Public Class FormsATests
         Assert.Equal(58, carriers)
     End Sub
 
+    ''' <summary>
+    ''' Customer details at the sale, the e-mail box left: an address two customers share loads
+    ''' without an error, and one that only ends another customer's address loads nobody.
+    ''' </summary>
+    <Fact>
+    Public Sub Form5_LookupByEmail_ASharedAddressLoads_AnotherAddressesTailLoadsNobody()
+        FreshStart("INSERT INTO Customer (CustomerID, FName, LName, email) VALUES (1, 'Ann', 'Lee', 'ann@x.com;'), (2, 'Bob', 'Lee', 'bob@y.com;ann@x.com;'), (3, 'Jo', 'Ray', 'joann@z.com;')")
+        Using f As New RM.Form5()
+            f.Combo1.Text = "ann@x.com"
+            FormsCTestData.Raise(f.Combo1, "OnLeave")
+            Assert.Equal({"2", "Bob", "bob@y.com,ann@x.com"}, {f.Text4.Text, f.Text1.Text, String.Join(",", f.Combo1.Items.Cast(Of Object))})
+        End Using
+        Using f As New RM.Form5()
+            f.Combo1.Text = "ann@z.com"
+            FormsCTestData.Raise(f.Combo1, "OnLeave")
+            Assert.Equal({"", ""}, {f.Text4.Text, f.Text1.Text})
+        End Using
+    End Sub
+
+    ''' <summary>Two customers of one name: the typed middle initial loads the second of them.</summary>
+    <Fact>
+    Public Sub Form5_LookupByName_TheTypedInitialLoadsTheSecondNamesake()
+        FreshStart("INSERT INTO Customer (CustomerID, FName, LName, MI, home) VALUES (1, 'Ann', 'Lee', 'A', '555-0101'), (2, 'Ann', 'Lee', 'B', '555-0202')")
+        Using f As New RM.Form5()
+            f.Text1.Text = "Ann" : f.Text2.Text = "Lee" : f.Text12.Text = "B"
+            FormsCTestData.DialogsShownBy(Sub() FormsCTestData.Raise(f.Text1, "OnLeave"))
+            Assert.Equal({"2", "555-0202"}, {f.Text4.Text, f.Text3.Text})
+        End Using
+    End Sub
+
+    ''' <summary>A name typed in lower case loads the customer's own state, not another's that sorts first.</summary>
+    <Fact>
+    Public Sub Form5_LookupByName_KeepsTheStoredState()
+        FreshStart("INSERT INTO Customer (CustomerID, FName, LName, State) VALUES (1, 'Ann', 'Lee', 'ca'), (2, 'Bob', 'Ray', 'California')")
+        Using f As New RM.Form5()
+            f.Text1.Text = "ann" : f.Text2.Text = "lee"
+            FormsCTestData.Raise(f.Text2, "OnLeave")
+            Assert.Equal({"1", "ca"}, {f.Text4.Text, f.Text13.Text})
+        End Using
+    End Sub
+
+    ''' <summary>Two customers sharing a home and a cell number: leaving either box loads without an error.</summary>
+    <Fact>
+    Public Sub Form5_LookupByPhone_ASharedNumberLoads()
+        FreshStart("INSERT INTO Customer (CustomerID, FName, LName, home, cell, email) VALUES (1, 'Ann', 'Lee', '555-0101', '555-0909', 'ann@x.com;'), (2, 'Bob', 'Lee', '555-0101', '555-0909', 'bob@y.com;')")
+        For Each useCell In {False, True}
+            Using f As New RM.Form5()
+                Dim phone = If(useCell, f.Text5, f.Text3)
+                phone.Text = If(useCell, "555-0909", "555-0101")
+                FormsCTestData.Raise(phone, "OnLeave")
+                Assert.Equal({"2", "bob@y.com"}, {f.Text4.Text, f.Combo1.Text})
+            End Using
+        Next
+    End Sub
+
     <Fact>
     Public Sub Form13_CloseRegisterReport_LoadListsTheRegisters()
         FreshStart("INSERT INTO Invoice (invoiceid, [Date], [Time], salesperson, register, locationorsource, payment) VALUES (1, '2024-01-02 00:00:00', '0001-01-01 10:00:00', 'none', 'R7', 'NY', 'Cash')")
