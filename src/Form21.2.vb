@@ -79,7 +79,7 @@ Partial Friend Class Form21
         End If
         ' AutoComplete is turned back on only when AutoCompleteSetting is true. With the setting
         ' off, AutoComplete stays false after the first change.
-        If AutoCompleteSetting Then AutoComplete = True
+        If AutoCompleteSetting And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
 
@@ -135,7 +135,7 @@ Partial Friend Class Form21
                 Cnn.Close()
             End If
         End If
-        If AutoCompleteSetting Then AutoComplete = True
+        If AutoCompleteSetting And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
     Private Sub Text15_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Text15.KeyPress
@@ -206,7 +206,7 @@ Partial Friend Class Form21
                 Cnn.Close()
             End If
         End If
-        If AutoCompleteSetting Then AutoComplete = True
+        If AutoCompleteSetting And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
 
@@ -267,6 +267,8 @@ Partial Friend Class Form21
             ' Repainting of Combo1 is suspended while its items are cleared and refilled, and
             ' resumed by the EndUpdate after the loop.
             Combo1.BeginUpdate()
+            Try
+            LoadingCustomer = True
             Do While Rst.Read
                 ' If a middle initial other than "none" has been entered, the row is loaded only
                 ' when its mi column matches that initial, ignoring case. Otherwise the row is
@@ -438,9 +440,12 @@ Partial Friend Class Form21
                 ' whose initial does not match are passed over.
                 If Trim(Text12.Text) = "" Or Trim(Text12.Text) = "none" Or UCase(Trim(Text12.Text)) = UCase(Trim(Rst("mi"))) Then Exit Do
             Loop
+            Finally
+            LoadingCustomer = False
             Combo1.EndUpdate()
             Rst.Close()
             Cnn.Close()
+            End Try
         End If
         ' AutoComplete is restored only after all the assignments above, so the loaded values
         ' never trigger a suggestion.
@@ -486,7 +491,7 @@ Partial Friend Class Form21
                 Cnn.Close()
             End If
         End If
-        If AutoCompleteSetting Then AutoComplete = True
+        If AutoCompleteSetting And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
 

@@ -66,6 +66,7 @@ Partial Friend Class Form21
 
             Combo1.BeginUpdate()
             Try
+            LoadingCustomer = True
 
             ' Only the first customer with this work number is loaded.
             While DBReader.Read()
@@ -146,6 +147,7 @@ Partial Friend Class Form21
 
             End While
             Finally
+            LoadingCustomer = False
             Combo1.EndUpdate()
             DBReader.Close()
             DBConnect.Close()
@@ -212,7 +214,7 @@ Partial Friend Class Form21
                 DBConnect.Close()
             End If
         End If
-        If AutoCompleteSetting = True Then
+        If AutoCompleteSetting = True And Not LoadingCustomer Then
             AutoComplete = True
         End If
     End Sub

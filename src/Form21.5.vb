@@ -236,6 +236,8 @@ Partial Friend Class Form21
             command.Parameters.AddWithValue("@phone", UCase(Trim(phone.Text)))
             connection.Open()
             Dim reader As SQLiteDataReader = command.ExecuteReader()
+            Try
+            LoadingCustomer = True
             If reader.Read() Then
                 If reader("FName") = "BUSINESS" Then ImgUnOpt2_Click(ImgUnOpt2, New System.EventArgs()) Else ImgUnOpt1_Click(ImgUnOpt1, New System.EventArgs())
                 If Trim(UCase(reader("mi"))) <> "NONE" Then Text12.Text = Trim(reader("mi")) Else Text12.Text = ""
@@ -263,8 +265,11 @@ Partial Friend Class Form21
                 Button17.Visible = True
                 Button21.Visible = True
             End If
+            Finally
+            LoadingCustomer = False
             reader.Close()
             connection.Close()
+            End Try
         End If
         If AutoCompleteSetting Then AutoComplete = True
     End Sub

@@ -17,6 +17,11 @@ Partial Friend Class Form21
     ''' the ImgChk1/ImgUnChk1 pair shows the offers flag.
     ''' </summary>
     Friend WithEvents BindingSource1 As System.Windows.Forms.BindingSource
+    ''' <summary>
+    ''' True while a lookup copies a stored customer into the boxes: the type-ahead handlers then
+    ''' leave AutoComplete off, so the loaded values are neither completed nor looked up.
+    ''' </summary>
+    Private LoadingCustomer As Boolean
     Friend WithEvents Button9 As System.Windows.Forms.Button
     Friend WithEvents Button6 As System.Windows.Forms.Button
     Friend WithEvents Button5 As System.Windows.Forms.Button
@@ -69,6 +74,7 @@ Partial Friend Class Form21
             ' Suspends repainting while Combo1's items are cleared and refilled for a match.
             Combo1.BeginUpdate()
             Try
+            LoadingCustomer = True
             Do While reader.Read
 
 
@@ -221,6 +227,7 @@ Partial Friend Class Form21
 
             Loop
             Finally
+            LoadingCustomer = False
             Combo1.EndUpdate()
 
             reader.Close()

@@ -292,6 +292,28 @@ Public Class FormsATests
         Assert.True(f.Button19.Visible And Not f.Button20.Visible)
     End Sub
 
+    ''' <summary>Customer search, two customers of one name: the typed middle initial loads the second of them.</summary>
+    <Fact>
+    Public Sub Form21_FindByName_TheTypedInitialLoadsTheSecondNamesake()
+        FreshStart("INSERT INTO Customer (CustomerID, FName, LName, MI, home) VALUES (1, 'Ann', 'Lee', 'A', '555-0101'), (2, 'Ann', 'Lee', 'B', '555-0202')")
+        RM.My.MyProject.Forms.Form1.ci_Click(Nothing, EventArgs.Empty)
+        Dim f = RM.My.MyProject.Forms.Form21
+        f.Text1.Text = "Ann" : f.Text2.Text = "Lee" : f.Text12.Text = "B"
+        FormsCTestData.DialogsShownBy(Sub() f.Text2_Leave(Nothing, EventArgs.Empty))
+        Assert.Equal({"2", "555-0202"}, {f.Text4.Text, f.Text3.Text})
+    End Sub
+
+    ''' <summary>Customer search, a name typed in lower case: the customer's own city is loaded, not another's that sorts first.</summary>
+    <Fact>
+    Public Sub Form21_FindByName_KeepsTheStoredCity()
+        FreshStart("INSERT INTO Customer (CustomerID, FName, LName, City) VALUES (1, 'Ann', 'Lee', 'springfield'), (2, 'Bob', 'Ray', 'Springfield Gardens')")
+        RM.My.MyProject.Forms.Form1.ci_Click(Nothing, EventArgs.Empty)
+        Dim f = RM.My.MyProject.Forms.Form21
+        f.Text1.Text = "ann" : f.Text2.Text = "lee"
+        f.Text2_Leave(Nothing, EventArgs.Empty)
+        Assert.Equal({"1", "springfield"}, {f.Text4.Text, f.Text8.Text})
+    End Sub
+
     ''' <summary>
     ''' Merge Profiles, the older id asked first: the older row takes the newer cell phone and both
     ''' e-mails, its own cell moves to Comment2, and the newer row goes.
