@@ -659,7 +659,7 @@ Partial Class Form37
         Dim SkipCount As Integer
 
         Do While NormalReader.Read()
-            RecordCount = RecordCount + 1
+            If Trim(LCase(NormalReader("ButtonName").ToString())) <> "none" Then RecordCount = RecordCount + 1
             ' Only matches after the first eight rows count, since the first group has nothing
             ' before it. For example, if Button17 holds record 17, SkipCount becomes 9.
             If Trim(Button17.Text) = Trim(NormalReader("ButtonName").ToString()) And RecordCount > 8 Then
@@ -680,7 +680,7 @@ Partial Class Form37
             Dim ButtonReader As SQLiteDataReader = SqlCmd.ExecuteReader()
 
             Do While ButtonReader.Read()
-                RecordCount = RecordCount + 1
+                If Trim(LCase(ButtonReader("ButtonName").ToString())) <> "none" Then RecordCount = RecordCount + 1
                 ' Once a start row is known, all eight slots are hidden on the first row read so
                 ' the new group fills from slot 17.
                 If FillEmptyButtons = False Then
@@ -819,7 +819,7 @@ Partial Class Form37
         Dim NormalReader As SQLiteDataReader = SqlCmd.ExecuteReader()
 
         Do While NormalReader.Read()
-            RecordCount = RecordCount + 1
+            If Trim(LCase(NormalReader("ButtonName").ToString())) <> "none" Then RecordCount = RecordCount + 1
             ' The match must lie beyond the first page. For example, if LblCom1 holds row 35,
             ' SkipCount becomes 18. If it holds row 18, SkipCount becomes 1.
             If Trim(LblCom1.Text) = Trim(NormalReader("ButtonName").ToString()) And RecordCount > 17 Then
@@ -839,7 +839,7 @@ Partial Class Form37
             Dim ButtonReader As SQLiteDataReader = SqlCmd.ExecuteReader
 
             Do While ButtonReader.Read()
-                RecordCount = RecordCount + 1
+                If Trim(LCase(ButtonReader("ButtonName").ToString())) <> "none" Then RecordCount = RecordCount + 1
                 ' All 17 slots are freed on the first row of the second pass, so AddQuickButton
                 ' starts placing at slot 1.
                 If FillEmptyButtons = False Then
