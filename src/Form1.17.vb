@@ -123,10 +123,10 @@ Partial Friend Class Form1
         Dim startpos As Integer
         Dim StartBool As Boolean
         While dr.Read
-            row = row + 1
+            If Not Trim(LCase(dr("ButtonName").ToString)) = "none" Then row = row + 1
 
-            ' Rows named "none" are counted too, so page positions are raw row numbers, not
-            ' visible buttons.
+            ' Rows named "none" are not counted, so page positions are visible buttons, as
+            ' RefreshQuickButtons placed them.
             If (Trim(LblCom5.Text) = Trim(dr("ButtonName").ToString) And row > 11) Then
                 StartBool = True
                 startpos = row - 11
@@ -143,7 +143,7 @@ Partial Friend Class Form1
             dr = cm.ExecuteReader()
             Dim updatable As Boolean
             While dr.Read
-                row = row + 1
+                If Not Trim(LCase(dr("ButtonName").ToString)) = "none" Then row = row + 1
                 ' The hide calls run once, on the first row of the second pass, so the slots are
                 ' emptied only when there are rows to reload.
                 If updatable = False Then
@@ -162,7 +162,7 @@ Partial Friend Class Form1
                     updatable = True
                 End If
 
-                ' Rows named "none" (any case, trimmed) are skipped but still counted, and rows
+                ' Rows named "none" (any case, trimmed) are skipped and not counted, and rows
                 ' before startpos are passed over.
                 If Not (Trim(LCase(dr("ButtonName").ToString)) = "none") And row >= startpos Then
                     ' The loop stops as soon as AddQuickButton returns True; a False return lets
@@ -202,7 +202,7 @@ Partial Friend Class Form1
         Dim row As Integer
         Dim StartBool As Boolean
         While dr.Read
-            row = row + 1
+            If Not Trim(LCase(dr("ButtonName").ToString)) = "none" Then row = row + 1
             If StartBool Then
                 ' In Visual Basic, a local declared without an initializer inside a loop keeps its
                 ' value across iterations, so the hide block runs only once per click.
@@ -224,7 +224,7 @@ Partial Friend Class Form1
                     updatable = True
                 End If
 
-                ' Names of "none" are not added, but they still advance row.
+                ' Names of "none" are not added and do not advance row.
                 If Trim(LCase(dr("ButtonName").ToString)) = "none" Then
 
                 Else
@@ -268,7 +268,7 @@ Partial Friend Class Form1
         Dim StartBool As Boolean
         Dim updateloadbuttons As Boolean
         While dr.Read
-            row = row + 1
+            If Not Trim(LCase(dr("ButtonName").ToString)) = "none" Then row = row + 1
 
             ' Only a match past row 8 moves the page; a match in rows 1 to 8 changes nothing.
             If (Trim(Button17.Text) = Trim(dr("ButtonName").ToString) And row > 8) Then
@@ -284,7 +284,7 @@ Partial Friend Class Form1
             dr = cm.ExecuteReader()
             Dim updatable As Boolean
             While dr.Read
-                row = row + 1
+                If Not Trim(LCase(dr("ButtonName").ToString)) = "none" Then row = row + 1
                 If updatable = False Then
                     Call HideSubMenuButton17()
                     Call HideSubMenuButton18()
@@ -350,7 +350,7 @@ Partial Friend Class Form1
         Dim StartBool As Boolean
         Dim updateloadbuttons As Boolean
         While dr.Read
-            row = row + 1
+            If Not Trim(LCase(dr("ButtonName").ToString)) = "none" Then row = row + 1
             If StartBool Then
                 ' As in Button13_Click, a loop local with no initializer stays True after the
                 ' first row not named none, so the slots are cleared once.
