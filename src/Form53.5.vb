@@ -27,9 +27,9 @@ Partial Friend Class Form53
         Dim i As Integer
         Dim j As Boolean
         Dim k As Integer
-        ' i counts every row, including rows named none that never get a slot.
+        ' i counts the rows that get a slot; rows named none are not counted.
         While dr.Read()
-            i = i + 1
+            If Trim(LCase(dr("ButtonName").ToString)) <> "none" Then i = i + 1
             ' The match only counts past row 24, since the first page has nothing earlier to show.
             ' Example: if LblCom1 holds the name at row 49, then k = 25 and the grid is redrawn
             ' from row 25. The comparison is trimmed and case-sensitive, and the first qualifying
@@ -48,7 +48,7 @@ Partial Friend Class Form53
         If j Then ''show next 24 buttons
             Dim drB As SQLiteDataReader = cmd.ExecuteReader()
             While drB.Read()
-                i = i + 1
+                If Trim(LCase(drB("ButtonName").ToString)) <> "none" Then i = i + 1
                 ' All 24 slots are hidden before the first add so nothing from the current page
                 ' lingers.
                 If checkbutton = False Then
@@ -108,7 +108,7 @@ Partial Friend Class Form53
         Dim i As Integer
         Dim j As Boolean
         While dr.Read()
-            i = i + 1
+            If Trim(LCase(dr("ButtonName").ToString)) <> "none" Then i = i + 1
             ' j is set by the matching row itself, so filling starts with the row after it.
             If j Then ''show next 24 buttons
                 ' Clearing waits for a row after the match not named none, so paging past the last
