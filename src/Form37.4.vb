@@ -556,19 +556,22 @@ Partial Class Form37
                 ' removed.
                 Dim deleteCommand As New SQLite.SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", databaseConnection)
                 deleteCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
-                deleteCommand.ExecuteReader()
+                deleteCommand.ExecuteNonQuery()
+                deleteCommand.Dispose()
 
                 ' QuickButtons rows are matched on the caption as shown, without Trim, unlike the
                 ' lookup above.
                 deleteCommand = New SQLite.SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", databaseConnection)
                 deleteCommand.Parameters.AddWithValue("@SubMenu", sSubMenuName)
-                deleteCommand.ExecuteReader()
+                deleteCommand.ExecuteNonQuery()
+                deleteCommand.Dispose()
 
                 ' Worked case with orders 1 to 5 and order 3 deleted: rows 4 and 5 become 3 and 4,
                 ' giving 1, 2, 3 and 4 with no gap.
                 Dim updateCommand As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", databaseConnection)
                 updateCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
-                updateCommand.ExecuteReader()
+                updateCommand.ExecuteNonQuery()
+                updateCommand.Dispose()
             End If
 
             ' The reader opened by the lookup is closed only after the deletes and the shift have
@@ -614,17 +617,20 @@ Partial Class Form37
             Dim deleteCommand As New SQLite.SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", databaseConnection)
             deleteCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
             ' Deletes every row at that order.
-            deleteCommand.ExecuteReader()
+            deleteCommand.ExecuteNonQuery()
+            deleteCommand.Dispose()
 
             deleteCommand = New SQLite.SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", databaseConnection)
             deleteCommand.Parameters.AddWithValue("@SubMenu", sSubMenuName)
             ' Removes the buttons whose SubMenu equals the untrimmed caption.
-            deleteCommand.ExecuteReader()
+            deleteCommand.ExecuteNonQuery()
+            deleteCommand.Dispose()
 
             Dim updateCommand As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", databaseConnection)
             updateCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
             ' Worked case with order 2 deleted out of 1 to 4: rows 3 and 4 become 2 and 3.
-            updateCommand.ExecuteReader()
+            updateCommand.ExecuteNonQuery()
+            updateCommand.Dispose()
 
             myReader.Close()
             databaseConnection.Close()
@@ -665,18 +671,21 @@ Partial Class Form37
             Dim deleteCommand As New SQLite.SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", databaseConnection)
             deleteCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
             ' Removes the TableString rows at the found order.
-            deleteCommand.ExecuteReader()
+            deleteCommand.ExecuteNonQuery()
+            deleteCommand.Dispose()
 
             deleteCommand = New SQLite.SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", databaseConnection)
             deleteCommand.Parameters.AddWithValue("@SubMenu", sSubMenuName)
             ' Then the buttons filed under that sub-menu name.
-            deleteCommand.ExecuteReader()
+            deleteCommand.ExecuteNonQuery()
+            deleteCommand.Dispose()
 
             Dim updateCommand As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", databaseConnection)
             updateCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
             ' The shift must come after the delete. Run first, it would move the next item onto
             ' the order about to be deleted.
-            updateCommand.ExecuteReader()
+            updateCommand.ExecuteNonQuery()
+            updateCommand.Dispose()
 
             myReader.Close()
             databaseConnection.Close()
@@ -716,18 +725,21 @@ Partial Class Form37
             Dim deleteCommand As New SQLite.SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", databaseConnection)
             deleteCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
             ' Every row holding that order is deleted, whatever its name.
-            deleteCommand.ExecuteReader()
+            deleteCommand.ExecuteNonQuery()
+            deleteCommand.Dispose()
 
             deleteCommand = New SQLite.SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", databaseConnection)
             deleteCommand.Parameters.AddWithValue("@SubMenu", sSubMenuName)
             ' QuickButtons rows are matched on SubMenu without trimming.
-            deleteCommand.ExecuteReader()
+            deleteCommand.ExecuteNonQuery()
+            deleteCommand.Dispose()
 
             Dim updateCommand As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", databaseConnection)
             updateCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
             ' Worked case with order 5 deleted out of 1 to 5: no row is above 5, so this update
             ' changes nothing.
-            updateCommand.ExecuteReader()
+            updateCommand.ExecuteNonQuery()
+            updateCommand.Dispose()
 
             myReader.Close()
             databaseConnection.Close()
@@ -767,17 +779,20 @@ Partial Class Form37
             Dim deleteCommand As New SQLite.SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", databaseConnection)
             deleteCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
             ' Removes the rows at that order from TableString.
-            deleteCommand.ExecuteReader()
+            deleteCommand.ExecuteNonQuery()
+            deleteCommand.Dispose()
 
             deleteCommand = New SQLite.SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", databaseConnection)
             deleteCommand.Parameters.AddWithValue("@SubMenu", sSubMenuName)
             ' Removes the buttons whose SubMenu matches the caption.
-            deleteCommand.ExecuteReader()
+            deleteCommand.ExecuteNonQuery()
+            deleteCommand.Dispose()
 
             Dim updateCommand As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", databaseConnection)
             updateCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
             ' Every later item moves down one, so the orders stay a run with no gap.
-            updateCommand.ExecuteReader()
+            updateCommand.ExecuteNonQuery()
+            updateCommand.Dispose()
 
             myReader.Close()
             databaseConnection.Close()

@@ -130,15 +130,18 @@ Partial Class Form37
         End While
         SQLCommand1 = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", cnn)
         SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
-        SQLCommand1.ExecuteReader()
+        SQLCommand1.ExecuteNonQuery()
+        SQLCommand1.Dispose()
         SQLCommand1 = New SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", cnn)
         SQLCommand1.Parameters.AddWithValue("@SubMenu", tempstr)
-        SQLCommand1.ExecuteReader()
+        SQLCommand1.ExecuteNonQuery()
+        SQLCommand1.Dispose()
         ' Every sub-menu after the removed one moves up by one, and those before it keep their
         ' ButtonOrder.
         SQLCommand1 = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", cnn)
         SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
-        SQLCommand1.ExecuteReader()
+        SQLCommand1.ExecuteNonQuery()
+        SQLCommand1.Dispose()
         reader.Close()
         cnn.Close()
         RefreshSubMenuButtons()
@@ -177,15 +180,18 @@ Partial Class Form37
         ' is deleted and the row at 6 becomes 5.
         SQLCommand1 = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", cnn)
         SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
-        SQLCommand1.ExecuteReader()
+        SQLCommand1.ExecuteNonQuery()
+        SQLCommand1.Dispose()
         ' Removing the quick buttons by SubMenu name keeps QuickButtons from holding rows for a
         ' sub-menu that no longer exists.
         SQLCommand1 = New SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", cnn)
         SQLCommand1.Parameters.AddWithValue("@SubMenu", tempstr)
-        SQLCommand1.ExecuteReader()
+        SQLCommand1.ExecuteNonQuery()
+        SQLCommand1.Dispose()
         SQLCommand1 = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", cnn)
         SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
-        SQLCommand1.ExecuteReader()
+        SQLCommand1.ExecuteNonQuery()
+        SQLCommand1.Dispose()
         reader.Close()
         cnn.Close()
         RefreshSubMenuButtons()
@@ -290,8 +296,10 @@ Partial Class Form37
             Dim SQLCommand4 As New SQLiteCommand("UPDATE QuickButtons SET SubMenu = @NewButtonName WHERE SubMenu = @OldButtonName", cnn)
             SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
             SQLCommand4.Parameters.AddWithValue("@OldButtonName", tempstr1)
-            SQLCommand2.ExecuteReader()
-            SQLCommand4.ExecuteReader()
+            SQLCommand2.ExecuteNonQuery()
+            SQLCommand4.ExecuteNonQuery()
+            SQLCommand2.Dispose()
+            SQLCommand4.Dispose()
             RefreshSubMenuButtons()
         Else
             MsgBox("This sub-menu button name was already used." & vbNewLine & "A sub-menu button already exists with this name." & vbNewLine _
@@ -332,8 +340,10 @@ Partial Class Form37
             Dim SQLCommand4 As New SQLiteCommand("UPDATE QuickButtons SET SubMenu = @NewButtonName WHERE SubMenu = @OldButtonName", cnn)
             SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
             SQLCommand4.Parameters.AddWithValue("@OldButtonName", tempstr1)
-            SQLCommand2.ExecuteReader()
-            SQLCommand4.ExecuteReader()
+            SQLCommand2.ExecuteNonQuery()
+            SQLCommand4.ExecuteNonQuery()
+            SQLCommand2.Dispose()
+            SQLCommand4.Dispose()
             ' RefreshSubMenuButtons runs only when the rename went through.
             RefreshSubMenuButtons()
         Else
@@ -377,8 +387,10 @@ Partial Class Form37
             Dim SQLCommand4 As New SQLiteCommand("UPDATE QuickButtons SET SubMenu = @NewButtonName WHERE SubMenu = @OldButtonName", cnn)
             SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
             SQLCommand4.Parameters.AddWithValue("@OldButtonName", tempstr1)
-            SQLCommand2.ExecuteReader()
-            SQLCommand4.ExecuteReader()
+            SQLCommand2.ExecuteNonQuery()
+            SQLCommand4.ExecuteNonQuery()
+            SQLCommand2.Dispose()
+            SQLCommand4.Dispose()
             RefreshSubMenuButtons()
         Else
             MsgBox("This sub-menu button name was already used." & vbNewLine & "A sub-menu button already exists with this name." & vbNewLine _
@@ -419,8 +431,10 @@ Partial Class Form37
             Dim SQLCommand4 As New SQLiteCommand("UPDATE QuickButtons SET SubMenu = @NewButtonName WHERE SubMenu = @OldButtonName", cnn)
             SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
             SQLCommand4.Parameters.AddWithValue("@OldButtonName", tempstr1)
-            SQLCommand2.ExecuteReader()
-            SQLCommand4.ExecuteReader()
+            SQLCommand2.ExecuteNonQuery()
+            SQLCommand4.ExecuteNonQuery()
+            SQLCommand2.Dispose()
+            SQLCommand4.Dispose()
             RefreshSubMenuButtons()
         Else
             ' Shown when a stored sub-menu already has the name in any letter case, and nothing is
@@ -463,8 +477,10 @@ Partial Class Form37
             Dim SQLCommand4 As New SQLiteCommand("UPDATE QuickButtons SET SubMenu = @NewButtonName WHERE SubMenu = @OldButtonName", cnn)
             SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
             SQLCommand4.Parameters.AddWithValue("@OldButtonName", tempstr1)
-            SQLCommand2.ExecuteReader()
-            SQLCommand4.ExecuteReader()
+            SQLCommand2.ExecuteNonQuery()
+            SQLCommand4.ExecuteNonQuery()
+            SQLCommand2.Dispose()
+            SQLCommand4.Dispose()
             RefreshSubMenuButtons()
         Else
             MsgBox("This sub-menu button name was already used." & vbNewLine & "A sub-menu button already exists with this name." & vbNewLine _
@@ -505,8 +521,10 @@ Partial Class Form37
             Dim SQLCommand4 As New SQLiteCommand("UPDATE QuickButtons SET SubMenu = @NewButtonName WHERE SubMenu = @OldButtonName", cnn)
             SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
             SQLCommand4.Parameters.AddWithValue("@OldButtonName", tempstr1)
-            SQLCommand2.ExecuteReader()
-            SQLCommand4.ExecuteReader()
+            SQLCommand2.ExecuteNonQuery()
+            SQLCommand4.ExecuteNonQuery()
+            SQLCommand2.Dispose()
+            SQLCommand4.Dispose()
             RefreshSubMenuButtons()
         Else
             MsgBox("This sub-menu button name was already used." & vbNewLine & "A sub-menu button already exists with this name." & vbNewLine _
@@ -550,8 +568,10 @@ Partial Class Form37
             SQLCommand4.Parameters.AddWithValue("@OldButtonName", tempstr1)
             ' The sub-menu row is renamed before its quick buttons, so both carry the new name by
             ' the time the handler finishes.
-            SQLCommand2.ExecuteReader()
-            SQLCommand4.ExecuteReader()
+            SQLCommand2.ExecuteNonQuery()
+            SQLCommand4.ExecuteNonQuery()
+            SQLCommand2.Dispose()
+            SQLCommand4.Dispose()
             RefreshSubMenuButtons()
         Else
             MsgBox("This sub-menu button name was already used." & vbNewLine & "A sub-menu button already exists with this name." & vbNewLine _
