@@ -614,23 +614,25 @@ Partial Class Form37
                 Exit While
             End While
 
-            Dim deleteCommand As New SQLite.SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", databaseConnection)
-            deleteCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
-            ' Deletes every row at that order.
-            deleteCommand.ExecuteNonQuery()
-            deleteCommand.Dispose()
+            If myReader.HasRows Then
+                Dim deleteCommand As New SQLite.SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", databaseConnection)
+                deleteCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
+                ' Deletes every row at that order.
+                deleteCommand.ExecuteNonQuery()
+                deleteCommand.Dispose()
 
-            deleteCommand = New SQLite.SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", databaseConnection)
-            deleteCommand.Parameters.AddWithValue("@SubMenu", sSubMenuName)
-            ' Removes the buttons whose SubMenu equals the untrimmed caption.
-            deleteCommand.ExecuteNonQuery()
-            deleteCommand.Dispose()
+                deleteCommand = New SQLite.SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", databaseConnection)
+                deleteCommand.Parameters.AddWithValue("@SubMenu", sSubMenuName)
+                ' Removes the buttons whose SubMenu equals the untrimmed caption.
+                deleteCommand.ExecuteNonQuery()
+                deleteCommand.Dispose()
 
-            Dim updateCommand As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", databaseConnection)
-            updateCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
-            ' Worked case with order 2 deleted out of 1 to 4: rows 3 and 4 become 2 and 3.
-            updateCommand.ExecuteNonQuery()
-            updateCommand.Dispose()
+                Dim updateCommand As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", databaseConnection)
+                updateCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
+                ' Worked case with order 2 deleted out of 1 to 4: rows 3 and 4 become 2 and 3.
+                updateCommand.ExecuteNonQuery()
+                updateCommand.Dispose()
+            End If
 
             myReader.Close()
             databaseConnection.Close()
@@ -662,30 +664,32 @@ Partial Class Form37
             Dim myReader As SQLite.SQLiteDataReader = selectCommand.ExecuteReader
 
             While myReader.Read()
-                ' If no row has the trimmed name, the order stays 0 and the shift below applies to
-                ' every row above 0.
+                ' If no row has the trimmed name, the order stays 0 and nothing below is deleted
+                ' or shifted.
                 iMenuItemOrder = CInt(myReader.Item("ButtonOrder"))
                 Exit While
             End While
 
-            Dim deleteCommand As New SQLite.SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", databaseConnection)
-            deleteCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
-            ' Removes the TableString rows at the found order.
-            deleteCommand.ExecuteNonQuery()
-            deleteCommand.Dispose()
+            If myReader.HasRows Then
+                Dim deleteCommand As New SQLite.SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", databaseConnection)
+                deleteCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
+                ' Removes the TableString rows at the found order.
+                deleteCommand.ExecuteNonQuery()
+                deleteCommand.Dispose()
 
-            deleteCommand = New SQLite.SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", databaseConnection)
-            deleteCommand.Parameters.AddWithValue("@SubMenu", sSubMenuName)
-            ' Then the buttons filed under that sub-menu name.
-            deleteCommand.ExecuteNonQuery()
-            deleteCommand.Dispose()
+                deleteCommand = New SQLite.SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", databaseConnection)
+                deleteCommand.Parameters.AddWithValue("@SubMenu", sSubMenuName)
+                ' Then the buttons filed under that sub-menu name.
+                deleteCommand.ExecuteNonQuery()
+                deleteCommand.Dispose()
 
-            Dim updateCommand As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", databaseConnection)
-            updateCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
-            ' The shift must come after the delete. Run first, it would move the next item onto
-            ' the order about to be deleted.
-            updateCommand.ExecuteNonQuery()
-            updateCommand.Dispose()
+                Dim updateCommand As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", databaseConnection)
+                updateCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
+                ' The shift must come after the delete. Run first, it would move the next item onto
+                ' the order about to be deleted.
+                updateCommand.ExecuteNonQuery()
+                updateCommand.Dispose()
+            End If
 
             myReader.Close()
             databaseConnection.Close()
@@ -722,24 +726,26 @@ Partial Class Form37
                 Exit While
             End While
 
-            Dim deleteCommand As New SQLite.SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", databaseConnection)
-            deleteCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
-            ' Every row holding that order is deleted, whatever its name.
-            deleteCommand.ExecuteNonQuery()
-            deleteCommand.Dispose()
+            If myReader.HasRows Then
+                Dim deleteCommand As New SQLite.SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", databaseConnection)
+                deleteCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
+                ' Every row holding that order is deleted, whatever its name.
+                deleteCommand.ExecuteNonQuery()
+                deleteCommand.Dispose()
 
-            deleteCommand = New SQLite.SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", databaseConnection)
-            deleteCommand.Parameters.AddWithValue("@SubMenu", sSubMenuName)
-            ' QuickButtons rows are matched on SubMenu without trimming.
-            deleteCommand.ExecuteNonQuery()
-            deleteCommand.Dispose()
+                deleteCommand = New SQLite.SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", databaseConnection)
+                deleteCommand.Parameters.AddWithValue("@SubMenu", sSubMenuName)
+                ' QuickButtons rows are matched on SubMenu without trimming.
+                deleteCommand.ExecuteNonQuery()
+                deleteCommand.Dispose()
 
-            Dim updateCommand As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", databaseConnection)
-            updateCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
-            ' Worked case with order 5 deleted out of 1 to 5: no row is above 5, so this update
-            ' changes nothing.
-            updateCommand.ExecuteNonQuery()
-            updateCommand.Dispose()
+                Dim updateCommand As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", databaseConnection)
+                updateCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
+                ' Worked case with order 5 deleted out of 1 to 5: no row is above 5, so this update
+                ' changes nothing.
+                updateCommand.ExecuteNonQuery()
+                updateCommand.Dispose()
+            End If
 
             myReader.Close()
             databaseConnection.Close()
@@ -776,23 +782,25 @@ Partial Class Form37
                 Exit While
             End While
 
-            Dim deleteCommand As New SQLite.SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", databaseConnection)
-            deleteCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
-            ' Removes the rows at that order from TableString.
-            deleteCommand.ExecuteNonQuery()
-            deleteCommand.Dispose()
+            If myReader.HasRows Then
+                Dim deleteCommand As New SQLite.SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", databaseConnection)
+                deleteCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
+                ' Removes the rows at that order from TableString.
+                deleteCommand.ExecuteNonQuery()
+                deleteCommand.Dispose()
 
-            deleteCommand = New SQLite.SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", databaseConnection)
-            deleteCommand.Parameters.AddWithValue("@SubMenu", sSubMenuName)
-            ' Removes the buttons whose SubMenu matches the caption.
-            deleteCommand.ExecuteNonQuery()
-            deleteCommand.Dispose()
+                deleteCommand = New SQLite.SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", databaseConnection)
+                deleteCommand.Parameters.AddWithValue("@SubMenu", sSubMenuName)
+                ' Removes the buttons whose SubMenu matches the caption.
+                deleteCommand.ExecuteNonQuery()
+                deleteCommand.Dispose()
 
-            Dim updateCommand As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", databaseConnection)
-            updateCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
-            ' Every later item moves down one, so the orders stay a run with no gap.
-            updateCommand.ExecuteNonQuery()
-            updateCommand.Dispose()
+                Dim updateCommand As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", databaseConnection)
+                updateCommand.Parameters.AddWithValue("@ButtonOrder", iMenuItemOrder)
+                ' Every later item moves down one, so the orders stay a run with no gap.
+                updateCommand.ExecuteNonQuery()
+                updateCommand.Dispose()
+            End If
 
             myReader.Close()
             databaseConnection.Close()

@@ -68,26 +68,28 @@ Partial Class Form37
             temp3 = reader("ButtonOrder")
             Exit While
         End While
-        ' The row is removed by its position rather than its name, so whatever row holds temp3 is
-        ' the one that goes.
-        SQLCommand1 = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", cnn)
-        SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
-        SQLCommand1.ExecuteNonQuery()
-        SQLCommand1.Dispose()
-        ' Quick buttons are matched on the untrimmed button text, unlike the trimmed name used in
-        ' the lookup above.
-        SQLCommand1 = New SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", cnn)
-        SQLCommand1.Parameters.AddWithValue("@SubMenu", tempstr)
-        SQLCommand1.ExecuteNonQuery()
-        SQLCommand1.Dispose()
-        ' Worked example: with sub-menus at ButtonOrder 1, 2, 3 and 4, deleting order 2 leaves 1,
-        ' 3 and 4, and this update turns them into 1, 2 and 3, so the positions stay contiguous.
-        ' It must run after the delete, because otherwise the row at temp3+1 would be shifted onto
-        ' temp3 and the delete would remove it as well.
-        SQLCommand1 = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", cnn)
-        SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
-        SQLCommand1.ExecuteNonQuery()
-        SQLCommand1.Dispose()
+        If reader.HasRows Then
+            ' The row is removed by its position rather than its name, so whatever row holds temp3 is
+            ' the one that goes.
+            SQLCommand1 = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", cnn)
+            SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
+            SQLCommand1.ExecuteNonQuery()
+            SQLCommand1.Dispose()
+            ' Quick buttons are matched on the untrimmed button text, unlike the trimmed name used in
+            ' the lookup above.
+            SQLCommand1 = New SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", cnn)
+            SQLCommand1.Parameters.AddWithValue("@SubMenu", tempstr)
+            SQLCommand1.ExecuteNonQuery()
+            SQLCommand1.Dispose()
+            ' Worked example: with sub-menus at ButtonOrder 1, 2, 3 and 4, deleting order 2 leaves 1,
+            ' 3 and 4, and this update turns them into 1, 2 and 3, so the positions stay contiguous.
+            ' It must run after the delete, because otherwise the row at temp3+1 would be shifted onto
+            ' temp3 and the delete would remove it as well.
+            SQLCommand1 = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", cnn)
+            SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
+            SQLCommand1.ExecuteNonQuery()
+            SQLCommand1.Dispose()
+        End If
         ' The reader opened by the first query stays open across the writes and is closed only
         ' here, just before the connection.
         reader.Close()
@@ -128,20 +130,22 @@ Partial Class Form37
             temp3 = reader("ButtonOrder")
             Exit While
         End While
-        SQLCommand1 = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", cnn)
-        SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
-        SQLCommand1.ExecuteNonQuery()
-        SQLCommand1.Dispose()
-        SQLCommand1 = New SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", cnn)
-        SQLCommand1.Parameters.AddWithValue("@SubMenu", tempstr)
-        SQLCommand1.ExecuteNonQuery()
-        SQLCommand1.Dispose()
-        ' Every sub-menu after the removed one moves up by one, and those before it keep their
-        ' ButtonOrder.
-        SQLCommand1 = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", cnn)
-        SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
-        SQLCommand1.ExecuteNonQuery()
-        SQLCommand1.Dispose()
+        If reader.HasRows Then
+            SQLCommand1 = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", cnn)
+            SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
+            SQLCommand1.ExecuteNonQuery()
+            SQLCommand1.Dispose()
+            SQLCommand1 = New SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", cnn)
+            SQLCommand1.Parameters.AddWithValue("@SubMenu", tempstr)
+            SQLCommand1.ExecuteNonQuery()
+            SQLCommand1.Dispose()
+            ' Every sub-menu after the removed one moves up by one, and those before it keep their
+            ' ButtonOrder.
+            SQLCommand1 = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", cnn)
+            SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
+            SQLCommand1.ExecuteNonQuery()
+            SQLCommand1.Dispose()
+        End If
         reader.Close()
         cnn.Close()
         RefreshSubMenuButtons()
@@ -176,22 +180,24 @@ Partial Class Form37
             temp3 = reader("ButtonOrder")
             Exit While
         End While
-        ' Example: if Button24 shows a sub-menu stored at ButtonOrder 5 among 6 rows, the row at 5
-        ' is deleted and the row at 6 becomes 5.
-        SQLCommand1 = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", cnn)
-        SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
-        SQLCommand1.ExecuteNonQuery()
-        SQLCommand1.Dispose()
-        ' Removing the quick buttons by SubMenu name keeps QuickButtons from holding rows for a
-        ' sub-menu that no longer exists.
-        SQLCommand1 = New SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", cnn)
-        SQLCommand1.Parameters.AddWithValue("@SubMenu", tempstr)
-        SQLCommand1.ExecuteNonQuery()
-        SQLCommand1.Dispose()
-        SQLCommand1 = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", cnn)
-        SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
-        SQLCommand1.ExecuteNonQuery()
-        SQLCommand1.Dispose()
+        If reader.HasRows Then
+            ' Example: if Button24 shows a sub-menu stored at ButtonOrder 5 among 6 rows, the row at 5
+            ' is deleted and the row at 6 becomes 5.
+            SQLCommand1 = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", cnn)
+            SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
+            SQLCommand1.ExecuteNonQuery()
+            SQLCommand1.Dispose()
+            ' Removing the quick buttons by SubMenu name keeps QuickButtons from holding rows for a
+            ' sub-menu that no longer exists.
+            SQLCommand1 = New SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", cnn)
+            SQLCommand1.Parameters.AddWithValue("@SubMenu", tempstr)
+            SQLCommand1.ExecuteNonQuery()
+            SQLCommand1.Dispose()
+            SQLCommand1 = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", cnn)
+            SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
+            SQLCommand1.ExecuteNonQuery()
+            SQLCommand1.Dispose()
+        End If
         reader.Close()
         cnn.Close()
         RefreshSubMenuButtons()
