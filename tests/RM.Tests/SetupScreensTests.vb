@@ -36,6 +36,66 @@ Public Class SetupScreensTests
         Assert.True(Main.Button17.Visible And Main.LblCom5.Visible)
     End Sub
 
+    ''' <summary>Ten sub-menus, A to J, with a row named none after A.</summary>
+    Private Shared ReadOnly SubMenusWithNone As String = "INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES " &
+        "('A', 1), ('none', 2), ('B', 3), ('C', 4), ('D', 5), ('E', 6), ('F', 7), ('G', 8), ('H', 9), ('I', 10), ('J', 11)"
+
+    ''' <summary>
+    ''' The sub-menu arrows page by the eight shown sub-menus, a row named none taking no place:
+    ''' next shows I and J, back shows A to H again.
+    ''' </summary>
+    <Fact>
+    Public Sub QuickMenuButtons_SubMenuArrows_PagePastARowNamedNone()
+        FormsCTestData.Run(SubMenusWithNone)
+        Main.qmb_Click(Nothing, EventArgs.Empty)
+        Dim quick = RM.My.MyProject.Forms.Form37
+        FormsCTestData.Click(quick.Button16)
+        Assert.Equal({"I", "J"}, {quick.Button17.Text, quick.Button18.Text})
+        FormsCTestData.Click(quick.Button15)
+        Assert.Equal({"A", "H"}, {quick.Button17.Text, quick.Button24.Text})
+    End Sub
+
+    ''' <summary>The sale screen's sub-menu arrows page the same way.</summary>
+    <Fact>
+    Public Sub SaleScreen_SubMenuArrows_PagePastARowNamedNone()
+        FormsCTestData.Run(SubMenusWithNone)
+        Main.RefreshSubMenuButtons()
+        FormsCTestData.Click(Main.Button16)
+        Assert.Equal({"I", "J"}, {Main.Button17.Text, Main.Button18.Text})
+        FormsCTestData.Click(Main.Button15)
+        Assert.Equal({"A", "H"}, {Main.Button17.Text, Main.Button24.Text})
+    End Sub
+
+    ''' <summary>
+    ''' Moving Drinks' second quick button up swaps it with the first; Food's buttons, numbered
+    ''' the same, keep their order.
+    ''' </summary>
+    <Fact>
+    Public Sub QuickMenuButtons_MoveUp_LeavesTheOtherSubMenusOrder()
+        FormsCTestData.Run("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Drinks', 1), ('Food', 2)",
+                           "INSERT INTO QuickButtons (ButtonPicture, ButtonName, SubMenu, ButtonOrder) VALUES ('none', 'COKE', 'Drinks', 1), ('none', 'TEA', 'Drinks', 2), ('none', 'SOUP', 'Food', 1), ('none', 'BREAD', 'Food', 2)")
+        Main.qmb_Click(Nothing, EventArgs.Empty)
+        Dim quick = RM.My.MyProject.Forms.Form37
+        FormsCTestData.Click(quick.PictureBox9)
+        Assert.Equal({"TEA", "COKE"}, {quick.LblCom1.Text, quick.LblCom2.Text})
+        Assert.Equal({"TEA|1", "COKE|2", "SOUP|1", "BREAD|2"}, FormsCTestData.Rows("SELECT ButtonName, ButtonOrder FROM QuickButtons ORDER BY SubMenu, ButtonOrder"))
+    End Sub
+
+    ''' <summary>
+    ''' Deleting a sub-menu that another station sharing the database has deleted already leaves
+    ''' the other sub-menus' order as that station left it.
+    ''' </summary>
+    <Fact>
+    Public Sub QuickMenuButtons_DeletingASubMenuAlreadyGone_KeepsTheOthersOrder()
+        FormsCTestData.Run("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Drinks', 1), ('Food', 2), ('Wine', 3)")
+        Main.qmb_Click(Nothing, EventArgs.Empty)
+        Dim quick = RM.My.MyProject.Forms.Form37
+        FormsCTestData.Run("DELETE FROM QuickSubMenuButtons WHERE ButtonName = 'Drinks'", "UPDATE QuickSubMenuButtons SET ButtonOrder = ButtonOrder - 1")
+        Dialogs.Press(Of RM.Form44)("Button9")
+        FormsCTestData.Click(quick.PictureBox34)
+        Assert.Equal({"Food|1", "Wine|2"}, FormsCTestData.Rows("SELECT ButtonName, ButtonOrder FROM QuickSubMenuButtons ORDER BY ButtonOrder"))
+    End Sub
+
     ''' <summary>
     ''' Two sub-menus numbered alike (as after a sub-menu was deleted and buttons added): the arrows
     ''' of rows 3, 8, 10 and 12 move Drinks' buttons, and Food keeps its order.
