@@ -95,8 +95,8 @@ Partial Friend Class Form5
     End Sub
 
     ''' <summary>
-    ''' Runs the lookup when focus leaves the e-mail combo and fills the form from every stored row
-    ''' whose address list holds the typed address.
+    ''' Runs the lookup when focus leaves the e-mail combo and fills the form from the first stored
+    ''' row whose address list holds the typed address.
     ''' </summary>
     Private Sub Combo1_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo1.Leave
         ' AutoComplete stays off during the lookup and is switched back on at the end only when
@@ -183,11 +183,11 @@ Partial Friend Class Form5
                                 End If
                             Next i
                             ' Index 0 exists only if the column has at least one semicolon.
-                            ' Replacing Combo1.Text also changes the text that later rows are
-                            ' compared against.
                             Combo1.Text = VB6.GetItemString(Combo1, 0)
                         End If
                         Found = True
+                        ' Stops at the first match; no later row is read.
+                        Exit While
                     End If
                 End If
                 If Len(Trim(Combo1.Text)) + 1 < Len(Trim(reader("Email"))) Then
@@ -241,10 +241,8 @@ Partial Friend Class Form5
                                 Combo1.Text = VB6.GetItemString(Combo1, 0)
                             End If
                             Found = True
-                            ' This stops scanning the current row after its first hit, but the
-                            ' While loop keeps reading rows, so a later matching row overwrites
-                            ' the boxes.
-                            Exit For
+                            ' Stops at the first match; no later row is read.
+                            Exit While
                         End If
                     Next j
                 End If
