@@ -96,8 +96,8 @@ Partial Friend Class Form5
 
 
     ''' <summary>
-    ''' When the home box holds a number and Button18 is hidden, finds customers whose home number
-    ''' matches exactly, ignoring case and outer spaces, copies their columns into the form and
+    ''' When the home box holds a number and Button18 is hidden, finds the first customer whose home
+    ''' number matches exactly, ignoring case and outer spaces, copies the columns into the form and
     ''' switches the buttons.
     ''' </summary>
     Private Sub Text3_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text3.Leave
@@ -131,8 +131,7 @@ Partial Friend Class Form5
             Combo1.BeginUpdate()
             Try
             LoadingCustomer = True
-            ' If several rows match, each overwrites the fields in turn, so the last row's values
-            ' remain, and a field whose column holds "none" keeps whatever it showed before.
+            ' If several customers share the number, only the first row read is loaded.
             Do While reader.Read()
 
                 ' mi is compared with "NONE" after UCase, so any casing of none clears Text12,
@@ -179,6 +178,7 @@ Partial Friend Class Form5
                 If Trim(reader("comment3")) <> "none" Then Text11.Text = reader("comment3")
 
                 DataInText = True
+                Exit Do
             Loop
             Finally
             LoadingCustomer = False
@@ -339,6 +339,7 @@ Partial Friend Class Form5
                 If Trim(reader("comment3")) <> "none" Then Text11.Text = reader("comment3")
 
                 DataInText = True
+                Exit Do
             Loop
             Finally
             LoadingCustomer = False

@@ -18,7 +18,7 @@ Partial Friend Class Form5
             OpenCustomer()
             Dim thisConnection As New SQLiteConnection(SQLConnectionString)
             ' Both sides are uppercased, so the work phone matches regardless of letter case;
-            ' every matching row is read, and each one overwrites the boxes, so the last row wins.
+            ' only the first customer with this number is loaded.
             Dim thisCommand As New SQLiteCommand("SELECT * FROM Customer WHERE upper(work) = @Text7", thisConnection)
             thisCommand.Parameters.AddWithValue("@Text7", UCase(Trim(Text7.Text)))
             Dim reader As SQLiteDataReader = Nothing
@@ -70,6 +70,7 @@ Partial Friend Class Form5
                 If Trim(reader.Item("comment3")) <> "none" Then Text11.Text = reader.Item("comment3")
 
                 found = True
+                Exit While
             End While
             Finally
             LoadingCustomer = False
