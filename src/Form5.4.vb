@@ -94,6 +94,16 @@ Partial Friend Class Form5
 
     End Sub
 
+    ''' <summary>
+    ''' Delete does not raise KeyPress, so it turns completion off here in a non-empty completing
+    ''' field.
+    ''' </summary>
+    Private Sub Completing_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Text1.KeyDown, Text2.KeyDown, Text3.KeyDown, Text5.KeyDown, Text7.KeyDown, Text8.KeyDown, Text13.KeyDown, Text14.KeyDown, Text15.KeyDown
+        If eventArgs.KeyCode = System.Windows.Forms.Keys.Delete And Trim(CType(eventSender, Control).Text) <> "" Then
+            AutoComplete = False
+        End If
+    End Sub
+
 
     ''' <summary>
     ''' When the home box holds a number and Button18 is hidden, finds the first customer whose home
