@@ -51,7 +51,7 @@ Public Class FormsATests
 
     ''' <summary>
     ''' Customer details at the sale, the e-mail box left: an address two customers share loads
-    ''' without an error, and one that only ends another customer's address loads nobody.
+    ''' the first of them, and one that only ends another customer's address loads nobody.
     ''' </summary>
     <Fact>
     Public Sub Form5_LookupByEmail_ASharedAddressLoads_AnotherAddressesTailLoadsNobody()
@@ -59,7 +59,7 @@ Public Class FormsATests
         Using f As New RM.Form5()
             f.Combo1.Text = "ann@x.com"
             FormsCTestData.Raise(f.Combo1, "OnLeave")
-            Assert.Equal({"2", "Bob", "bob@y.com,ann@x.com"}, {f.Text4.Text, f.Text1.Text, String.Join(",", f.Combo1.Items.Cast(Of Object))})
+            Assert.Equal({"1", "Ann", "ann@x.com"}, {f.Text4.Text, f.Text1.Text, String.Join(",", f.Combo1.Items.Cast(Of Object))})
         End Using
         Using f As New RM.Form5()
             f.Combo1.Text = "ann@z.com"
@@ -90,7 +90,7 @@ Public Class FormsATests
         End Using
     End Sub
 
-    ''' <summary>Two customers sharing a home and a cell number: leaving either box loads without an error.</summary>
+    ''' <summary>Two customers sharing a home and a cell number: leaving either box loads the first of them.</summary>
     <Fact>
     Public Sub Form5_LookupByPhone_ASharedNumberLoads()
         FreshStart("INSERT INTO Customer (CustomerID, FName, LName, home, cell, email) VALUES (1, 'Ann', 'Lee', '555-0101', '555-0909', 'ann@x.com;'), (2, 'Bob', 'Lee', '555-0101', '555-0909', 'bob@y.com;')")
@@ -99,9 +99,33 @@ Public Class FormsATests
                 Dim phone = If(useCell, f.Text5, f.Text3)
                 phone.Text = If(useCell, "555-0909", "555-0101")
                 FormsCTestData.Raise(phone, "OnLeave")
-                Assert.Equal({"2", "bob@y.com"}, {f.Text4.Text, f.Combo1.Text})
+                Assert.Equal({"1", "ann@x.com"}, {f.Text4.Text, f.Combo1.Text})
             End Using
         Next
+    End Sub
+
+    ''' <summary>Two customers sharing a work number: leaving the box loads one of them whole.</summary>
+    <Fact>
+    Public Sub Form5_LookupByWorkPhone_ASharedNumberLoadsOneCustomer()
+        FreshStart("INSERT INTO Customer (CustomerID, FName, LName, work, Address) VALUES (1, 'Ann', 'Lee', '555-0303', '1 Main St'), (2, 'Bob', 'Lee', '555-0303', 'none')")
+        Using f As New RM.Form5()
+            f.Text7.Text = "555-0303"
+            FormsCTestData.Raise(f.Text7, "OnLeave")
+            Assert.Equal({"1", "Ann", "1 Main St"}, {f.Text4.Text, f.Text1.Text, f.Text9.Text})
+        End Using
+    End Sub
+
+    ''' <summary>Delete on the completion the home phone offers takes it away for good.</summary>
+    <Fact>
+    Public Sub Form5_DeleteOnTheOfferedPhone_RemovesIt()
+        FreshStart(Sale)
+        Using f As New RM.Form5()
+            f.Text3.Text = "555"
+            Assert.Equal("555-0101", f.Text3.Text)
+            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.Text3, {New KeyEventArgs(Keys.Delete)})
+            f.Text3.SelectedText = ""
+            Assert.Equal("555", f.Text3.Text)
+        End Using
     End Sub
 
     <Fact>
