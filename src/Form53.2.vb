@@ -133,7 +133,7 @@ Partial Friend Class Form53
         SQLconnection.Open()
         SQLreader = SQLcommand.ExecuteReader()
         While SQLreader.Read()
-            index = index + 1
+            If Not Trim(LCase(SQLreader("ButtonName").ToString)) = "none" Then index = index + 1
             ' Both sides are trimmed before comparing. A match at position 8 or lower leaves
             ' startI False, so on the first page nothing is hidden or redrawn.
             If Trim(Button17.Text) = Trim(SQLreader("ButtonName").ToString) And index > 8 Then
@@ -151,7 +151,7 @@ Partial Friend Class Form53
             ' closed mid-scan.
             SQLreader = SQLcommand.ExecuteReader()
             While SQLreader.Read()
-                index = index + 1
+                If Not Trim(LCase(SQLreader("ButtonName").ToString)) = "none" Then index = index + 1
                 ' The buttons are hidden on the first row read, before any rows are added.
                 If startBool = False Then
                     Call HideSubMenuButton17()
@@ -164,7 +164,7 @@ Partial Friend Class Form53
                     Call HideSubMenuButton24()
                     startBool = True
                 End If
-                ' A "none" row is skipped but has already been counted in index, so startX and
+                ' A "none" row is skipped and not counted in index, so startX and
                 ' index stay aligned.
                 If Trim(LCase(SQLreader("ButtonName").ToString)) = "none" Then
                 Else
@@ -216,7 +216,7 @@ Partial Friend Class Form53
         SQLconnection.Open()
         SQLreader = SQLcommand.ExecuteReader()
         While SQLreader.Read()
-            index = index + 1
+            If Not Trim(LCase(SQLreader("ButtonName").ToString)) = "none" Then index = index + 1
             ' start becomes True in the Else branch, so the anchor row itself is never added. Only
             ' rows after it are added.
             If start Then
