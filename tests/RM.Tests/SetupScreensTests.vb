@@ -67,21 +67,6 @@ Public Class SetupScreensTests
     End Sub
 
     ''' <summary>
-    ''' Moving Drinks' second quick button up swaps it with the first; Food's buttons, numbered
-    ''' the same, keep their order.
-    ''' </summary>
-    <Fact>
-    Public Sub QuickMenuButtons_MoveUp_LeavesTheOtherSubMenusOrder()
-        FormsCTestData.Run("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Drinks', 1), ('Food', 2)",
-                           "INSERT INTO QuickButtons (ButtonPicture, ButtonName, SubMenu, ButtonOrder) VALUES ('none', 'COKE', 'Drinks', 1), ('none', 'TEA', 'Drinks', 2), ('none', 'SOUP', 'Food', 1), ('none', 'BREAD', 'Food', 2)")
-        Main.qmb_Click(Nothing, EventArgs.Empty)
-        Dim quick = RM.My.MyProject.Forms.Form37
-        FormsCTestData.Click(quick.PictureBox9)
-        Assert.Equal({"TEA", "COKE"}, {quick.LblCom1.Text, quick.LblCom2.Text})
-        Assert.Equal({"TEA|1", "COKE|2", "SOUP|1", "BREAD|2"}, FormsCTestData.Rows("SELECT ButtonName, ButtonOrder FROM QuickButtons ORDER BY SubMenu, ButtonOrder"))
-    End Sub
-
-    ''' <summary>
     ''' Deleting a sub-menu that another station sharing the database has deleted already leaves
     ''' the other sub-menus' order as that station left it.
     ''' </summary>
@@ -98,7 +83,7 @@ Public Class SetupScreensTests
 
     ''' <summary>
     ''' Two sub-menus numbered alike (as after a sub-menu was deleted and buttons added): the arrows
-    ''' of rows 3, 8, 10 and 12 move Drinks' buttons, and Food keeps its order.
+    ''' of rows 2, 3, 8, 10 and 12 move Drinks' buttons, and Food keeps its order.
     ''' </summary>
     <Fact>
     Public Sub QuickMenuButtons_MovingButtons_LeavesTheOtherSubMenusOrder()
@@ -107,10 +92,10 @@ Public Class SetupScreensTests
                            String.Join(",", Enumerable.Range(1, 13).Select(Function(i) $"('none', 'D{i:00}', 'Drinks', {i}), ('none', 'F{i:00}', 'Food', {i})")))
         Main.qmb_Click(Nothing, EventArgs.Empty)
         Dim quick = RM.My.MyProject.Forms.Form37
-        For Each arrow In {quick.PictureBox12, quick.PictureBox93, quick.PictureBox84, quick.PictureBox76}
+        For Each arrow In {quick.PictureBox9, quick.PictureBox12, quick.PictureBox93, quick.PictureBox84, quick.PictureBox76}
             FormsCTestData.Click(arrow)
         Next
-        Assert.Equal(Split("D01 D02 D04 D03 D05 D06 D08 D07 D09 D11 D10 D13 D12"),
+        Assert.Equal(Split("D02 D01 D04 D03 D05 D06 D08 D07 D09 D11 D10 D13 D12"),
                      FormsCTestData.Rows("SELECT ButtonName FROM QuickButtons WHERE SubMenu = 'Drinks' ORDER BY ButtonOrder"))
         Assert.Equal(Enumerable.Range(1, 13).Select(Function(i) $"F{i:00}"),
                      FormsCTestData.Rows("SELECT ButtonName FROM QuickButtons WHERE SubMenu = 'Food' ORDER BY ButtonOrder"))
