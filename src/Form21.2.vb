@@ -79,7 +79,7 @@ Partial Friend Class Form21
         End If
         ' AutoComplete is turned back on only when AutoCompleteSetting is true. With the setting
         ' off, AutoComplete stays false after the first change.
-        If AutoCompleteSetting Then AutoComplete = True
+        If AutoCompleteSetting And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
 
@@ -135,7 +135,7 @@ Partial Friend Class Form21
                 Cnn.Close()
             End If
         End If
-        If AutoCompleteSetting Then AutoComplete = True
+        If AutoCompleteSetting And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
     Private Sub Text15_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Text15.KeyPress
@@ -206,7 +206,7 @@ Partial Friend Class Form21
                 Cnn.Close()
             End If
         End If
-        If AutoCompleteSetting Then AutoComplete = True
+        If AutoCompleteSetting And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
 
@@ -260,13 +260,15 @@ Partial Friend Class Form21
             Dim Cnt As Integer = Cmd1.ExecuteScalar
             Rst = Cmd.ExecuteReader
             ' A count of 2 or more only shows a message. Loading still goes ahead with the first
-            ' row the reader returns.
+            ' row the reader returns that fits any typed initial.
             If Cnt > 1 Then
                 MsgBox("There are more than one records matching this name." & vbLf & "You can view more details in the 'Customer'>'Browse Customer Data'" & vbLf & "menu later and see if the two records need to merged or not. ", MsgBoxStyle.Information, "Information")
             End If
             ' Repainting of Combo1 is suspended while its items are cleared and refilled, and
             ' resumed by the EndUpdate after the loop.
             Combo1.BeginUpdate()
+            Try
+            LoadingCustomer = True
             Do While Rst.Read
                 ' If a middle initial other than "none" has been entered, the row is loaded only
                 ' when its mi column matches that initial, ignoring case. Otherwise the row is
@@ -434,14 +436,16 @@ Partial Friend Class Form21
                     Button17.Visible = True
                     Button21.Visible = True
                 End If
-                ' The loop always ends after one pass, so only the first row the reader returns is
-                ' ever examined. With a middle initial entered, a first row that does not match
-                ' leaves every field unfilled.
-                Exit Do
+                ' The loop ends once a row has been loaded; with a middle initial entered, rows
+                ' whose initial does not match are passed over.
+                If Trim(Text12.Text) = "" Or Trim(Text12.Text) = "none" Or UCase(Trim(Text12.Text)) = UCase(Trim(Rst("mi"))) Then Exit Do
             Loop
+            Finally
+            LoadingCustomer = False
             Combo1.EndUpdate()
             Rst.Close()
             Cnn.Close()
+            End Try
         End If
         ' AutoComplete is restored only after all the assignments above, so the loaded values
         ' never trigger a suggestion.
@@ -487,7 +491,7 @@ Partial Friend Class Form21
                 Cnn.Close()
             End If
         End If
-        If AutoCompleteSetting Then AutoComplete = True
+        If AutoCompleteSetting And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
 

@@ -66,9 +66,9 @@ Partial Friend Class Form21
 
             Combo1.BeginUpdate()
             Try
+            LoadingCustomer = True
 
-            ' Each matching row overwrites the boxes, so when several customers share a work
-            ' number, the last row read is the one left on screen.
+            ' Only the first customer with this work number is loaded.
             While DBReader.Read()
 
                 If Trim(UCase(DBReader("mi"))) <> "NONE" Then
@@ -143,9 +143,11 @@ Partial Friend Class Form21
                 Button19.Visible = True
                 Button17.Visible = True
                 Button21.Visible = True
+                Exit While
 
             End While
             Finally
+            LoadingCustomer = False
             Combo1.EndUpdate()
             DBReader.Close()
             DBConnect.Close()
@@ -212,7 +214,7 @@ Partial Friend Class Form21
                 DBConnect.Close()
             End If
         End If
-        If AutoCompleteSetting = True Then
+        If AutoCompleteSetting = True And Not LoadingCustomer Then
             AutoComplete = True
         End If
     End Sub
@@ -312,6 +314,16 @@ Partial Friend Class Form21
         ' EndDoc sends the finished sheet to the printer.
         SharePrinter.Printer.EndDoc()
 
+    End Sub
+
+    ''' <summary>
+    ''' Delete does not raise KeyPress, so it turns completion off here in a non-empty completing
+    ''' field.
+    ''' </summary>
+    Private Sub Completing_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Text2.KeyDown, Text3.KeyDown, Text8.KeyDown, Text14.KeyDown, Text15.KeyDown
+        If eventArgs.KeyCode = System.Windows.Forms.Keys.Delete And Trim(CType(eventSender, Control).Text) <> "" Then
+            AutoComplete = False
+        End If
     End Sub
 
 End Class

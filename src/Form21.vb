@@ -17,6 +17,11 @@ Partial Friend Class Form21
     ''' the ImgChk1/ImgUnChk1 pair shows the offers flag.
     ''' </summary>
     Friend WithEvents BindingSource1 As System.Windows.Forms.BindingSource
+    ''' <summary>
+    ''' True while a lookup copies a stored customer into the boxes: the type-ahead handlers then
+    ''' leave AutoComplete off, so the loaded values are neither completed nor looked up.
+    ''' </summary>
+    Private LoadingCustomer As Boolean
     Friend WithEvents Button9 As System.Windows.Forms.Button
     Friend WithEvents Button6 As System.Windows.Forms.Button
     Friend WithEvents Button5 As System.Windows.Forms.Button
@@ -69,6 +74,7 @@ Partial Friend Class Form21
             ' Suspends repainting while Combo1's items are cleared and refilled for a match.
             Combo1.BeginUpdate()
             Try
+            LoadingCustomer = True
             Do While reader.Read
 
 
@@ -138,6 +144,7 @@ Partial Friend Class Form21
                         ' further lookups in this handler.
                         Button20.Visible = False : Button19.Visible = True : Button17.Visible = True
                         Button21.Visible = True
+                        Exit Do
 
 
                     End If
@@ -211,10 +218,8 @@ Partial Friend Class Form21
                             Button21.Visible = True
 
 
-                            ' Stops scanning this row after the first hit. The reader still goes
-                            ' on to later rows, and those are compared against the address now
-                            ' shown in Combo1.
-                            Exit For
+                            ' Stops at the first hit; no later row is read.
+                            Exit Do
                         End If
                     Next A
                 End If
@@ -222,6 +227,7 @@ Partial Friend Class Form21
 
             Loop
             Finally
+            LoadingCustomer = False
             Combo1.EndUpdate()
 
             reader.Close()

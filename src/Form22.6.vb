@@ -542,11 +542,9 @@ Partial Friend Class Form22
                     If IsDate(reader.Item("birthdate")) Then
                         tmpBDay = reader.Item("birthdate")
                         tmpToday = Today
-                        ' The first six characters of the stored birthdate are kept and the
-                        ' current year is appended. This gives this year's birthday when the text
-                        ' begins with a two-digit month and day and their separators.
-                        tmpBDay = Strings.Left(tmpBDay, 6) & Year(Today)
-                        tmpBDay2 = CDate(tmpBDay)
+                        ' The month and day of the stored birthdate in the current year give
+                        ' this year's birthday.
+                        tmpBDay2 = DateSerial(Year(Today), CDate(tmpBDay).Month, CDate(tmpBDay).Day)
                         ' The difference between OLE Automation date values is in whole days.
                         bdaydelta = tmpBDay2.ToOADate - tmpToday.ToOADate
                         ' A birthday already past this year is moved 365 days ahead. A birthday 10
@@ -630,6 +628,16 @@ Partial Friend Class Form22
 		If KeyAscii = 0 Then
 			e.Handled = True
 		End If
+    End Sub
+
+    ''' <summary>
+    ''' Delete does not raise KeyPress, so it turns completion off here in a non-empty completing
+    ''' field.
+    ''' </summary>
+    Private Sub Completing_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Text4.KeyDown, Text6.KeyDown
+        If eventArgs.KeyCode = System.Windows.Forms.Keys.Delete And Trim(CType(eventSender, Control).Text) <> "" Then
+            AutoComplete = False
+        End If
     End Sub
 
 End Class

@@ -74,19 +74,22 @@ Partial Class Form37
         ' not tell them apart. With current 3 and next 4, the steps are 3 to 0, 4 to 3, then 0 to
         ' 4. The steps assume that no real button holds order 0.
         If iButtonOrderNext <> 0 Then
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@TempButtonOrder", 0)
             ExecuteUpdate.Parameters.AddWithValue("@CurrentButtonOrder", iButtonOrderCurrent)
             ExecuteUpdate.ExecuteNonQuery()
 
             ' The neighbour takes the order the current row has just given up.
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@NewButtonOrder", iButtonOrderCurrent)
             ExecuteUpdate.Parameters.AddWithValue("@NextButtonOrder", iButtonOrderNext)
             ExecuteUpdate.ExecuteNonQuery()
 
             ' The row parked at 0 takes the neighbour's old order, which completes the swap.
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@NewButtonOrder", iButtonOrderNext)
             ExecuteUpdate.Parameters.AddWithValue("@TempButtonOrder", 0)
             ExecuteUpdate.ExecuteNonQuery()
@@ -148,17 +151,20 @@ Partial Class Form37
         ' A gap is handled the same way. With current 2 and next 5, the rows go 2 to 0, 5 to 2,
         ' then 0 to 5, so order 3 and order 4 are still unused afterwards.
         If iButtonOrderNext <> 0 Then
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@TempButtonOrder", 0)
             ExecuteUpdate.Parameters.AddWithValue("@CurrentButtonOrder", iButtonOrderCurrent)
             ExecuteUpdate.ExecuteNonQuery()
 
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@NewButtonOrder", iButtonOrderCurrent)
             ExecuteUpdate.Parameters.AddWithValue("@NextButtonOrder", iButtonOrderNext)
             ExecuteUpdate.ExecuteNonQuery()
 
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@NewButtonOrder", iButtonOrderNext)
             ExecuteUpdate.Parameters.AddWithValue("@TempButtonOrder", 0)
             ExecuteUpdate.ExecuteNonQuery()
@@ -217,17 +223,20 @@ Partial Class Form37
 
         ' Order 0 is held only briefly, between the first and third update.
         If iButtonOrderNext <> 0 Then
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@TempButtonOrder", 0)
             ExecuteUpdate.Parameters.AddWithValue("@CurrentButtonOrder", iButtonOrderCurrent)
             ExecuteUpdate.ExecuteNonQuery()
 
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@NewButtonOrder", iButtonOrderCurrent)
             ExecuteUpdate.Parameters.AddWithValue("@NextButtonOrder", iButtonOrderNext)
             ExecuteUpdate.ExecuteNonQuery()
 
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@NewButtonOrder", iButtonOrderNext)
             ExecuteUpdate.Parameters.AddWithValue("@TempButtonOrder", 0)
             ExecuteUpdate.ExecuteNonQuery()
@@ -286,17 +295,20 @@ Partial Class Form37
         ' Skipped when this button is the last in its sub-menu, so a click on the last row writes
         ' nothing.
         If iButtonOrderNext <> 0 Then
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@TempButtonOrder", 0)
             ExecuteUpdate.Parameters.AddWithValue("@CurrentButtonOrder", iButtonOrderCurrent)
             ExecuteUpdate.ExecuteNonQuery()
 
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@NewButtonOrder", iButtonOrderCurrent)
             ExecuteUpdate.Parameters.AddWithValue("@NextButtonOrder", iButtonOrderNext)
             ExecuteUpdate.ExecuteNonQuery()
 
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@NewButtonOrder", iButtonOrderNext)
             ExecuteUpdate.Parameters.AddWithValue("@TempButtonOrder", 0)
             ExecuteUpdate.ExecuteNonQuery()
@@ -354,17 +366,20 @@ Partial Class Form37
         ' Each update opens no connection of its own and uses the connection still open for the
         ' reader.
         If iButtonOrderNext <> 0 Then
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@TempButtonOrder", 0)
             ExecuteUpdate.Parameters.AddWithValue("@CurrentButtonOrder", iButtonOrderCurrent)
             ExecuteUpdate.ExecuteNonQuery()
 
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@NewButtonOrder", iButtonOrderCurrent)
             ExecuteUpdate.Parameters.AddWithValue("@NextButtonOrder", iButtonOrderNext)
             ExecuteUpdate.ExecuteNonQuery()
 
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", sqlConnection1)
+            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", sqlConnection1)
+            ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             ExecuteUpdate.Parameters.AddWithValue("@NewButtonOrder", iButtonOrderNext)
             ExecuteUpdate.Parameters.AddWithValue("@TempButtonOrder", 0)
             ExecuteUpdate.ExecuteNonQuery()
@@ -416,9 +431,11 @@ Partial Class Form37
         sqlComm.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
         sqlComm.Parameters.AddWithValue("@OldButtonName", SelButtonName)
         sqlConnection1.Open()
-        ' ExecuteReader runs the UPDATE here. The reader it returns is never read.
-        sqlComm.ExecuteReader()
-        sqlConnection1.Close()
+        Try
+            sqlComm.ExecuteNonQuery()
+        Finally
+            sqlConnection1.Close()
+        End Try
         RefreshQuickButtons()
         ' Gets the name as typed, while the database holds its trimmed form. For example, " Notes
         ' " is stored as "Notes" but passed here as " Notes ".
@@ -455,8 +472,11 @@ Partial Class Form37
         sqlComm.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
         sqlComm.Parameters.AddWithValue("@OldButtonName", SelButtonName)
         sqlConnection1.Open()
-        sqlComm.ExecuteReader()
-        sqlConnection1.Close()
+        Try
+            sqlComm.ExecuteNonQuery()
+        Finally
+            sqlConnection1.Close()
+        End Try
         RefreshQuickButtons()
         ' Runs after the refresh, with the untrimmed input.
         Call ChangePicture(NewButtonName)
@@ -489,8 +509,11 @@ Partial Class Form37
         sqlComm.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
         sqlComm.Parameters.AddWithValue("@OldButtonName", SelButtonName)
         sqlConnection1.Open()
-        sqlComm.ExecuteReader()
-        sqlConnection1.Close()
+        Try
+            sqlComm.ExecuteNonQuery()
+        Finally
+            sqlConnection1.Close()
+        End Try
         RefreshQuickButtons()
         Call ChangePicture(NewButtonName)
     End Sub
@@ -519,10 +542,11 @@ Partial Class Form37
         sqlComm.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
         sqlComm.Parameters.AddWithValue("@OldButtonName", SelButtonName)
         sqlConnection1.Open()
-        ' Running the statement through ExecuteReader still applies the update before the
-        ' connection closes.
-        sqlComm.ExecuteReader()
-        sqlConnection1.Close()
+        Try
+            sqlComm.ExecuteNonQuery()
+        Finally
+            sqlConnection1.Close()
+        End Try
         RefreshQuickButtons()
         Call ChangePicture(NewButtonName)
     End Sub
@@ -553,8 +577,11 @@ Partial Class Form37
         sqlComm.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
         sqlComm.Parameters.AddWithValue("@OldButtonName", SelButtonName)
         sqlConnection1.Open()
-        sqlComm.ExecuteReader()
-        sqlConnection1.Close()
+        Try
+            sqlComm.ExecuteNonQuery()
+        Finally
+            sqlConnection1.Close()
+        End Try
         RefreshQuickButtons()
         Call ChangePicture(NewButtonName)
     End Sub
@@ -583,8 +610,11 @@ Partial Class Form37
         sqlComm.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
         sqlComm.Parameters.AddWithValue("@OldButtonName", SelButtonName)
         sqlConnection1.Open()
-        sqlComm.ExecuteReader()
-        sqlConnection1.Close()
+        Try
+            sqlComm.ExecuteNonQuery()
+        Finally
+            sqlConnection1.Close()
+        End Try
         ' The order is the same as in the other rename handlers: close the connection, refresh,
         ' then ChangePicture.
         RefreshQuickButtons()
@@ -617,8 +647,11 @@ Partial Class Form37
         sqlComm.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
         sqlComm.Parameters.AddWithValue("@OldButtonName", SelButtonName)
         sqlConnection1.Open()
-        sqlComm.ExecuteReader()
-        sqlConnection1.Close()
+        Try
+            sqlComm.ExecuteNonQuery()
+        Finally
+            sqlConnection1.Close()
+        End Try
         RefreshQuickButtons()
         Call ChangePicture(NewButtonName)
     End Sub
@@ -648,12 +681,12 @@ Partial Class Form37
 
             Dim ExecuteUpdate As SQLiteCommand
             Dim sqlConnection1 As New SQLiteConnection(SQLConnectionString)
-            ' Looks the row up by trimmed name across the whole table, without a SubMenu filter.
-            Dim sqlComm As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", sqlConnection1)
+            ' Looks the row up by trimmed name within the current sub-menu.
+            Dim sqlComm As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", sqlConnection1)
             Dim SQLReader As SQLiteDataReader
+            sqlComm.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             sqlComm.Parameters.AddWithValue("@ButtonName", Trim(selButtonName))
-            ' Stays 0 if no row has this name. The DELETE and the shift below then use 0 as the
-            ' order.
+            ' Stays 0 if no row has this name. The DELETE and the shift below are then skipped.
             Dim iButtonOrder As Integer
 
             sqlConnection1.Open()
@@ -663,20 +696,23 @@ Partial Class Form37
                 iButtonOrder = SQLReader("ButtonOrder")
                 Exit Do
             Loop
-
-            ' Deletes by order, not by name, so every row holding that ButtonOrder is removed.
-            ExecuteUpdate = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", sqlConnection1)
-            ExecuteUpdate.Parameters.AddWithValue("@ButtonOrder", iButtonOrder)
-            ExecuteUpdate.ExecuteReader()
-
-            ' Closes the gap left by the delete. With orders 1 to 5 and order 2 deleted, orders 3,
-            ' 4 and 5 become 2, 3 and 4, so the move-down lookup still finds consecutive
-            ' neighbours.
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlConnection1)
-            ExecuteUpdate.Parameters.AddWithValue("@ButtonOrder", iButtonOrder)
-            ExecuteUpdate.ExecuteReader()
-            ' The reader from the name lookup stays open until both statements have run.
             SQLReader.Close()
+
+            If iButtonOrder <> 0 Then
+                ' Deletes by order within the sub-menu, so a button of another sub-menu holding the
+                ' same order stays.
+                ExecuteUpdate = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", sqlConnection1)
+                ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+                ExecuteUpdate.Parameters.AddWithValue("@ButtonOrder", iButtonOrder)
+                ExecuteUpdate.ExecuteNonQuery()
+
+                ' Closes the gap left by the delete. With orders 1 to 5 and order 2 deleted, orders 3,
+                ' 4 and 5 become 2, 3 and 4, so the move-down lookup still finds consecutive
+                ' neighbours.
+                ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlConnection1)
+                ExecuteUpdate.Parameters.AddWithValue("@ButtonOrder", iButtonOrder)
+                ExecuteUpdate.ExecuteNonQuery()
+            End If
             sqlConnection1.Close()
             ' Runs only on the Yes path, so a declined prompt causes no refresh.
             RefreshQuickButtons()
@@ -702,10 +738,11 @@ Partial Class Form37
 
             Dim ExecuteUpdate As SQLiteCommand
             Dim sqlConnection1 As New SQLiteConnection(SQLConnectionString)
-            ' The name is matched after trimming. The first row found supplies the order that is
-            ' removed.
-            Dim sqlComm As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", sqlConnection1)
+            ' The name is matched after trimming within the current sub-menu. The first row found
+            ' supplies the order that is removed.
+            Dim sqlComm As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", sqlConnection1)
             Dim SQLReader As SQLiteDataReader
+            sqlComm.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             sqlComm.Parameters.AddWithValue("@ButtonName", Trim(selButtonName))
             Dim iButtonOrder As Integer
 
@@ -715,17 +752,20 @@ Partial Class Form37
                 iButtonOrder = SQLReader("ButtonOrder")
                 Exit Do
             Loop
-
-            ' Example: if the name maps to order 4, all rows at 4 are deleted.
-            ExecuteUpdate = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", sqlConnection1)
-            ExecuteUpdate.Parameters.AddWithValue("@ButtonOrder", iButtonOrder)
-            ExecuteUpdate.ExecuteReader()
-
-            ' With order 4 deleted from orders 1 to 6, orders 5 and 6 become 4 and 5.
-            ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlConnection1)
-            ExecuteUpdate.Parameters.AddWithValue("@ButtonOrder", iButtonOrder)
-            ExecuteUpdate.ExecuteReader()
             SQLReader.Close()
+
+            If iButtonOrder <> 0 Then
+                ' Example: if the name maps to order 4, the row at 4 in this sub-menu is deleted.
+                ExecuteUpdate = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", sqlConnection1)
+                ExecuteUpdate.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+                ExecuteUpdate.Parameters.AddWithValue("@ButtonOrder", iButtonOrder)
+                ExecuteUpdate.ExecuteNonQuery()
+
+                ' With order 4 deleted from orders 1 to 6, orders 5 and 6 become 4 and 5.
+                ExecuteUpdate = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlConnection1)
+                ExecuteUpdate.Parameters.AddWithValue("@ButtonOrder", iButtonOrder)
+                ExecuteUpdate.ExecuteNonQuery()
+            End If
             sqlConnection1.Close()
             RefreshQuickButtons()
         End If

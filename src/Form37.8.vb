@@ -57,52 +57,64 @@ Partial Class Form37
             ' the name that gets looked up.
             sCom = LblCom3.Text
 
-            ' Holds 0 until a row is read. If no row has the trimmed name, it is still 0 when the
-            ' DELETE and UPDATE run, so they act on ButtonOrder 0 and on every order above 0.
+            ' Holds 0 until a row is read. If no row has the trimmed name, the DELETE and UPDATE
+            ' are skipped.
             Dim ButtonOrderToDel As Integer
+            Dim found As Boolean = False
 
             ' Called before SQLConnectionString and TableString are read on the next lines, so
             ' whatever state it leaves is in place when the connection and command are built.
             OpenQuickButtons()
-            Dim connection As New SQLiteConnection(SQLConnectionString)
-            ' The table name is joined into the SQL text because SQLite parameters can stand only
-            ' for values, not for table names. The button name goes in through @ButtonName.
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
-            ' Trim drops leading and trailing spaces from the label text, so padding in the label
-            ' does not stop a match on ButtonName.
-            Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
-            connection.Open()
-            Dim reader As SQLiteDataReader = Command.ExecuteReader()
+            Using connection As New SQLiteConnection(SQLConnectionString)
+                ' The table name is joined into the SQL text because SQLite parameters can stand only
+                ' for values, not for table names. The button name goes in through @ButtonName.
+                Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+                Try
+                    Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+                    ' Trim drops leading and trailing spaces from the label text, so padding in the label
+                    ' does not stop a match on ButtonName.
+                    Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
+                    connection.Open()
+                    Using reader As SQLiteDataReader = Command.ExecuteReader()
 
-            ' Exit While stops after the first row. If several rows share the name, only the
-            ' ButtonOrder of the first one returned is used.
-            While reader.Read()
-                ' The column value comes back as an Object and is converted to Integer implicitly
-                ' on assignment.
-                ButtonOrderToDel = reader("ButtonOrder")
-                Exit While
-            End While
+                        ' Exit While stops after the first row. If several rows share the name, only the
+                        ' ButtonOrder of the first one returned is used.
+                        While reader.Read()
+                            ' The column value comes back as an Object and is converted to Integer implicitly
+                            ' on assignment.
+                            ButtonOrderToDel = reader("ButtonOrder")
+                            found = True
+                            Exit While
+                        End While
+                    End Using
 
+                    If found Then
+                        ' The DELETE must run before the UPDATE. When deleting order 2 from 1 to 5, shifting
+                        ' first would move the row at 3 into slot 2, and the DELETE would then remove both
+                        ' rows.
+                        Command.Dispose()
+                        Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                        Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+                        Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                        ' No transaction is opened, so SQLite commits this DELETE on its own before the UPDATE
+                        ' runs. If the UPDATE then fails, the row is already gone and the later orders keep
+                        ' their old values.
+                        Command.ExecuteNonQuery()
 
-            ' The DELETE must run before the UPDATE. When deleting order 2 from 1 to 5, shifting
-            ' first would move the row at 3 into slot 2, and the DELETE would then remove both
-            ' rows.
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            ' No transaction is opened, so SQLite commits this DELETE on its own before the UPDATE
-            ' runs. If the UPDATE then fails, the row is already gone and the later orders keep
-            ' their old values.
-            Command.ExecuteReader()
-
-            ' Every order strictly above the deleted one drops by one, so orders 1 to N become 1
-            ' to N-1. Rows below are untouched, and deleting the last button matches no rows here.
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-            ' Both are closed only after the UPDATE, because the SELECT, DELETE and UPDATE all
-            ' reuse this one connection.
-            reader.Close()
-            connection.Close()
+                        ' Every order strictly above the deleted one drops by one, so orders 1 to N become 1
+                        ' to N-1. Rows below are untouched, and deleting the last button matches no rows here.
+                        Command.Dispose()
+                        Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                        Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                        Command.ExecuteNonQuery()
+                    End If
+                    ' The connection is closed only after the UPDATE, because the SELECT, DELETE and
+                    ' UPDATE all reuse this one connection.
+                    connection.Close()
+                Finally
+                    Command.Dispose()
+                End Try
+            End Using
 
 
             ' Runs after the connection is closed, so the redraw happens once the deleted row is
@@ -132,7 +144,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -143,16 +156,18 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -180,7 +195,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -191,16 +207,18 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -228,9 +246,10 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
             ' The name is bound as a parameter value, so quotes or other SQL characters in a
             ' button name are compared literally rather than read as SQL.
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -239,16 +258,18 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -276,7 +297,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -285,16 +307,18 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -322,7 +346,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -331,16 +356,18 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -368,7 +395,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -377,16 +405,18 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -414,7 +444,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -423,16 +454,18 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -442,7 +475,7 @@ Partial Class Form37
 
     ''' <summary>
     ''' Deletes the button named in LblCom11. The row is found by ButtonName but deleted by
-    ''' ButtonOrder, so any other row that shares the looked-up order is deleted along with it.
+    ''' ButtonOrder within the sub-menu, so another sub-menu's row at that order stays.
     ''' </summary>
     Private Sub PictureBox82_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox82.Click
         PictureBox82.Top = PictureBox82.Top + 1
@@ -460,7 +493,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -469,16 +503,18 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -506,7 +542,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -515,16 +552,18 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -552,7 +591,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -561,16 +601,18 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -598,7 +640,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -607,16 +650,18 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -644,7 +689,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -653,16 +699,18 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -690,7 +738,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -699,16 +748,18 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 
@@ -737,7 +788,8 @@ Partial Class Form37
 
             OpenQuickButtons()
             Dim connection As New SQLiteConnection(SQLConnectionString)
-            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", connection)
+            Dim Command As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", connection)
+            Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             Command.Parameters.AddWithValue("@ButtonName", Trim(sCom))
             connection.Open()
             Dim reader As SQLiteDataReader = Command.ExecuteReader()
@@ -746,16 +798,18 @@ Partial Class Form37
                 ButtonOrderToDel = reader("ButtonOrder")
                 Exit While
             End While
-
-
-            Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
-
-            Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
-            Command.ExecuteReader()
             reader.Close()
+
+            If ButtonOrderToDel <> 0 Then
+                Command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder = @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+
+                Command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                Command.Parameters.AddWithValue("@ButtonOrder", ButtonOrderToDel)
+                Command.ExecuteNonQuery()
+            End If
             connection.Close()
 
 

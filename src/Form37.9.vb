@@ -63,8 +63,11 @@ Partial Friend Class Form37
             cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
             cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
             conDatabase.Open()
-            cmdDatabase.ExecuteReader()
-            conDatabase.Close()
+            Try
+                cmdDatabase.ExecuteNonQuery()
+            Finally
+                conDatabase.Close()
+            End Try
             ' RefreshQuickButtons is called only after the connection is closed, so it sees the
             ' updated row.
             Call RefreshQuickButtons()
@@ -102,8 +105,11 @@ Partial Friend Class Form37
             cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
             cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
             conDatabase.Open()
-            cmdDatabase.ExecuteReader()
-            conDatabase.Close()
+            Try
+                cmdDatabase.ExecuteNonQuery()
+            Finally
+                conDatabase.Close()
+            End Try
             Call RefreshQuickButtons()
             Call ChangePicture(tmps)
         End If
@@ -138,8 +144,11 @@ Partial Friend Class Form37
             cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
             cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
             conDatabase.Open()
-            cmdDatabase.ExecuteReader()
-            conDatabase.Close()
+            Try
+                cmdDatabase.ExecuteNonQuery()
+            Finally
+                conDatabase.Close()
+            End Try
             Call RefreshQuickButtons()
             Call ChangePicture(tmps)
         End If
@@ -174,8 +183,11 @@ Partial Friend Class Form37
             cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
             cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
             conDatabase.Open()
-            cmdDatabase.ExecuteReader()
-            conDatabase.Close()
+            Try
+                cmdDatabase.ExecuteNonQuery()
+            Finally
+                conDatabase.Close()
+            End Try
             Call RefreshQuickButtons()
             Call ChangePicture(tmps)
         End If
@@ -209,8 +221,11 @@ Partial Friend Class Form37
             ' The connection is opened only for this one UPDATE and closed straight after, before
             ' the refresh.
             conDatabase.Open()
-            cmdDatabase.ExecuteReader()
-            conDatabase.Close()
+            Try
+                cmdDatabase.ExecuteNonQuery()
+            Finally
+                conDatabase.Close()
+            End Try
             Call RefreshQuickButtons()
             Call ChangePicture(tmps)
         End If
@@ -244,8 +259,11 @@ Partial Friend Class Form37
             cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
             cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
             conDatabase.Open()
-            cmdDatabase.ExecuteReader()
-            conDatabase.Close()
+            Try
+                cmdDatabase.ExecuteNonQuery()
+            Finally
+                conDatabase.Close()
+            End Try
             Call RefreshQuickButtons()
             Call ChangePicture(tmps)
         End If
@@ -277,8 +295,11 @@ Partial Friend Class Form37
             cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
             cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
             conDatabase.Open()
-            cmdDatabase.ExecuteReader()
-            conDatabase.Close()
+            Try
+                cmdDatabase.ExecuteNonQuery()
+            Finally
+                conDatabase.Close()
+            End Try
             Call RefreshQuickButtons()
             Call ChangePicture(tmps)
         End If
@@ -311,8 +332,11 @@ Partial Friend Class Form37
             cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
             cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
             conDatabase.Open()
-            cmdDatabase.ExecuteReader()
-            conDatabase.Close()
+            Try
+                cmdDatabase.ExecuteNonQuery()
+            Finally
+                conDatabase.Close()
+            End Try
             Call RefreshQuickButtons()
             Call ChangePicture(tmps)
         End If
@@ -345,8 +369,11 @@ Partial Friend Class Form37
             cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
             cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
             conDatabase.Open()
-            cmdDatabase.ExecuteReader()
-            conDatabase.Close()
+            Try
+                cmdDatabase.ExecuteNonQuery()
+            Finally
+                conDatabase.Close()
+            End Try
             Call RefreshQuickButtons()
             Call ChangePicture(tmps)
         End If
@@ -378,8 +405,11 @@ Partial Friend Class Form37
             cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
             cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
             conDatabase.Open()
-            cmdDatabase.ExecuteReader()
-            conDatabase.Close()
+            Try
+                cmdDatabase.ExecuteNonQuery()
+            Finally
+                conDatabase.Close()
+            End Try
             ' RefreshQuickButtons and then ChangePicture run only on the confirmed path; neither
             ' is reached after a cancel.
             Call RefreshQuickButtons()
@@ -451,9 +481,10 @@ Partial Friend Class Form37
             If belkaOr <> 0 Then
                 ' Step one parks the moving button at 0. Without it, step two would give two rows
                 ' order tempOr and step three could not tell them apart. This relies on no other
-                ' row already holding order 0, since step three moves every row at 0.
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", conDatabase)
+                ' row in the submenu already holding order 0, since step three moves every such row at 0.
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
                 cmdTemp.Parameters.AddWithValue("@CurrentButtonOrder", tempOr)
 
@@ -461,8 +492,9 @@ Partial Friend Class Form37
 
                 ' Step two gives the predecessor the moving button's old order: with tempOr 5 and
                 ' belkaOr 3, rows at 3 become 5.
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@NewButtonOrder", tempOr)
                 cmdTemp.Parameters.AddWithValue("@PreviousButtonOrder", belkaOr)
 
@@ -471,8 +503,9 @@ Partial Friend Class Form37
                 ' Step three gives the parked button the predecessor's old order and completes the
                 ' swap. Rows at 0 become 3, so the moved button now sits at 3 and its former
                 ' predecessor at 5.
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@NewButtonOrder", belkaOr)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
 
@@ -539,22 +572,25 @@ Partial Friend Class Form37
             If belkaOr <> 0 Then
                 ' The parking value of 0 keeps the two rows distinct while their orders are
                 ' exchanged.
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
                 cmdTemp.Parameters.AddWithValue("@CurrentButtonOrder", tempOr)
 
                 cmdTemp.ExecuteNonQuery()
 
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@NewButtonOrder", tempOr)
                 cmdTemp.Parameters.AddWithValue("@PreviousButtonOrder", belkaOr)
 
                 cmdTemp.ExecuteNonQuery()
 
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@NewButtonOrder", belkaOr)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
 
@@ -616,22 +652,25 @@ Partial Friend Class Form37
             End If
 
             If belkaOr <> 0 Then
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
                 cmdTemp.Parameters.AddWithValue("@CurrentButtonOrder", tempOr)
 
                 cmdTemp.ExecuteNonQuery()
 
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@NewButtonOrder", tempOr)
                 cmdTemp.Parameters.AddWithValue("@PreviousButtonOrder", belkaOr)
 
                 cmdTemp.ExecuteNonQuery()
 
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@NewButtonOrder", belkaOr)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
 
@@ -691,23 +730,26 @@ Partial Friend Class Form37
             End If
 
             If belkaOr <> 0 Then
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
                 cmdTemp.Parameters.AddWithValue("@CurrentButtonOrder", tempOr)
 
                 ' Each of the three statements is executed separately on the same open connection.
                 cmdTemp.ExecuteNonQuery()
 
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@NewButtonOrder", tempOr)
                 cmdTemp.Parameters.AddWithValue("@PreviousButtonOrder", belkaOr)
 
                 cmdTemp.ExecuteNonQuery()
 
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@NewButtonOrder", belkaOr)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
 
@@ -769,22 +811,25 @@ Partial Friend Class Form37
             ' Nothing is written unless both a current order above 1 and an earlier order were
             ' found.
             If belkaOr <> 0 Then
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
                 cmdTemp.Parameters.AddWithValue("@CurrentButtonOrder", tempOr)
 
                 cmdTemp.ExecuteNonQuery()
 
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@NewButtonOrder", tempOr)
                 cmdTemp.Parameters.AddWithValue("@PreviousButtonOrder", belkaOr)
 
                 cmdTemp.ExecuteNonQuery()
 
-                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", conDatabase)
+                cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", conDatabase)
 
+                cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@NewButtonOrder", belkaOr)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
 

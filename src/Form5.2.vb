@@ -307,7 +307,7 @@ Partial Friend Class Form5
 
         ' The flag is set again only when the user setting allows completion, so with the setting
         ' off it stays False after the first pass.
-        If autocompletesetting Then
+        If autocompletesetting And Not LoadingCustomer Then
             autocomplete = True
         End If
     End Sub
@@ -374,6 +374,8 @@ Partial Friend Class Form5
             ' Repainting of Combo1 is suspended while its items are rebuilt, and it is resumed by
             ' EndUpdate after the loop.
             Combo1.BeginUpdate()
+            Try
+            LoadingCustomer = True
             Do While rdr.Read()
                 ' A middle initial that is blank or the literal none means no filter. Any other
                 ' value must equal the row's mi, ignoring case and spaces, before that row is
@@ -528,14 +530,17 @@ Partial Friend Class Form5
                     existingCustomer = True
                     'existing customer is found
                 End If
-                ' Only the first row returned is examined. When several customers share the name,
-                ' or the first row's mi does not match the filter, the later rows are not tried.
-                Exit Do
+                ' Reading stops once a row has been loaded. Without a middle initial that is the
+                ' first row; otherwise later rows are tried until one's mi matches the filter.
+                If existingCustomer Then Exit Do
 
             Loop
+            Finally
+            LoadingCustomer = False
             Combo1.EndUpdate()
             rdr.Close()
             cn1.Close()
+            End Try
         End If
         ' A loaded record hides Button19 and shows Button18 and Button17. Showing Button18 also
         ' blocks the lookup on later leaves.

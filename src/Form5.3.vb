@@ -4,6 +4,11 @@ Partial Friend Class Form5
     Inherits System.Windows.Forms.Form
 
     Public WithEvents Image1 As System.Windows.Forms.PictureBox
+    ''' <summary>
+    ''' True while a lookup copies a stored customer into the boxes: the type-ahead handlers then
+    ''' leave AutoComplete off, so the loaded values are neither completed nor looked up.
+    ''' </summary>
+    Private LoadingCustomer As Boolean
 
     ''' <summary>
     ''' Type-ahead for the state box. It relies on the shared AutoComplete flag: when the flag is
@@ -61,7 +66,7 @@ Partial Friend Class Form5
         End If
         ' The flag comes back on only when AutoCompleteSetting allows it. With the setting off,
         ' the flag stays False after the first change and no further completions happen.
-        If AutoCompleteSetting Then AutoComplete = True
+        If AutoCompleteSetting And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
     ''' <summary>
@@ -126,7 +131,7 @@ EventExitSub:
             End If
         End If
         ' This restores the flag that was cleared on entry, just as the state handler does.
-        If AutoCompleteSetting Then AutoComplete = True
+        If AutoCompleteSetting And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
     ''' <summary>
@@ -184,7 +189,7 @@ EventExitSub:
                 SQLConnection1.Close()
             End If
         End If
-        If AutoCompleteSetting Then AutoComplete = True
+        If AutoCompleteSetting And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
     ''' <summary>
@@ -206,10 +211,12 @@ EventExitSub:
     ''' customer shows their photo through this handler.
     ''' </summary>
     Private Sub Text17_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text17.TextChanged
+        Dim OldImage As System.Drawing.Image = Image1.Image
         If FExists(Trim(Text17.Text)) Then Image1.Image = System.Drawing.Image.FromFile(Trim(Text17.Text))
         ' A blank path clears the photo. A non-blank path that FExists rejects leaves whatever
-        ' image was already shown.
+        ' image was already shown. A photo replaced or cleared is disposed, which frees its file.
         If Trim(Text17.Text) = "" Then Image1.Image = Nothing
+        If OldImage IsNot Nothing AndAlso Not OldImage Is Image1.Image Then OldImage.Dispose()
     End Sub
 
     ''' <summary>
@@ -254,7 +261,7 @@ EventExitSub:
             End If
         End If
         ' The flag is restored so the next surname keystroke can complete again.
-        If AutoCompleteSetting Then AutoComplete = True
+        If AutoCompleteSetting And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
     ''' <summary>
@@ -301,15 +308,19 @@ EventExitSub:
             Dim command2 As New System.Data.SQLite.SQLiteCommand("SELECT COUNT(*) FROM Customer WHERE upper(Lname) = upper(@Text2) and upper(FName) = upper(@Text1) and customerid <> 0", SQLConnection1)
             command2.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
             command2.Parameters.AddWithValue("@Text2", Trim(Text2.Text))
+            Dim reader As System.Data.SQLite.SQLiteDataReader = Nothing
             SQLConnection1.Open()
+            Try
+            LoadingCustomer = True
             iAmount = CInt(command2.ExecuteScalar)
-            Dim reader As System.Data.SQLite.SQLiteDataReader = command1.ExecuteReader()
+            reader = command1.ExecuteReader()
             ' This is only a notice: loading carries on with the first row that qualifies below.
             If iAmount > 1 Then
                 MsgBox("There are more than one records matching this name." & vbLf & "You can view more details in the 'Customer'>'Browse Customer Data'" & vbLf & "menu later and see if the two records need to merged or not. ", MsgBoxStyle.Information, "Information")
             End If
             ' Combo1 repainting is suspended while the e-mail list is rebuilt.
             Combo1.BeginUpdate()
+            Try
             Do While reader.Read()
                 ' When an initial is typed, only a row whose mi matches it, ignoring case, is
                 ' loaded. If no row matches, nothing is filled in and the buttons stay as they
@@ -412,10 +423,16 @@ EventExitSub:
                     Exit Do
                 End If
             Loop
-            ' Repainting resumes only after the loop, whichever branch ran or if none did.
+            Finally
+            ' Repainting resumes after the loop, whichever branch ran, if none did, or if reading
+            ' failed.
             Combo1.EndUpdate()
-            reader.Close()
+            End Try
+            Finally
+            LoadingCustomer = False
+            If reader IsNot Nothing Then reader.Close()
             SQLConnection1.Close()
+            End Try
         End If
         ' After a load, Button19 is hidden and Button18 and Button17 are shown. Button18 being
         ' visible then blocks a second lookup when the surname box is left again.

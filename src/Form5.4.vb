@@ -68,7 +68,7 @@ Partial Friend Class Form5
         End If
         ' The flag comes back on only when AutoCompleteSetting is set, so with the setting off
         ' completion stays disabled after this pass.
-        If AutoCompleteSetting Then AutoComplete = True
+        If AutoCompleteSetting And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
     ''' <summary>
@@ -94,10 +94,20 @@ Partial Friend Class Form5
 
     End Sub
 
+    ''' <summary>
+    ''' Delete does not raise KeyPress, so it turns completion off here in a non-empty completing
+    ''' field.
+    ''' </summary>
+    Private Sub Completing_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Text1.KeyDown, Text2.KeyDown, Text3.KeyDown, Text5.KeyDown, Text7.KeyDown, Text8.KeyDown, Text13.KeyDown, Text14.KeyDown, Text15.KeyDown
+        If eventArgs.KeyCode = System.Windows.Forms.Keys.Delete And Trim(CType(eventSender, Control).Text) <> "" Then
+            AutoComplete = False
+        End If
+    End Sub
+
 
     ''' <summary>
-    ''' When the home box holds a number and Button18 is hidden, finds customers whose home number
-    ''' matches exactly, ignoring case and outer spaces, copies their columns into the form and
+    ''' When the home box holds a number and Button18 is hidden, finds the first customer whose home
+    ''' number matches exactly, ignoring case and outer spaces, copies the columns into the form and
     ''' switches the buttons.
     ''' </summary>
     Private Sub Text3_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text3.Leave
@@ -129,8 +139,9 @@ Partial Friend Class Form5
             reader = cmd.ExecuteReader
             ' Pauses Combo1's redrawing until EndUpdate after the loop.
             Combo1.BeginUpdate()
-            ' If several rows match, each overwrites the fields in turn, so the last row's values
-            ' remain, and a field whose column holds "none" keeps whatever it showed before.
+            Try
+            LoadingCustomer = True
+            ' If several customers share the number, only the first row read is loaded.
             Do While reader.Read()
 
                 ' mi is compared with "NONE" after UCase, so any casing of none clears Text12,
@@ -160,6 +171,7 @@ Partial Friend Class Form5
                 If Trim(reader("work")) <> "none" Then Text7.Text = reader("work")
                 If Trim(reader("Carrier")) <> "none" Then ComboBox1.Text = reader("Carrier")
                 Combo1.Items.Clear()
+                strt = 1
                 If Trim(reader("Email")) <> "none" Then
                     For I = 1 To Len(Trim(reader("Email")))
                         If Mid(Trim(reader("Email")), I, 1) = ";" Then
@@ -176,10 +188,14 @@ Partial Friend Class Form5
                 If Trim(reader("comment3")) <> "none" Then Text11.Text = reader("comment3")
 
                 DataInText = True
+                Exit Do
             Loop
+            Finally
+            LoadingCustomer = False
             Combo1.EndUpdate()
             reader.Close()
             sqlConnection1.Close()
+            End Try
         End If
         ' DataInText is set only inside the read loop, so the buttons change only when at least
         ' one row matched.
@@ -239,7 +255,7 @@ Partial Friend Class Form5
                 sqlConnection1.Close()
             End If
         End If
-        If AutoCompleteSetting = True Then AutoComplete = True
+        If AutoCompleteSetting = True And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
     ''' <summary>
@@ -285,6 +301,8 @@ Partial Friend Class Form5
             sqlConnection1.Open()
             reader = cmd.ExecuteReader
             Combo1.BeginUpdate()
+            Try
+            LoadingCustomer = True
             Do While reader.Read()
 
                 If Trim(UCase(reader("mi"))) <> "NONE" Then
@@ -314,7 +332,7 @@ Partial Friend Class Form5
                 If Trim(reader("work")) <> "none" Then Text7.Text = reader("work")
                 If Trim(reader("Carrier")) <> "none" Then ComboBox1.Text = reader("Carrier")
                 Combo1.Items.Clear()
-
+                strt = 1
                 If Trim(reader("Email")) <> "none" Then
                     For I = 1 To Len(Trim(reader("Email")))
                         If Mid(Trim(reader("Email")), I, 1) = ";" Then
@@ -331,10 +349,14 @@ Partial Friend Class Form5
                 If Trim(reader("comment3")) <> "none" Then Text11.Text = reader("comment3")
 
                 DataInText = True
+                Exit Do
             Loop
+            Finally
+            LoadingCustomer = False
             Combo1.EndUpdate()
             reader.Close()
             sqlConnection1.Close()
+            End Try
         End If
         ' The buttons switch only when the loop read at least one row; otherwise Button18 stays
         ' hidden and a later Leave tries again.
@@ -395,7 +417,7 @@ Partial Friend Class Form5
                 sqlConnection1.Close()
             End If
         End If
-        If AutoCompleteSetting = True Then AutoComplete = True
+        If AutoCompleteSetting = True And Not LoadingCustomer Then AutoComplete = True
     End Sub
 
     ''' <summary>

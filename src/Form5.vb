@@ -95,8 +95,8 @@ Partial Friend Class Form5
     End Sub
 
     ''' <summary>
-    ''' Runs the lookup when focus leaves the e-mail combo and fills the form from every stored row
-    ''' whose address list holds the typed address.
+    ''' Runs the lookup when focus leaves the e-mail combo and fills the form from the first stored
+    ''' row whose address list holds the typed address.
     ''' </summary>
     Private Sub Combo1_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo1.Leave
         ' AutoComplete stays off during the lookup and is switched back on at the end only when
@@ -122,7 +122,10 @@ Partial Friend Class Form5
             connection.Open()
             reader = command.ExecuteReader()
             Combo1.BeginUpdate()
+            Try
+            LoadingCustomer = True
             While reader.Read()
+                k = 1
                 If Len(Trim(Combo1.Text)) + 1 = Len(Trim(reader("Email"))) Then
                     If Trim(UCase(Combo1.Text)) & ";" = Trim(UCase(reader("Email"))) Then
 
@@ -180,16 +183,16 @@ Partial Friend Class Form5
                                 End If
                             Next i
                             ' Index 0 exists only if the column has at least one semicolon.
-                            ' Replacing Combo1.Text also changes the text that later rows are
-                            ' compared against.
                             Combo1.Text = VB6.GetItemString(Combo1, 0)
                         End If
                         Found = True
+                        ' Stops at the first match; no later row is read.
+                        Exit While
                     End If
                 End If
                 If Len(Trim(Combo1.Text)) + 1 < Len(Trim(reader("Email"))) Then
                     For j = 1 To Len(Trim(reader("Email"))) - Len(Trim(Combo1.Text)) + 1
-                        If Trim(UCase(Combo1.Text)) & ";" = Trim(UCase(Mid(reader("Email"), j, Len(Trim(Combo1.Text)) + 1))) Then
+                        If Trim(UCase(Combo1.Text)) & ";" = Trim(UCase(Mid(reader("Email"), j, Len(Trim(Combo1.Text)) + 1))) AndAlso (j = 1 OrElse Trim(Mid(reader("Email"), j - 1, 1)) = "" OrElse Mid(reader("Email"), j - 1, 1) = ";") Then
 
                             If reader("FName") = "BUSINESS" Then
                                 If ImgUnOpt2.Visible = True Then
@@ -238,20 +241,21 @@ Partial Friend Class Form5
                                 Combo1.Text = VB6.GetItemString(Combo1, 0)
                             End If
                             Found = True
-                            ' This stops scanning the current row after its first hit, but the
-                            ' While loop keeps reading rows, so a later matching row overwrites
-                            ' the boxes.
-                            Exit For
+                            ' Stops at the first match; no later row is read.
+                            Exit While
                         End If
                     Next j
                 End If
             End While
+            Finally
+            LoadingCustomer = False
             ' Repainting of the combo was suspended by BeginUpdate during the refill and resumes
             ' here.
             Combo1.EndUpdate()
             'Cleanup
             reader.Close()
             connection.Close()
+            End Try
         End If
         ' After a match Button19 is hidden and Button18 and Button17 are shown. This exposes the
         ' commit button and, through the Button18 check, blocks further lookups.

@@ -126,13 +126,14 @@ Partial Friend Class Form53
         ' Button16 uses the same ordering, so both handlers agree on row positions. TableString is
         ' joined directly into the SQL text.
         Dim SQLcommand As New SQLiteCommand("SELECT * FROM " & TableString & " ORDER BY ButtonOrder,ButtonName", SQLconnection)
-        Dim SQLreader As SQLiteDataReader
+        Dim SQLreader As SQLiteDataReader = Nothing
         Dim index, startX As Integer
         Dim startI As Boolean
+        Try
         SQLconnection.Open()
         SQLreader = SQLcommand.ExecuteReader()
         While SQLreader.Read()
-            index = index + 1
+            If Not Trim(LCase(SQLreader("ButtonName").ToString)) = "none" Then index = index + 1
             ' Both sides are trimmed before comparing. A match at position 8 or lower leaves
             ' startI False, so on the first page nothing is hidden or redrawn.
             If Trim(Button17.Text) = Trim(SQLreader("ButtonName").ToString) And index > 8 Then
@@ -150,7 +151,7 @@ Partial Friend Class Form53
             ' closed mid-scan.
             SQLreader = SQLcommand.ExecuteReader()
             While SQLreader.Read()
-                index = index + 1
+                If Not Trim(LCase(SQLreader("ButtonName").ToString)) = "none" Then index = index + 1
                 ' The buttons are hidden on the first row read, before any rows are added.
                 If startBool = False Then
                     Call HideSubMenuButton17()
@@ -163,7 +164,7 @@ Partial Friend Class Form53
                     Call HideSubMenuButton24()
                     startBool = True
                 End If
-                ' A "none" row is skipped but has already been counted in index, so startX and
+                ' A "none" row is skipped and not counted in index, so startX and
                 ' index stay aligned.
                 If Trim(LCase(SQLreader("ButtonName").ToString)) = "none" Then
                 Else
@@ -181,7 +182,11 @@ Partial Friend Class Form53
             End While
             SQLreader.Close()
         End If
-        SQLconnection.Close()
+        Finally
+            If SQLreader IsNot Nothing Then SQLreader.Close()
+            SQLcommand.Dispose()
+            SQLconnection.Close()
+        End Try
         ' added is True only if at least one non-"none" row at or after startX reached
         ' AddQuickSubMenuButton.
         If added = True Then
@@ -204,19 +209,20 @@ Partial Friend Class Form53
         OpenQuickSubMenuButtons()
         Dim SQLconnection As New SQLiteConnection(SQLConnectionString)
         Dim SQLcommand As New SQLiteCommand("SELECT * FROM " & TableString & " ORDER BY ButtonOrder,ButtonName", SQLconnection)
-        Dim SQLreader As SQLiteDataReader
+        Dim SQLreader As SQLiteDataReader = Nothing
         Dim index As Integer
         Dim start As Boolean
+        Try
         SQLconnection.Open()
         SQLreader = SQLcommand.ExecuteReader()
         While SQLreader.Read()
-            index = index + 1
+            If Not Trim(LCase(SQLreader("ButtonName").ToString)) = "none" Then index = index + 1
             ' start becomes True in the Else branch, so the anchor row itself is never added. Only
             ' rows after it are added.
             If start Then
-                ' The buttons are hidden only once a row after the anchor is read. On the last
-                ' page nothing follows, so the current buttons stay visible.
-                If startBool = False Then
+                ' The buttons are hidden only once a non-"none" row after the anchor is read. On
+                ' the last page nothing follows, so the current buttons stay visible.
+                If startBool = False And Trim(LCase(SQLreader("ButtonName").ToString)) <> "none" Then
                     Call HideSubMenuButton17()
                     Call HideSubMenuButton18()
                     Call HideSubMenuButton19()
@@ -244,8 +250,11 @@ Partial Friend Class Form53
                 End If
             End If
         End While
-        SQLreader.Close()
-        SQLconnection.Close()
+        Finally
+            If SQLreader IsNot Nothing Then SQLreader.Close()
+            SQLcommand.Dispose()
+            SQLconnection.Close()
+        End Try
         ' Without any added row the refresh calls are skipped and the screen is left as it was.
         If added = True Then
             ShowSubMenuButtons()

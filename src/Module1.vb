@@ -766,12 +766,12 @@ L0:
         While sqlreader.Read
             printerdatareports = sqlreader("ReportsPrinter").ToString()
         End While
+        sqlreader.Close()
+        sql_con.Close()
         If IsNumeric(printerdatareports) Then
             SharePrinter.Printer = Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.GlobalModule.Printers(Val(printerdatareports))
         End If
 
-        sqlreader.Close()
-        sql_con.Close()
         SharePrinter.Printer.FontName = "courier new"
         SharePrinter.Printer.FontSize = ReceiptFontSize
         SharePrinter.Printer.FontBold = True
@@ -800,11 +800,11 @@ L0:
         While sqlreader.Read
             printerdatareports = sqlreader("BarcodePrinter").ToString()
         End While
+        sqlreader.Close()
+        sql_con.Close()
         If IsNumeric(printerdatareports) Then
             SharePrinter.Printer = Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.GlobalModule.Printers(Val(printerdatareports))
         End If
-        sqlreader.Close()
-        sql_con.Close()
         Exit Sub
 L0:
         If Err.Number = CDbl("9") Then
@@ -832,12 +832,12 @@ L0:
         While sqlreader.Read
             printerdatakitchen = sqlreader("KitchenPrinter").ToString()
         End While
+        sqlreader.Close()
+        sql_con.Close()
 
         If IsNumeric(printerdatakitchen) Then
             SharePrinter.Printer = Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.GlobalModule.Printers(Val(printerdatakitchen))
         End If
-        sqlreader.Close()
-        sql_con.Close()
 
         OpenSetup6()
         'Open receipt printer options table
@@ -883,11 +883,11 @@ L0:
         While sqlreader.Read
             printerdatabar = sqlreader("BarPrinter").ToString()
         End While
+        sqlreader.Close()
+        sql_con.Close()
         If IsNumeric(printerdatabar) Then
             SharePrinter.Printer = Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.GlobalModule.Printers(Val(printerdatabar))
         End If
-        sqlreader.Close()
-        sql_con.Close()
 
         OpenSetup6()
         'Open receipt printer options table
@@ -1974,12 +1974,14 @@ L0:
             ' The logo is then re-centred and drawing is tried again.
             Do While retry = True
                 Try
-                    Dim bmp As New System.Drawing.Bitmap(w1, h1)
-                    Dim g As Graphics = Graphics.FromImage(bmp)
-                    g.DrawImage(myImage, 0, 0, w1, h1)
+                    Using bmp As New System.Drawing.Bitmap(w1, h1)
+                        Using g As Graphics = Graphics.FromImage(bmp)
+                            g.DrawImage(myImage, 0, 0, w1, h1)
 
 
-                    SharePrinter.Printer.PaintPicture(bmp, prwdth, 0, w1, h1)
+                            SharePrinter.Printer.PaintPicture(bmp, prwdth, 0, w1, h1)
+                        End Using
+                    End Using
                     retry = False
                 Catch ex As Exception
                     If Err.Number = 5 Then
@@ -1995,6 +1997,8 @@ L0:
                             h1 = imageheightroundup
                         Loop
                         prwdth = (wnt - w1) / 2
+                    Else
+                        retry = False
                     End If
                 End Try
 
@@ -2142,12 +2146,14 @@ L0:
             ' exact before the next attempt.
             Do While retry = True
                 Try
-                    Dim bmp As New System.Drawing.Bitmap(w1, h1)
-                    Dim g As Graphics = Graphics.FromImage(bmp)
-                    g.DrawImage(myImage, 0, 0, w1, h1)
+                    Using bmp As New System.Drawing.Bitmap(w1, h1)
+                        Using g As Graphics = Graphics.FromImage(bmp)
+                            g.DrawImage(myImage, 0, 0, w1, h1)
 
 
-                    SharePrinter.Printer.PaintPicture(bmp, prwdth, 0, w1, h1)
+                            SharePrinter.Printer.PaintPicture(bmp, prwdth, 0, w1, h1)
+                        End Using
+                    End Using
                     retry = False
                 Catch ex As Exception
                     If Err.Number = 5 Then
@@ -2163,6 +2169,8 @@ L0:
                             h1 = imageheightroundup
                         Loop
                         prwdth = (wnt - w1) / 2
+                    Else
+                        retry = False
                     End If
                 End Try
 
@@ -2341,8 +2349,8 @@ L0:
                     End If
 
                     If CustomerPhone = True Then ' SPECIAL SETTINGS FOR ADDITIONAL RECEIPT INFORMATION SETTINGS
-                        ' The Cell and Work lines are reached only when Home is also not "none".
-                        If Not home = "none" Then
+                        ' Each of the Home, Cell and Work lines prints when its number is not "none".
+                        If Not (home = "none" And Cell = "none" And Work = "none") Then
                             If Not home = "none" Then
                                 SharePrinter.Printer.CurrentX = SharePrinter.Printer.ScaleWidth - (SharePrinter.Printer.ScaleWidth * Hpm / 100) - 86 - SharePrinter.Printer.TextWidth(ha & home)
                                 SharePrinter.Printer.Print(ha & home)
@@ -2596,13 +2604,14 @@ L0:
 
     End Sub
     ''' <summary>
-    ''' Busy-waits until Timer, counted in seconds since midnight, passes the target. DoEvents runs
+    ''' Waits until NbSec seconds have elapsed, sleeping briefly between checks. DoEvents runs
     ''' only once before the wait, so the window is not repainted during it.
     ''' </summary>
     Public Sub Pause(ByRef NbSec As Single)
-        Dim tmr As Single = DateAndTime.Timer + NbSec
+        Dim tmr As System.Diagnostics.Stopwatch = System.Diagnostics.Stopwatch.StartNew()
         System.Windows.Forms.Application.DoEvents()
-        Do Until DateAndTime.Timer >= tmr
+        Do Until tmr.Elapsed.TotalSeconds >= NbSec
+            System.Threading.Thread.Sleep(10)
         Loop
     End Sub
     Function FExists(ByRef OrigFile As String) As Boolean

@@ -49,6 +49,85 @@ Public Class FormsATests
         Assert.Equal(58, carriers)
     End Sub
 
+    ''' <summary>
+    ''' Customer details at the sale, the e-mail box left: an address two customers share loads
+    ''' the first of them, and one that only ends another customer's address loads nobody.
+    ''' </summary>
+    <Fact>
+    Public Sub Form5_LookupByEmail_ASharedAddressLoads_AnotherAddressesTailLoadsNobody()
+        FreshStart("INSERT INTO Customer (CustomerID, FName, LName, email) VALUES (1, 'Ann', 'Lee', 'ann@x.com;'), (2, 'Bob', 'Lee', 'bob@y.com;ann@x.com;'), (3, 'Jo', 'Ray', 'joann@z.com;')")
+        Using f As New RM.Form5()
+            f.Combo1.Text = "ann@x.com"
+            FormsCTestData.Raise(f.Combo1, "OnLeave")
+            Assert.Equal({"1", "Ann", "ann@x.com"}, {f.Text4.Text, f.Text1.Text, String.Join(",", f.Combo1.Items.Cast(Of Object))})
+        End Using
+        Using f As New RM.Form5()
+            f.Combo1.Text = "ann@z.com"
+            FormsCTestData.Raise(f.Combo1, "OnLeave")
+            Assert.Equal({"", ""}, {f.Text4.Text, f.Text1.Text})
+        End Using
+    End Sub
+
+    ''' <summary>Two customers of one name: the typed middle initial loads the second of them.</summary>
+    <Fact>
+    Public Sub Form5_LookupByName_TheTypedInitialLoadsTheSecondNamesake()
+        FreshStart("INSERT INTO Customer (CustomerID, FName, LName, MI, home) VALUES (1, 'Ann', 'Lee', 'A', '555-0101'), (2, 'Ann', 'Lee', 'B', '555-0202')")
+        Using f As New RM.Form5()
+            f.Text1.Text = "Ann" : f.Text2.Text = "Lee" : f.Text12.Text = "B"
+            FormsCTestData.DialogsShownBy(Sub() FormsCTestData.Raise(f.Text1, "OnLeave"))
+            Assert.Equal({"2", "555-0202"}, {f.Text4.Text, f.Text3.Text})
+        End Using
+    End Sub
+
+    ''' <summary>A name typed in lower case loads the customer's own state, not another's that sorts first.</summary>
+    <Fact>
+    Public Sub Form5_LookupByName_KeepsTheStoredState()
+        FreshStart("INSERT INTO Customer (CustomerID, FName, LName, State) VALUES (1, 'Ann', 'Lee', 'ca'), (2, 'Bob', 'Ray', 'California')")
+        Using f As New RM.Form5()
+            f.Text1.Text = "ann" : f.Text2.Text = "lee"
+            FormsCTestData.Raise(f.Text2, "OnLeave")
+            Assert.Equal({"1", "ca"}, {f.Text4.Text, f.Text13.Text})
+        End Using
+    End Sub
+
+    ''' <summary>Two customers sharing a home and a cell number: leaving either box loads the first of them.</summary>
+    <Fact>
+    Public Sub Form5_LookupByPhone_ASharedNumberLoads()
+        FreshStart("INSERT INTO Customer (CustomerID, FName, LName, home, cell, email) VALUES (1, 'Ann', 'Lee', '555-0101', '555-0909', 'ann@x.com;'), (2, 'Bob', 'Lee', '555-0101', '555-0909', 'bob@y.com;')")
+        For Each useCell In {False, True}
+            Using f As New RM.Form5()
+                Dim phone = If(useCell, f.Text5, f.Text3)
+                phone.Text = If(useCell, "555-0909", "555-0101")
+                FormsCTestData.Raise(phone, "OnLeave")
+                Assert.Equal({"1", "ann@x.com"}, {f.Text4.Text, f.Combo1.Text})
+            End Using
+        Next
+    End Sub
+
+    ''' <summary>Two customers sharing a work number: leaving the box loads one of them whole.</summary>
+    <Fact>
+    Public Sub Form5_LookupByWorkPhone_ASharedNumberLoadsOneCustomer()
+        FreshStart("INSERT INTO Customer (CustomerID, FName, LName, work, Address) VALUES (1, 'Ann', 'Lee', '555-0303', '1 Main St'), (2, 'Bob', 'Lee', '555-0303', 'none')")
+        Using f As New RM.Form5()
+            f.Text7.Text = "555-0303"
+            FormsCTestData.Raise(f.Text7, "OnLeave")
+            Assert.Equal({"1", "Ann", "1 Main St"}, {f.Text4.Text, f.Text1.Text, f.Text9.Text})
+        End Using
+    End Sub
+
+    ''' <summary>Delete on the completion the home phone offers takes it away for good.</summary>
+    <Fact>
+    Public Sub Form5_DeleteOnTheOfferedPhone_RemovesIt()
+        FreshStart(Sale)
+        Using f As New RM.Form5()
+            f.Text3.Text = "555"
+            Assert.Equal("555-0101", f.Text3.Text)
+            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.Text3, {New KeyEventArgs(Keys.Delete)})
+            f.Text3.SelectedText = ""
+            Assert.Equal("555", f.Text3.Text)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Form13_CloseRegisterReport_LoadListsTheRegisters()
         FreshStart("INSERT INTO Invoice (invoiceid, [Date], [Time], salesperson, register, locationorsource, payment) VALUES (1, '2024-01-02 00:00:00', '0001-01-01 10:00:00', 'none', 'R7', 'NY', 'Cash')")
@@ -237,6 +316,28 @@ Public Class FormsATests
         Assert.True(f.Button19.Visible And Not f.Button20.Visible)
     End Sub
 
+    ''' <summary>Customer search, two customers of one name: the typed middle initial loads the second of them.</summary>
+    <Fact>
+    Public Sub Form21_FindByName_TheTypedInitialLoadsTheSecondNamesake()
+        FreshStart("INSERT INTO Customer (CustomerID, FName, LName, MI, home) VALUES (1, 'Ann', 'Lee', 'A', '555-0101'), (2, 'Ann', 'Lee', 'B', '555-0202')")
+        RM.My.MyProject.Forms.Form1.ci_Click(Nothing, EventArgs.Empty)
+        Dim f = RM.My.MyProject.Forms.Form21
+        f.Text1.Text = "Ann" : f.Text2.Text = "Lee" : f.Text12.Text = "B"
+        FormsCTestData.DialogsShownBy(Sub() f.Text2_Leave(Nothing, EventArgs.Empty))
+        Assert.Equal({"2", "555-0202"}, {f.Text4.Text, f.Text3.Text})
+    End Sub
+
+    ''' <summary>Customer search, a name typed in lower case: the customer's own city is loaded, not another's that sorts first.</summary>
+    <Fact>
+    Public Sub Form21_FindByName_KeepsTheStoredCity()
+        FreshStart("INSERT INTO Customer (CustomerID, FName, LName, City) VALUES (1, 'Ann', 'Lee', 'springfield'), (2, 'Bob', 'Ray', 'Springfield Gardens')")
+        RM.My.MyProject.Forms.Form1.ci_Click(Nothing, EventArgs.Empty)
+        Dim f = RM.My.MyProject.Forms.Form21
+        f.Text1.Text = "ann" : f.Text2.Text = "lee"
+        f.Text2_Leave(Nothing, EventArgs.Empty)
+        Assert.Equal({"1", "springfield"}, {f.Text4.Text, f.Text8.Text})
+    End Sub
+
     ''' <summary>
     ''' Merge Profiles, the older id asked first: the older row takes the newer cell phone and both
     ''' e-mails, its own cell moves to Comment2, and the newer row goes.
@@ -306,6 +407,44 @@ Public Class FormsATests
         f.Text3_Leave(Nothing, EventArgs.Empty)
         Assert.True(Centered(f))
         Assert.Equal("9", f.Text4.Text)
+    End Sub
+
+    ''' <summary>Two customers share a home phone: the order form takes one of them whole.</summary>
+    <Fact>
+    Public Sub Form56_APhoneTwoCustomersShare_LoadsOneOfThem()
+        FreshStart("INSERT INTO Customer (customerid, FName, Lname, home, Address) VALUES (7, 'John', 'Smith', '555-0101', '1 Main St'), (8, 'Ann', 'Lee', '555-0101', 'none')")
+        Dim f = RM.My.MyProject.Forms.Form56
+        f.Show()
+        f.Text3.Text = "555-0101"
+        f.Text3_Leave(Nothing, EventArgs.Empty)
+        Assert.Equal({"7", "John", "1 Main St"}, {f.Text4.Text, f.Text1.Text, f.Text9.Text})
+    End Sub
+
+    ''' <summary>An e-mail that only ends another customer's address finds no one; the whole address does.</summary>
+    <Fact>
+    Public Sub Form56_AnEmailThatEndsAnotherAddress_FindsNoOne()
+        FreshStart("INSERT INTO Customer (customerid, FName, Lname, Email) VALUES (7, 'John', 'Smith', 'js@home.com;bob@x.com;')")
+        Dim f = RM.My.MyProject.Forms.Form56
+        f.Show()
+        f.Combo1.Text = "b@x.com"
+        FormsCTestData.Raise(f.Combo1, "OnLeave")
+        Assert.Equal("", f.Text4.Text)
+        f.Combo1.Text = "bob@x.com"
+        FormsCTestData.Raise(f.Combo1, "OnLeave")
+        Assert.Equal("7", f.Text4.Text)
+    End Sub
+
+    ''' <summary>Delete on the completion the home phone offers takes it away for good.</summary>
+    <Fact>
+    Public Sub Form56_DeleteOnTheOfferedPhone_RemovesIt()
+        FreshStart(Sale)
+        Dim f = RM.My.MyProject.Forms.Form56
+        f.Show()
+        f.Text3.Text = "555"
+        Assert.Equal("555-0101", f.Text3.Text)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.Text3, {New KeyEventArgs(Keys.Delete)})
+        f.Text3.SelectedText = ""
+        Assert.Equal("555", f.Text3.Text)
     End Sub
 
     ''' <summary>

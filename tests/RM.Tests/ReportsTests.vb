@@ -72,6 +72,18 @@ Public Class ReportsTests
         Assert.Equal(1, PagesPrinted(f.Button1, f.PrintDocument1))
     End Sub
 
+    ''' <summary>The out-of-stock filter with every item in stock prints one page, footed "1 of 1".</summary>
+    <Fact>
+    Public Sub Form4_PrintAnEmptyFilter_CountsOnePage()
+        Start(Shop(0), Shop(1), "UPDATE Inventory SET Stock = 3")
+        RM.My.MyProject.Forms.Form1.bcid_Click(Nothing, EventArgs.Empty)
+        Dim f = RM.My.MyProject.Forms.Form4
+        FormsCTestData.Click(f.ImgUnOpt3)
+        Assert.Equal(0, f.DataGridView1.RowCount)
+        Assert.Equal(1, PagesPrinted(f.Button1, f.PrintDocument1))
+        Assert.Equal("1", GetType(RM.Form4).GetField("ToPage", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+    End Sub
+
     ''' <summary>Labels for two items, as a Word mail merge of BCMM.txt; a row without an item is refused.</summary>
     <Fact>
     Public Sub Form24_BarcodeLabelsFromEditInventory_MergeInWord()
@@ -234,6 +246,26 @@ Public Class ReportsTests
         f.GetType().GetMethod("DataGridView1_CellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.DataGridView1, New DataGridViewCellEventArgs(0, 1)})
         FormsCTestData.Click(f.Button18)
         Dialogs.Clock.Stop()
+        Assert.Equal("Smith", CStr(FormsCTestData.Scalar("SELECT group_concat(Name) FROM WaitList")))
+    End Sub
+
+    ''' <summary>Delete with the empty new-entry row chosen asks for an entry and removes none.</summary>
+    <Fact>
+    Public Sub Form63_WaitingList_DeleteOnTheNewEntryRow_RemovesNone()
+        Start("INSERT INTO WaitList (Name, Comments) VALUES ('Smith', 'patio')")
+        RM.My.MyProject.Forms.Form63 = Nothing
+        RM.My.MyProject.Forms.Form1.wwl_Click(Nothing, EventArgs.Empty)
+        Dim f = RM.My.MyProject.Forms.Form63
+        ' Mono's grid throws as it starts the blank row (Date1 may not be null), yet the click lands on it.
+        Try : f.DataGridView1.CurrentCell = f.DataGridView1.Item(0, 1) : Catch ex As NoNullAllowedException : End Try
+        Assert.True(f.DataGridView1.CurrentRow.IsNewRow)
+        f.GetType().GetMethod("DataGridView1_CellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.DataGridView1, New DataGridViewCellEventArgs(0, 1)})
+        Dialogs.CloseMessage()
+        Dialogs.Clock.Start()
+        FormsCTestData.Click(f.Button18)
+        Dialogs.Clock.Stop()
+        f.Close()
+        Assert.Equal({"MsgBox:Restaurant Maid"}, Dialogs.Seen)
         Assert.Equal("Smith", CStr(FormsCTestData.Scalar("SELECT group_concat(Name) FROM WaitList")))
     End Sub
 

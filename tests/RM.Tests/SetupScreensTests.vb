@@ -36,6 +36,111 @@ Public Class SetupScreensTests
         Assert.True(Main.Button17.Visible And Main.LblCom5.Visible)
     End Sub
 
+    ''' <summary>Ten sub-menus, A to J, with a row named none after A.</summary>
+    Private Shared ReadOnly SubMenusWithNone As String = "INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES " &
+        "('A', 1), ('none', 2), ('B', 3), ('C', 4), ('D', 5), ('E', 6), ('F', 7), ('G', 8), ('H', 9), ('I', 10), ('J', 11)"
+
+    ''' <summary>
+    ''' The sub-menu arrows page by the eight shown sub-menus, a row named none taking no place:
+    ''' next shows I and J, back shows A to H again.
+    ''' </summary>
+    <Fact>
+    Public Sub QuickMenuButtons_SubMenuArrows_PagePastARowNamedNone()
+        FormsCTestData.Run(SubMenusWithNone)
+        Main.qmb_Click(Nothing, EventArgs.Empty)
+        Dim quick = RM.My.MyProject.Forms.Form37
+        FormsCTestData.Click(quick.Button16)
+        Assert.Equal({"I", "J"}, {quick.Button17.Text, quick.Button18.Text})
+        FormsCTestData.Click(quick.Button15)
+        Assert.Equal({"A", "H"}, {quick.Button17.Text, quick.Button24.Text})
+    End Sub
+
+    ''' <summary>The sale screen's sub-menu arrows page the same way.</summary>
+    <Fact>
+    Public Sub SaleScreen_SubMenuArrows_PagePastARowNamedNone()
+        FormsCTestData.Run(SubMenusWithNone)
+        Main.RefreshSubMenuButtons()
+        FormsCTestData.Click(Main.Button16)
+        Assert.Equal({"I", "J"}, {Main.Button17.Text, Main.Button18.Text})
+        FormsCTestData.Click(Main.Button15)
+        Assert.Equal({"A", "H"}, {Main.Button17.Text, Main.Button24.Text})
+    End Sub
+
+    ''' <summary>
+    ''' Deleting a sub-menu that another station sharing the database has deleted already leaves
+    ''' the other sub-menus' order as that station left it.
+    ''' </summary>
+    <Fact>
+    Public Sub QuickMenuButtons_DeletingASubMenuAlreadyGone_KeepsTheOthersOrder()
+        FormsCTestData.Run("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Drinks', 1), ('Food', 2), ('Wine', 3)")
+        Main.qmb_Click(Nothing, EventArgs.Empty)
+        Dim quick = RM.My.MyProject.Forms.Form37
+        FormsCTestData.Run("DELETE FROM QuickSubMenuButtons WHERE ButtonName = 'Drinks'", "UPDATE QuickSubMenuButtons SET ButtonOrder = ButtonOrder - 1")
+        Dialogs.Press(Of RM.Form44)("Button9")
+        FormsCTestData.Click(quick.PictureBox34)
+        Assert.Equal({"Food|1", "Wine|2"}, FormsCTestData.Rows("SELECT ButtonName, ButtonOrder FROM QuickSubMenuButtons ORDER BY ButtonOrder"))
+    End Sub
+
+    ''' <summary>
+    ''' Two sub-menus numbered alike (as after a sub-menu was deleted and buttons added): the arrows
+    ''' of rows 2, 3, 8, 10 and 12 move Drinks' buttons, and Food keeps its order.
+    ''' </summary>
+    <Fact>
+    Public Sub QuickMenuButtons_MovingButtons_LeavesTheOtherSubMenusOrder()
+        FormsCTestData.Run("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Drinks', 1), ('Food', 2)",
+                           "INSERT INTO QuickButtons (ButtonPicture, ButtonName, SubMenu, ButtonOrder) VALUES " &
+                           String.Join(",", Enumerable.Range(1, 13).Select(Function(i) $"('none', 'D{i:00}', 'Drinks', {i}), ('none', 'F{i:00}', 'Food', {i})")))
+        Main.qmb_Click(Nothing, EventArgs.Empty)
+        Dim quick = RM.My.MyProject.Forms.Form37
+        For Each arrow In {quick.PictureBox9, quick.PictureBox12, quick.PictureBox93, quick.PictureBox84, quick.PictureBox76}
+            FormsCTestData.Click(arrow)
+        Next
+        Assert.Equal(Split("D02 D01 D04 D03 D05 D06 D08 D07 D09 D11 D10 D13 D12"),
+                     FormsCTestData.Rows("SELECT ButtonName FROM QuickButtons WHERE SubMenu = 'Drinks' ORDER BY ButtonOrder"))
+        Assert.Equal(Enumerable.Range(1, 13).Select(Function(i) $"F{i:00}"),
+                     FormsCTestData.Rows("SELECT ButtonName FROM QuickButtons WHERE SubMenu = 'Food' ORDER BY ButtonOrder"))
+    End Sub
+
+    ''' <summary>
+    ''' Deleting Drinks' COKE (row 1), then WATER (row 3), removes just those two, though Food has a
+    ''' COKE too and a button numbered like WATER.
+    ''' </summary>
+    <Fact>
+    Public Sub QuickMenuButtons_DeletingButtons_LeavesTheOtherSubMenusButtons()
+        FormsCTestData.Run("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Drinks', 1), ('Food', 2)",
+                           "INSERT INTO QuickButtons (ButtonPicture, ButtonName, SubMenu, ButtonOrder) VALUES ('none', 'COKE', 'Food', 5), ('none', 'SOUP', 'Food', 3), ('none', 'BREAD', 'Food', 4), " &
+                           "('none', 'COKE', 'Drinks', 1), ('none', 'TEA', 'Drinks', 2), ('none', 'JUICE', 'Drinks', 3), ('none', 'WATER', 'Drinks', 4)")
+        Main.qmb_Click(Nothing, EventArgs.Empty)
+        Dim quick = RM.My.MyProject.Forms.Form37
+        Dialogs.Press(Of RM.Form44)("Button9")
+        FormsCTestData.Click(quick.PictureBox3)
+        Dialogs.Press(Of RM.Form44)("Button9")
+        FormsCTestData.Click(quick.PictureBox14)
+        Assert.Equal({"TEA", "JUICE"}, FormsCTestData.Rows("SELECT ButtonName FROM QuickButtons WHERE SubMenu = 'Drinks' ORDER BY ButtonOrder"))
+        Assert.Equal({"SOUP", "BREAD", "COKE"}, FormsCTestData.Rows("SELECT ButtonName FROM QuickButtons WHERE SubMenu = 'Food' ORDER BY ButtonOrder, ButtonName"))
+    End Sub
+
+    ''' <summary>
+    ''' Renaming a button (row 1), then Yes to a new picture and Cancel in the file dialog, keeps the
+    ''' button's picture.
+    ''' </summary>
+    <Fact>
+    Public Sub QuickMenuButtons_RenameThenCancelledPicture_KeepsThePicture()
+        FormsCTestData.Run("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Drinks', 1)",
+                           "INSERT INTO QuickButtons (ButtonPicture, ButtonName, SubMenu, ButtonOrder) VALUES ('coke.png', 'COKE', 'Drinks', 1)")
+        Main.qmb_Click(Nothing, EventArgs.Empty)
+        Dim quick = RM.My.MyProject.Forms.Form37
+        Dialogs.Type(Of RM.Form43)("COLA")
+        Dialogs.Press(Of RM.Form44)("Button9")
+        Dialogs.Answers.Enqueue(Function(f)
+                                    If f.GetType().Name <> "DialogForm" Then Return False
+                                    f.Close()
+                                    Return True
+                                End Function)
+        FormsCTestData.Click(quick.PictureBox6)
+        Assert.Equal({"COLA|coke.png"}, FormsCTestData.Rows("SELECT ButtonName, ButtonPicture FROM QuickButtons"))
+    End Sub
+
     ''' <summary>
     ''' Hardware Setup opens at its designed size and shows the stored printer kind (receipt
     ''' printer), barcode length and pole display width.
@@ -87,6 +192,17 @@ Public Class SetupScreensTests
         Main.EmailAndSMSSetupToolStripMenuItem.PerformClick()
         mail = RM.My.MyProject.Forms.emailSetup
         Assert.Equal({"pos.test", "gmail.com", "127.0.0.1", "2525"}, {mail.Text1.Text, mail.Combo1.Text, mail.Text2.Text, mail.Text3.Text})
+    End Sub
+
+    ''' <summary>e-mail and SMS Setup opened on an account saved with SSL off shows SSL unchecked.</summary>
+    <Fact>
+    Public Sub EmailSetup_ShowsTheStoredSslChoice()
+        FormsCTestData.Run("UPDATE emailSetup SET email = 'shop@gmail.com', server = 'smtp.gmail.com', port = '587', username = 'shop', password = 'x', ssl = 0")
+        Main.EmailAndSMSSetupToolStripMenuItem.PerformClick()
+        Dim mail = RM.My.MyProject.Forms.emailSetup
+        Assert.True(mail.ImgUnChk3.Visible)
+        Assert.False(mail.ImgChk3.Visible)
+        mail.Dispose()
     End Sub
 
 End Class
