@@ -339,9 +339,7 @@ Public Class ReportsTests
             Assert.Equal(0L, CLng(New SQLiteCommand("SELECT COUNT(*) FROM invoice", cn).ExecuteScalar()))
         End Using
         SQLiteConnection.ClearAllPools()
-        For Each copy In Directory.GetFiles(Application.StartupPath, "rmSDF_Upgrade_*.sdf").Concat({sdf})
-            File.Delete(copy)
-        Next
+        DeleteTheOldDatabase(sdf)
     End Sub
 
     ''' <summary>
@@ -350,21 +348,13 @@ Public Class ReportsTests
     ''' </summary>
     <Fact>
     Public Sub Form23_UpgradeFrom23_CopiesSetup5()
-        Dim sdf = Path.Combine(Application.StartupPath, "rm.sdf")
-        FormsCTestData.MakePlainDatabase()
-        File.Copy(Path.Combine(Application.StartupPath, "RM.db3"), sdf, True)
-        Using cn As New SQLiteConnection("Data Source=" & sdf)
-            cn.Open()
-            Call New SQLiteCommand("DROP TABLE Setup6; INSERT INTO Setup5 (Menu, Page, Bp17, Bp24) VALUES ('DRINKS', 1, 'COLA', 'TEA')", cn).ExecuteNonQuery()
-        End Using
+        Dim sdf = OldDatabaseAsTheSchema("DROP TABLE Setup6; INSERT INTO Setup5 (Menu, Page, Bp17, Bp24) VALUES ('DRINKS', 1, 'COLA', 'TEA')")
         Start()
         Dim stopped = ImportFrom23UntilItStops()
         SQLiteConnection.ClearAllPools()
         Assert.Contains("setup6", stopped.InnerException.Message)
         Assert.Equal({"DRINKS|1|COLA|TEA"}, FormsCTestData.Rows("SELECT Menu, Page, Bp17, Bp24 FROM Setup5"))
-        For Each copy In Directory.GetFiles(Application.StartupPath, "rmSDF_Upgrade_*.sdf").Concat({sdf})
-            File.Delete(copy)
-        Next
+        DeleteTheOldDatabase(sdf)
     End Sub
 
     ''' <summary>
@@ -389,13 +379,7 @@ Public Class ReportsTests
     ''' </summary>
     <Fact>
     Public Sub Form23_UpgradeFrom23_AFailedTableLeavesNoHalfCopy()
-        Dim sdf = Path.Combine(Application.StartupPath, "rm.sdf")
-        FormsCTestData.MakePlainDatabase()
-        File.Copy(Path.Combine(Application.StartupPath, "RM.db3"), sdf, True)
-        Using cn As New SQLiteConnection("Data Source=" & sdf)
-            cn.Open()
-            Call New SQLiteCommand("DROP TABLE CouponClass; CREATE TABLE CouponClass (cpncode, Class); INSERT INTO CouponClass VALUES ('SPRING', 'CAKES'), (NULL, 'BREAD')", cn).ExecuteNonQuery()
-        End Using
+        Dim sdf = OldDatabaseAsTheSchema("DROP TABLE CouponClass; CREATE TABLE CouponClass (cpncode, Class); INSERT INTO CouponClass VALUES ('SPRING', 'CAKES'), (NULL, 'BREAD')")
         Start()
         Dim stopped = ImportFrom23UntilItStops()
         Assert.Contains("CouponClass.cpncode", stopped.InnerException.Message)
@@ -405,6 +389,23 @@ Public Class ReportsTests
             Assert.Equal(1, New SQLiteCommand("UPDATE CouponClass SET cpncode = 'FALL' WHERE cpncode IS NULL", cn).ExecuteNonQuery())
         End Using
         SQLiteConnection.ClearAllPools()
+        DeleteTheOldDatabase(sdf)
+    End Sub
+
+    ''' <summary>rm.sdf laid out as the schema, then changed by sql: the old database of a 2.3 import.</summary>
+    Private Function OldDatabaseAsTheSchema(sql As String) As String
+        Dim sdf = Path.Combine(Application.StartupPath, "rm.sdf")
+        FormsCTestData.MakePlainDatabase()
+        File.Copy(Path.Combine(Application.StartupPath, "RM.db3"), sdf, True)
+        Using cn As New SQLiteConnection("Data Source=" & sdf)
+            cn.Open()
+            Call New SQLiteCommand(sql, cn).ExecuteNonQuery()
+        End Using
+        Return sdf
+    End Function
+
+    ''' <summary>Deletes the old database and the copies the import kept of it.</summary>
+    Private Sub DeleteTheOldDatabase(sdf As String)
         For Each copy In Directory.GetFiles(Application.StartupPath, "rmSDF_Upgrade_*.sdf").Concat({sdf})
             File.Delete(copy)
         Next
