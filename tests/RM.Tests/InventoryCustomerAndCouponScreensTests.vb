@@ -5,7 +5,7 @@ Imports Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
 ''' Inventory, customer, coupon, SMS and split-check screens (issue 8), each opened the way the
 ''' program opens it and run on data entered here.
 ''' </summary>
-Public Class Screens1Tests
+Public Class InventoryCustomerAndCouponScreensTests
 
     ''' <summary>
     ''' A fresh RM.db3 beside the program from src/RM.schema.sql, encrypted as the program keeps it;
