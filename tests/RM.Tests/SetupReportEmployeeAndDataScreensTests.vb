@@ -4,7 +4,7 @@ Imports System.Reflection
 ''' Setup, report, employee and data screens (part 2), each opened as its menu item opens it and
 ''' driven through its own button handlers, on a fresh database made from src/RM.schema.sql.
 ''' </summary>
-Public Class Screens2Tests
+Public Class SetupReportEmployeeAndDataScreensTests
     Implements IDisposable
 
     Private Shared ReadOnly DbFile As String = Path.Combine(Application.StartupPath, "RM.db3")
