@@ -4,7 +4,7 @@ Imports System.Reflection
 ''' Form2, Form5, Form13, Form15, Form21, Form23 and Form56: each opens from where the program
 ''' opens it and its Load runs; Form15's Find and Form21's customer jobs do their work.
 ''' </summary>
-Public Class FormsATests
+Public Class CustomerInventoryAndInvoiceFormsTests
 
     ''' <summary>
     ''' A fresh RM.db3 from src/RM.schema.sql, encrypted as the first start leaves it, the manager
