@@ -4,7 +4,7 @@ Imports System.Reflection
 ''' Form37 (Setup > Quick Menu Buttons), the floor tiles of Form51 (Floor Table View) and Form53
 ''' (the table order screen), opened the way the program opens them, on a fresh database.
 ''' </summary>
-Public Class FormsBTests
+Public Class QuickMenuFloorAndTableOrderTests
     Implements IDisposable
 
     Private ReadOnly Main As RM.Form1
