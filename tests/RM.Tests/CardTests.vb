@@ -65,9 +65,9 @@ Public Class CardTests
         Using dialogs As New DialogsTests()
             SaleScreenTestData.Start(dialogs)
         End Using
-        FormsCTestData.Run("UPDATE Setup SET CCProcessing = '" & processor & "', CustInfo = 0, InvNum = 41",
+        SharedTestData.Run("UPDATE Setup SET CCProcessing = '" & processor & "', CustInfo = 0, InvNum = 41",
                            "INSERT INTO SalesGrid (Description, ItemID, Qty, price) VALUES ('Coffee', 'A1', 1, 15)")
-        FormsCTestData.Run(settings)
+        SharedTestData.Run(settings)
         RM.Module1.CCProcessing = processor
         RM.Module1.Decimals1 = 2
         RM.Module1.printeroff = True
@@ -132,8 +132,8 @@ Public Class CardTests
         Press(Of RM.XCHARGE)("Button17")
         Tender()
         Assert.Equal("XCHARGE.Button17", Seen(0))
-        Assert.Equal({"42|CC:****1111 Approval:"}, FormsCTestData.Rows("SELECT invoiceid, substr(payment, 1, 21) FROM Invoice"))
-        Assert.Equal({"X-Charge|MID7|shop1|15.00|42|Ann|1111|SUCCESS"}, FormsCTestData.Rows("SELECT Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, ErrorMessage FROM CCTransactionLog"))
+        Assert.Equal({"42|CC:****1111 Approval:"}, SharedTestData.Rows("SELECT invoiceid, substr(payment, 1, 21) FROM Invoice"))
+        Assert.Equal({"X-Charge|MID7|shop1|15.00|42|Ann|1111|SUCCESS"}, SharedTestData.Rows("SELECT Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, ErrorMessage FROM CCTransactionLog"))
     End Sub
 
     <Fact>
@@ -142,12 +142,12 @@ Public Class CardTests
         NewCardSale("X-Charge", "INSERT INTO XCharge (UserID, password, MerchantID, xcpath) VALUES ('shop1', '', 'MID7', '" & Application.StartupPath & "/XCharge.exe')")
         Press(Of RM.XCHARGE)("Button17")
         ' Once the processor has answered (the log has its row).
-        Press(Of RM.XCHARGE)("Button22", Function() FormsCTestData.Rows("SELECT 1 FROM CCTransactionLog").Count > 0)
+        Press(Of RM.XCHARGE)("Button22", Function() SharedTestData.Rows("SELECT 1 FROM CCTransactionLog").Count > 0)
         Tender()
         CloseXChargeWindows()
         Assert.Equal({"XCHARGE.Button17", "XCHARGE.Button22"}, Seen)
-        Assert.Empty(FormsCTestData.Rows("SELECT * FROM Invoice"))
-        Assert.Equal({"X-Charge|DECLINED"}, FormsCTestData.Rows("SELECT Integration, ErrorMessage FROM CCTransactionLog"))
+        Assert.Empty(SharedTestData.Rows("SELECT * FROM Invoice"))
+        Assert.Equal({"X-Charge|DECLINED"}, SharedTestData.Rows("SELECT Integration, ErrorMessage FROM CCTransactionLog"))
     End Sub
 
     <Fact>
@@ -156,10 +156,10 @@ Public Class CardTests
         Press(Of RM.MercuryPay)("Button17")
         Tender()
         Assert.Equal("MercuryPay.Button17", Seen(0))
-        Dim invoice = FormsCTestData.Rows("SELECT invoiceid, payment FROM Invoice")
+        Dim invoice = SharedTestData.Rows("SELECT invoiceid, payment FROM Invoice")
         Assert.Single(invoice)
         Assert.Matches("^42\|CC:\*\*\*\*1111 Auth:\d{6} Ref#:42 Rec#:\d+$", invoice(0))
-        Assert.Equal({"MercuryPay|MID7|shop1|15.00|42|Ann|1111|Approved"}, FormsCTestData.Rows("SELECT Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, ErrorCode FROM CCTransactionLog"))
+        Assert.Equal({"MercuryPay|MID7|shop1|15.00|42|Ann|1111|Approved"}, SharedTestData.Rows("SELECT Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, ErrorCode FROM CCTransactionLog"))
     End Sub
 
     ''' <summary>
@@ -181,8 +181,8 @@ Public Class CardTests
         Tender()
         Assert.StartsWith("PCCharge integration fee: UNPAID", unpaid)
         Assert.Contains("MsgBox:Information:You need to pay the integration fee," & vbNewLine & "before you can use the PCCharge integration to this software!", Seen)
-        Assert.Empty(FormsCTestData.Rows("SELECT * FROM Invoice"))
-        Assert.Empty(FormsCTestData.Rows("SELECT * FROM CCTransactionLog"))
+        Assert.Empty(SharedTestData.Rows("SELECT * FROM Invoice"))
+        Assert.Empty(SharedTestData.Rows("SELECT * FROM CCTransactionLog"))
     End Sub
 
     <Fact>
@@ -191,10 +191,10 @@ Public Class CardTests
         Press(Of RM.ChargeItPro)("Button17")
         Tender()
         Assert.Equal("ChargeItPro.Button17", Seen(0))
-        Dim invoice = FormsCTestData.Rows("SELECT invoiceid, payment FROM Invoice")
+        Dim invoice = SharedTestData.Rows("SELECT invoiceid, payment FROM Invoice")
         Assert.Single(invoice)
         Assert.Matches("^42\|CC:\*\*\*\*1111 Approval:\d{6} UniqueTransID:CIP\d{16}$", invoice(0))
-        Assert.Equal({"ChargeItPro|shop1|15.00|42|Ann|1111|APPROVED"}, FormsCTestData.Rows("SELECT Integration, UserID, Amount, Invoice, Employee, Last4Digits, ErrorCode FROM CCTransactionLog"))
+        Assert.Equal({"ChargeItPro|shop1|15.00|42|Ann|1111|APPROVED"}, SharedTestData.Rows("SELECT Integration, UserID, Amount, Invoice, Employee, Last4Digits, ErrorCode FROM CCTransactionLog"))
     End Sub
 
     <Fact>
@@ -203,10 +203,10 @@ Public Class CardTests
         Press(Of RM.MercuryPay2)("Button17")
         Tender()
         Assert.Equal("MercuryPay2.Button17", Seen(0))
-        Dim invoice = FormsCTestData.Rows("SELECT invoiceid, payment FROM Invoice")
+        Dim invoice = SharedTestData.Rows("SELECT invoiceid, payment FROM Invoice")
         Assert.Single(invoice)
         Assert.Matches("^42\|CC:\*\*\*\*1111 Auth:\d{6} Ref#:\d{16}$", invoice(0))
-        Assert.Equal({"MercuryPay2|T100|SN555|15.00|42|Ann|1111|Approved"}, FormsCTestData.Rows("SELECT Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, ErrorCode FROM CCTransactionLog"))
+        Assert.Equal({"MercuryPay2|T100|SN555|15.00|42|Ann|1111|Approved"}, SharedTestData.Rows("SELECT Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, ErrorCode FROM CCTransactionLog"))
     End Sub
 
     ''' <summary>
@@ -227,15 +227,15 @@ Public Class CardTests
         split.Text2.Text = "4"
         split.Text4.Text = "1"
         Press(Of RM.ChargeItPro)("Button17")
-        Press(Of RM.ChargeItPro)("Button17", Function() FormsCTestData.Rows("SELECT 1 FROM CCTransactionLog").Count = 1)
+        Press(Of RM.ChargeItPro)("Button17", Function() SharedTestData.Rows("SELECT 1 FROM CCTransactionLog").Count = 1)
         Deadline = Date.Now.AddSeconds(30)
         Clock.Start()
         split.Button1.PerformClick()
         Clock.Stop()
         Application.RaiseIdle(EventArgs.Empty)
         Assert.Equal({"ChargeItPro.Button17", "ChargeItPro.Button17"}, Seen.Where(Function(s) Not s.StartsWith("MsgBox:")))
-        Assert.Equal({"42|Multiple: CC:1111 CC:1111 |CC=10.00;CC=4.00;Cash=1.00;"}, FormsCTestData.Rows("SELECT invoiceid, payment, MultiPayAmnts FROM Invoice"))
-        Assert.Equal({"10|APPROVED", "4|APPROVED"}, FormsCTestData.Rows("SELECT Amount, ErrorCode FROM CCTransactionLog"))
+        Assert.Equal({"42|Multiple: CC:1111 CC:1111 |CC=10.00;CC=4.00;Cash=1.00;"}, SharedTestData.Rows("SELECT invoiceid, payment, MultiPayAmnts FROM Invoice"))
+        Assert.Equal({"10|APPROVED", "4|APPROVED"}, SharedTestData.Rows("SELECT Amount, ErrorCode FROM CCTransactionLog"))
     End Sub
 
     ''' <summary>A gift card issued for 20.00 in Gift Cards pays the 15.00 sale at TENDER.</summary>
@@ -243,14 +243,14 @@ Public Class CardTests
     Public Sub ChargeItPro_GiftCardIssuedInGiftCards_PaysAtTender()
         NewCardSale("ChargeItPro", "INSERT INTO ChargeItPro (UserID, password, Setup) VALUES ('gift1', 'pw1', '127.0.0.1')")
         Press(Of RM.ChargeItPro)("Button6")
-        Press(Of RM.ChargeItPro)("Button22", Function() FormsCTestData.Rows("SELECT 1 FROM CCTransactionLog").Count > 0)
+        Press(Of RM.ChargeItPro)("Button22", Function() SharedTestData.Rows("SELECT 1 FROM CCTransactionLog").Count > 0)
         GiftCards("20.00")
         Press(Of RM.ChargeItPro)("Button8")
         Tender()
         Assert.Equal({"ChargeItPro.Button6", "ChargeItPro.Button22", "ChargeItPro.Button8"}, Seen.Where(Function(s) Not s.StartsWith("MsgBox:")))
         Assert.Contains(Seen, Function(s) s.StartsWith("MsgBox:GiftSale:APPROVED") AndAlso s.EndsWith("Balance: 5.00"))
-        Assert.Matches("^42\|CC:\*\*\*\*5678 Approval:\d{6} UniqueTransID:CIP\d{16}$", FormsCTestData.Rows("SELECT invoiceid, payment FROM Invoice").Single())
-        Assert.Equal({"GiftAddValue|20.00|APPROVED", "GiftSale|15.00|APPROVED"}, FormsCTestData.Rows("SELECT TransactionType, Amount, ErrorCode FROM CCTransactionLog"))
+        Assert.Matches("^42\|CC:\*\*\*\*5678 Approval:\d{6} UniqueTransID:CIP\d{16}$", SharedTestData.Rows("SELECT invoiceid, payment FROM Invoice").Single())
+        Assert.Equal({"GiftAddValue|20.00|APPROVED", "GiftSale|15.00|APPROVED"}, SharedTestData.Rows("SELECT TransactionType, Amount, ErrorCode FROM CCTransactionLog"))
     End Sub
 
     ''' <summary>A gift card issued for 20.00 in Gift Cards pays the 15.00 sale at TENDER.</summary>
@@ -258,14 +258,14 @@ Public Class CardTests
     Public Sub Mercury2_GiftCardIssuedInGiftCards_PaysAtTender()
         NewCardSale("Mercury2", "INSERT INTO MercuryPay2 (TerminalID, TerminalSerial, ApiKey, ApiPassword) VALUES ('G100', 'SN555', 'key1', 'pw1')")
         Press(Of RM.MercuryPay2)("Button1")
-        Press(Of RM.MercuryPay2)("Button22", Function() FormsCTestData.Rows("SELECT 1 FROM CCTransactionLog").Count > 0)
+        Press(Of RM.MercuryPay2)("Button22", Function() SharedTestData.Rows("SELECT 1 FROM CCTransactionLog").Count > 0)
         GiftCards("20.00")
         Press(Of RM.MercuryPay2)("Button8")
         Tender()
         Assert.Equal({"MercuryPay2.Button1", "MercuryPay2.Button22", "MercuryPay2.Button8"}, Seen.Where(Function(s) Not s.StartsWith("MsgBox:")))
         Assert.Contains(Seen, Function(s) s.StartsWith("MsgBox:Approved:TranCode: GiftSale") AndAlso s.Contains("Balance: 5.00"))
-        Assert.Matches("^42\|CC:\*\*\*\*5678 Auth:\d{6} Ref#:\d{16}$", FormsCTestData.Rows("SELECT invoiceid, payment FROM Invoice").Single())
-        Assert.Equal({"GiftIssue|20.00|Approved", "GiftSale|15.00|Approved"}, FormsCTestData.Rows("SELECT TransactionType, Amount, ErrorCode FROM CCTransactionLog"))
+        Assert.Matches("^42\|CC:\*\*\*\*5678 Auth:\d{6} Ref#:\d{16}$", SharedTestData.Rows("SELECT invoiceid, payment FROM Invoice").Single())
+        Assert.Equal({"GiftIssue|20.00|Approved", "GiftSale|15.00|Approved"}, SharedTestData.Rows("SELECT TransactionType, Amount, ErrorCode FROM CCTransactionLog"))
     End Sub
 
     ''' <summary>MerchantWARE's terminal path (Genius): the request goes to CayGen beside the program.</summary>
@@ -275,40 +275,40 @@ Public Class CardTests
         Press(Of RM.MerchantWARE)("Button19")
         Tender()
         Assert.Equal("MerchantWARE.Button19", Seen(0))
-        Dim invoice = FormsCTestData.Rows("SELECT invoiceid, payment FROM Invoice")
+        Dim invoice = SharedTestData.Rows("SELECT invoiceid, payment FROM Invoice")
         Assert.Single(invoice)
         Assert.Matches("^42\|CC:\*\*\*\*1111 AuthCode:\d{6} RefNum:\d{10}$", invoice(0))
-        Assert.Single(FormsCTestData.Rows("SELECT * FROM CCTransactionLog"))
+        Assert.Single(SharedTestData.Rows("SELECT * FROM CCTransactionLog"))
     End Sub
 
     ''' <summary>Remove with a mistyped password deletes no PCCharge account, so it stays in the list.</summary>
     <Fact>
     Public Sub PCCharge_RemoveWithWrongPassword_KeepsTheAccountListed()
-        FormsCTestData.MakeDatabase()
-        FormsCTestData.Run("INSERT INTO PCCharge (UserID, password, IPaddress, port, processor, MerchantNum, swipetimeout, usbdevice, activated) VALUES ('shop1', 'pw1', '127.0.0.1', '31419', 'FDC', '4455667788', '120', '', '')")
+        SharedTestData.MakeDatabase()
+        SharedTestData.Run("INSERT INTO PCCharge (UserID, password, IPaddress, port, processor, MerchantNum, swipetimeout, usbdevice, activated) VALUES ('shop1', 'pw1', '127.0.0.1', '31419', 'FDC', '4455667788', '120', '', '')")
         RM.Module1.Refund = True
         Using f As New RM.PCCharge()
             f.Show()
             f.TextBox1.Text = "pw2"
-            FormsCTestData.Click(f.Command18)
+            SharedTestData.Click(f.Command18)
             Assert.Contains("shop1", f.Combo1.Items.Cast(Of String)())
         End Using
-        Assert.Equal({"shop1"}, FormsCTestData.Rows("SELECT UserID FROM PCCharge"))
+        Assert.Equal({"shop1"}, SharedTestData.Rows("SELECT UserID FROM PCCharge"))
     End Sub
 
     ''' <summary>Remove with a mistyped password deletes no Mercury account: it says so and keeps it listed.</summary>
     <Fact>
     Public Sub Mercury_RemoveWithWrongPassword_SaysSoAndKeepsTheAccountListed()
-        FormsCTestData.MakeDatabase()
-        FormsCTestData.Run("INSERT INTO MercuryPay (UserID, Password, MerchantID, SecureDevice, PADType, COMPort, NETePayHost, GIFTePayHost) VALUES ('shop1', 'pw1', 'MID7', 'EMV_VX805', 'VX805', '1', 'localhost', 'localhost')")
+        SharedTestData.MakeDatabase()
+        SharedTestData.Run("INSERT INTO MercuryPay (UserID, Password, MerchantID, SecureDevice, PADType, COMPort, NETePayHost, GIFTePayHost) VALUES ('shop1', 'pw1', 'MID7', 'EMV_VX805', 'VX805', '1', 'localhost', 'localhost')")
         RM.Module1.Refund = True
         Using f As New RM.MercuryPay()
             f.Show()
             f.TextBox1.Text = "pw2"
-            Assert.Equal({"Error"}, FormsCTestData.DialogsShownBy(Sub() FormsCTestData.Click(f.Button3)))
+            Assert.Equal({"Error"}, SharedTestData.DialogsShownBy(Sub() SharedTestData.Click(f.Button3)))
             Assert.Contains("shop1", f.Combo1.Items.Cast(Of String)())
         End Using
-        Assert.Equal({"shop1"}, FormsCTestData.Rows("SELECT UserID FROM MercuryPay"))
+        Assert.Equal({"shop1"}, SharedTestData.Rows("SELECT UserID FROM MercuryPay"))
     End Sub
 
     ''' <summary>Setup > Credit Card Processing Setup: the choice is kept in Setup and in CCProcessing.</summary>
@@ -326,7 +326,7 @@ Public Class CardTests
         f.Button1.PerformClick()
         Clock.Stop()
         Assert.Equal("Mercury2", RM.Module1.CCProcessing)
-        Assert.Equal({"Mercury2"}, FormsCTestData.Rows("SELECT CCProcessing FROM Setup"))
+        Assert.Equal({"Mercury2"}, SharedTestData.Rows("SELECT CCProcessing FROM Setup"))
     End Sub
 
 End Class

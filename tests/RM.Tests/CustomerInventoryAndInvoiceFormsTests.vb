@@ -14,9 +14,9 @@ Public Class CustomerInventoryAndInvoiceFormsTests
         For Each f As Form In New ArrayList(Application.OpenForms)
             f.Close()
         Next
-        FormsCTestData.MakeDatabase()
-        FormsCTestData.Run(sql)
-        RM.Module1.LogIn = FormsCTestData.Scalar("SELECT ManagerPass FROM Setup").ToString()
+        SharedTestData.MakeDatabase()
+        SharedTestData.Run(sql)
+        RM.Module1.LogIn = SharedTestData.Scalar("SELECT ManagerPass FROM Setup").ToString()
     End Sub
 
     Private Shared Function Centered(f As Form) As Boolean
@@ -31,7 +31,7 @@ Public Class CustomerInventoryAndInvoiceFormsTests
         Dim f = RM.My.MyProject.Forms.Form2
         Assert.True(f.Visible)
         Assert.Equal(CStr(Today), f.Text4.Text)
-        Assert.Equal(CLng(FormsCTestData.Scalar("SELECT COUNT(*) FROM Markup")), CLng(f.Combo1.Items.Count))
+        Assert.Equal(CLng(SharedTestData.Scalar("SELECT COUNT(*) FROM Markup")), CLng(f.Combo1.Items.Count))
     End Sub
 
     <Fact>
@@ -58,12 +58,12 @@ Public Class CustomerInventoryAndInvoiceFormsTests
         FreshStart("INSERT INTO Customer (CustomerID, FName, LName, email) VALUES (1, 'Ann', 'Lee', 'ann@x.com;'), (2, 'Bob', 'Lee', 'bob@y.com;ann@x.com;'), (3, 'Jo', 'Ray', 'joann@z.com;')")
         Using f As New RM.Form5()
             f.Combo1.Text = "ann@x.com"
-            FormsCTestData.Raise(f.Combo1, "OnLeave")
+            SharedTestData.Raise(f.Combo1, "OnLeave")
             Assert.Equal({"1", "Ann", "ann@x.com"}, {f.Text4.Text, f.Text1.Text, String.Join(",", f.Combo1.Items.Cast(Of Object))})
         End Using
         Using f As New RM.Form5()
             f.Combo1.Text = "ann@z.com"
-            FormsCTestData.Raise(f.Combo1, "OnLeave")
+            SharedTestData.Raise(f.Combo1, "OnLeave")
             Assert.Equal({"", ""}, {f.Text4.Text, f.Text1.Text})
         End Using
     End Sub
@@ -74,7 +74,7 @@ Public Class CustomerInventoryAndInvoiceFormsTests
         FreshStart("INSERT INTO Customer (CustomerID, FName, LName, MI, home) VALUES (1, 'Ann', 'Lee', 'A', '555-0101'), (2, 'Ann', 'Lee', 'B', '555-0202')")
         Using f As New RM.Form5()
             f.Text1.Text = "Ann" : f.Text2.Text = "Lee" : f.Text12.Text = "B"
-            FormsCTestData.DialogsShownBy(Sub() FormsCTestData.Raise(f.Text1, "OnLeave"))
+            SharedTestData.DialogsShownBy(Sub() SharedTestData.Raise(f.Text1, "OnLeave"))
             Assert.Equal({"2", "555-0202"}, {f.Text4.Text, f.Text3.Text})
         End Using
     End Sub
@@ -85,7 +85,7 @@ Public Class CustomerInventoryAndInvoiceFormsTests
         FreshStart("INSERT INTO Customer (CustomerID, FName, LName, State) VALUES (1, 'Ann', 'Lee', 'ca'), (2, 'Bob', 'Ray', 'California')")
         Using f As New RM.Form5()
             f.Text1.Text = "ann" : f.Text2.Text = "lee"
-            FormsCTestData.Raise(f.Text2, "OnLeave")
+            SharedTestData.Raise(f.Text2, "OnLeave")
             Assert.Equal({"1", "ca"}, {f.Text4.Text, f.Text13.Text})
         End Using
     End Sub
@@ -98,7 +98,7 @@ Public Class CustomerInventoryAndInvoiceFormsTests
             Using f As New RM.Form5()
                 Dim phone = If(useCell, f.Text5, f.Text3)
                 phone.Text = If(useCell, "555-0909", "555-0101")
-                FormsCTestData.Raise(phone, "OnLeave")
+                SharedTestData.Raise(phone, "OnLeave")
                 Assert.Equal({"1", "ann@x.com"}, {f.Text4.Text, f.Combo1.Text})
             End Using
         Next
@@ -110,7 +110,7 @@ Public Class CustomerInventoryAndInvoiceFormsTests
         FreshStart("INSERT INTO Customer (CustomerID, FName, LName, work, Address) VALUES (1, 'Ann', 'Lee', '555-0303', '1 Main St'), (2, 'Bob', 'Lee', '555-0303', 'none')")
         Using f As New RM.Form5()
             f.Text7.Text = "555-0303"
-            FormsCTestData.Raise(f.Text7, "OnLeave")
+            SharedTestData.Raise(f.Text7, "OnLeave")
             Assert.Equal({"1", "Ann", "1 Main St"}, {f.Text4.Text, f.Text1.Text, f.Text9.Text})
         End Using
     End Sub
@@ -156,10 +156,10 @@ Public Class CustomerInventoryAndInvoiceFormsTests
             dialogs.Press(Of RM.Form44)("Button9")
             dialogs.CloseMessage()
             dialogs.Clock.Start()
-            FormsCTestData.Click(f.Button19)
+            SharedTestData.Click(f.Button19)
             Assert.Equal({"MsgBox:Information"}, dialogs.Seen)
         End Using
-        Assert.Equal({"A1|Green apple|8"}, FormsCTestData.Rows("SELECT ItemID, ItemDescription, Stock FROM Inventory"))
+        Assert.Equal({"A1|Green apple|8"}, SharedTestData.Rows("SELECT ItemID, ItemDescription, Stock FROM Inventory"))
     End Sub
 
     ''' <summary>
@@ -188,12 +188,12 @@ Public Class CustomerInventoryAndInvoiceFormsTests
             dialogs.Press(Of RM.GeneralWindow)("Button7")
             dialogs.CloseMessage()
             dialogs.Clock.Start()
-            FormsCTestData.Click(f.Button18)
+            SharedTestData.Click(f.Button18)
             Assert.Equal({"MsgBox:Information"}, dialogs.Seen)
         End Using
-        Assert.Equal({"PIE|Apple pie|2|50|FOOD|ACME|10"}, FormsCTestData.Rows("SELECT ItemID, ItemDescription, SupplyPrice, markup, Class, SupplierID, Stock FROM Inventory WHERE ItemID = 'PIE'"))
-        Assert.Equal({"PIE|FLOUR|0.5"}, FormsCTestData.Rows("SELECT * FROM RecipeDeductions"))
-        Assert.Equal({"FOOD|8"}, FormsCTestData.Rows("SELECT Class, Tax FROM Markup"))
+        Assert.Equal({"PIE|Apple pie|2|50|FOOD|ACME|10"}, SharedTestData.Rows("SELECT ItemID, ItemDescription, SupplyPrice, markup, Class, SupplierID, Stock FROM Inventory WHERE ItemID = 'PIE'"))
+        Assert.Equal({"PIE|FLOUR|0.5"}, SharedTestData.Rows("SELECT * FROM RecipeDeductions"))
+        Assert.Equal({"FOOD|8"}, SharedTestData.Rows("SELECT Class, Tax FROM Markup"))
     End Sub
 
     ''' <summary>
@@ -209,10 +209,10 @@ Public Class CustomerInventoryAndInvoiceFormsTests
             dialogs.Type(Of RM.Form43)("acme")
             dialogs.Press(Of RM.Form44)("Button9")
             dialogs.Clock.Start()
-            FormsCTestData.Click(f.Button8)
+            SharedTestData.Click(f.Button8)
         End Using
-        Assert.Equal({"ACME"}, FormsCTestData.Rows("SELECT supplierid FROM Supplier"))
-        Assert.Equal({"ACME"}, FormsCTestData.Rows("SELECT SupplierID FROM Inventory"))
+        Assert.Equal({"ACME"}, SharedTestData.Rows("SELECT supplierid FROM Supplier"))
+        Assert.Equal({"ACME"}, SharedTestData.Rows("SELECT SupplierID FROM Inventory"))
     End Sub
 
     Private Shared ReadOnly Sale As String() = {
@@ -253,8 +253,8 @@ Public Class CustomerInventoryAndInvoiceFormsTests
         f.Button25_Click(Nothing, EventArgs.Empty)
         f.DataGridView1.Rows(0).Selected = True
         f.DataGridView1.Rows(1).Selected = True
-        FormsCTestData.Click(f.Button4)
-        Assert.Equal({"1|B2", "2|B2", "3|A1", "4|A1"}, FormsCTestData.Rows("SELECT LineID, ItemID FROM [Cross] WHERE InvoiceID = 5 ORDER BY LineID, ItemID"))
+        SharedTestData.Click(f.Button4)
+        Assert.Equal({"1|B2", "2|B2", "3|A1", "4|A1"}, SharedTestData.Rows("SELECT LineID, ItemID FROM [Cross] WHERE InvoiceID = 5 ORDER BY LineID, ItemID"))
     End Sub
 
     ''' <summary>
@@ -300,13 +300,13 @@ Public Class CustomerInventoryAndInvoiceFormsTests
         RM.My.MyProject.Forms.Form1.ci_Click(Nothing, EventArgs.Empty)
         Dim f = RM.My.MyProject.Forms.Form21
         Assert.True(f.Visible)
-        Dim newId = CLng(FormsCTestData.Scalar("SELECT CustNum FROM Setup")) + 1
+        Dim newId = CLng(SharedTestData.Scalar("SELECT CustNum FROM Setup")) + 1
         f.Text1.Text = "Bob"
         f.Text2.Text = "Ray"
         f.Text3.Text = "555-0199"
         f.Button20_Click(Nothing, EventArgs.Empty)
-        Assert.Equal(newId, CLng(FormsCTestData.Scalar("SELECT customerid FROM Customer WHERE home = '555-0199' AND FName = 'Bob' AND Lname = 'Ray'")))
-        Assert.Equal(newId, CLng(FormsCTestData.Scalar("SELECT CustNum FROM Setup")))
+        Assert.Equal(newId, CLng(SharedTestData.Scalar("SELECT customerid FROM Customer WHERE home = '555-0199' AND FName = 'Bob' AND Lname = 'Ray'")))
+        Assert.Equal(newId, CLng(SharedTestData.Scalar("SELECT CustNum FROM Setup")))
         Dim clearAll = GetType(RM.Form21).GetMethod("Button17_Click", BindingFlags.Instance Or BindingFlags.NonPublic)
         clearAll.Invoke(f, {Nothing, EventArgs.Empty})
         Assert.Equal("", f.Text4.Text)
@@ -323,7 +323,7 @@ Public Class CustomerInventoryAndInvoiceFormsTests
         RM.My.MyProject.Forms.Form1.ci_Click(Nothing, EventArgs.Empty)
         Dim f = RM.My.MyProject.Forms.Form21
         f.Text1.Text = "Ann" : f.Text2.Text = "Lee" : f.Text12.Text = "B"
-        FormsCTestData.DialogsShownBy(Sub() f.Text2_Leave(Nothing, EventArgs.Empty))
+        SharedTestData.DialogsShownBy(Sub() f.Text2_Leave(Nothing, EventArgs.Empty))
         Assert.Equal({"2", "555-0202"}, {f.Text4.Text, f.Text3.Text})
     End Sub
 
@@ -346,7 +346,7 @@ Public Class CustomerInventoryAndInvoiceFormsTests
     Public Sub Form21_MergeProfiles_FoldsTheNewerIntoTheOlder()
         FreshStart("INSERT INTO Customer (CustomerID, FName, LName, cell, email, home) VALUES (1, 'Ann', 'Lee', '555-0101', 'ann@old.com;', 'none'), (2, 'Ann', 'Lee', '555-0202', 'ann@new.com;', '555-0303')")
         MergeProfiles1Into2()
-        Assert.Equal({"1|555-0303|555-0202|ann@new.com;ann@old.com;|555-0101"}, FormsCTestData.Rows("SELECT CustomerID, home, cell, email, comment2 FROM Customer WHERE CustomerID > 0"))
+        Assert.Equal({"1|555-0303|555-0202|ann@new.com;ann@old.com;|555-0101"}, SharedTestData.Rows("SELECT CustomerID, home, cell, email, comment2 FROM Customer WHERE CustomerID > 0"))
     End Sub
 
     ''' <summary>
@@ -356,7 +356,7 @@ Public Class CustomerInventoryAndInvoiceFormsTests
     Public Sub Form21_MergeProfiles_WithNoOlderProfile_KeepsTheNewer()
         FreshStart("INSERT INTO Customer (CustomerID, FName, LName, cell, email, home) VALUES (2, 'Ann', 'Lee', '555-0202', 'ann@new.com;', '555-0303')")
         MergeProfiles1Into2()
-        Assert.Equal({"2|Ann|Lee|555-0202"}, FormsCTestData.Rows("SELECT CustomerID, FName, LName, cell FROM Customer WHERE CustomerID > 0"))
+        Assert.Equal({"2|Ann|Lee|555-0202"}, SharedTestData.Rows("SELECT CustomerID, FName, LName, cell FROM Customer WHERE CustomerID > 0"))
     End Sub
 
     ''' <summary>Customer Info, Merge Profiles, Yes: older id 1, newer id 2.</summary>
@@ -367,7 +367,7 @@ Public Class CustomerInventoryAndInvoiceFormsTests
             dialogs.Type(Of RM.Form43)("1")
             dialogs.Type(Of RM.Form43)("2")
             dialogs.Clock.Start()
-            FormsCTestData.Click(RM.My.MyProject.Forms.Form21.Button2)
+            SharedTestData.Click(RM.My.MyProject.Forms.Form21.Button2)
         End Using
     End Sub
 
@@ -427,10 +427,10 @@ Public Class CustomerInventoryAndInvoiceFormsTests
         Dim f = RM.My.MyProject.Forms.Form56
         f.Show()
         f.Combo1.Text = "b@x.com"
-        FormsCTestData.Raise(f.Combo1, "OnLeave")
+        SharedTestData.Raise(f.Combo1, "OnLeave")
         Assert.Equal("", f.Text4.Text)
         f.Combo1.Text = "bob@x.com"
-        FormsCTestData.Raise(f.Combo1, "OnLeave")
+        SharedTestData.Raise(f.Combo1, "OnLeave")
         Assert.Equal("7", f.Text4.Text)
     End Sub
 

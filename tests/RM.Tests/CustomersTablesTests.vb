@@ -11,7 +11,7 @@ Public Class CustomersTablesTests
     Private ReadOnly Main As RM.Form1 = SaleScreenTestData.Start(Dialogs)
 
     Public Sub New()
-        FormsCTestData.Run("INSERT INTO Inventory (ItemID, ItemDescription, SupplyPrice, markup, Class, Stock, dtq) VALUES ('COKE', 'Coca Cola', 0.5, 100, 'DRINKS', 10, 0), ('BURGER', 'Cheese burger', 2, 150, 'FOOD', 10, 0)",
+        SharedTestData.Run("INSERT INTO Inventory (ItemID, ItemDescription, SupplyPrice, markup, Class, Stock, dtq) VALUES ('COKE', 'Coca Cola', 0.5, 100, 'DRINKS', 10, 0), ('BURGER', 'Cheese burger', 2, 150, 'FOOD', 10, 0)",
                            "INSERT INTO Markup (Class, Tax, Tax2) VALUES ('DRINKS', 0, 0), ('FOOD', 0, 0)",
                            "UPDATE Floor SET t1 = '1', t2 = '2'")
     End Sub
@@ -39,7 +39,7 @@ Public Class CustomersTablesTests
     ''' </summary>
     <Fact>
     Public Sub CustomerDetailsAtTheSale_SaveKeepsTheCustomerWithTheSale_AndTheChangeIsShown()
-        FormsCTestData.Run("UPDATE Setup SET custinfo = 1")
+        SharedTestData.Run("UPDATE Setup SET custinfo = 1")
         Ring("COKE", "2")
         Dialogs.Type(Of RM.CashCollection)("5")
         Dialogs.Answers.Enqueue(Function(f)
@@ -51,11 +51,11 @@ Public Class CustomersTablesTests
                                 End Function)
         Dialogs.CloseMessage()
 
-        FormsCTestData.Click(Main.Button10)
+        SharedTestData.Click(Main.Button10)
 
-        Dim id = CLng(FormsCTestData.Scalar("SELECT customerid FROM Customer WHERE FName = 'Tom' AND Lname = 'Brown' AND home = '555-0303'"))
-        Assert.Equal(id, CLng(FormsCTestData.Scalar("SELECT CustNum FROM Setup")))
-        Assert.Equal(id, CLng(FormsCTestData.Scalar("SELECT CustomerID FROM [Cross] WHERE ItemID = 'COKE' AND Qty = 2")))
+        Dim id = CLng(SharedTestData.Scalar("SELECT customerid FROM Customer WHERE FName = 'Tom' AND Lname = 'Brown' AND home = '555-0303'"))
+        Assert.Equal(id, CLng(SharedTestData.Scalar("SELECT CustNum FROM Setup")))
+        Assert.Equal(id, CLng(SharedTestData.Scalar("SELECT CustomerID FROM [Cross] WHERE ItemID = 'COKE' AND Qty = 2")))
         Assert.Contains("MsgBox:Thank you!", Dialogs.Seen)
     End Sub
 
@@ -65,27 +65,27 @@ Public Class CustomersTablesTests
     ''' </summary>
     <Fact>
     Public Sub TableOrder_PlacedThenTendered_IsSoldAndFreesTheTable()
-        FormsCTestData.Run("UPDATE Setup SET custinfo = 0")
-        FormsCTestData.Click(Main.Button4)
+        SharedTestData.Run("UPDATE Setup SET custinfo = 0")
+        SharedTestData.Click(Main.Button4)
         Assert.Equal(New Size(1016, 635), RM.My.MyProject.Forms.Form51.ClientSize)
-        FormsCTestData.Click(RM.My.MyProject.Forms.Form51.Label1)
+        SharedTestData.Click(RM.My.MyProject.Forms.Form51.Label1)
         Dim table = RM.My.MyProject.Forms.Form53
         Assert.Equal("1", table.Text3.Text)
         Order(table, "COKE", "2")
         Order(table, "BURGER", "2")
-        FormsCTestData.Click(table.Button2)
-        Assert.Equal(2L, FormsCTestData.Scalar("SELECT COUNT(*) FROM TableGrid WHERE tablename = '1' AND qty = 2"))
+        SharedTestData.Click(table.Button2)
+        Assert.Equal(2L, SharedTestData.Scalar("SELECT COUNT(*) FROM TableGrid WHERE tablename = '1' AND qty = 2"))
 
-        FormsCTestData.Click(table.Button10)
+        SharedTestData.Click(table.Button10)
         Assert.Equal(2, Main.DataGridView1.RowCount)
         Dialogs.Type(Of RM.CashCollection)("20")
         Dialogs.CloseMessage()
-        FormsCTestData.Click(Main.Button10)
+        SharedTestData.Click(Main.Button10)
 
         Assert.Contains("MsgBox:Thank you!", Dialogs.Seen)
-        Assert.Equal(0L, FormsCTestData.Scalar("SELECT COUNT(*) FROM TableGrid"))
-        Assert.Equal(2L, FormsCTestData.Scalar("SELECT COUNT(*) FROM [Cross] WHERE Qty = 2"))
-        Assert.Equal(8L, FormsCTestData.Scalar("SELECT Stock FROM Inventory WHERE ItemID = 'BURGER'"))
+        Assert.Equal(0L, SharedTestData.Scalar("SELECT COUNT(*) FROM TableGrid"))
+        Assert.Equal(2L, SharedTestData.Scalar("SELECT COUNT(*) FROM [Cross] WHERE Qty = 2"))
+        Assert.Equal(8L, SharedTestData.Scalar("SELECT Stock FROM Inventory WHERE ItemID = 'BURGER'"))
     End Sub
 
     ''' <summary>
@@ -101,11 +101,11 @@ Public Class CustomersTablesTests
         floor.Check55.CheckState = CheckState.Checked
         Dialogs.CloseMessage()
 
-        FormsCTestData.Click(floor.Button18)
+        SharedTestData.Click(floor.Button18)
 
         Assert.Equal("Window", floor.Check3.Text)
-        Assert.Equal({"none", "none", "Window", "b1", "b13"}, {FormsCTestData.Scalar("SELECT t1 FROM Floor"), FormsCTestData.Scalar("SELECT t2 FROM Floor"),
-                     FormsCTestData.Scalar("SELECT t3 FROM Floor"), FormsCTestData.Scalar("SELECT b1 FROM Floor"), FormsCTestData.Scalar("SELECT b13 FROM Floor")})
+        Assert.Equal({"none", "none", "Window", "b1", "b13"}, {SharedTestData.Scalar("SELECT t1 FROM Floor"), SharedTestData.Scalar("SELECT t2 FROM Floor"),
+                     SharedTestData.Scalar("SELECT t3 FROM Floor"), SharedTestData.Scalar("SELECT b1 FROM Floor"), SharedTestData.Scalar("SELECT b13 FROM Floor")})
     End Sub
 
     ''' <summary>
@@ -114,23 +114,23 @@ Public Class CustomersTablesTests
     ''' </summary>
     <Fact>
     Public Sub MoreOrders_ATablesNameIsRefused_AnotherOpensItsOrder()
-        FormsCTestData.Click(Main.Button4)
-        FormsCTestData.Click(RM.My.MyProject.Forms.Form51.Button3)
+        SharedTestData.Click(Main.Button4)
+        SharedTestData.Click(RM.My.MyProject.Forms.Form51.Button3)
         Dim more = RM.My.MyProject.Forms.Form39
         more.Text1.Text = "2"
         Dialogs.CloseMessage()
-        FormsCTestData.Click(more.Button4)
+        SharedTestData.Click(more.Button4)
         Assert.Equal({"MsgBox:Name Conflict Error"}, Dialogs.Seen)
         Assert.False(RM.My.MyProject.Forms.Form53.Visible)
 
         more.Text1.Text = "SMITH"
-        FormsCTestData.Click(more.Button4)
+        SharedTestData.Click(more.Button4)
         Dim table = RM.My.MyProject.Forms.Form53
         Assert.True(table.Visible)
         Assert.Equal("SMITH", table.Text3.Text)
         Order(table, "COKE", "1")
-        FormsCTestData.Click(table.Button2)
-        FormsCTestData.Click(RM.My.MyProject.Forms.Form51.Button3)
+        SharedTestData.Click(table.Button2)
+        SharedTestData.Click(RM.My.MyProject.Forms.Form51.Button3)
         Assert.Contains("SMITH", RM.My.MyProject.Forms.Form39.List1.Items.Cast(Of Object).Select(Function(i) i.ToString()))
     End Sub
 
@@ -140,26 +140,26 @@ Public Class CustomersTablesTests
     ''' </summary>
     <Fact>
     Public Sub PickupOrder_ByPhone_FindsTheCustomerAndOpensAPickupOrder()
-        FormsCTestData.Run("INSERT INTO Customer (customerid, FName, Lname, home) VALUES (7, 'John', 'Smith', '555-0101')")
-        FormsCTestData.Click(Main.Button3)
+        SharedTestData.Run("INSERT INTO Customer (customerid, FName, Lname, home) VALUES (7, 'John', 'Smith', '555-0101')")
+        SharedTestData.Click(Main.Button3)
         Dim pickup = RM.My.MyProject.Forms.Form55
         Assert.Equal(New Size(308, 410), pickup.ClientSize)
-        FormsCTestData.Click(pickup.ImgUnOpt2)
+        SharedTestData.Click(pickup.ImgUnOpt2)
         pickup.Text3.Text = "555-0101"
-        FormsCTestData.Click(pickup.Button3)
+        SharedTestData.Click(pickup.Button3)
 
         Dim details = RM.My.MyProject.Forms.Form56
         Assert.True(details.Visible)
         Assert.Equal({"PICKUP", "7", "John"}, {details.DeliveryOrPickup, details.Text4.Text, details.Text1.Text})
-        FormsCTestData.Click(details.Button17)
+        SharedTestData.Click(details.Button17)
         Dim table = RM.My.MyProject.Forms.Form53
         Assert.Equal({"555-0101", "PICKUP"}, {table.Text3.Text, table.Label10.Text})
     End Sub
 
     ''' <summary>The order screen of table 1, opened from the Floor Table View.</summary>
     Private Function OpenTable() As RM.Form53
-        FormsCTestData.Click(Main.Button4)
-        FormsCTestData.Click(RM.My.MyProject.Forms.Form51.Label1)
+        SharedTestData.Click(Main.Button4)
+        SharedTestData.Click(RM.My.MyProject.Forms.Form51.Label1)
         Return RM.My.MyProject.Forms.Form53
     End Function
 
@@ -182,32 +182,32 @@ Public Class CustomersTablesTests
     ''' </summary>
     <Fact>
     Public Sub TableOrder_ViewWithAnItemGoneFromInventory_KeepsTheListsScrolledTogether()
-        FormsCTestData.Run("INSERT INTO TableGrid (tablename, itemno, qty, ItemID, waiter) VALUES ('1', 1, 1, 'GONE', '7')")
+        SharedTestData.Run("INSERT INTO TableGrid (tablename, itemno, qty, ItemID, waiter) VALUES ('1', 1, 1, 'GONE', '7')")
         Dim table = OpenTable()
-        FormsCTestData.Click(table.Button4)
-        Assert.Equal(0L, FormsCTestData.Scalar("SELECT COUNT(*) FROM TableGrid"))
+        SharedTestData.Click(table.Button4)
+        Assert.Equal(0L, SharedTestData.Scalar("SELECT COUNT(*) FROM TableGrid"))
         Assert.True(table.Timer1.Enabled)
     End Sub
 
     ''' <summary>Cancel Line with a number past the viewed order's lines cancels nothing.</summary>
     <Fact>
     Public Sub TableOrder_CancelALineNumberPastTheOrder_CancelsNothing()
-        FormsCTestData.Run("INSERT INTO TableGrid (tablename, itemno, qty, ItemID, waiter) VALUES ('1', 1, 2, 'COKE', '7'), ('1', 2, 1, 'BURGER', '7')")
+        SharedTestData.Run("INSERT INTO TableGrid (tablename, itemno, qty, ItemID, waiter) VALUES ('1', 1, 2, 'COKE', '7'), ('1', 2, 1, 'BURGER', '7')")
         Dim table = OpenTable()
-        FormsCTestData.Click(table.Button4)
+        SharedTestData.Click(table.Button4)
         table.Text2.Text = "3"
-        FormsCTestData.Click(table.Button28)
+        SharedTestData.Click(table.Button28)
         Assert.Equal({"1", "2"}, Items(table.List1))
-        Assert.Equal(2L, FormsCTestData.Scalar("SELECT COUNT(*) FROM TableGrid"))
-        Assert.Equal(0L, FormsCTestData.Scalar("SELECT COUNT(*) FROM DeletedOrders"))
+        Assert.Equal(2L, SharedTestData.Scalar("SELECT COUNT(*) FROM TableGrid"))
+        Assert.Equal(0L, SharedTestData.Scalar("SELECT COUNT(*) FROM DeletedOrders"))
     End Sub
 
     ''' <summary>Next page of sub-menus keeps the page when only unnamed (none) buttons follow.</summary>
     <Fact>
     Public Sub TableOrder_NextSubMenuPageOfOnlyUnnamedButtons_KeepsThePage()
-        FormsCTestData.Run("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('A', 1), ('B', 2), ('C', 3), ('D', 4), ('E', 5), ('F', 6), ('G', 7), ('H', 8), ('none', 9)")
+        SharedTestData.Run("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('A', 1), ('B', 2), ('C', 3), ('D', 4), ('E', 5), ('F', 6), ('G', 7), ('H', 8), ('none', 9)")
         Dim table = OpenTable()
-        FormsCTestData.Click(table.Button16)
+        SharedTestData.Click(table.Button16)
         Assert.Equal({"A", "H"}, {table.Button17.Text, table.Button24.Text})
         Assert.True(table.Button17.Visible And table.Button24.Visible)
     End Sub
@@ -223,8 +223,8 @@ Public Class CustomersTablesTests
         ' Each modifier entered on the order is then not found in inventory: No to adding it.
         Dialogs.Press(Of RM.Form44)("Button7")
         Dialogs.Press(Of RM.Form44)("Button7")
-        FormsCTestData.Click(table.Button29)
-        Assert.Equal({"- candle|CUSTOM", "- cream|CUSTOM"}, FormsCTestData.Rows("SELECT Modifier, Menu FROM Modifiers ORDER BY Modifier"))
+        SharedTestData.Click(table.Button29)
+        Assert.Equal({"- candle|CUSTOM", "- cream|CUSTOM"}, SharedTestData.Rows("SELECT Modifier, Menu FROM Modifiers ORDER BY Modifier"))
     End Sub
 
 End Class
@@ -249,7 +249,7 @@ Friend Module SaleScreenTestData
         Dim main = RM.My.MyProject.Forms.Form1
         LoginPrompt = Nothing
         If Not main.Visible Then
-            FormsCTestData.MakeDatabase()
+            SharedTestData.MakeDatabase()
             dialogs.Press(Of RM.Form11)("Button2")
             dialogs.Press(Of RM.Form44)("Button7")
             dialogs.Press(Of RM.Form61)("Button3")
@@ -257,10 +257,10 @@ Friend Module SaleScreenTestData
             main.Show()
             LoginPrompt = dialogs.Seen.FirstOrDefault()
         End If
-        FormsCTestData.MakeDatabase()
-        FormsCTestData.Run(sql)
-        FormsCTestData.Click(main.Button7)
-        FormsCTestData.Click(main.ImgUnOpt1)
+        SharedTestData.MakeDatabase()
+        SharedTestData.Run(sql)
+        SharedTestData.Click(main.Button7)
+        SharedTestData.Click(main.ImgUnOpt1)
         RM.Module1.printeroff = True
         dialogs.Seen.Clear()
         Return main

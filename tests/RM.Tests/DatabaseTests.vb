@@ -33,7 +33,7 @@ Public Class DatabaseTests
     ''' </summary>
     <Fact>
     Public Sub SchemaFile_UpgradeLadderAndRepair_BringItBackToItself()
-        FormsCTestData.MakePlainDatabase()
+        SharedTestData.MakePlainDatabase()
         Dim schema As List(Of String)
         ' The first start encrypts the plain file (Form1_Load); the ladder's connections carry the key.
         Using cn As New SQLiteConnection("Data Source=" & DbFile)
@@ -45,7 +45,7 @@ Public Class DatabaseTests
 
         Dim main As New RM.Form1()
         Dim steps = {"2333", "2335", "2336", "2337", "2338", "2341", "2342", "2344", "2347", "23481", "23483", "2349", "235", "2352", "2353", "2358"}
-        Dim shown = FormsCTestData.DialogsShownBy(Sub()
+        Dim shown = SharedTestData.DialogsShownBy(Sub()
                                                       For Each s In steps
                                                           GetType(RM.Form1).GetMethod("ExecuteUpgradeDB" & s, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main, Nothing)
                                                       Next
@@ -69,14 +69,14 @@ Public Class DatabaseTests
     ''' </summary>
     <Fact>
     Public Sub Upgrade2347_AMarkupCopyThatFails_KeepsTheOldTaxClasses()
-        FormsCTestData.MakePlainDatabase()
+        SharedTestData.MakePlainDatabase()
         Using cn As New SQLiteConnection("Data Source=" & DbFile)
             cn.Open()
             Call New SQLiteCommand("DROP TABLE Markup; CREATE TABLE Markup (Class text, Tax real, Tax2 real); INSERT INTO Markup VALUES ('FOOD', 8, 0), ('FOOD', 8, 0)", cn).ExecuteNonQuery()
             cn.ChangePassword("rm321")
         End Using
         Dim main As New RM.Form1()
-        FormsCTestData.DialogsShownBy(Sub() GetType(RM.Form1).GetMethod("ExecuteUpgradeDB2347", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main, Nothing))
+        SharedTestData.DialogsShownBy(Sub() GetType(RM.Form1).GetMethod("ExecuteUpgradeDB2347", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main, Nothing))
         Using cn As New SQLiteConnection("Data Source=" & DbFile & ";Password=rm321")
             cn.Open()
             Assert.Equal(2L, New SQLiteCommand("SELECT COUNT(*) FROM MarkupOld WHERE Class = 'FOOD'", cn).ExecuteScalar())
@@ -86,11 +86,11 @@ Public Class DatabaseTests
     ''' <summary>The 2.337 rebuild of Cross keeps a sold line whose item is no longer in inventory.</summary>
     <Fact>
     Public Sub Upgrade2337_KeepsInvoiceLinesOfItemsGoneFromInventory()
-        FormsCTestData.MakeDatabase()
-        FormsCTestData.Run("INSERT INTO Inventory (ItemID, SupplyPrice) VALUES ('APL1', 2)",
+        SharedTestData.MakeDatabase()
+        SharedTestData.Run("INSERT INTO Inventory (ItemID, SupplyPrice) VALUES ('APL1', 2)",
                            "INSERT INTO [Cross] (InvoiceID, LineID, ItemID, Price, Qty) VALUES (1, 1, 'APL1', 3, 1), (1, 2, 'GONE', 5, 1)")
         GetType(RM.Form1).GetMethod("ExecuteUpgradeDB2337", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(New RM.Form1(), Nothing)
-        Assert.Equal({"1|APL1|2|3", "2|GONE|0|5"}, FormsCTestData.Rows("SELECT LineID, ItemID, Supply, Price FROM [Cross] ORDER BY LineID"))
+        Assert.Equal({"1|APL1|2|3", "2|GONE|0|5"}, SharedTestData.Rows("SELECT LineID, ItemID, Supply, Price FROM [Cross] ORDER BY LineID"))
     End Sub
 
     ''' <summary>
@@ -99,7 +99,7 @@ Public Class DatabaseTests
     ''' </summary>
     <Fact>
     Public Sub Upgrade2356_ItemListedTwice_KeepsItsRows()
-        FormsCTestData.MakePlainDatabase()
+        SharedTestData.MakePlainDatabase()
         Using cn As New SQLiteConnection("Data Source=" & DbFile)
             cn.Open()
             For Each q In {"UPDATE Setup SET dbver = '2.352'", "INSERT INTO Inventory (ItemID, ItemDescription) VALUES ('A1', 'Apple')",
@@ -123,7 +123,7 @@ Public Class DatabaseTests
     ''' </summary>
     <Fact>
     Public Sub Repair_DeletedOrderWithoutEmployee_StaysInTheLog()
-        FormsCTestData.MakeDatabase()
+        SharedTestData.MakeDatabase()
         Using cn As New SQLiteConnection("Data Source=" & DbFile & ";Password=rm321")
             cn.Open()
             For Each q In {"UPDATE Setup SET dbver = '2.3483'", "DROP TABLE DeletedOrders",
@@ -133,7 +133,7 @@ Public Class DatabaseTests
             Next
         End Using
         Dim main As New RM.Form1()
-        Dim shown = FormsCTestData.DialogsShownBy(Sub() main.RepairDatabase())
+        Dim shown = SharedTestData.DialogsShownBy(Sub() main.RepairDatabase())
         Assert.Equal({"Database Repair"}, shown)
         Using cn As New SQLiteConnection("Data Source=" & DbFile & ";Password=rm321")
             cn.Open()

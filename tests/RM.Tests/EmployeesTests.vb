@@ -9,10 +9,10 @@ Public Class EmployeesTests
             f.Show()
             Assert.InRange(f.Left - (Screen.PrimaryScreen.Bounds.Width - f.Width) \ 2, -1, 1)
             Assert.True(f.ImgUnChk5.Visible)
-            FormsCTestData.Click(f.ImgUnChk5)
+            SharedTestData.Click(f.ImgUnChk5)
             Assert.True(f.ImgChk5.Visible)
             Assert.False(f.ImgUnChk5.Visible)
-            FormsCTestData.Click(f.ImgChk5)
+            SharedTestData.Click(f.ImgChk5)
             Assert.False(f.ImgChk5.Visible)
             Assert.True(f.ImgUnChk5.Visible)
         End Using

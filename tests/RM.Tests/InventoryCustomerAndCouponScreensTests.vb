@@ -13,12 +13,12 @@ Public Class InventoryCustomerAndCouponScreensTests
     ''' and the row an item deleted in Edit Inventory leaves (renamed DELETED ITEM, its stock kept).
     ''' </summary>
     Private Shared Sub FreshDatabase()
-        FormsCTestData.MakeDatabase()
-        FormsCTestData.Run("INSERT INTO Inventory (ItemID, ItemDescription, SupplyPrice, markup, Class, Stock, Lsa, lsan, dtq) VALUES " &
+        SharedTestData.MakeDatabase()
+        SharedTestData.Run("INSERT INTO Inventory (ItemID, ItemDescription, SupplyPrice, markup, Class, Stock, Lsa, lsan, dtq) VALUES " &
                            "('COKE', 'Coca Cola can', 0.5, 100, 'DRINKS', 4, 1, 10, 0), ('BURGER', 'Cheese burger', 2, 150, 'FOOD', 20, 0, 50, 0), " &
                            "('FRIES', 'French fries', 1, 200, 'FOOD', 5, 1, 5, 0), ('WATER', 'Water bottle', 0.25, 300, 'DRINKS', 30, 1, 5, 0), ('TIP', 'Tip', 0, 0, 'TIP', 0, 0, 0, 1), " &
                            "('DELETED ITEM', 'DELETED ITEM', 1, 100, 'DRINKS', 48, 0, 0, 0)")
-        FormsCTestData.Run("INSERT INTO Markup (Class, Tax, Tax2) VALUES ('DRINKS', 0, 0), ('FOOD', 0, 0)")
+        SharedTestData.Run("INSERT INTO Markup (Class, Tax, Tax2) VALUES ('DRINKS', 0, 0), ('FOOD', 0, 0)")
         RM.Module1.Decimals1 = 2
         RM.Module1.sign = "$"
         RM.Module1.LogIn = "123"
@@ -77,7 +77,7 @@ Public Class InventoryCustomerAndCouponScreensTests
     <Fact>
     Public Sub BrowseCustomers_ListsTheCustomerTableToTheManager()
         FreshDatabase()
-        FormsCTestData.Run("INSERT INTO Customer (CustomerID, FName, LName) VALUES (7, 'Mary', 'Jones')")
+        SharedTestData.Run("INSERT INTO Customer (CustomerID, FName, LName) VALUES (7, 'Mary', 'Jones')")
         Using main As New RM.Form1()
             main.bcd_Click(Nothing, EventArgs.Empty)
         End Using
@@ -163,15 +163,15 @@ Public Class InventoryCustomerAndCouponScreensTests
             IO.File.Delete(file)
         End Try
         Assert.Equal({"COKE|Coke can|0.6|100|DRINKS|12|False", "TEA|Iced tea|0.4|150|none|24|False"},
-                     FormsCTestData.Rows("SELECT ItemID, ItemDescription, SupplyPrice, markup, Class, Stock, dtq FROM Inventory WHERE ItemID IN ('COKE', 'TEA', 'NEVER') ORDER BY ItemID"))
+                     SharedTestData.Rows("SELECT ItemID, ItemDescription, SupplyPrice, markup, Class, Stock, dtq FROM Inventory WHERE ItemID IN ('COKE', 'TEA', 'NEVER') ORDER BY ItemID"))
         ' The sale screen reads each item's class from Markup: the new class gets its row.
-        Assert.Equal({"DRINKS", "FOOD", "none"}, FormsCTestData.Rows("SELECT Class FROM Markup ORDER BY Class"))
+        Assert.Equal({"DRINKS", "FOOD", "none"}, SharedTestData.Rows("SELECT Class FROM Markup ORDER BY Class"))
     End Sub
 
     <Fact>
     Public Sub CustomerImport_GivesEachCustomerTheNextCustomerNumber()
         FreshDatabase()
-        FormsCTestData.Run("UPDATE Setup SET CustNum = 41")
+        SharedTestData.Run("UPDATE Setup SET CustNum = 41")
         Dim file As String = Workbook("FName,LName,Cell,Carrier,email", "Mary,Jones,555-1234,@vtext.com,mary@x.com", "Bob,,,,")
         Using main As New RM.Form1()
             Raise(main, "ImportCustomerInfoFromExcelToolStripMenuItem_Click")
@@ -184,8 +184,8 @@ Public Class InventoryCustomerAndCouponScreensTests
             IO.File.Delete(file)
         End Try
         Assert.Equal({"42|Mary|Jones|555-1234|@vtext.com|none|mary@x.com;", "43|Bob|none|none|none|none|none"},
-                     FormsCTestData.Rows("SELECT CustomerID, FName, LName, cell, Carrier, Home, email FROM Customer WHERE CustomerID > 0 ORDER BY CustomerID"))
-        Assert.Equal({"43"}, FormsCTestData.Rows("SELECT CustNum FROM Setup"))
+                     SharedTestData.Rows("SELECT CustomerID, FName, LName, cell, Carrier, Home, email FROM Customer WHERE CustomerID > 0 ORDER BY CustomerID"))
+        Assert.Equal({"43"}, SharedTestData.Rows("SELECT CustNum FROM Setup"))
     End Sub
 
     <Fact>
@@ -205,8 +205,8 @@ Public Class InventoryCustomerAndCouponScreensTests
         Finally
             f.Close()
         End Try
-        Assert.Equal({"CPN10|Ten off|0|10"}, FormsCTestData.Rows("SELECT cpncode, cpnname, pricedscnt, percentagedscnt FROM Coupons"))
-        Assert.Equal({"1|10% OFF", "2|your whole order"}, FormsCTestData.Rows("SELECT [lineNo], lntext FROM CouponLines WHERE cpnname = 'Ten off' ORDER BY [lineNo]"))
+        Assert.Equal({"CPN10|Ten off|0|10"}, SharedTestData.Rows("SELECT cpncode, cpnname, pricedscnt, percentagedscnt FROM Coupons"))
+        Assert.Equal({"1|10% OFF", "2|your whole order"}, SharedTestData.Rows("SELECT [lineNo], lntext FROM CouponLines WHERE cpnname = 'Ten off' ORDER BY [lineNo]"))
     End Sub
 
     ''' <summary>
@@ -225,42 +225,42 @@ Public Class InventoryCustomerAndCouponScreensTests
             f.Combo2.Text = "Summer"
             Raise(f, "ImgUnOpt5_Click")
             f.TextBox1.Text = "10"
-            Assert.Equal({"Information"}, FormsCTestData.DialogsShownBy(Sub() Raise(f, "Button18_Click")))
+            Assert.Equal({"Information"}, SharedTestData.DialogsShownBy(Sub() Raise(f, "Button18_Click")))
             Raise(f, "Button20_Click")
-            Assert.Equal({"Error"}, FormsCTestData.DialogsShownBy(Sub() Raise(f, "Button18_Click")))
+            Assert.Equal({"Error"}, SharedTestData.DialogsShownBy(Sub() Raise(f, "Button18_Click")))
         Finally
             f.Close()
         End Try
-        Assert.Equal({"Summer|0|10"}, FormsCTestData.Rows("SELECT SaleName, BuyQty, GetPercentageOff FROM AutomatedSales"))
+        Assert.Equal({"Summer|0|10"}, SharedTestData.Rows("SELECT SaleName, BuyQty, GetPercentageOff FROM AutomatedSales"))
     End Sub
 
     ''' <summary>A stored sale typed in other letter case is deleted from every sale table and untags its items.</summary>
     <Fact>
     Public Sub AutomatedDiscounts_DeletesASaleTypedInOtherLetterCase()
         FreshDatabase()
-        FormsCTestData.Run("INSERT INTO AutomatedSales (SaleName, BuyQty, GetPercentageOff) VALUES ('Summer', 0, 10)")
-        FormsCTestData.Run("INSERT INTO AutomatedSalesDay (SaleName, SaleDay) VALUES ('Summer', 'Monday')")
-        FormsCTestData.Run("UPDATE Inventory SET AutomatedSale = 'Summer' WHERE ItemID = 'COKE'")
+        SharedTestData.Run("INSERT INTO AutomatedSales (SaleName, BuyQty, GetPercentageOff) VALUES ('Summer', 0, 10)")
+        SharedTestData.Run("INSERT INTO AutomatedSalesDay (SaleName, SaleDay) VALUES ('Summer', 'Monday')")
+        SharedTestData.Run("UPDATE Inventory SET AutomatedSale = 'Summer' WHERE ItemID = 'COKE'")
         Using main As New RM.Form1()
             main.SalesAutomatedDiscountsToolStripMenuItem.PerformClick()
         End Using
         Dim f As RM.Sales = RM.My.MyProject.Forms.Sales
         Try
             TypeInto(f.Combo2, "summer")
-            Assert.Equal({"Information"}, FormsCTestData.DialogsShownBy(Sub() Raise(f, "Button17_Click")))
+            Assert.Equal({"Information"}, SharedTestData.DialogsShownBy(Sub() Raise(f, "Button17_Click")))
         Finally
             f.Close()
         End Try
-        Assert.Empty(FormsCTestData.Rows("SELECT SaleName FROM AutomatedSales UNION ALL SELECT SaleName FROM AutomatedSalesDay"))
-        Assert.Equal("none", FormsCTestData.Scalar("SELECT AutomatedSale FROM Inventory WHERE ItemID = 'COKE'"))
+        Assert.Empty(SharedTestData.Rows("SELECT SaleName FROM AutomatedSales UNION ALL SELECT SaleName FROM AutomatedSalesDay"))
+        Assert.Equal("none", SharedTestData.Scalar("SELECT AutomatedSale FROM Inventory WHERE ItemID = 'COKE'"))
     End Sub
 
     ''' <summary>A stored sale saved again under its name in other letter case is replaced, not doubled.</summary>
     <Fact>
     Public Sub AutomatedDiscounts_ResavingASaleInOtherLetterCase_ReplacesIt()
         FreshDatabase()
-        FormsCTestData.Run("INSERT INTO AutomatedSales (SaleName, BuyQty, GetPercentageOff) VALUES ('Summer', 0, 10)")
-        FormsCTestData.Run("INSERT INTO AutomatedSalesDay (SaleName, SaleDay) VALUES ('Summer', 'Monday')")
+        SharedTestData.Run("INSERT INTO AutomatedSales (SaleName, BuyQty, GetPercentageOff) VALUES ('Summer', 0, 10)")
+        SharedTestData.Run("INSERT INTO AutomatedSalesDay (SaleName, SaleDay) VALUES ('Summer', 'Monday')")
         Using main As New RM.Form1()
             main.SalesAutomatedDiscountsToolStripMenuItem.PerformClick()
         End Using
@@ -269,12 +269,12 @@ Public Class InventoryCustomerAndCouponScreensTests
             TypeInto(f.Combo2, "summer")
             Raise(f, "ImgUnOpt5_Click")
             f.TextBox1.Text = "20"
-            Assert.Equal({"Information"}, FormsCTestData.DialogsShownBy(Sub() Raise(f, "Button18_Click")))
+            Assert.Equal({"Information"}, SharedTestData.DialogsShownBy(Sub() Raise(f, "Button18_Click")))
         Finally
             f.Close()
         End Try
-        Assert.Equal({"summer|0|20"}, FormsCTestData.Rows("SELECT SaleName, BuyQty, GetPercentageOff FROM AutomatedSales"))
-        Assert.Empty(FormsCTestData.Rows("SELECT SaleName FROM AutomatedSalesDay"))
+        Assert.Equal({"summer|0|20"}, SharedTestData.Rows("SELECT SaleName, BuyQty, GetPercentageOff FROM AutomatedSales"))
+        Assert.Empty(SharedTestData.Rows("SELECT SaleName FROM AutomatedSalesDay"))
     End Sub
 
     ''' <summary>The sale screen looks items up before coupons, so an item's code can't be a coupon's.</summary>
@@ -284,9 +284,9 @@ Public Class InventoryCustomerAndCouponScreensTests
         Using f As New RM.Form59()
             f.Show()
             f.Text1.Text = "Free drink" : f.Text2.Text = "coke" : f.Text3.Text = "1" : f.Text4.Text = "0"
-            Assert.Equal({"Error"}, FormsCTestData.DialogsShownBy(Sub() Raise(f, "Button1_Click")))
+            Assert.Equal({"Error"}, SharedTestData.DialogsShownBy(Sub() Raise(f, "Button1_Click")))
         End Using
-        Assert.Empty(FormsCTestData.Rows("SELECT * FROM Coupons"))
+        Assert.Empty(SharedTestData.Rows("SELECT * FROM Coupons"))
     End Sub
 
     ''' <summary>
@@ -297,7 +297,7 @@ Public Class InventoryCustomerAndCouponScreensTests
     <Fact>
     Public Sub CouponRules_AreReadByTheSaleScreensCouponCheck()
         FreshDatabase()
-        FormsCTestData.Run("INSERT INTO Coupons (cpncode, cpnname, pricedscnt, percentagedscnt) VALUES ('CPN10', 'Ten off', 0, 10)")
+        SharedTestData.Run("INSERT INTO Coupons (cpncode, cpnname, pricedscnt, percentagedscnt) VALUES ('CPN10', 'Ten off', 0, 10)")
         Using main As New RM.Form1()
             main.CR_Click(Nothing, EventArgs.Empty)
         End Using
@@ -333,8 +333,8 @@ Public Class InventoryCustomerAndCouponScreensTests
     <Fact>
     Public Sub CouponPrinting_PrintsTheLinesAndTheBarcode()
         FreshDatabase()
-        FormsCTestData.Run("INSERT INTO Coupons (cpncode, cpnname, pricedscnt, percentagedscnt, brcdfntsize, barcodeAlignment) VALUES ('CPN10', 'Ten off', 0, 10, 24, 'Center')")
-        FormsCTestData.Run("INSERT INTO CouponLines (cpnname, [lineNo], lntext, fntsize, fntcolor, fntstyle, fnteffect, fntname, txtalignment, LineSpacing) VALUES " &
+        SharedTestData.Run("INSERT INTO Coupons (cpncode, cpnname, pricedscnt, percentagedscnt, brcdfntsize, barcodeAlignment) VALUES ('CPN10', 'Ten off', 0, 10, 24, 'Center')")
+        SharedTestData.Run("INSERT INTO CouponLines (cpnname, [lineNo], lntext, fntsize, fntcolor, fntstyle, fnteffect, fntname, txtalignment, LineSpacing) VALUES " &
                            "('Ten off', 2, 'your whole order', 10, 'Black', 'Regular', 'None', 'Arial', 'Left', 0), ('Ten off', 1, '10% OFF', 14, 'Black', 'Bold', 'None', 'Arial', 'Center', 0)")
         RM.Module1.printeroff = False
         RM.Module1.ReceiptFontName = "Arial"
@@ -345,7 +345,7 @@ Public Class InventoryCustomerAndCouponScreensTests
         Dim f As RM.PrintCoupons = RM.My.MyProject.Forms.PrintCoupons
         Try
             f.Text1.Text = "1"
-            Assert.Empty(FormsCTestData.DialogsShownBy(Sub() Raise(f, "Button1_Click")))
+            Assert.Empty(SharedTestData.DialogsShownBy(Sub() Raise(f, "Button1_Click")))
         Finally
             f.Close()
         End Try
@@ -360,7 +360,7 @@ Public Class InventoryCustomerAndCouponScreensTests
     <Fact>
     Public Sub TestSMS_IsAnEmailToTheCarriersGatewayFromTheSavedAccount()
         FreshDatabase()
-        FormsCTestData.Run("UPDATE emailSetup SET email = 'shop@example.com', server = 'smtp.example.com', port = '587', username = 'shop', password = 'x', ssl = 1")
+        SharedTestData.Run("UPDATE emailSetup SET email = 'shop@example.com', server = 'smtp.example.com', port = '587', username = 'shop', password = 'x', ssl = 1")
         Using f As New RM.SMS()
             f.Show()
             f.Text1.Text = "(555) 123-4567"
@@ -386,7 +386,7 @@ Public Class InventoryCustomerAndCouponScreensTests
             f.Text1.Text = "burg"
             Raise(f, "Button1_Click")
             Assert.Equal({"BURGER"}, Column(f.DataGridView1, "ItemID"))
-            FormsCTestData.DialogsShownBy(Sub() Raise(f, "Button2_Click"))
+            SharedTestData.DialogsShownBy(Sub() Raise(f, "Button2_Click"))
             Assert.Equal("BURGER", editor.Text1.Text)
             Assert.Equal("Cheese burger", editor.Text2.Text)
         Finally
@@ -401,8 +401,8 @@ Public Class InventoryCustomerAndCouponScreensTests
     <Fact>
     Public Sub SplitCheck_TakesTheChosenLinesToTheSaleScreen()
         FreshDatabase()
-        FormsCTestData.Run("INSERT INTO TableGrid (tablename, itemno, qty, ItemID, waiter) VALUES ('T4', 1, 2, 'COKE', '7'), ('T4', 2, 1, 'BURGER', '7'), ('T5', 1, 1, 'FRIES', '8')")
-        FormsCTestData.Run("INSERT INTO Employee (EmpNumber, EmpFN, EmpLN, EmpPass) VALUES ('7', 'Ann', 'Lee', '777')")
+        SharedTestData.Run("INSERT INTO TableGrid (tablename, itemno, qty, ItemID, waiter) VALUES ('T4', 1, 2, 'COKE', '7'), ('T4', 2, 1, 'BURGER', '7'), ('T5', 1, 1, 'FRIES', '8')")
+        SharedTestData.Run("INSERT INTO Employee (EmpNumber, EmpFN, EmpLN, EmpPass) VALUES ('7', 'Ann', 'Lee', '777')")
         RM.Module1.PolePORT = "none"
         Dim table As New RM.Form53()
         table.Text3.Text = "T4"
@@ -412,14 +412,14 @@ Public Class InventoryCustomerAndCouponScreensTests
         Assert.Equal({"COKE", "BURGER"}, Column(f.DataGridView1, "ItemID"))
         f.DataGridView1.ClearSelection()
         f.DataGridView1.Rows(0).Selected = True
-        FormsCTestData.DialogsShownBy(Sub() Raise(f, "Button1_Click"))
-        Assert.Equal({"COKE|2"}, FormsCTestData.Rows("SELECT ItemID, Qty FROM SalesGrid WHERE Qty > 0"))
+        SharedTestData.DialogsShownBy(Sub() Raise(f, "Button1_Click"))
+        Assert.Equal({"COKE|2"}, SharedTestData.Rows("SELECT ItemID, Qty FROM SalesGrid WHERE Qty > 0"))
         ' Put back and taken off again: the stock is what it was.
-        Assert.Equal({"4"}, FormsCTestData.Rows("SELECT Stock FROM Inventory WHERE ItemID = 'COKE'"))
+        Assert.Equal({"4"}, SharedTestData.Rows("SELECT Stock FROM Inventory WHERE ItemID = 'COKE'"))
         Assert.True(RM.Module1.FromTable)
         Assert.Equal("T4", RM.Module1.FromTableNo)
         Assert.Equal("7", RM.Module1.salesperson)
-        Assert.Equal(3, FormsCTestData.Rows("SELECT * FROM TableGrid").Count)
+        Assert.Equal(3, SharedTestData.Rows("SELECT * FROM TableGrid").Count)
     End Sub
 
 End Class

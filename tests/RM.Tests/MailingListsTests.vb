@@ -5,8 +5,8 @@ Public Class MailingListsTests
     Implements IDisposable
 
     Public Sub New()
-        FormsCTestData.MakeDatabase()
-        FormsCTestData.Run("DELETE FROM Customer",
+        SharedTestData.MakeDatabase()
+        SharedTestData.Run("DELETE FROM Customer",
                            "INSERT INTO Customer (FName, LName, mi, Address, City, State, Zip, Country) VALUES " &
                            "('John', 'Smith', 'none', '1 Main St', 'Springfield', 'IL', '62701', 'USA'), ('Mary', 'Jones', 'none', '2 Oak Ave', 'Dover', 'DE', '19901', 'USA')")
     End Sub
@@ -49,7 +49,7 @@ Public Class MailingListsTests
     <Fact>
     Public Sub Options_SelectOneAtATime_AndExclusionBoxesToggle()
         Dim f = OpenFromMenu()
-        FormsCTestData.Click(f.ImgUnOpt5)
+        SharedTestData.Click(f.ImgUnOpt5)
         Assert.True(f.ImgOpt5.Visible)
         Assert.False(f.ImgOpt2.Visible)
         Assert.True(f.ImgUnOpt2.Visible)
@@ -58,12 +58,12 @@ Public Class MailingListsTests
         Assert.Contains("Mary Jones", f.Text12.Text)
         Assert.DoesNotContain("John Smith", f.Text12.Text)
 
-        FormsCTestData.Click(f.ImgUnOpt2)
-        FormsCTestData.Click(f.ImgUnChk1)
+        SharedTestData.Click(f.ImgUnOpt2)
+        SharedTestData.Click(f.ImgUnChk1)
         f.Text10.Text = "62701"
         f.Button17.PerformClick()
         Assert.DoesNotContain("John Smith", f.Text12.Text)
-        FormsCTestData.Click(f.ImgChk1)
+        SharedTestData.Click(f.ImgChk1)
         Assert.True(f.ImgUnChk1.Visible)
         f.Button17.PerformClick()
         Assert.Contains("John Smith", f.Text12.Text)
@@ -75,9 +75,9 @@ Public Class MailingListsTests
     ''' </summary>
     <Fact>
     Public Sub Birthdays_ListAShortDate_AndLeaveTheCommentSearchAside()
-        FormsCTestData.Run("UPDATE Customer SET birthdate = '3/5/1980' WHERE FName = 'John'", "UPDATE Customer SET comments = 'VIP' WHERE FName = 'Mary'")
+        SharedTestData.Run("UPDATE Customer SET birthdate = '3/5/1980' WHERE FName = 'John'", "UPDATE Customer SET comments = 'VIP' WHERE FName = 'Mary'")
         Dim f = OpenFromMenu()
-        FormsCTestData.Click(f.ImgUnOpt1)
+        SharedTestData.Click(f.ImgUnOpt1)
         f.Text1.Text = "366"
         f.Text6.Text = "VIP"
         f.Button17.PerformClick()
@@ -92,7 +92,7 @@ Public Class MailingListsTests
     <Fact>
     Public Sub CreateLabels_MergesTheListIntoWordLabels()
         Dim f = OpenFromMenu()
-        FormsCTestData.Click(f.ImgUnOpt9)
+        SharedTestData.Click(f.ImgUnOpt9)
         Assert.Equal(495, f.ComboBox1.Items.Count)
         f.Combo6.SelectedItem = "Dymo"
         Assert.All(f.ComboBox1.Items.Cast(Of String)(), Sub(label) Assert.StartsWith("Dymo ", label))

@@ -7,9 +7,9 @@ Public Class MainScreenTests
     <Fact>
     Public Sub Image2_MaximizesTheWindow_AndRestoresItOnTheNextClick()
         Using main As New RM.Form1()
-            FormsCTestData.Click(main.Image2)
+            SharedTestData.Click(main.Image2)
             Assert.Equal(FormWindowState.Maximized, main.WindowState)
-            FormsCTestData.Click(main.Image2)
+            SharedTestData.Click(main.Image2)
             Assert.Equal(FormWindowState.Normal, main.WindowState)
         End Using
     End Sub
@@ -24,7 +24,7 @@ Public Class MainScreenTests
             Function(p) File.ReadAllText("/proc/" & p.Id & "/environ").Split(ChrW(0)).Contains("DISPLAY=" & Environment.GetEnvironmentVariable("DISPLAY"))).ToList()
         Dim before = onThisDisplay().Select(Function(p) p.Id).ToList()
         Using main As New RM.Form1()
-            FormsCTestData.Click(main.Button2)
+            SharedTestData.Click(main.Button2)
         End Using
         Dim opened As New List(Of Diagnostics.Process)
         Dim waited = Diagnostics.Stopwatch.StartNew()

@@ -6,8 +6,8 @@ Public Class MerchantWareTests
 
     <Fact>
     Public Sub ChargingTheFirstPart_OpensMerchantWARE_LoadFillsTheAccountAndTheAmount()
-        FormsCTestData.MakeDatabase()
-        FormsCTestData.Run("DELETE FROM MerchantWare",
+        SharedTestData.MakeDatabase()
+        SharedTestData.Run("DELETE FROM MerchantWare",
                            "INSERT INTO MerchantWare (AccountName, SiteID, Key1, ForcedDuplicates, Genius, IPAddress, TerminalID) VALUES ('Main', 'S123', 'K456', 0, 1, '127.0.0.1', 'T1')")
         RM.Module1.CCProcessing = "MerchantWARE"
         RM.Module1.Refund = False

@@ -9,10 +9,10 @@ Public Class QuickMenuFloorAndTableOrderTests
 
     Private ReadOnly Main As RM.Form1
 
-    ''' <summary>A fresh database (FormsCTestData.MakeDatabase) with the given SQL run in it.</summary>
+    ''' <summary>A fresh database (SharedTestData.MakeDatabase) with the given SQL run in it.</summary>
     Private Shared Sub FreshDatabase(ParamArray sql() As String)
-        FormsCTestData.MakeDatabase()
-        FormsCTestData.Run(sql)
+        SharedTestData.MakeDatabase()
+        SharedTestData.Run(sql)
         RM.Module1.OpenSetup()
     End Sub
 

@@ -23,8 +23,8 @@ Public Class ReportsTests
 
     ''' <summary>A fresh database with these rows, the manager logged in as Form1_Load leaves it.</summary>
     Private Shared Sub Start(ParamArray sql() As String)
-        FormsCTestData.MakeDatabase()
-        FormsCTestData.Run(sql)
+        SharedTestData.MakeDatabase()
+        SharedTestData.Run(sql)
         RM.Module1.LogIn = "123"
         RM.Module1.Decimals1 = 2
         RM.Module1.PolePORT = "none"
@@ -39,7 +39,7 @@ Public Class ReportsTests
     ''' are then asked for as the print job would, and counted.
     ''' </summary>
     Private Shared Function PagesPrinted(print As Button, doc As Printing.PrintDocument) As Integer
-        Assert.Throws(Of Printing.InvalidPrinterException)(Sub() FormsCTestData.DialogsShownBy(AddressOf print.PerformClick))
+        Assert.Throws(Of Printing.InvalidPrinterException)(Sub() SharedTestData.DialogsShownBy(AddressOf print.PerformClick))
         Dim onPrint = Sub(name As String, e As EventArgs) GetType(Printing.PrintDocument).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(doc, {e})
         onPrint("OnBeginPrint", New Printing.PrintEventArgs())
         Dim pages As Integer, page As Printing.PrintPageEventArgs
@@ -63,10 +63,10 @@ Public Class ReportsTests
         Dim f = RM.My.MyProject.Forms.Form4
         Assert.Equal(2, f.DataGridView1.RowCount)
         Assert.False(f.DataGridView1.Columns("dtq").Visible)
-        FormsCTestData.Click(f.ImgUnOpt3)
+        SharedTestData.Click(f.ImgUnOpt3)
         Assert.Equal(1, f.DataGridView1.RowCount)
         Assert.Equal(3.0, CDbl(f.DataGridView1.Item("SalePrice", 0).Value))
-        FormsCTestData.Click(f.Button20)
+        SharedTestData.Click(f.Button20)
         Assert.Equal("B2", CStr(Sheet().Cells(4, 1).Formula))
         Assert.Contains("Commission", Enumerable.Range(1, 20).Select(Function(c) CStr(Sheet().Cells(3, c).Formula)))
         Assert.Equal(1, PagesPrinted(f.Button1, f.PrintDocument1))
@@ -78,7 +78,7 @@ Public Class ReportsTests
         Start(Shop(0), Shop(1), "UPDATE Inventory SET Stock = 3")
         RM.My.MyProject.Forms.Form1.bcid_Click(Nothing, EventArgs.Empty)
         Dim f = RM.My.MyProject.Forms.Form4
-        FormsCTestData.Click(f.ImgUnOpt3)
+        SharedTestData.Click(f.ImgUnOpt3)
         Assert.Equal(0, f.DataGridView1.RowCount)
         Assert.Equal(1, PagesPrinted(f.Button1, f.PrintDocument1))
         Assert.Equal("1", GetType(RM.Form4).GetField("ToPage", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
@@ -90,17 +90,17 @@ Public Class ReportsTests
         Start(Shop)
         Dim inv = RM.My.MyProject.Forms.Form2
         inv.Text1.Text = "A1" : inv.Text2.Text = "Apple" : inv.Text3.Text = "2" : inv.Text14.Text = "50" : inv.Text15.Text = "8" : inv.Text5.Text = "0"
-        FormsCTestData.DialogsShownBy(Sub() FormsCTestData.Click(inv.Button21))
+        SharedTestData.DialogsShownBy(Sub() SharedTestData.Click(inv.Button21))
         Dim f = RM.My.MyProject.Forms.Form24
         Assert.Equal("*A1*", f.Text1.Text)
-        FormsCTestData.Click(f.ImgUnOpt9)
-        FormsCTestData.Click(f.ImgUnChk4)
+        SharedTestData.Click(f.ImgUnOpt9)
+        SharedTestData.Click(f.ImgUnChk4)
         For Each row In {"A1|3", "Choose an Item ID|1", "B2|2"}
             f.Combo1.Text = row.Split("|"c)(0) : f.Text10.Text = row.Split("|"c)(1)
-            FormsCTestData.Click(f.Command1)
+            SharedTestData.Click(f.Command1)
         Next
         Assert.Equal(2, f.List1.Items.Count)
-        FormsCTestData.Click(f.Button17)
+        SharedTestData.Click(f.Button17)
         Dim lines = File.ReadAllLines(Path.Combine(Application.StartupPath, "BCMM.txt"))
         Assert.Equal(6, lines.Length)
         Assert.StartsWith("*B2*" & vbTab & "Bread" & vbTab, lines(5))
@@ -115,10 +115,10 @@ Public Class ReportsTests
         Start(Shop)
         RM.My.MyProject.Forms.Form1.mr_Click(Nothing, EventArgs.Empty)
         Dim f = RM.My.MyProject.Forms.Form13
-        FormsCTestData.Click(f.Button3)
+        SharedTestData.Click(f.Button3)
         Assert.Equal(FormatNumber(9, 2), f.Text2.Text)
         Assert.Equal({"5"}, f.List1.Items.Cast(Of Object).Select(Function(i) i.ToString()))
-        FormsCTestData.Click(f.Label18)
+        SharedTestData.Click(f.Label18)
         Dim w = RM.My.MyProject.Forms.GeneralGridWindow
         Assert.Equal(2, w.DataGridView1.RowCount)
         Assert.True(w.ClientRectangle.Contains(w.Button21.Bounds))
@@ -131,11 +131,11 @@ Public Class ReportsTests
         Start(Shop)
         RM.My.MyProject.Forms.Form1.mr_Click(Nothing, EventArgs.Empty)
         Dim f = RM.My.MyProject.Forms.Form13
-        FormsCTestData.Click(f.Button5)
+        SharedTestData.Click(f.Button5)
         Assert.Equal("", f.Text8.Text)
-        Dim shown = FormsCTestData.DialogsShownBy(Sub() FormsCTestData.Click(f.Button4))
+        Dim shown = SharedTestData.DialogsShownBy(Sub() SharedTestData.Click(f.Button4))
         Assert.True(f.Timer1.Enabled, String.Join(",", shown))
-        FormsCTestData.Click(f.Button9)
+        SharedTestData.Click(f.Button9)
         Assert.Equal(FormatNumber(0, 2), CStr(Sheet().Cells(6, 2).Formula))
         f.Close()
     End Sub
@@ -146,11 +146,11 @@ Public Class ReportsTests
         Start(Shop)
         RM.My.MyProject.Forms.Form1.pr_Click(Nothing, EventArgs.Empty)
         Dim f = RM.My.MyProject.Forms.Form28
-        FormsCTestData.Click(f.Button3)
+        SharedTestData.Click(f.Button3)
         ' Each line is taken net of its tax and rounded: 3 / 1.08 = 2.78 and 6 / 1.08 = 5.56.
         Assert.Equal({"1", FormatNumber(8.34, 2), FormatNumber(5, 2), FormatNumber(3.34, 2)}, {f.Text1.Text, f.Text2.Text, f.Text3.Text, f.Text5.Text})
         f.Text6.Text = ""
-        Assert.Equal({"Error"}, FormsCTestData.DialogsShownBy(Sub() FormsCTestData.Click(f.Button3)))
+        Assert.Equal({"Error"}, SharedTestData.DialogsShownBy(Sub() SharedTestData.Click(f.Button3)))
     End Sub
 
     ''' <summary>The log of cancelled lines, its Excel export and its printed page.</summary>
@@ -161,7 +161,7 @@ Public Class ReportsTests
         Dim f = RM.My.MyProject.Forms.CancelledOrders
         Assert.Equal("Date - Time", f.DataGridView1.Columns(0).HeaderText)
         Assert.Equal("changed mind", f.DataGridView1.Item(4, 0).Value)
-        FormsCTestData.Click(f.Button20)
+        SharedTestData.Click(f.Button20)
         Assert.Equal("Apple", CStr(Sheet().Cells(4, 4).Formula))
         Assert.Equal(1, PagesPrinted(f.Button17, f.PrintDocument1))
     End Sub
@@ -172,9 +172,9 @@ Public Class ReportsTests
         Start(Shop)
         RM.My.MyProject.Forms.Form1.cp_Click(Nothing, EventArgs.Empty)
         Dim f = RM.My.MyProject.Forms.Form20
-        Assert.Equal({"Error"}, FormsCTestData.DialogsShownBy(Sub() FormsCTestData.Click(f.Button21)))
+        Assert.Equal({"Error"}, SharedTestData.DialogsShownBy(Sub() SharedTestData.Click(f.Button21)))
         f.Text3.Text = "7"
-        FormsCTestData.Click(f.Button21)
+        SharedTestData.Click(f.Button21)
         Assert.Contains("Hours Worked : 8.5", f.Text5.Text)
         Assert.Contains("Net Hourly Pay : " & FormatNumber(102, 2), f.Text5.Text)
         Assert.Contains("Earned commission: " & FormatNumber(0.6, 2), f.Text5.Text)
@@ -188,21 +188,21 @@ Public Class ReportsTests
         RM.My.MyProject.Forms.Form1.et_Click(Nothing, EventArgs.Empty)
         Dim grid = RM.My.MyProject.Forms.Form16.DataGridView1
         Assert.False(grid.Columns("Pass1").Visible Or grid.Columns("Pass14").Visible)
-        FormsCTestData.Click(RM.My.MyProject.Forms.Form16.Button3)
+        SharedTestData.Click(RM.My.MyProject.Forms.Form16.Button3)
         Dim f = RM.My.MyProject.Forms.Form17
-        Assert.Equal({"Error"}, FormsCTestData.DialogsShownBy(Sub() FormsCTestData.Click(f.Button20)))
+        Assert.Equal({"Error"}, SharedTestData.DialogsShownBy(Sub() SharedTestData.Click(f.Button20)))
         f.Text1.Text = "9" : f.Text2.Text = "Cy" : f.Text3.Text = "Dunn" : f.Text5.Text = "cy9" : f.Text4.Text = "10.5"
-        FormsCTestData.Click(f.ImgUnChk1) : FormsCTestData.Click(f.ImgUnChk13)
-        FormsCTestData.DialogsShownBy(Sub() FormsCTestData.Click(f.Button20))
-        Assert.Equal(1L, CLng(FormsCTestData.Scalar("SELECT COUNT(*) FROM Employee WHERE EmpNumber = '9' AND Hourly = 1 AND Pass11 = 1 AND Pass1 = 0 AND EmpPass = 'cy9' AND Payrate = 10.5")))
-        FormsCTestData.Click(f.Button17)
+        SharedTestData.Click(f.ImgUnChk1) : SharedTestData.Click(f.ImgUnChk13)
+        SharedTestData.DialogsShownBy(Sub() SharedTestData.Click(f.Button20))
+        Assert.Equal(1L, CLng(SharedTestData.Scalar("SELECT COUNT(*) FROM Employee WHERE EmpNumber = '9' AND Hourly = 1 AND Pass11 = 1 AND Pass1 = 0 AND EmpPass = 'cy9' AND Payrate = 10.5")))
+        SharedTestData.Click(f.Button17)
         f.Text1.Text = "9"
-        FormsCTestData.Raise(f.Text1, "OnLeave")
+        SharedTestData.Raise(f.Text1, "OnLeave")
         Assert.True(f.Button19.Visible And f.ImgChk13.Visible And Not f.ImgChk3.Visible)
         Assert.Equal("Dunn", f.Text3.Text)
         f.Text4.Text = "11"
-        FormsCTestData.DialogsShownBy(Sub() FormsCTestData.Click(f.Button19))
-        Assert.Equal(11.0, CDbl(FormsCTestData.Scalar("SELECT Payrate FROM Employee WHERE EmpNumber = '9'")))
+        SharedTestData.DialogsShownBy(Sub() SharedTestData.Click(f.Button19))
+        Assert.Equal(11.0, CDbl(SharedTestData.Scalar("SELECT Payrate FROM Employee WHERE EmpNumber = '9'")))
     End Sub
 
     ''' <summary>Log-Out, then log in with an employee's password: the main window takes input again.</summary>
@@ -218,7 +218,7 @@ Public Class ReportsTests
         Dialogs.Press(Of RM.Form61)("Button3")
         Dialogs.Type(Of RM.PassInputForm)("ann7")
         Dialogs.Clock.Start()
-        FormsCTestData.Click(main.Button1)
+        SharedTestData.Click(main.Button1)
         Dialogs.Clock.Stop()
         Assert.Equal({"ann7", "7", "Ann"}, {RM.Module1.LogIn, RM.Module1.salesperson, RM.Module1.LoggedInEmpFN})
         Dim xplat = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
@@ -237,16 +237,16 @@ Public Class ReportsTests
         For Each party In {"Smith|patio", "Jones|", " |x"}
             Dialogs.Type(Of RM.Form43)(party.Split("|"c)(0))
             Dialogs.Type(Of RM.Form43)(party.Split("|"c)(1))
-            FormsCTestData.Click(f.Button17)
+            SharedTestData.Click(f.Button17)
             Threading.Thread.Sleep(1100) ' Delete matches rows by their time to the second.
         Next
         Assert.Equal({"Smith", "Jones"}, {f.DataGridView1.Item("Name", 0).Value, f.DataGridView1.Item("Name", 1).Value})
         Assert.Equal("none", f.DataGridView1.Item("Comments", 1).Value)
         f.DataGridView1.CurrentCell = f.DataGridView1.Item(0, 1)
         f.GetType().GetMethod("DataGridView1_CellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.DataGridView1, New DataGridViewCellEventArgs(0, 1)})
-        FormsCTestData.Click(f.Button18)
+        SharedTestData.Click(f.Button18)
         Dialogs.Clock.Stop()
-        Assert.Equal("Smith", CStr(FormsCTestData.Scalar("SELECT group_concat(Name) FROM WaitList")))
+        Assert.Equal("Smith", CStr(SharedTestData.Scalar("SELECT group_concat(Name) FROM WaitList")))
     End Sub
 
     ''' <summary>Delete with the empty new-entry row chosen asks for an entry and removes none.</summary>
@@ -262,11 +262,11 @@ Public Class ReportsTests
         f.GetType().GetMethod("DataGridView1_CellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.DataGridView1, New DataGridViewCellEventArgs(0, 1)})
         Dialogs.CloseMessage()
         Dialogs.Clock.Start()
-        FormsCTestData.Click(f.Button18)
+        SharedTestData.Click(f.Button18)
         Dialogs.Clock.Stop()
         f.Close()
         Assert.Equal({"MsgBox:Restaurant Maid"}, Dialogs.Seen)
-        Assert.Equal("Smith", CStr(FormsCTestData.Scalar("SELECT group_concat(Name) FROM WaitList")))
+        Assert.Equal("Smith", CStr(SharedTestData.Scalar("SELECT group_concat(Name) FROM WaitList")))
     End Sub
 
     ''' <summary>
@@ -301,7 +301,7 @@ Public Class ReportsTests
             f.DataGridView1.CurrentCell = f.DataGridView1.Item(0, 1)
             f.GetType().GetMethod("DataGridView1_CellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.DataGridView1, New DataGridViewCellEventArgs(0, 1)})
             For press = 1 To 2
-                FormsCTestData.Click(f.Button3)
+                SharedTestData.Click(f.Button3)
                 Assert.Equal("555-0202", RM.My.MyProject.Forms.Form55.Text3.Text)
             Next
             RM.My.MyProject.Forms.Form55.Close()
@@ -332,8 +332,8 @@ Public Class ReportsTests
         Assert.Contains("Appointments", stopped.InnerException.Message)
         ' The notice that it may take long, then "Table n of 36" for the seven tables copied.
         Assert.Equal(8, Dialogs.Seen.Where(Function(s) s = "Unexpected:MessageBoxForm").Count())
-        Assert.Equal({"Old Bakery", "2.3581"}, {CStr(FormsCTestData.Scalar("SELECT CompanyName FROM Setup")), CStr(FormsCTestData.Scalar("SELECT DBver FROM Setup"))})
-        Assert.Equal("Carrot Cake|6.0", CStr(FormsCTestData.Scalar("SELECT i.ItemDescription || '|' || c.Price FROM [Cross] c JOIN Invoice v ON v.InvoiceID = c.InvoiceID JOIN Inventory i ON i.ItemID = c.ItemID WHERE v.InvoiceID = 101")))
+        Assert.Equal({"Old Bakery", "2.3581"}, {CStr(SharedTestData.Scalar("SELECT CompanyName FROM Setup")), CStr(SharedTestData.Scalar("SELECT DBver FROM Setup"))})
+        Assert.Equal("Carrot Cake|6.0", CStr(SharedTestData.Scalar("SELECT i.ItemDescription || '|' || c.Price FROM [Cross] c JOIN Invoice v ON v.InvoiceID = c.InvoiceID JOIN Inventory i ON i.ItemID = c.ItemID WHERE v.InvoiceID = 101")))
         Using cn As New SQLiteConnection("Data Source=" & sdf)
             cn.Open()
             Assert.Equal(0L, CLng(New SQLiteCommand("SELECT COUNT(*) FROM invoice", cn).ExecuteScalar()))
@@ -353,7 +353,7 @@ Public Class ReportsTests
         Dim stopped = ImportFrom23UntilItStops()
         SQLiteConnection.ClearAllPools()
         Assert.Contains("setup6", stopped.InnerException.Message)
-        Assert.Equal({"DRINKS|1|COLA|TEA"}, FormsCTestData.Rows("SELECT Menu, Page, Bp17, Bp24 FROM Setup5"))
+        Assert.Equal({"DRINKS|1|COLA|TEA"}, SharedTestData.Rows("SELECT Menu, Page, Bp17, Bp24 FROM Setup5"))
         DeleteTheOldDatabase(sdf)
     End Sub
 
@@ -369,7 +369,7 @@ Public Class ReportsTests
             Assert.Throws(Of TargetInvocationException)(Sub() f.GetType().GetMethod([step], BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, Nothing))
         Next
         SQLiteConnection.ClearAllPools()
-        Assert.Equal({"Your Company's Name Goes Here|DRINKS|COLA|TEA|1"}, FormsCTestData.Rows("SELECT CompanyName, (SELECT Menu || '|' || bp1 FROM Setup2), (SELECT Bp1 FROM Setup3), (SELECT COUNT(*) FROM Floor) FROM Setup"))
+        Assert.Equal({"Your Company's Name Goes Here|DRINKS|COLA|TEA|1"}, SharedTestData.Rows("SELECT CompanyName, (SELECT Menu || '|' || bp1 FROM Setup2), (SELECT Bp1 FROM Setup3), (SELECT COUNT(*) FROM Floor) FROM Setup"))
     End Sub
 
     ''' <summary>
@@ -383,7 +383,7 @@ Public Class ReportsTests
         Start()
         Dim stopped = ImportFrom23UntilItStops()
         Assert.Contains("CouponClass.cpncode", stopped.InnerException.Message)
-        Assert.Equal(0L, CLng(FormsCTestData.Scalar("SELECT COUNT(*) FROM CouponClass")))
+        Assert.Equal(0L, CLng(SharedTestData.Scalar("SELECT COUNT(*) FROM CouponClass")))
         Using cn As New SQLiteConnection("Data Source=" & sdf & ";Default Timeout=1")
             cn.Open()
             Assert.Equal(1, New SQLiteCommand("UPDATE CouponClass SET cpncode = 'FALL' WHERE cpncode IS NULL", cn).ExecuteNonQuery())
@@ -395,7 +395,7 @@ Public Class ReportsTests
     ''' <summary>rm.sdf laid out as the schema, then changed by sql: the old database of a 2.3 import.</summary>
     Private Function OldDatabaseAsTheSchema(sql As String) As String
         Dim sdf = Path.Combine(Application.StartupPath, "rm.sdf")
-        FormsCTestData.MakePlainDatabase()
+        SharedTestData.MakePlainDatabase()
         File.Copy(Path.Combine(Application.StartupPath, "RM.db3"), sdf, True)
         Using cn As New SQLiteConnection("Data Source=" & sdf)
             cn.Open()

@@ -13,8 +13,8 @@ Public Class ReservationsTests
     Public Sub New()
         ' The day grid's time slots are matched in the "hh:mm AM" form of an en-US machine.
         Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
-        FormsCTestData.MakeDatabase()
-        FormsCTestData.Run("INSERT INTO Employee (EmpNumber, EmpFN, EmpLN) VALUES ('1', 'Ann', 'Lee'), ('2', 'Bob', 'Stone')",
+        SharedTestData.MakeDatabase()
+        SharedTestData.Run("INSERT INTO Employee (EmpNumber, EmpFN, EmpLN) VALUES ('1', 'Ann', 'Lee'), ('2', 'Bob', 'Stone')",
                            "INSERT INTO Customer (FName, LName, Home) VALUES ('John', 'Smith', '555-1234'), ('Mary', 'Jones', '555-9876')")
     End Sub
 
@@ -44,14 +44,14 @@ Public Class ReservationsTests
     Public Sub AddingAnAppointment_SavesItAndShowsItInTheEmployeesColumnAtItsTime()
         Dim f = OpenFromMenu()
         f.Text2.Text = "10" : f.Text7.Text = "30"
-        FormsCTestData.Click(f.ImgUnChk1)
+        SharedTestData.Click(f.ImgUnChk1)
         f.Text9.Text = "11" : f.Text8.Text = "00"
-        FormsCTestData.Click(f.ImgUnChk3)
+        SharedTestData.Click(f.ImgUnChk3)
         f.Combo1.Text = "Bob Stone"
         f.Text4.Text = "Mary Jones" : f.Text6.Text = "555-9876" : f.Text5.Text = "Haircut"
-        Assert.Empty(FormsCTestData.DialogsShownBy(AddressOf f.Button17.PerformClick))
+        Assert.Empty(SharedTestData.DialogsShownBy(AddressOf f.Button17.PerformClick))
 
-        Assert.Equal(1L, FormsCTestData.Scalar("SELECT COUNT(*) FROM Appointments WHERE Name = 'Mary Jones' AND employee = '2' AND FromTime = '10:30 AM'"))
+        Assert.Equal(1L, SharedTestData.Scalar("SELECT COUNT(*) FROM Appointments WHERE Name = 'Mary Jones' AND employee = '2' AND FromTime = '10:30 AM'"))
         Dim row = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.HeaderCell.Value) = "10:30 AM")
         Assert.Equal("Mary Jones", row.Cells(1).Value)
         Assert.Equal("Haircut", f.DataGridView1.Rows(row.Index + 1).Cells(1).Value)
@@ -64,20 +64,20 @@ Public Class ReservationsTests
     Public Sub AnAppointmentTypedEndFirst_IsStoredWithItsTimesSwapped()
         Dim f = OpenFromMenu()
         f.Text2.Text = "1" : f.Text7.Text = "00"
-        FormsCTestData.Click(f.ImgUnChk2)
+        SharedTestData.Click(f.ImgUnChk2)
         f.Text9.Text = "11" : f.Text8.Text = "00"
-        FormsCTestData.Click(f.ImgUnChk3)
+        SharedTestData.Click(f.ImgUnChk3)
         f.Combo1.Text = "Bob Stone"
         f.Text4.Text = "Mary Jones" : f.Text6.Text = "555-9876" : f.Text5.Text = "Haircut"
-        Assert.Empty(FormsCTestData.DialogsShownBy(AddressOf f.Button17.PerformClick))
-        Assert.Equal({"11:00 AM|01:00 PM"}, FormsCTestData.Rows("SELECT FromTime, ToTime FROM Appointments"))
+        Assert.Empty(SharedTestData.DialogsShownBy(AddressOf f.Button17.PerformClick))
+        Assert.Equal({"11:00 AM|01:00 PM"}, SharedTestData.Rows("SELECT FromTime, ToTime FROM Appointments"))
     End Sub
 
     <Fact>
     Public Sub LeavingThePhoneBox_FillsTheNameOfTheCustomerWithThatPhone()
         Dim f = OpenFromMenu()
         f.Text6.Text = "555-1234"
-        FormsCTestData.Raise(f.Text6, "OnLeave")
+        SharedTestData.Raise(f.Text6, "OnLeave")
         Assert.Equal("John Smith", f.Text4.Text)
     End Sub
 
@@ -94,8 +94,8 @@ Public Class ReservationsTests
             dialogs.Clock.Start()
             f.Button1.PerformClick()
         End Using
-        Assert.Equal("8:00 AM", FormsCTestData.Scalar("SELECT TimeFrom FROM AppointmentsSetup"))
-        Assert.Equal("12:00 PM", FormsCTestData.Scalar("SELECT TimeTo FROM AppointmentsSetup"))
+        Assert.Equal("8:00 AM", SharedTestData.Scalar("SELECT TimeFrom FROM AppointmentsSetup"))
+        Assert.Equal("12:00 PM", SharedTestData.Scalar("SELECT TimeTo FROM AppointmentsSetup"))
         Assert.Equal(17, f.DataGridView1.Rows.Count)
         Assert.Equal("8:00 AM", f.DataGridView1.Rows(0).HeaderCell.Value)
     End Sub
@@ -106,11 +106,11 @@ Public Class ReservationsTests
     ''' </summary>
     <Fact>
     Public Sub PrintingALongSchedule_PagesThroughEveryRowAndEnds()
-        FormsCTestData.Run("UPDATE AppointmentsSetup SET TimeFrom = '12:00 AM', TimeTo = '11:45 PM'")
+        SharedTestData.Run("UPDATE AppointmentsSetup SET TimeFrom = '12:00 AM', TimeTo = '11:45 PM'")
         Dim f = OpenFromMenu()
         Assert.Equal(96, f.DataGridView1.Rows.Count)
         Try
-            FormsCTestData.DialogsShownBy(AddressOf f.Button19.PerformClick)
+            SharedTestData.DialogsShownBy(AddressOf f.Button19.PerformClick)
         Catch ex As Printing.InvalidPrinterException
         End Try
         Dim doc = f.PrintDocument1
@@ -130,7 +130,7 @@ End Class
 ''' Shared by the test classes: the fresh database, its queries, and events and dialogs raised as
 ''' the user would.
 ''' </summary>
-Friend Module FormsCTestData
+Friend Module SharedTestData
     Private ReadOnly DbFile As String = Path.Combine(Application.StartupPath, "RM.db3")
 
     ''' <summary>A plain RM.db3 beside the program, made from src/RM.schema.sql with sqlite3.</summary>

@@ -54,7 +54,7 @@ Public Class SaleTests
     ''' <summary>Clicks a line of the ticket, which makes it the selected line.</summary>
     Private Shared Sub SelectLine(index As Integer)
         Main.DataGridView1.CurrentCell = Main.DataGridView1.Rows(index).Cells("Description")
-        FormsCTestData.Click(Main.DataGridView1)
+        SharedTestData.Click(Main.DataGridView1)
     End Sub
 
     ''' <summary>Answers the next message box with the button of that caption.</summary>
@@ -110,12 +110,12 @@ Public Class SaleTests
         Dialogs.Type(Of RM.CashCollection)("20")
         Dialogs.Press(Of RM.Form5)("Button1")
         Dialogs.CloseMessage()
-        FormsCTestData.Click(Main.Button10)
+        SharedTestData.Click(Main.Button10)
 
         Assert.Equal({"Please collect: 5.00, and enter the collected amount below :|5.00|5.00", "MsgBox:Thank you!"}, Dialogs.Seen)
-        Assert.Equal({"1|Cash|False"}, FormsCTestData.Rows("SELECT InvoiceID, Payment, Refunded FROM Invoice"))
-        Assert.Equal({"1|1|APL1|1|3|8", "1|2|BRD2|1|2|0"}, FormsCTestData.Rows("SELECT InvoiceID, LineID, ItemID, Qty, Price, Tax FROM [Cross] ORDER BY LineID"))
-        Assert.Equal({"APL1|9", "BRD2|4"}, FormsCTestData.Rows("SELECT ItemID, Stock FROM Inventory ORDER BY ItemID"))
+        Assert.Equal({"1|Cash|False"}, SharedTestData.Rows("SELECT InvoiceID, Payment, Refunded FROM Invoice"))
+        Assert.Equal({"1|1|APL1|1|3|8", "1|2|BRD2|1|2|0"}, SharedTestData.Rows("SELECT InvoiceID, LineID, ItemID, Qty, Price, Tax FROM [Cross] ORDER BY LineID"))
+        Assert.Equal({"APL1|9", "BRD2|4"}, SharedTestData.Rows("SELECT ItemID, Stock FROM Inventory ORDER BY ItemID"))
         Dim receipt = Printed()
         Assert.Contains("Invoice # 1", receipt.First(Function(l) l.StartsWith("Invoice #")))
         Assert.Contains("Apple pie", receipt)
@@ -176,7 +176,7 @@ Public Class SaleTests
         Dialogs.Type(Of RM.Form43)("1.50")
         Key(Keys.F9)
         Assert.Equal({"APL1 3.00", "TIP 1.50"}, Ticket())
-        Assert.Equal({"888-888-8888"}, FormsCTestData.Rows("SELECT supplierservice FROM Supplier WHERE supplierid = 'ACME'"))
+        Assert.Equal({"888-888-8888"}, SharedTestData.Rows("SELECT supplierservice FROM Supplier WHERE supplierid = 'ACME'"))
     End Sub
 
     ''' <summary>
@@ -191,18 +191,18 @@ Public Class SaleTests
         SelectLine(0)
         Dialogs.Type(Of RM.Form43)("")
         Dialogs.CloseMessage()
-        FormsCTestData.Click(Main.Button11)
+        SharedTestData.Click(Main.Button11)
         RM.My.MyProject.Forms.DiscountOptions.Button1.PerformClick()
         Assert.Equal("MsgBox:Error", Dialogs.Seen.Last())
         Assert.Equal({"APL1 3.00", "BRD2 2.00"}, Ticket())
 
         Dialogs.Type(Of RM.Form43)("10")
-        FormsCTestData.Click(Main.Button11)
+        SharedTestData.Click(Main.Button11)
         RM.My.MyProject.Forms.DiscountOptions.Button1.PerformClick()
         Assert.Equal({"APL1 2.70", "BRD2 2.00"}, Ticket())
 
         Dialogs.Type(Of RM.Form43)("0.47")
-        FormsCTestData.Click(Main.Button11)
+        SharedTestData.Click(Main.Button11)
         RM.My.MyProject.Forms.DiscountOptions.Button3.PerformClick()
         Assert.Equal("4.23", Main.Text5.Text)
     End Sub
@@ -218,13 +218,13 @@ Public Class SaleTests
         Dim f = RM.My.MyProject.Forms.Sales
         For Each sale In {({"Twenty", "APL1", "ImgUnOpt5", "0"}), ({"Half", "BRD2", "ImgUnOpt1", "0"}), ({"Never", "CAKE", "ImgUnOpt5", "1"})}
             f.Combo2.Text = sale(0) : f.Combo3.Text = sale(1) : f.TextBox1.Text = "20"
-            FormsCTestData.Click(f.Controls.Find(sale(2), True)(0))
+            SharedTestData.Click(f.Controls.Find(sale(2), True)(0))
             ' ImgUnChk5 to ImgUnChk11 are Monday to Sunday.
-            FormsCTestData.Click(f.Controls.Find("ImgUnChk" & 5 + (Today.AddDays(sale(3)).DayOfWeek + 6) Mod 7, True)(0))
-            FormsCTestData.Click(f.Command6)
-            FormsCTestData.Click(f.Command1)
+            SharedTestData.Click(f.Controls.Find("ImgUnChk" & 5 + (Today.AddDays(sale(3)).DayOfWeek + 6) Mod 7, True)(0))
+            SharedTestData.Click(f.Command6)
+            SharedTestData.Click(f.Command1)
             Dialogs.CloseMessage()
-            FormsCTestData.Click(f.Button18)
+            SharedTestData.Click(f.Button18)
         Next
         f.Close()
         Ring("APL1") : Ring("BRD2") : Ring("BRD2") : Ring("CAKE")
@@ -237,7 +237,7 @@ Public Class SaleTests
         Ring("APL1")
         Ring("BRD2")
         Dialogs.Type(Of RM.Form43)("10")
-        FormsCTestData.Click(Main.Button25)
+        SharedTestData.Click(Main.Button25)
         Assert.Equal({"APL1 3.00", "BRD2 2.00", "SERVICE CHARGE % 0.50"}, Ticket())
         Assert.Equal("5.50", Main.Text5.Text)
     End Sub
@@ -266,9 +266,9 @@ Public Class SaleTests
         Dialogs.Type(Of RM.Form43)("Gift box")
         Dialogs.Type(Of RM.Form43)("4.25")
         Dialogs.Type(Of RM.Form43)("0")
-        FormsCTestData.Click(Main.Button9)
+        SharedTestData.Click(Main.Button9)
         Assert.Equal({"GIFTBOX 4.25"}, Ticket())
-        Assert.Equal({"GIFTBOX|Gift box|CUSTOM"}, FormsCTestData.Rows("SELECT ItemID, ItemDescription, Class FROM Inventory WHERE ItemID = 'GIFTBOX'"))
+        Assert.Equal({"GIFTBOX|Gift box|CUSTOM"}, SharedTestData.Rows("SELECT ItemID, ItemDescription, Class FROM Inventory WHERE ItemID = 'GIFTBOX'"))
     End Sub
 
     <Fact>
@@ -277,9 +277,9 @@ Public Class SaleTests
         Ring("APL1")
         Ring("BRD2")
         SelectLine(1)
-        FormsCTestData.Click(Main.Button5)
+        SharedTestData.Click(Main.Button5)
         Assert.Equal({"APL1 3.00"}, Ticket())
-        Assert.Equal({"APL1|9", "BRD2|5"}, FormsCTestData.Rows("SELECT ItemID, Stock FROM Inventory ORDER BY ItemID"))
+        Assert.Equal({"APL1|9", "BRD2|5"}, SharedTestData.Rows("SELECT ItemID, Stock FROM Inventory ORDER BY ItemID"))
     End Sub
 
     ''' <summary>
@@ -295,7 +295,7 @@ Public Class SaleTests
         Main.Text7.Text = "20"
         Ring("APL1")
         Assert.Equal({"APL1 6.00"}, Ticket())
-        Assert.Equal({"APL1|8", "BRD2|4"}, FormsCTestData.Rows("SELECT ItemID, Stock FROM Inventory ORDER BY ItemID"))
+        Assert.Equal({"APL1|8", "BRD2|4"}, SharedTestData.Rows("SELECT ItemID, Stock FROM Inventory ORDER BY ItemID"))
     End Sub
 
     <Fact>
@@ -305,7 +305,7 @@ Public Class SaleTests
         Ring("BRD2")
         Key(Keys.F2)
         Assert.Equal(0, Main.DataGridView1.RowCount)
-        Assert.Equal({"APL1|10", "BRD2|5"}, FormsCTestData.Rows("SELECT ItemID, Stock FROM Inventory ORDER BY ItemID"))
+        Assert.Equal({"APL1|10", "BRD2|5"}, SharedTestData.Rows("SELECT ItemID, Stock FROM Inventory ORDER BY ItemID"))
     End Sub
 
     <Fact>
@@ -315,7 +315,7 @@ Public Class SaleTests
         Ring("BRD2")
         SelectLine(1)
         Dialogs.Type(Of RM.Form43)("2.5")
-        FormsCTestData.Click(Main.Button6)
+        SharedTestData.Click(Main.Button6)
         Assert.Equal({"APL1 3.00", "BRD2 2.50"}, Ticket())
         Assert.Equal("5.50", Main.Text5.Text)
     End Sub
@@ -324,7 +324,7 @@ Public Class SaleTests
     <Fact>
     Public Sub TaxExemptSale_RingsTaxedItemsWithoutTax()
         Start()
-        FormsCTestData.Click(Main.ImgUnChk3)
+        SharedTestData.Click(Main.ImgUnChk3)
         Ring("APL1")
         Assert.Equal("0.00", Main.Text2.Text)
         Assert.Equal("3.00", Main.Text3.Text)
@@ -335,13 +335,13 @@ Public Class SaleTests
     Public Sub CheckPayment_StoresTheCheckNumber()
         Start()
         Ring("APL1")
-        FormsCTestData.Click(Main.Label18)
+        SharedTestData.Click(Main.Label18)
         Dialogs.Type(Of RM.Form43)("1042")
         Dialogs.CloseMessage()
         Dialogs.Press(Of RM.Form5)("Button1")
-        FormsCTestData.Click(Main.Button10)
-        Assert.Equal({"1|CHK: 1042"}, FormsCTestData.Rows("SELECT InvoiceID, Payment FROM Invoice"))
-        Assert.Equal({"1|APL1|3"}, FormsCTestData.Rows("SELECT InvoiceID, ItemID, Price FROM [Cross]"))
+        SharedTestData.Click(Main.Button10)
+        Assert.Equal({"1|CHK: 1042"}, SharedTestData.Rows("SELECT InvoiceID, Payment FROM Invoice"))
+        Assert.Equal({"1|APL1|3"}, SharedTestData.Rows("SELECT InvoiceID, ItemID, Price FROM [Cross]"))
     End Sub
 
     ''' <summary>
@@ -356,7 +356,7 @@ Public Class SaleTests
         Key(Keys.F3)
         Dim f = RM.My.MyProject.Forms.Form15
         f.Hide()
-        f.Text1.Text = CStr(FormsCTestData.Scalar("SELECT MAX(invoiceid) FROM Invoice"))
+        f.Text1.Text = CStr(SharedTestData.Scalar("SELECT MAX(invoiceid) FROM Invoice"))
         f.Button25_Click(Nothing, EventArgs.Empty)
         RM.Module1.ForcedReprint = True
         f.Button17_Click(Nothing, EventArgs.Empty)
@@ -383,17 +383,17 @@ Public Class SaleTests
         f.Button25_Click(Nothing, EventArgs.Empty)
         Dialogs.Press(Of RM.Form44)("Button9")
         Dialogs.CloseMessage()
-        FormsCTestData.Click(f.Button2)
-        Assert.Equal({"1|1|APL1|3", "1|2|BRD2|2", "1|3|APL1|-3", "1|4|BRD2|-2"}, FormsCTestData.Rows("SELECT InvoiceID, LineID, ItemID, Price FROM [Cross] ORDER BY LineID"))
-        Assert.Equal({"APL1|10", "BRD2|5"}, FormsCTestData.Rows("SELECT ItemID, Stock FROM Inventory ORDER BY ItemID"))
-        Assert.Equal({"5|1"}, FormsCTestData.Rows("SELECT Amount, invoiceid FROM Refunds"))
-        Assert.Equal({"True"}, FormsCTestData.Rows("SELECT Refunded FROM Invoice"))
+        SharedTestData.Click(f.Button2)
+        Assert.Equal({"1|1|APL1|3", "1|2|BRD2|2", "1|3|APL1|-3", "1|4|BRD2|-2"}, SharedTestData.Rows("SELECT InvoiceID, LineID, ItemID, Price FROM [Cross] ORDER BY LineID"))
+        Assert.Equal({"APL1|10", "BRD2|5"}, SharedTestData.Rows("SELECT ItemID, Stock FROM Inventory ORDER BY ItemID"))
+        Assert.Equal({"5|1"}, SharedTestData.Rows("SELECT Amount, invoiceid FROM Refunds"))
+        Assert.Equal({"True"}, SharedTestData.Rows("SELECT Refunded FROM Invoice"))
     End Sub
 
     Private Sub PointTheBackupAtATempFolder()
         If Directory.Exists(Backups) Then Directory.Delete(Backups, True)
         Directory.CreateDirectory(Backups)
-        FormsCTestData.Run("UPDATE Setup SET backup1 = '" & Backups & "', databasepath = '" & RM.Module1.dbpath & "'")
+        SharedTestData.Run("UPDATE Setup SET backup1 = '" & Backups & "', databasepath = '" & RM.Module1.dbpath & "'")
     End Sub
 
     ''' <summary>Exit voids the open ticket, returns its stock and copies RM.db3 into backup1.</summary>
@@ -404,7 +404,7 @@ Public Class SaleTests
         Ring("APL1")
         Main.ext.PerformClick()
         Assert.True(Started.IsDisposed)
-        Assert.Equal({"APL1|10"}, FormsCTestData.Rows("SELECT ItemID, Stock FROM Inventory WHERE ItemID = 'APL1'"))
+        Assert.Equal({"APL1|10"}, SharedTestData.Rows("SELECT ItemID, Stock FROM Inventory WHERE ItemID = 'APL1'"))
         Dim copy = Assert.Single(Directory.GetFiles(Backups, "RM_Backup_*.db3"))
         Assert.Equal(New FileInfo(Path.Combine(Application.StartupPath, "RM.db3")).Length, New FileInfo(copy).Length)
     End Sub

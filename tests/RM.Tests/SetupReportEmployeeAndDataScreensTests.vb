@@ -11,7 +11,7 @@ Public Class SetupReportEmployeeAndDataScreensTests
 
     ''' <summary>A fresh RM.db3 beside the program, encrypted as the first start leaves it, and the manager logged in.</summary>
     Public Sub New()
-        FormsCTestData.MakeDatabase()
+        SharedTestData.MakeDatabase()
         RM.Module1.LogIn = "123"
         RM.Module1.Decimals1 = 2
         RM.Module1.sign = "$"

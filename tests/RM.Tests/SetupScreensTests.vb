@@ -24,14 +24,14 @@ Public Class SetupScreensTests
         Dialogs.Press(Of RM.Form44)("Button9")
         Dialogs.Type(Of RM.Form43)("Drinks")
         Dialogs.CloseMessage()
-        FormsCTestData.Click(quick.Button6)
+        SharedTestData.Click(quick.Button6)
         quick.Text1.Text = "COKE"
         Dialogs.CloseMessage()
-        FormsCTestData.Click(quick.Button5)
+        SharedTestData.Click(quick.Button5)
         Assert.Equal({"MsgBox:Success", "MsgBox:Success"}, Dialogs.Seen.Where(Function(seen) seen.StartsWith("MsgBox:")))
-        Assert.Equal("Drinks", FormsCTestData.Scalar("SELECT SubMenu FROM QuickButtons WHERE ButtonName = 'COKE'"))
+        Assert.Equal("Drinks", SharedTestData.Scalar("SELECT SubMenu FROM QuickButtons WHERE ButtonName = 'COKE'"))
 
-        FormsCTestData.Click(quick.Button3)
+        SharedTestData.Click(quick.Button3)
         Assert.Equal({"Drinks", "COKE"}, {Main.Button17.Text, Main.LblCom5.Text})
         Assert.True(Main.Button17.Visible And Main.LblCom5.Visible)
     End Sub
@@ -46,23 +46,23 @@ Public Class SetupScreensTests
     ''' </summary>
     <Fact>
     Public Sub QuickMenuButtons_SubMenuArrows_PagePastARowNamedNone()
-        FormsCTestData.Run(SubMenusWithNone)
+        SharedTestData.Run(SubMenusWithNone)
         Main.qmb_Click(Nothing, EventArgs.Empty)
         Dim quick = RM.My.MyProject.Forms.Form37
-        FormsCTestData.Click(quick.Button16)
+        SharedTestData.Click(quick.Button16)
         Assert.Equal({"I", "J"}, {quick.Button17.Text, quick.Button18.Text})
-        FormsCTestData.Click(quick.Button15)
+        SharedTestData.Click(quick.Button15)
         Assert.Equal({"A", "H"}, {quick.Button17.Text, quick.Button24.Text})
     End Sub
 
     ''' <summary>The sale screen's sub-menu arrows page the same way.</summary>
     <Fact>
     Public Sub SaleScreen_SubMenuArrows_PagePastARowNamedNone()
-        FormsCTestData.Run(SubMenusWithNone)
+        SharedTestData.Run(SubMenusWithNone)
         Main.RefreshSubMenuButtons()
-        FormsCTestData.Click(Main.Button16)
+        SharedTestData.Click(Main.Button16)
         Assert.Equal({"I", "J"}, {Main.Button17.Text, Main.Button18.Text})
-        FormsCTestData.Click(Main.Button15)
+        SharedTestData.Click(Main.Button15)
         Assert.Equal({"A", "H"}, {Main.Button17.Text, Main.Button24.Text})
     End Sub
 
@@ -72,13 +72,13 @@ Public Class SetupScreensTests
     ''' </summary>
     <Fact>
     Public Sub QuickMenuButtons_DeletingASubMenuAlreadyGone_KeepsTheOthersOrder()
-        FormsCTestData.Run("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Drinks', 1), ('Food', 2), ('Wine', 3)")
+        SharedTestData.Run("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Drinks', 1), ('Food', 2), ('Wine', 3)")
         Main.qmb_Click(Nothing, EventArgs.Empty)
         Dim quick = RM.My.MyProject.Forms.Form37
-        FormsCTestData.Run("DELETE FROM QuickSubMenuButtons WHERE ButtonName = 'Drinks'", "UPDATE QuickSubMenuButtons SET ButtonOrder = ButtonOrder - 1")
+        SharedTestData.Run("DELETE FROM QuickSubMenuButtons WHERE ButtonName = 'Drinks'", "UPDATE QuickSubMenuButtons SET ButtonOrder = ButtonOrder - 1")
         Dialogs.Press(Of RM.Form44)("Button9")
-        FormsCTestData.Click(quick.PictureBox34)
-        Assert.Equal({"Food|1", "Wine|2"}, FormsCTestData.Rows("SELECT ButtonName, ButtonOrder FROM QuickSubMenuButtons ORDER BY ButtonOrder"))
+        SharedTestData.Click(quick.PictureBox34)
+        Assert.Equal({"Food|1", "Wine|2"}, SharedTestData.Rows("SELECT ButtonName, ButtonOrder FROM QuickSubMenuButtons ORDER BY ButtonOrder"))
     End Sub
 
     ''' <summary>
@@ -87,18 +87,18 @@ Public Class SetupScreensTests
     ''' </summary>
     <Fact>
     Public Sub QuickMenuButtons_MovingButtons_LeavesTheOtherSubMenusOrder()
-        FormsCTestData.Run("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Drinks', 1), ('Food', 2)",
+        SharedTestData.Run("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Drinks', 1), ('Food', 2)",
                            "INSERT INTO QuickButtons (ButtonPicture, ButtonName, SubMenu, ButtonOrder) VALUES " &
                            String.Join(",", Enumerable.Range(1, 13).Select(Function(i) $"('none', 'D{i:00}', 'Drinks', {i}), ('none', 'F{i:00}', 'Food', {i})")))
         Main.qmb_Click(Nothing, EventArgs.Empty)
         Dim quick = RM.My.MyProject.Forms.Form37
         For Each arrow In {quick.PictureBox9, quick.PictureBox12, quick.PictureBox93, quick.PictureBox84, quick.PictureBox76}
-            FormsCTestData.Click(arrow)
+            SharedTestData.Click(arrow)
         Next
         Assert.Equal(Split("D02 D01 D04 D03 D05 D06 D08 D07 D09 D11 D10 D13 D12"),
-                     FormsCTestData.Rows("SELECT ButtonName FROM QuickButtons WHERE SubMenu = 'Drinks' ORDER BY ButtonOrder"))
+                     SharedTestData.Rows("SELECT ButtonName FROM QuickButtons WHERE SubMenu = 'Drinks' ORDER BY ButtonOrder"))
         Assert.Equal(Enumerable.Range(1, 13).Select(Function(i) $"F{i:00}"),
-                     FormsCTestData.Rows("SELECT ButtonName FROM QuickButtons WHERE SubMenu = 'Food' ORDER BY ButtonOrder"))
+                     SharedTestData.Rows("SELECT ButtonName FROM QuickButtons WHERE SubMenu = 'Food' ORDER BY ButtonOrder"))
     End Sub
 
     ''' <summary>
@@ -107,17 +107,17 @@ Public Class SetupScreensTests
     ''' </summary>
     <Fact>
     Public Sub QuickMenuButtons_DeletingButtons_LeavesTheOtherSubMenusButtons()
-        FormsCTestData.Run("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Drinks', 1), ('Food', 2)",
+        SharedTestData.Run("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Drinks', 1), ('Food', 2)",
                            "INSERT INTO QuickButtons (ButtonPicture, ButtonName, SubMenu, ButtonOrder) VALUES ('none', 'COKE', 'Food', 5), ('none', 'SOUP', 'Food', 3), ('none', 'BREAD', 'Food', 4), " &
                            "('none', 'COKE', 'Drinks', 1), ('none', 'TEA', 'Drinks', 2), ('none', 'JUICE', 'Drinks', 3), ('none', 'WATER', 'Drinks', 4)")
         Main.qmb_Click(Nothing, EventArgs.Empty)
         Dim quick = RM.My.MyProject.Forms.Form37
         Dialogs.Press(Of RM.Form44)("Button9")
-        FormsCTestData.Click(quick.PictureBox3)
+        SharedTestData.Click(quick.PictureBox3)
         Dialogs.Press(Of RM.Form44)("Button9")
-        FormsCTestData.Click(quick.PictureBox14)
-        Assert.Equal({"TEA", "JUICE"}, FormsCTestData.Rows("SELECT ButtonName FROM QuickButtons WHERE SubMenu = 'Drinks' ORDER BY ButtonOrder"))
-        Assert.Equal({"SOUP", "BREAD", "COKE"}, FormsCTestData.Rows("SELECT ButtonName FROM QuickButtons WHERE SubMenu = 'Food' ORDER BY ButtonOrder, ButtonName"))
+        SharedTestData.Click(quick.PictureBox14)
+        Assert.Equal({"TEA", "JUICE"}, SharedTestData.Rows("SELECT ButtonName FROM QuickButtons WHERE SubMenu = 'Drinks' ORDER BY ButtonOrder"))
+        Assert.Equal({"SOUP", "BREAD", "COKE"}, SharedTestData.Rows("SELECT ButtonName FROM QuickButtons WHERE SubMenu = 'Food' ORDER BY ButtonOrder, ButtonName"))
     End Sub
 
     ''' <summary>
@@ -126,7 +126,7 @@ Public Class SetupScreensTests
     ''' </summary>
     <Fact>
     Public Sub QuickMenuButtons_RenameThenCancelledPicture_KeepsThePicture()
-        FormsCTestData.Run("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Drinks', 1)",
+        SharedTestData.Run("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Drinks', 1)",
                            "INSERT INTO QuickButtons (ButtonPicture, ButtonName, SubMenu, ButtonOrder) VALUES ('coke.png', 'COKE', 'Drinks', 1)")
         Main.qmb_Click(Nothing, EventArgs.Empty)
         Dim quick = RM.My.MyProject.Forms.Form37
@@ -137,8 +137,8 @@ Public Class SetupScreensTests
                                     f.Close()
                                     Return True
                                 End Function)
-        FormsCTestData.Click(quick.PictureBox6)
-        Assert.Equal({"COLA|coke.png"}, FormsCTestData.Rows("SELECT ButtonName, ButtonPicture FROM QuickButtons"))
+        SharedTestData.Click(quick.PictureBox6)
+        Assert.Equal({"COLA|coke.png"}, SharedTestData.Rows("SELECT ButtonName, ButtonPicture FROM QuickButtons"))
     End Sub
 
     ''' <summary>
@@ -147,7 +147,7 @@ Public Class SetupScreensTests
     ''' </summary>
     <Fact>
     Public Sub HardwareSetup_ShowsTheStoredSettings()
-        FormsCTestData.Run("UPDATE Setup SET printeroff = 0, Printer = 0, barcode = 12, PolePORT = 'COM3', PoleChars = 40")
+        SharedTestData.Run("UPDATE Setup SET printeroff = 0, Printer = 0, barcode = 12, PolePORT = 'COM3', PoleChars = 40")
         Main.Hs_Click(Nothing, EventArgs.Empty)
         Dim hardware = RM.My.MyProject.Forms.Form54
         Assert.Equal(New Size(689, 598), hardware.ClientSize)
@@ -161,7 +161,7 @@ Public Class SetupScreensTests
     ''' </summary>
     <Fact>
     Public Sub ReceiptSetup_ShowsTheStoredFontsAndChoices()
-        FormsCTestData.Run("UPDATE Setup6 SET ReceiptFontName = 'Courier New', ReceiptFontSize = '10', ReceiptCustomerName = 1, ReceiptLogo = 0")
+        SharedTestData.Run("UPDATE Setup6 SET ReceiptFontName = 'Courier New', ReceiptFontSize = '10', ReceiptCustomerName = 1, ReceiptLogo = 0")
         Main.rds_Click(Nothing, EventArgs.Empty)
         Dim receipt = RM.My.MyProject.Forms.Form60
         Assert.Equal(New Size(695, 363), receipt.ClientSize)
@@ -181,12 +181,12 @@ Public Class SetupScreensTests
         mail.Text1.Text = "pos.test" : mail.Combo1.Text = "gmail.com"
         mail.Text2.Text = "127.0.0.1" : mail.Text3.Text = "2525"
         mail.Text4.Text = "pos.test" : mail.Text5.Text = "secret"
-        FormsCTestData.Click(mail.ImgChk3)
+        SharedTestData.Click(mail.ImgChk3)
         Dialogs.CloseMessage()
-        FormsCTestData.Click(mail.Button19)
+        SharedTestData.Click(mail.Button19)
         Assert.Equal({"MsgBox:Information"}, Dialogs.Seen)
         Assert.Equal("pos.test@gmail.com|127.0.0.1|2525|pos.test|secret|0",
-                     FormsCTestData.Scalar("SELECT email || '|' || server || '|' || port || '|' || username || '|' || password || '|' || ssl FROM emailSetup"))
+                     SharedTestData.Scalar("SELECT email || '|' || server || '|' || port || '|' || username || '|' || password || '|' || ssl FROM emailSetup"))
 
         mail.Dispose()
         Main.EmailAndSMSSetupToolStripMenuItem.PerformClick()
@@ -197,7 +197,7 @@ Public Class SetupScreensTests
     ''' <summary>e-mail and SMS Setup opened on an account saved with SSL off shows SSL unchecked.</summary>
     <Fact>
     Public Sub EmailSetup_ShowsTheStoredSslChoice()
-        FormsCTestData.Run("UPDATE emailSetup SET email = 'shop@gmail.com', server = 'smtp.gmail.com', port = '587', username = 'shop', password = 'x', ssl = 0")
+        SharedTestData.Run("UPDATE emailSetup SET email = 'shop@gmail.com', server = 'smtp.gmail.com', port = '587', username = 'shop', password = 'x', ssl = 0")
         Main.EmailAndSMSSetupToolStripMenuItem.PerformClick()
         Dim mail = RM.My.MyProject.Forms.emailSetup
         Assert.True(mail.ImgUnChk3.Visible)

@@ -74,7 +74,7 @@ Public Class StubsTests
             RM.Module1.Decimals1 = 2
             RM.Module1.ReceiptFontSize = 8
             Using f As RM.Form28 = ProfitReport()
-                Assert.Empty(FormsCTestData.DialogsShownBy(Sub() Raise(f, "Button4_Click")))
+                Assert.Empty(SharedTestData.DialogsShownBy(Sub() Raise(f, "Button4_Click")))
             End Using
             Dim doc As PrinterDocument = RM.Module1.SharePrinter.Printer.LastDocument
             Dim lines As String() = doc.Text.Split(ChrW(10))
