@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
 
 ''' <summary>
-''' Inventory, customer, coupon, SMS and split-check screens (issue 8), each opened the way the
+''' Inventory, customer, coupon, SMS and split-check screens, each opened the way the
 ''' program opens it and run on data entered here.
 ''' </summary>
 Public Class InventoryCustomerAndCouponScreensTests

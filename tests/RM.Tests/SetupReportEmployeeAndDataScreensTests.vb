@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Setup, report, employee and data screens (part 2), each opened as its menu item opens it and
+''' Setup, report, employee and data screens, each opened as its menu item opens it and
 ''' driven through its own button handlers, on a fresh database made from src/RM.schema.sql.
 ''' </summary>
 Public Class SetupReportEmployeeAndDataScreensTests
