@@ -27,7 +27,7 @@ Public Class QuickMenuFloorAndTableOrderTests
         Return f.Controls.Find(name, True).Single()
     End Function
 
-    Private Shared Sub Click(target As Object, handler As String)
+    Private Shared Sub Raise(target As Object, handler As String)
         target.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).
             Invoke(target, {Nothing, EventArgs.Empty})
     End Sub
@@ -56,7 +56,7 @@ Public Class QuickMenuFloorAndTableOrderTests
                       "INSERT INTO QuickButtons (ButtonPicture, ButtonName, SubMenu, ButtonOrder) VALUES ('none', 'TEA', 'Drinks', 2), ('none', 'COKE', 'Drinks', 1), ('none', 'SOUP', 'Food', 3)")
         RM.Module1.LogIn = "123"
 
-        Click(Main, "qmb_Click")
+        Raise(Main, "qmb_Click")
 
         Dim quick = Open("Form37")
         Assert.Equal({"Drinks", "Food"}, {Ctl(quick, "Button17").Text, Ctl(quick, "Button18").Text})
@@ -75,7 +75,7 @@ Public Class QuickMenuFloorAndTableOrderTests
         FreshDatabase("UPDATE Floor SET t1 = '1', t2 = '2', b1 = 'b1'",
                       "INSERT INTO TableGrid (tablename, itemno, qty, ItemID, waiter) VALUES ('1', 1, 1, 'COKE', '5'), ('b3', 1, 1, 'TEA', '5')")
 
-        Click(Main, "Button4_Click")
+        Raise(Main, "Button4_Click")
 
         Dim floor = Open("Form51")
         Dim occupied = Ctl(floor, "Label70").BackColor, available = Ctl(floor, "Label69").BackColor
@@ -89,7 +89,7 @@ Public Class QuickMenuFloorAndTableOrderTests
             cn.Open()
             Call New SQLiteCommand("DELETE FROM TableGrid WHERE tablename = '1'", cn).ExecuteNonQuery()
         End Using
-        Click(floor, "Timer1_Tick")
+        Raise(floor, "Timer1_Tick")
         Assert.Equal({True, False, available}, {Ctl(floor, "Image1").Visible, Ctl(floor, "Image201").Visible, CObj(Ctl(floor, "Label1").BackColor)})
     End Sub
 
@@ -105,9 +105,9 @@ Public Class QuickMenuFloorAndTableOrderTests
                       "INSERT INTO Modifiers (Modifier, Menu) VALUES ('ICE', 'Drinks')",
                       "INSERT INTO TableGrid (tablename, itemno, qty, ItemID, waiter) VALUES ('1', 1, 2, 'COKE', '7')")
         RM.Module1.salesperson = "5"
-        Click(Main, "Button4_Click")
+        Raise(Main, "Button4_Click")
 
-        Click(Open("Form51"), "Image1_Click")
+        Raise(Open("Form51"), "Image1_Click")
 
         Dim order = Open("Form53")
         Assert.Equal({"1", "7"}, {Ctl(order, "Text3").Text, Ctl(order, "Text4").Text})
