@@ -27,8 +27,9 @@ Partial Class Form64
     Public WithEvents Frame1 As System.Windows.Forms.GroupBox
     Public WithEvents Label2 As System.Windows.Forms.Label
 
-    'Creates the controls declared in Form64r.vb and Form64.Designer.vb: the customer selection,
-    'exclusion and field choices on the left, the output and label choices and the list on the right.
+    'Creates the controls declared in Form64.FieldsAndConstructor.vb and Form64.Designer.vb: the
+    'customer selection, exclusion and field choices on the left, the output and label choices and
+    'the list on the right.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
