@@ -577,10 +577,9 @@ Partial Friend Class Form64
             ComboBox1.Visible = True
             Label5.Visible = True
             ' Label5 is shown on both branches but moved only on this one. 13 * 4 = 52 and 24 * 4
-            ' = 96, so it is placed 52 pixels from the left and 96 from the top of its container;
-            ' CInt leaves these integer products unchanged. On the Else branch it keeps whatever
-            ' position it already had.
-            Label5.Location = New System.Drawing.Point(CInt(13 * 4), CInt(24 * 4))
+            ' = 96, so it is placed 52 pixels from the left and 96 from the top of its container.
+            ' On the Else branch it keeps whatever position it already had.
+            Label5.Location = New System.Drawing.Point(13 * 4, 24 * 4)
         Else
             ' For Word older than 12, no product list is built. Label5 and Text11 are shown so a
             ' label value can be typed by hand, and ComboBox1 stays empty from the Clear above.
