@@ -174,17 +174,17 @@ Partial Friend Class Sales
             ' showing, it becomes PM. For example, Text2 '9', Text7 '30' and ImgChk1 visible give
             ' '9:30 AM'. Parts are joined as typed, so '9' and '09' make different entries.
             If ImgChk1.Visible = True Then
-                I = CStr(Text2.Text) & ":" & CStr(Text7.Text) & " AM"
+                I = Text2.Text & ":" & Text7.Text & " AM"
             Else
-                I = CStr(Text2.Text) & ":" & CStr(Text7.Text) & " PM"
+                I = Text2.Text & ":" & Text7.Text & " PM"
             End If
 
             ' Same rule for the to time, based on ImgChk3. For example, '5', '00' with ImgChk3
             ' hidden gives '5:00 PM', and the entry becomes '9:30 AM - 5:00 PM'.
             If ImgChk3.Visible = True Then
-                i2 = CStr(Text9.Text) & ":" & CStr(Text8.Text) & " AM"
+                i2 = Text9.Text & ":" & Text8.Text & " AM"
             Else
-                i2 = CStr(Text9.Text) & ":" & CStr(Text8.Text) & " PM"
+                i2 = Text9.Text & ":" & Text8.Text & " PM"
             End If
 
             For J = 0 To List3.Items.Count() - 1
@@ -198,12 +198,12 @@ Partial Friend Class Sales
         Else
             ' When both times are invalid, both messages appear in turn and focus ends on Text9.
             If N = False Then
-                MsgBox("'" & CStr(Text2.Text) & " : " & CStr(Text7.Text) & "' is not a valid time!" & vbLf & "Please input a valid ""from time""!", MsgBoxStyle.Critical, "Error")
+                MsgBox("'" & Text2.Text & " : " & Text7.Text & "' is not a valid time!" & vbLf & "Please input a valid ""from time""!", MsgBoxStyle.Critical, "Error")
                 Text2.Focus()
             End If
 
             If M = False Then
-                MsgBox("'" & CStr(Text9.Text) & " : " & CStr(Text8.Text) & "' is not a valid time!" & vbLf & "Please input a valid ""to time""!", MsgBoxStyle.Critical, "Error")
+                MsgBox("'" & Text9.Text & " : " & Text8.Text & "' is not a valid time!" & vbLf & "Please input a valid ""to time""!", MsgBoxStyle.Critical, "Error")
                 Text9.Focus()
             End If
         End If
@@ -540,7 +540,7 @@ Partial Friend Class Sales
                 commandwhA.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
                 readerA = commandwhA.ExecuteReader()
                 While readerA.Read
-                    List5.Items.Add(CStr(readerA("ItemId").ToString))
+                    List5.Items.Add(readerA("ItemId").ToString)
                 End While
                 readerA.Close()
 
@@ -557,7 +557,7 @@ Partial Friend Class Sales
                 commandwhB.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
                 readerB = commandwhB.ExecuteReader()
                 While readerB.Read
-                    List4.Items.Remove(CStr(readerB("Class").ToString))
+                    List4.Items.Remove(readerB("Class").ToString)
                 End While
                 readerB.Close()
 
@@ -567,7 +567,7 @@ Partial Friend Class Sales
                 commandwhC.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
                 readerC = commandwhC.ExecuteReader()
                 While readerC.Read
-                    List2.Items.Add(CStr(readerC("SaleDate").ToString))
+                    List2.Items.Add(readerC("SaleDate").ToString)
                 End While
                 readerC.Close()
 
@@ -578,19 +578,19 @@ Partial Friend Class Sales
                 ' Each SaleDay row checks one weekday box through its unchecked-image handler. The
                 ' day name must match exactly, including case; any other value is ignored.
                 While readerD.Read
-                    If CStr(readerD("SaleDay").ToString) = "Monday" Then
+                    If readerD("SaleDay").ToString = "Monday" Then
                         ImgUnChk5_Click(ImgUnChk5, New System.EventArgs())
-                    ElseIf CStr(readerD("SaleDay").ToString) = "Tuesday" Then
+                    ElseIf readerD("SaleDay").ToString = "Tuesday" Then
                         ImgUnChk6_Click(ImgUnChk6, New System.EventArgs())
-                    ElseIf CStr(readerD("SaleDay").ToString) = "Wednesday" Then
+                    ElseIf readerD("SaleDay").ToString = "Wednesday" Then
                         ImgUnChk7_Click(ImgUnChk7, New System.EventArgs())
-                    ElseIf CStr(readerD("SaleDay").ToString) = "Thursday" Then
+                    ElseIf readerD("SaleDay").ToString = "Thursday" Then
                         ImgUnChk8_Click(ImgUnChk8, New System.EventArgs())
-                    ElseIf CStr(readerD("SaleDay").ToString) = "Friday" Then
+                    ElseIf readerD("SaleDay").ToString = "Friday" Then
                         ImgUnChk9_Click(ImgUnChk9, New System.EventArgs())
-                    ElseIf CStr(readerD("SaleDay").ToString) = "Saturday" Then
+                    ElseIf readerD("SaleDay").ToString = "Saturday" Then
                         ImgUnChk10_Click(ImgUnChk10, New System.EventArgs())
-                    ElseIf CStr(readerD("SaleDay").ToString) = "Sunday" Then
+                    ElseIf readerD("SaleDay").ToString = "Sunday" Then
                         ImgUnChk11_Click(ImgUnChk11, New System.EventArgs())
                     End If
                 End While
@@ -602,7 +602,7 @@ Partial Friend Class Sales
                 commandwhE.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
                 readerE = commandwhE.ExecuteReader()
                 While readerE.Read
-                    List3.Items.Add(CStr(readerE("SaleTime").ToString))
+                    List3.Items.Add(readerE("SaleTime").ToString)
                 End While
                 readerE.Close()
 
