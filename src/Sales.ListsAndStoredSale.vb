@@ -408,10 +408,8 @@ Partial Friend Class Sales
     ''' the chosen name matches a stored sale, so both buttons end in the same handler.
     ''' </summary>
     Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
-        Dim Start As Single
         Button21.Top = Button21.Top + 1
-        Start = 0.04
-        Pause(Start)
+        Pause(0.04)
         Button21.Top = Button21.Top - 1
         Button18_Click(Button18, New System.EventArgs())
     End Sub

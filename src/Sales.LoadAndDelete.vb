@@ -154,10 +154,8 @@ Partial Friend Class Sales
     Private Sub Button17_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button17.Click
         Button17.Top = Button17.Top + 1
         Dim X As Short
-        Dim Part2 As Single
-        Part2 = 0.04
 
-        Call Pause(Part2)
+        Call Pause(0.04)
         Button17.Top = Button17.Top - 1
         ' A blank entry or the combo box's own prompt text is refused, so DeleteSale only runs
         ' when a sale name has actually been typed or chosen.
