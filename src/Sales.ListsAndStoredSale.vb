@@ -10,27 +10,27 @@ Partial Friend Class Sales
     ''' <summary>
     ''' Adds the Combo3 entry to List5 only when it is not already in List5 and it matches one of
     ''' Combo3's own items, comparing trimmed text case-insensitively. Typed text that matches no
-    ''' Combo3 item is ignored without a message. Setting i to Nothing makes it False, so the scan
-    ''' starts from no match.
+    ''' Combo3 item is ignored without a message. Setting ItemFound to Nothing makes it False, so
+    ''' the scan starts from no match.
     ''' </summary>
     Private Sub Command6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command6.Click
         Dim A As Short
-        Dim i As Boolean
-        i = Nothing
+        Dim ItemFound As Boolean
+        ItemFound = Nothing
         If Trim(Combo3.Text) <> "" Then
             For A = 0 To List5.Items.Count() - 1
                 If Trim(UCase(GetItemString(List5, A))) = Trim(UCase(Combo3.Text)) Then
-                    i = True
+                    ItemFound = True
                 End If
             Next A
-            If Not i Then
-                i = False
+            If Not ItemFound Then
+                ItemFound = False
                 For A = 0 To Combo3.Items.Count() - 1
                     If Trim(UCase(GetItemString(Combo3, A))) = Trim(UCase(Combo3.Text)) Then
-                        i = True
+                        ItemFound = True
                     End If
                 Next A
-                If i Then
+                If ItemFound Then
                     ' The trimmed typed text is stored, not the matching Combo3 item, so the list
                     ' keeps the casing the user typed.
                     List5.Items.Add(Trim(Combo3.Text))
@@ -73,8 +73,8 @@ Partial Friend Class Sales
     ''' </summary>
     Private Sub Command1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command1.Click
         Dim A As Short
-        Dim i As Boolean
-        i = Nothing
+        Dim RangeFound As Boolean
+        RangeFound = Nothing
         Dim FromDate, ToDate As Date
         ' And evaluates both sides, so both boxes must be non-blank or the click is ignored
         ' without a message.
@@ -89,10 +89,10 @@ Partial Friend Class Sales
                         ' Duplicates are found by comparing the text rather than the dates, so the
                         ' same day typed with and without leading zeros counts as two entries.
                         If Trim(UCase(GetItemString(List2, A))) = Trim(UCase(Trim(Text6.Text) & " - " & Trim(Text1.Text))) Then
-                            i = True
+                            RangeFound = True
                         End If
                     Next A
-                    If Not i Then
+                    If Not RangeFound Then
                         List2.Items.Add(Trim(Text6.Text) & " - " & Trim(Text1.Text))
                     End If
                 Else
@@ -129,8 +129,8 @@ Partial Friend Class Sales
     ''' </summary>
     Private Sub Command2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command2.Click
         Dim J As Short
-        Dim I As String
-        Dim i2 As String
+        Dim FromTime As String
+        Dim ToTime As String
         Dim K As Boolean
         Dim N As Boolean
         Dim M As Boolean
@@ -174,26 +174,26 @@ Partial Friend Class Sales
             ' showing, it becomes PM. For example, Text2 '9', Text7 '30' and ImgChk1 visible give
             ' '9:30 AM'. Parts are joined as typed, so '9' and '09' make different entries.
             If ImgChk1.Visible = True Then
-                I = Text2.Text & ":" & Text7.Text & " AM"
+                FromTime = Text2.Text & ":" & Text7.Text & " AM"
             Else
-                I = Text2.Text & ":" & Text7.Text & " PM"
+                FromTime = Text2.Text & ":" & Text7.Text & " PM"
             End If
 
             ' Same rule for the to time, based on ImgChk3. For example, '5', '00' with ImgChk3
             ' hidden gives '5:00 PM', and the entry becomes '9:30 AM - 5:00 PM'.
             If ImgChk3.Visible = True Then
-                i2 = Text9.Text & ":" & Text8.Text & " AM"
+                ToTime = Text9.Text & ":" & Text8.Text & " AM"
             Else
-                i2 = Text9.Text & ":" & Text8.Text & " PM"
+                ToTime = Text9.Text & ":" & Text8.Text & " PM"
             End If
 
             For J = 0 To List3.Items.Count() - 1
-                If Trim(UCase(GetItemString(List3, J))) = Trim(UCase(I & " - " & i2)) Then
+                If Trim(UCase(GetItemString(List3, J))) = Trim(UCase(FromTime & " - " & ToTime)) Then
                     K = True
                 End If
             Next J
             If Not K Then
-                List3.Items.Add(I & " - " & i2)
+                List3.Items.Add(FromTime & " - " & ToTime)
             End If
         Else
             ' When both times are invalid, both messages appear in turn and focus ends on Text9.
@@ -480,7 +480,7 @@ Partial Friend Class Sales
         If Combo2.Text = "" Or Combo2.Text = "Name a New or Select an Existing Sale" Then
         Else
             found = False
-            Dim SaleName, SalePer As String
+            Dim SaleBuyQty, SalePercentOff As String
             ' The connection and command are built from SQLConnectionString and SqlCommandString
             ' right after OpenAutomatedSales runs. Rows are read until the first whose trimmed
             ' SaleName matches the chosen name case-insensitively.
@@ -494,10 +494,8 @@ Partial Friend Class Sales
             While reader.Read
                 If UCase(Trim(Combo2.Text)) = UCase(Trim(reader("SaleName").ToString)) Then
                     found = True
-                    ' SaleName holds the BuyQty column and SalePer holds the GetPercentageOff
-                    ' column.
-                    SaleName = Trim(reader("BuyQty").ToString)
-                    SalePer = Trim(reader("GetPercentageOff").ToString)
+                    SaleBuyQty = Trim(reader("BuyQty").ToString)
+                    SalePercentOff = Trim(reader("GetPercentageOff").ToString)
                     Exit While
                 End If
             End While
@@ -515,20 +513,20 @@ Partial Friend Class Sales
                 ' and 25 in Text10. Otherwise a percent of 50 selects option 1 and 100 selects
                 ' option 2. Any other percent, such as 30, selects option 3 and puts 30 in
                 ' TextBox2.
-                If SaleName = 0 Then
+                If SaleBuyQty = 0 Then
                     ImgUnOpt5_Click(ImgUnOpt5, New System.EventArgs())
-                    TextBox1.Text = SalePer
-                ElseIf SaleName > 1 Then
+                    TextBox1.Text = SalePercentOff
+                ElseIf SaleBuyQty > 1 Then
                     ImgUnOpt4_Click(ImgUnOpt4, New System.EventArgs())
-                    TextBox3.Text = SaleName
-                    Text10.Text = SalePer
-                ElseIf SalePer = 50 Then
+                    TextBox3.Text = SaleBuyQty
+                    Text10.Text = SalePercentOff
+                ElseIf SalePercentOff = 50 Then
                     ImgUnOpt1_Click(ImgUnOpt1, New System.EventArgs())
-                ElseIf SalePer = 100 Then
+                ElseIf SalePercentOff = 100 Then
                     ImgUnOpt2_Click(ImgUnOpt2, New System.EventArgs())
                 Else
                     ImgUnOpt3_Click(ImgUnOpt3, New System.EventArgs())
-                    TextBox2.Text = SalePer
+                    TextBox2.Text = SalePercentOff
                 End If
 
                 ' Inventory rows whose AutomatedSale equals the sale name are listed in List5 by

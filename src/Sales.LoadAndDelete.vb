@@ -128,15 +128,15 @@ Partial Friend Class Sales
         Dim luDepositSearchString As String = "*LAYAWAY Deposit*"
         Dim luSearchString As String = "LAYAWAY"
         Dim luPlusSearchString As String = "+ APPLY DEPOSIT CREDIT"
-        Dim luDeposity As String = "DEPOSIT"
-        Dim luPickedUpy As String = "LAYAWAY PICKED UP"
+        Dim luDeposit As String = "DEPOSIT"
+        Dim luPickedUp As String = "LAYAWAY PICKED UP"
         Dim luDeleted As String = "DELETED ITEM"
 
         Combo3.BeginUpdate()
 
         While readerSql3.Read()
             'This statement verifies that the data is not a layaway, deposit or deleted entry
-            If (readerSql3("itemid").ToString() <> luDepositSearchString) And (readerSql3("itemid").ToString() <> luSearchString) And (readerSql3("itemid").ToString() <> luPlusSearchString) And (readerSql3("itemid").ToString() <> luDeposity) And (readerSql3("itemid").ToString() <> luPickedUpy) And (readerSql3("itemid").ToString() <> luDeleted) Then
+            If (readerSql3("itemid").ToString() <> luDepositSearchString) And (readerSql3("itemid").ToString() <> luSearchString) And (readerSql3("itemid").ToString() <> luPlusSearchString) And (readerSql3("itemid").ToString() <> luDeposit) And (readerSql3("itemid").ToString() <> luPickedUp) And (readerSql3("itemid").ToString() <> luDeleted) Then
                 Combo3.Items.Add(readerSql3("itemid"))
             End If
         End While
