@@ -178,10 +178,10 @@ Partial Class Sales
 				
 				
 				' Deleting before inserting keeps one header row per sale name.
-				Dim insertSQL As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE UPPER(TRIM(SaleName)) = UPPER(@SaleName)", Connection)
-				insertSQL.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
+				Dim deleteSaleSQL As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE UPPER(TRIM(SaleName)) = UPPER(@SaleName)", Connection)
+				deleteSaleSQL.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
 				
-				insertSQL.ExecuteNonQuery()
+				deleteSaleSQL.ExecuteNonQuery()
 				
 				
 				Dim insertSQL2 As SQLiteCommand = New SQLiteCommand("INSERT INTO " & TableString & " (SaleName, BuyQty, GetPercentageOff) VALUES (@SaleName, @BuyQty, @GetPercentageOff)", Connection)
@@ -198,19 +198,19 @@ Partial Class Sales
 				' First releases every item still tagged with this sale by setting it to 'none'.
 				' Items dropped from the lists no longer carry the sale after the re-tagging
 				' below.
-				Dim insertSQL3 As SQLiteCommand = New SQLiteCommand("UPDATE " & TableString & " SET AutomatedSale = 'none' WHERE UPPER(TRIM(AutomatedSale)) = UPPER(@SaleName)", Connection)
-				insertSQL3.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
-				insertSQL3.ExecuteNonQuery()
+				Dim untagItemsSQL As SQLiteCommand = New SQLiteCommand("UPDATE " & TableString & " SET AutomatedSale = 'none' WHERE UPPER(TRIM(AutomatedSale)) = UPPER(@SaleName)", Connection)
+				untagItemsSQL.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
+				untagItemsSQL.ExecuteNonQuery()
 				
 				For NUMLOOPS = 0 To List5.Items.Count - 1
 					
-					Dim insertSQL8 As SQLiteCommand = New SQLiteCommand("UPDATE " & TableString & " SET AutomatedSale = @SaleName WHERE ItemID = @ItemId", Connection)
-					insertSQL8.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
+					Dim tagItemSQL As SQLiteCommand = New SQLiteCommand("UPDATE " & TableString & " SET AutomatedSale = @SaleName WHERE ItemID = @ItemId", Connection)
+					tagItemSQL.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
 					' IDs are trimmed and upper-cased before matching. Under SQLite's default
 					' binary collation, "=" is case-sensitive, so only stored IDs with the same
 					' upper-case spelling are tagged.
-					insertSQL8.Parameters.AddWithValue("@ItemId", UCase(Microsoft.VisualBasic.Trim(GetItemString(List5, NUMLOOPS))))
-					insertSQL8.ExecuteNonQuery()
+					tagItemSQL.Parameters.AddWithValue("@ItemId", UCase(Microsoft.VisualBasic.Trim(GetItemString(List5, NUMLOOPS))))
+					tagItemSQL.ExecuteNonQuery()
 					
 				Next NUMLOOPS
 				
@@ -219,17 +219,17 @@ Partial Class Sales
 				' the same name again.
 				For NUMLOOPS = 0 To List4.Items.Count - 1
 					
-					Dim insertSQL8 As SQLiteCommand = New SQLiteCommand("UPDATE " & TableString & " SET AutomatedSale = @SaleName WHERE Class = @SaleClass", Connection)
-					insertSQL8.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
-					insertSQL8.Parameters.AddWithValue("@SaleClass", UCase(Microsoft.VisualBasic.Trim(GetItemString(List4, NUMLOOPS))))
-					insertSQL8.ExecuteNonQuery()
+					Dim tagClassSQL As SQLiteCommand = New SQLiteCommand("UPDATE " & TableString & " SET AutomatedSale = @SaleName WHERE Class = @SaleClass", Connection)
+					tagClassSQL.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
+					tagClassSQL.Parameters.AddWithValue("@SaleClass", UCase(Microsoft.VisualBasic.Trim(GetItemString(List4, NUMLOOPS))))
+					tagClassSQL.ExecuteNonQuery()
 					
 				Next NUMLOOPS
 				Call OpenAutomatedSalesDate()
 				
-				Dim insertSQL4 As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE UPPER(TRIM(SaleName)) = UPPER(@SaleName)", Connection)
-				insertSQL4.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
-				insertSQL4.ExecuteNonQuery()
+				Dim deleteDatesSQL As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE UPPER(TRIM(SaleName)) = UPPER(@SaleName)", Connection)
+				deleteDatesSQL.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
+				deleteDatesSQL.ExecuteNonQuery()
 				
 				' One row per entry in List2, stored as the trimmed list text without date
 				' parsing. An empty list leaves the sale with no date rows.
@@ -244,9 +244,9 @@ Partial Class Sales
 				Call OpenAutomatedSalesTime()
 				
 				
-				Dim insertSQL5 As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE UPPER(TRIM(SaleName)) = UPPER(@SaleName)", Connection)
-				insertSQL5.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
-				insertSQL5.ExecuteNonQuery()
+				Dim deleteTimesSQL As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE UPPER(TRIM(SaleName)) = UPPER(@SaleName)", Connection)
+				deleteTimesSQL.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
+				deleteTimesSQL.ExecuteNonQuery()
 				
 				' The time rows follow the same pattern as the dates, one row per List3 entry
 				' after the old rows are deleted.
@@ -259,9 +259,9 @@ Partial Class Sales
 					
 				Next NUMLOOPS
 				Call OpenAutomatedSalesDay()
-				Dim insertSQL7 As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE UPPER(TRIM(SaleName)) = UPPER(@SaleName)", Connection)
-				insertSQL7.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
-				insertSQL7.ExecuteNonQuery()
+				Dim deleteDaysSQL As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE UPPER(TRIM(SaleName)) = UPPER(@SaleName)", Connection)
+				deleteDaysSQL.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
+				deleteDaysSQL.ExecuteNonQuery()
 				
 				
 				' ImgChk5 through ImgChk11 stand for Monday through Sunday in that order. A day
@@ -359,19 +359,19 @@ Partial Class Sales
 				' already in another sale moves it to this one.
 				For NUMLOOPS = 0 To List5.Items.Count - 1
 					
-					Dim insertSQL8 As SQLiteCommand = New SQLiteCommand("UPDATE " & TableString & " SET AutomatedSale = @SaleName WHERE ItemID = @ItemId", Connection)
-					insertSQL8.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
-					insertSQL8.Parameters.AddWithValue("@ItemId", UCase(Microsoft.VisualBasic.Trim(GetItemString(List5, NUMLOOPS))))
-					insertSQL8.ExecuteNonQuery()
+					Dim tagItemSQL As SQLiteCommand = New SQLiteCommand("UPDATE " & TableString & " SET AutomatedSale = @SaleName WHERE ItemID = @ItemId", Connection)
+					tagItemSQL.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
+					tagItemSQL.Parameters.AddWithValue("@ItemId", UCase(Microsoft.VisualBasic.Trim(GetItemString(List5, NUMLOOPS))))
+					tagItemSQL.ExecuteNonQuery()
 					
 				Next NUMLOOPS
 				
 				For NUMLOOPS = 0 To List4.Items.Count - 1
 					
-					Dim insertSQL8 As SQLiteCommand = New SQLiteCommand("UPDATE " & TableString & " SET AutomatedSale = @SaleName WHERE Class = @SaleClass", Connection)
-					insertSQL8.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
-					insertSQL8.Parameters.AddWithValue("@SaleClass", UCase(Microsoft.VisualBasic.Trim(GetItemString(List4, NUMLOOPS))))
-					insertSQL8.ExecuteNonQuery()
+					Dim tagClassSQL As SQLiteCommand = New SQLiteCommand("UPDATE " & TableString & " SET AutomatedSale = @SaleName WHERE Class = @SaleClass", Connection)
+					tagClassSQL.Parameters.AddWithValue("@SaleName", Microsoft.VisualBasic.Trim(Combo2.Text))
+					tagClassSQL.Parameters.AddWithValue("@SaleClass", UCase(Microsoft.VisualBasic.Trim(GetItemString(List4, NUMLOOPS))))
+					tagClassSQL.ExecuteNonQuery()
 					
 				Next NUMLOOPS
 				
