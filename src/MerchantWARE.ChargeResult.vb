@@ -209,13 +209,13 @@ Partial Public Class MerchantWARE
                 ' A higher approved amount means the customer added a tip on the terminal. With
                 ' strAmount 20.00 and AmountApproved 23.50, a 3.50 item line is added, and
                 ' processing continues as a full approval.
-                If CSng(AmountApproved) > CSng(strAmount) Then
+                If AmountApproved > CSng(strAmount) Then
                     ' FormatNumber uses Decimals1 decimal places for the shown tip; the unrounded
                     ' difference is what goes to the invoice.
-                    MsgBox("There was a TIP added by the customer in the amount of $" & FormatNumber(CSng(AmountApproved) - CSng(strAmount), Decimals1) & vbCrLf & "which will be added to the invoice as the last/additional item line.", MsgBoxStyle.Information, "TIP added!")
-                    Form1.AddTipInInvoiceAsItem(CSng(AmountApproved) - CSng(strAmount))
-                ElseIf CSng(AmountApproved) < CSng(strAmount) Then
-                    MsgBox("The Approved amount on the customer's card ($" & CSng(AmountApproved) & "), was lower than the total amount that needed to be collected ($" & CSng(strAmount) & "). The customer needs to pay an additional $" & FormatNumber(CSng(strAmount) - CSng(AmountApproved), Decimals1) & "", MsgBoxStyle.Information, "Partial Approval!")
+                    MsgBox("There was a TIP added by the customer in the amount of $" & FormatNumber(AmountApproved - CSng(strAmount), Decimals1) & vbCrLf & "which will be added to the invoice as the last/additional item line.", MsgBoxStyle.Information, "TIP added!")
+                    Form1.AddTipInInvoiceAsItem(AmountApproved - CSng(strAmount))
+                ElseIf AmountApproved < CSng(strAmount) Then
+                    MsgBox("The Approved amount on the customer's card ($" & AmountApproved & "), was lower than the total amount that needed to be collected ($" & CSng(strAmount) & "). The customer needs to pay an additional $" & FormatNumber(CSng(strAmount) - AmountApproved, Decimals1) & "", MsgBoxStyle.Information, "Partial Approval!")
                     MsgBox("Authorization Code: " & AuthorizationCode & vbCrLf & "Reference Number: " & Token, , Status)
                     OpenCCTransactionLog()
                     conn = New System.Data.SQLite.SQLiteConnection(Module1.SQLConnectionString)
