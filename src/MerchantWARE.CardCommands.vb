@@ -12,7 +12,7 @@ Partial Public Class MerchantWARE
     ''' text-box values without trimming and sends no amount.
     ''' </summary>
     Private Sub Button5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Dim cmd, UserID1, SID As String
+        Dim cmd, key, SID As String
         Dim ACode, RefNum As String
         ' Moving the button down one pixel, pausing, then moving it back gives a visible press
         ' effect before any work is done.
@@ -28,7 +28,7 @@ Partial Public Class MerchantWARE
         strName = Combo1.Text
 
         SID = TextBox1.Text
-        UserID1 = TextBox2.Text
+        key = TextBox2.Text
         RefNum = txtRefNum.Text
         ACode = "VOID"
 
@@ -59,7 +59,7 @@ Partial Public Class MerchantWARE
         cmd = cmd & "<Command>" & ACode & "</Command>"
         cmd = cmd & vbCrLf & "<Name>" & strName & "</Name>"
         cmd = cmd & vbCrLf & "<SiteID>" & SID & "</SiteID>"
-        cmd = cmd & vbCrLf & "<Key>" & UserID1 & "</Key>"
+        cmd = cmd & vbCrLf & "<Key>" & key & "</Key>"
 
         cmd = cmd & vbCrLf & "<RefNum>" & RefNum & "</RefNum>"
         ' The command is passed to InputLog and KillOutputFile is called before Process.Start, so
@@ -84,7 +84,7 @@ Partial Public Class MerchantWARE
     ''' values are trimmed first.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim cmd, key, invoice1, SID As String
+        Dim cmd, key, refundAmount, SID As String
         Dim ACode, RefNum As String
 
         Button3.Top = Button3.Top + 1
@@ -101,9 +101,8 @@ Partial Public Class MerchantWARE
         SID = Trim(TextBox1.Text)
         key = Trim(TextBox2.Text)
         RefNum = Trim(txtRefNum.Text)
-        ' Despite its name, invoice1 holds the amount from TextAmount, and it is written into the
-        ' Amount tag below.
-        invoice1 = Trim(TextAmount.Text)
+        ' The amount from TextAmount is written into the Amount tag below.
+        refundAmount = Trim(TextAmount.Text)
         ACode = "REFUND"
 
         lblResult.Text = ""
@@ -129,7 +128,7 @@ Partial Public Class MerchantWARE
         cmd = cmd & vbCrLf & "<SiteID>" & SID & "</SiteID>"
         cmd = cmd & vbCrLf & "<Key>" & key & "</Key>"
         cmd = cmd & vbCrLf & "<RefNum>" & RefNum & "</RefNum>"
-        cmd = cmd & vbCrLf & "<Amount>" & invoice1 & "</Amount>"
+        cmd = cmd & vbCrLf & "<Amount>" & refundAmount & "</Amount>"
         InputLog(cmd)
         KillOutputFile()
 
@@ -160,7 +159,7 @@ Partial Public Class MerchantWARE
     ''' order number come from the form.
     ''' </summary>
     Private Sub Button6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button6.Click
-        Dim cmd, apikey, gifto, gifto1 As String
+        Dim cmd, apikey, giftCardNumber, giftCardExtraData As String
         Dim ACode As String
 
         Button6.Top = Button6.Top + 1
@@ -175,10 +174,10 @@ Partial Public Class MerchantWARE
 
         ' The card number is whatever the prompt returns, typed or swiped. It is sent unchecked,
         ' so an empty answer still produces a command.
-        gifto = inputbox1("Please type or swipe the Gift Card number", "")
+        giftCardNumber = inputbox1("Please type or swipe the Gift Card number", "")
 
         ' The extra-data tag is always sent empty for this command.
-        gifto1 = ""
+        giftCardExtraData = ""
 
         ACode = "GIFT ADD VALUE"
 
@@ -206,8 +205,8 @@ Partial Public Class MerchantWARE
         cmd = cmd & vbCrLf & "<Key>" & apikey & "</Key>"
         cmd = cmd & vbCrLf & "<OrderNum>" & Invoice & "</OrderNum>"
         cmd = cmd & vbCrLf & "<Amount>" & Amount & "</Amount>"
-        cmd = cmd & vbCrLf & "<GiftcardNumber>" & gifto & "</GiftcardNumber>"
-        cmd = cmd & vbCrLf & "<GiftcardextraData>" & gifto1 & "</GiftcardextraData>"
+        cmd = cmd & vbCrLf & "<GiftcardNumber>" & giftCardNumber & "</GiftcardNumber>"
+        cmd = cmd & vbCrLf & "<GiftcardextraData>" & giftCardExtraData & "</GiftcardextraData>"
         InputLog(cmd)
         KillOutputFile()
 
@@ -228,8 +227,8 @@ Partial Public Class MerchantWARE
     ''' the prompted card number.
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Dim gifto, cmd, key1, orderin As String
-        Dim ACode, gifto1 As String
+        Dim giftCardNumber, cmd, key1, orderin As String
+        Dim ACode, giftCardExtraData As String
 
         Button4.Top = Button4.Top + 1
         Pause(0.04)
@@ -242,9 +241,9 @@ Partial Public Class MerchantWARE
 
 
         orderin = Trim(Text3.Text)
-        gifto = inputbox1("Please type or swipe the Gift Card number", "")
+        giftCardNumber = inputbox1("Please type or swipe the Gift Card number", "")
 
-        gifto1 = ""
+        giftCardExtraData = ""
 
         ACode = "GIFT BALANCE"
 
@@ -271,8 +270,8 @@ Partial Public Class MerchantWARE
         cmd = cmd & vbCrLf & "<SiteID>" & MerchantID & "</SiteID>"
         cmd = cmd & vbCrLf & "<Key>" & key1 & "</Key>"
         cmd = cmd & vbCrLf & "<OrderNum>" & orderin & "</OrderNum>"
-        cmd = cmd & vbCrLf & "<GiftcardNumber>" & gifto & "</GiftcardNumber>"
-        cmd = cmd & vbCrLf & "<GiftcardextraData>" & gifto1 & "</GiftcardextraData>"
+        cmd = cmd & vbCrLf & "<GiftcardNumber>" & giftCardNumber & "</GiftcardNumber>"
+        cmd = cmd & vbCrLf & "<GiftcardextraData>" & giftCardExtraData & "</GiftcardextraData>"
         InputLog(cmd)
         KillOutputFile()
 
@@ -492,7 +491,7 @@ Partial Public Class MerchantWARE
     ''' </summary>
     Private Sub Button10_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button10.Click
         Dim cmd As String
-        Dim SID, UserID1, invoice1 As String
+        Dim SID, key, invoice1 As String
         Dim ACode, Name, Ver As String
         Dim ClerkID, DBA As String
         Dim ForceDuplicate As String
@@ -506,7 +505,7 @@ Partial Public Class MerchantWARE
 
         strName = Trim(Combo1.Text)
         SID = Trim(TextBox1.Text)
-        UserID1 = Trim(TextBox2.Text)
+        key = Trim(TextBox2.Text)
         ClerkID = Trim(salesperson)
         ' The business name comes from the label on the main form's default instance.
         DBA = Trim(Form1.label1.Text)
@@ -574,7 +573,7 @@ Partial Public Class MerchantWARE
         cmd = cmd & "<Command>PREAUTH</Command>"
         cmd = cmd & vbCrLf & "<Name>" & strName & "</Name>"
         cmd = cmd & vbCrLf & "<SiteID>" & SID & "</SiteID>"
-        cmd = cmd & vbCrLf & "<Key>" & UserID1 & "</Key>"
+        cmd = cmd & vbCrLf & "<Key>" & key & "</Key>"
         cmd = cmd & vbCrLf & "<IPAddress>" & IPP & "</IPAddress>"
         cmd = cmd & vbCrLf & "<TerminalID>" & Trim(TextBox3.Text) & "</TerminalID>"
         ' Concatenating the Boolean writes True or False as text in the tag.
@@ -606,7 +605,7 @@ Partial Public Class MerchantWARE
     ''' </summary>
     Private Sub Button9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button9.Click
         Dim cmd As String
-        Dim SID, UserID1, invoice1, ref1 As String
+        Dim SID, key, invoice1, ref1 As String
         Dim ACode, Name, Ver As String
         Dim ClerkID, DBA As String
 
@@ -634,7 +633,7 @@ Partial Public Class MerchantWARE
 
         strName = Trim(Combo1.Text)
         SID = Trim(TextBox1.Text)
-        UserID1 = Trim(TextBox2.Text)
+        key = Trim(TextBox2.Text)
         ClerkID = Trim(salesperson)
         DBA = Trim(Form1.label1.Text)
         invoice1 = Trim(Text3.Text)
@@ -681,7 +680,7 @@ Partial Public Class MerchantWARE
         cmd = cmd & "<Command>POSTAUTH</Command>"
         cmd = cmd & vbCrLf & "<Name>" & strName & "</Name>"
         cmd = cmd & vbCrLf & "<SiteID>" & SID & "</SiteID>"
-        cmd = cmd & vbCrLf & "<Key>" & UserID1 & "</Key>"
+        cmd = cmd & vbCrLf & "<Key>" & key & "</Key>"
         cmd = cmd & vbCrLf & "<IPAddress>" & IPP & "</IPAddress>"
         cmd = cmd & vbCrLf & "<TerminalID>" & Trim(TextBox3.Text) & "</TerminalID>"
         cmd = cmd & vbCrLf & "<ForceDuplicate>" & DUP & "</ForceDuplicate>"

@@ -28,7 +28,7 @@ Partial Public Class MerchantWARE
         Dim strTransType As String
         Dim strCompany As String
         Dim strMerchantID As String
-        Dim strUserID As String
+        Dim strKey As String
         Dim SoftwareName As String
         Dim SoftwareVersion As String
 
@@ -36,7 +36,7 @@ Partial Public Class MerchantWARE
         ' GATHERING INPUT DATA VALUES
         strName = Trim(Combo1.Text)
         strMerchantID = Trim(TextBox1.Text)
-        strUserID = Trim(TextBox2.Text)
+        strKey = Trim(TextBox2.Text)
         ' salesperson, Form1.label1 and Ver come from outside this form and become the clerk, DBA
         ' and version fields of both request formats.
         strClerkID = Trim(salesperson)
@@ -74,7 +74,7 @@ Partial Public Class MerchantWARE
             strParamsMASK = strParamsMASK & "TransType=" & strTransType
             strParamsMASK = strParamsMASK & "&Name=" & Uri.EscapeDataString(strName)
             strParamsMASK = strParamsMASK & "&SiteID=" & Uri.EscapeDataString(strMerchantID)
-            strParamsMASK = strParamsMASK & "&Key=" & Uri.EscapeDataString(strUserID)
+            strParamsMASK = strParamsMASK & "&Key=" & Uri.EscapeDataString(strKey)
             ' For example, amount 12.50 and order 1042 add "&Amount=12.50&OrderNumber=1042" to the
             ' body.
             strParamsMASK = strParamsMASK & "&Amount=" & Uri.EscapeDataString(strAmount)
@@ -151,7 +151,7 @@ Partial Public Class MerchantWARE
             ' ------------------------------------
             strSend = strSend & vbCrLf & "<Name>" & strName & "</Name>"
             strSend = strSend & vbCrLf & "<SiteID>" & strMerchantID & "</SiteID>"
-            strSend = strSend & vbCrLf & "<Key>" & strUserID & "</Key>"
+            strSend = strSend & vbCrLf & "<Key>" & strKey & "</Key>"
             strSend = strSend & vbCrLf & "<IPAddress>" & strGeniusIP & "</IPAddress>"
             strSend = strSend & vbCrLf & "<TerminalID>" & Trim(TextBox3.Text) & "</TerminalID>"
             ' Concatenating the Boolean writes "True" or "False" between the tags.

@@ -76,12 +76,12 @@ Partial Public Class MerchantWARE
             ' EmvReceipt stays empty.
             If Module1.GetStringBetween(xmlString, "<Aid>", "</Aid>") <> "" Then
                 EMV = True
-                Dim Visa As Boolean = False
+                Dim VisaOrMastercard As Boolean = False
                 ' Only the first 4 or 6 characters of the label are compared, ignoring case. "VISA
-                ' CREDIT" and "Mastercard" both set Visa, which later drops CardExpiryDate from
-                ' the receipt.
+                ' CREDIT" and "Mastercard" both set VisaOrMastercard, which later drops
+                ' CardExpiryDate from the receipt.
                 If LCase(Strings.Left(Module1.GetStringBetween(xmlString, "<ApplicationLabel>", "</ApplicationLabel>"), 4)) = "visa" Or LCase(Strings.Left(Module1.GetStringBetween(xmlString, "<ApplicationLabel>", "</ApplicationLabel>"), 6)) = "master" Then
-                    Visa = True
+                    VisaOrMastercard = True
                 End If
                 Dim tmpStr1 As String = Module1.GetStringBetween(xmlString, "<EMV>", "</EMV>")
                 ' An empty element such as <Tag></Tag> becomes <Tag><Tag>. After the next replace
@@ -147,7 +147,7 @@ Partial Public Class MerchantWARE
                             AndAlso LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 25)) <> "authorizationresponsecode" Then
                                 ' The empty Then branch means an expiry date is left off for Visa
                                 ' or Mastercard labels; all other card labels keep it.
-                                If Visa = True And LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 14)) = "cardexpirydate" Then
+                                If VisaOrMastercard = True And LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 14)) = "cardexpirydate" Then
                                 Else
                                     ' Pairs are stored as Name=Value, so "<Label" and "VISA"
                                     ' become "Label=VISA".
@@ -190,7 +190,7 @@ Partial Public Class MerchantWARE
                             AndAlso LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 22)) <> "issueractioncodedenial" _
                             AndAlso LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 22)) <> "issueractioncodeonline" _
                             AndAlso LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 25)) <> "authorizationresponsecode" Then
-                                If Visa = True And LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 14)) = "cardexpirydate" Then
+                                If VisaOrMastercard = True And LCase(Strings.Left(Strings.Right(Trim(l1(l - 1)), Len(Trim(l1(l - 1))) - 1), 14)) = "cardexpirydate" Then
                                 Else
                                     ' Subsequent pairs join with "~", giving for example
                                     ' "Aid=A0~Label=VISA".

@@ -484,7 +484,7 @@ Partial Public Class MerchantWARE
     ''' </summary>
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
 
-        Dim filefound As Boolean
+        Dim accountFound As Boolean
 
         If (Trim(Me.TextBox1.Text) <> "") And (Trim(Me.TextBox2.Text) <> "") And (Trim(Me.Combo1.Text) <> "") Then
 
@@ -500,13 +500,13 @@ Partial Public Class MerchantWARE
             While (sqlredr.Read() = True)
 
                 If Trim(UCase(Combo1.Text)) = Trim(UCase(sqlredr("accountname").ToString)) Then
-                    filefound = True
+                    accountFound = True
                 End If
 
             End While
             sqlredr.Close()
 
-            If filefound = False Then
+            If accountFound = False Then
 
                 Dim i, v As Integer
                 ' The check boxes are stored as 0 or 1 integers, matching what the load code
