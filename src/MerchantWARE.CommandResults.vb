@@ -5,7 +5,7 @@ Partial Public Class MerchantWARE
     Inherits System.Windows.Forms.Form
 
     Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
-        Dim Approval As String
+        Dim ReferenceID As String
         Dim MerchantReference As String
 
         'Check if the output file is available and can be opened
@@ -41,13 +41,13 @@ Partial Public Class MerchantWARE
             MerchantReference = Trim(Text3.Text) 'Set ID for this CC transaction
             Status = GetStringBetween(xmlString, "<ApprovalStatus>", "</ApprovalStatus>")
             AuthorizationCode = GetStringBetween(xmlString, "<AuthorizationCode>", "</AuthorizationCode>")
-            Approval = GetStringBetween(xmlString, "<ReferenceID>", "</ReferenceID>")
+            ReferenceID = GetStringBetween(xmlString, "<ReferenceID>", "</ReferenceID>")
             PaymentType = GetStringBetween(xmlString, "<PaymentType>", "</PaymentType>")
             Dim TransDate As String = GetStringBetween(xmlString, "<TransactionDate>", "</TransactionDate>")
             AccountNumber = GetStringBetween(xmlString, "<AccountNumber>", "</AccountNumber>")
             AmountApproved = GetStringBetween(xmlString, "<AmountApproved>", "</AmountApproved>")
             If Trim(UCase(Status)) = "APPROVED" Then
-                MsgBox("AuthCode: " + AuthorizationCode + vbNewLine + "ReferenceID: " + Approval, MsgBoxStyle.OkOnly, Status)
+                MsgBox("AuthCode: " + AuthorizationCode + vbNewLine + "ReferenceID: " + ReferenceID, MsgBoxStyle.OkOnly, Status)
             Else 'NOT Approved
                 MsgBox("Result: " + Status, MsgBoxStyle.Critical, "Declined")
                 MsgBox("The Refund to the customer card failed, but the software labeled this invoice as refunded, so please refund cash to your customer instead.", MsgBoxStyle.Critical, "Error")
@@ -55,23 +55,23 @@ Partial Public Class MerchantWARE
 
             OpenCCTransactionLog()
             Dim SQLconnect = New SQLiteConnection(SQLConnectionString)
-            Dim READERsql As SQLiteCommand = New SQLiteCommand(SqlCommandString, SQLconnect)
+            Dim insertCommand As SQLiteCommand = New SQLiteCommand(SqlCommandString, SQLconnect)
             SQLconnect.Open()
 
-            READERsql = New SQLiteCommand("INSERT INTO " + TableString + " (DT, Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, Approval, TransactionType, ErrorCode, ErrorMessage) VALUES (@DT, @Integration, @MerchantID, @UserID, @Amount, @Invoice, @Employee, @Last4Digits, @Approval, @TransactionType, @ErrorCode, @ErrorMessage)", SQLconnect)
-            READERsql.Parameters.AddWithValue("@DT", DateTime.Now)
-            READERsql.Parameters.AddWithValue("@Integration", "MerchantWare")
-            READERsql.Parameters.AddWithValue("@MerchantID", MerchantID)
-            READERsql.Parameters.AddWithValue("@UserID", UserID)
-            READERsql.Parameters.AddWithValue("@Amount", AmountApproved)
-            READERsql.Parameters.AddWithValue("@Invoice", MerchantReference)
-            READERsql.Parameters.AddWithValue("@Approval", "Refund")
-            READERsql.Parameters.AddWithValue("@Employee", "N/A")
-            READERsql.Parameters.AddWithValue("@Last4Digits", AccountNumber)
-            READERsql.Parameters.AddWithValue("@TransactionType", "REFUND")
-            READERsql.Parameters.AddWithValue("@ErrorCode", "Token: " + Approval)
-            READERsql.Parameters.AddWithValue("@ErrorMessage", Status)
-            READERsql.ExecuteNonQuery()
+            insertCommand = New SQLiteCommand("INSERT INTO " + TableString + " (DT, Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, Approval, TransactionType, ErrorCode, ErrorMessage) VALUES (@DT, @Integration, @MerchantID, @UserID, @Amount, @Invoice, @Employee, @Last4Digits, @Approval, @TransactionType, @ErrorCode, @ErrorMessage)", SQLconnect)
+            insertCommand.Parameters.AddWithValue("@DT", DateTime.Now)
+            insertCommand.Parameters.AddWithValue("@Integration", "MerchantWare")
+            insertCommand.Parameters.AddWithValue("@MerchantID", MerchantID)
+            insertCommand.Parameters.AddWithValue("@UserID", UserID)
+            insertCommand.Parameters.AddWithValue("@Amount", AmountApproved)
+            insertCommand.Parameters.AddWithValue("@Invoice", MerchantReference)
+            insertCommand.Parameters.AddWithValue("@Approval", "Refund")
+            insertCommand.Parameters.AddWithValue("@Employee", "N/A")
+            insertCommand.Parameters.AddWithValue("@Last4Digits", AccountNumber)
+            insertCommand.Parameters.AddWithValue("@TransactionType", "REFUND")
+            insertCommand.Parameters.AddWithValue("@ErrorCode", "Token: " + ReferenceID)
+            insertCommand.Parameters.AddWithValue("@ErrorMessage", Status)
+            insertCommand.ExecuteNonQuery()
 
             SQLconnect.Close()
 
@@ -89,7 +89,7 @@ Partial Public Class MerchantWARE
 Leave:
     End Sub
     Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer4.Tick
-        Dim Approval As String
+        Dim ReferenceID As String
         Dim MerchantReference As String
 
         'Check if the output file is available and can be opened
@@ -125,13 +125,13 @@ Leave:
             MerchantReference = Trim(Text3.Text) 'Set ID for this CC transaction
             Status = GetStringBetween(xmlString, "<ApprovalStatus>", "</ApprovalStatus>")
             AuthorizationCode = GetStringBetween(xmlString, "<AuthorizationCode>", "</AuthorizationCode>")
-            Approval = GetStringBetween(xmlString, "<ReferenceID>", "</ReferenceID>")
+            ReferenceID = GetStringBetween(xmlString, "<ReferenceID>", "</ReferenceID>")
             PaymentType = GetStringBetween(xmlString, "<PaymentType>", "</PaymentType>")
             Dim TransDate As String = GetStringBetween(xmlString, "<TransactionDate>", "</TransactionDate>")
             AccountNumber = GetStringBetween(xmlString, "<AccountNumber>", "</AccountNumber>")
 
             If Trim(UCase(Status)) = "APPROVED" Then
-                MsgBox("AuthCode: " + AuthorizationCode + vbNewLine + "ReferenceID: " + Approval, MsgBoxStyle.OkOnly, Status)
+                MsgBox("AuthCode: " + AuthorizationCode + vbNewLine + "ReferenceID: " + ReferenceID, MsgBoxStyle.OkOnly, Status)
             Else 'NOT Approved
                 MsgBox("Result: " + Status, MsgBoxStyle.Critical, "Declined")
                 MsgBox("The Void to the customer card failed, but the software labeled this invoice as refunded, so please refund cash to your customer instead.", MsgBoxStyle.Critical, "Error")
@@ -139,23 +139,23 @@ Leave:
 
             OpenCCTransactionLog()
             Dim SQLconnect = New SQLiteConnection(SQLConnectionString)
-            Dim READERsql As SQLiteCommand = New SQLiteCommand(SqlCommandString, SQLconnect)
+            Dim insertCommand As SQLiteCommand = New SQLiteCommand(SqlCommandString, SQLconnect)
             SQLconnect.Open()
 
-            READERsql = New SQLiteCommand("INSERT INTO " + TableString + " (DT, Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, Approval, TransactionType, ErrorCode, ErrorMessage) VALUES (@DT, @Integration, @MerchantID, @UserID, @Amount, @Invoice, @Employee, @Last4Digits, @Approval, @TransactionType, @ErrorCode, @ErrorMessage)", SQLconnect)
-            READERsql.Parameters.AddWithValue("@DT", DateTime.Now)
-            READERsql.Parameters.AddWithValue("@Integration", "MerchantWare")
-            READERsql.Parameters.AddWithValue("@MerchantID", MerchantID)
-            READERsql.Parameters.AddWithValue("@UserID", UserID)
-            READERsql.Parameters.AddWithValue("@Amount", Amount)
-            READERsql.Parameters.AddWithValue("@Invoice", Invoice)
-            READERsql.Parameters.AddWithValue("@Approval", "Void")
-            READERsql.Parameters.AddWithValue("@Employee", "N/A")
-            READERsql.Parameters.AddWithValue("@Last4Digits", AccountNumber)
-            READERsql.Parameters.AddWithValue("@TransactionType", "VOID")
-            READERsql.Parameters.AddWithValue("@ErrorCode", "Token: " + Approval)
-            READERsql.Parameters.AddWithValue("@ErrorMessage", Status)
-            READERsql.ExecuteNonQuery()
+            insertCommand = New SQLiteCommand("INSERT INTO " + TableString + " (DT, Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, Approval, TransactionType, ErrorCode, ErrorMessage) VALUES (@DT, @Integration, @MerchantID, @UserID, @Amount, @Invoice, @Employee, @Last4Digits, @Approval, @TransactionType, @ErrorCode, @ErrorMessage)", SQLconnect)
+            insertCommand.Parameters.AddWithValue("@DT", DateTime.Now)
+            insertCommand.Parameters.AddWithValue("@Integration", "MerchantWare")
+            insertCommand.Parameters.AddWithValue("@MerchantID", MerchantID)
+            insertCommand.Parameters.AddWithValue("@UserID", UserID)
+            insertCommand.Parameters.AddWithValue("@Amount", Amount)
+            insertCommand.Parameters.AddWithValue("@Invoice", Invoice)
+            insertCommand.Parameters.AddWithValue("@Approval", "Void")
+            insertCommand.Parameters.AddWithValue("@Employee", "N/A")
+            insertCommand.Parameters.AddWithValue("@Last4Digits", AccountNumber)
+            insertCommand.Parameters.AddWithValue("@TransactionType", "VOID")
+            insertCommand.Parameters.AddWithValue("@ErrorCode", "Token: " + ReferenceID)
+            insertCommand.Parameters.AddWithValue("@ErrorMessage", Status)
+            insertCommand.ExecuteNonQuery()
 
             SQLconnect.Close()
 
@@ -279,23 +279,23 @@ Leave:
 
             OpenCCTransactionLog()
             Dim SQLconnect = New SQLiteConnection(SQLConnectionString)
-            Dim READERsql As SQLiteCommand = New SQLiteCommand(SqlCommandString, SQLconnect)
+            Dim insertCommand As SQLiteCommand = New SQLiteCommand(SqlCommandString, SQLconnect)
             SQLconnect.Open()
 
-            READERsql = New SQLiteCommand("INSERT INTO " + TableString + " (DT, Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, Approval, TransactionType, ErrorCode, ErrorMessage) VALUES (@DT, @Integration, @MerchantID, @UserID, @Amount, @Invoice, @Employee, @Last4Digits, @Approval, @TransactionType, @ErrorCode, @ErrorMessage)", SQLconnect)
-            READERsql.Parameters.AddWithValue("@DT", DateTime.Now)
-            READERsql.Parameters.AddWithValue("@Integration", "MerchantWare")
-            READERsql.Parameters.AddWithValue("@MerchantID", MerchantID)
-            READERsql.Parameters.AddWithValue("@UserID", UserID)
-            READERsql.Parameters.AddWithValue("@Amount", Amount)
-            READERsql.Parameters.AddWithValue("@Invoice", Invoice)
-            READERsql.Parameters.AddWithValue("@Employee", Trim(salesperson))
-            READERsql.Parameters.AddWithValue("@Last4Digits", Strings.Right(GiftNumber, 4))
-            READERsql.Parameters.AddWithValue("@Approval", "N/A")
-            READERsql.Parameters.AddWithValue("@TransactionType", "GIFT ADD VALUE")
-            READERsql.Parameters.AddWithValue("@ErrorCode", "Token:" + Token)
-            READERsql.Parameters.AddWithValue("@ErrorMessage", Status + " " + ErrorMessage)
-            READERsql.ExecuteNonQuery()
+            insertCommand = New SQLiteCommand("INSERT INTO " + TableString + " (DT, Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, Approval, TransactionType, ErrorCode, ErrorMessage) VALUES (@DT, @Integration, @MerchantID, @UserID, @Amount, @Invoice, @Employee, @Last4Digits, @Approval, @TransactionType, @ErrorCode, @ErrorMessage)", SQLconnect)
+            insertCommand.Parameters.AddWithValue("@DT", DateTime.Now)
+            insertCommand.Parameters.AddWithValue("@Integration", "MerchantWare")
+            insertCommand.Parameters.AddWithValue("@MerchantID", MerchantID)
+            insertCommand.Parameters.AddWithValue("@UserID", UserID)
+            insertCommand.Parameters.AddWithValue("@Amount", Amount)
+            insertCommand.Parameters.AddWithValue("@Invoice", Invoice)
+            insertCommand.Parameters.AddWithValue("@Employee", Trim(salesperson))
+            insertCommand.Parameters.AddWithValue("@Last4Digits", Strings.Right(GiftNumber, 4))
+            insertCommand.Parameters.AddWithValue("@Approval", "N/A")
+            insertCommand.Parameters.AddWithValue("@TransactionType", "GIFT ADD VALUE")
+            insertCommand.Parameters.AddWithValue("@ErrorCode", "Token:" + Token)
+            insertCommand.Parameters.AddWithValue("@ErrorMessage", Status + " " + ErrorMessage)
+            insertCommand.ExecuteNonQuery()
 
             SQLconnect.Close()
 
