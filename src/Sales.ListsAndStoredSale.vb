@@ -10,27 +10,27 @@ Partial Friend Class Sales
     ''' <summary>
     ''' Adds the Combo3 entry to List5 only when it is not already in List5 and it matches one of
     ''' Combo3's own items, comparing trimmed text case-insensitively. Typed text that matches no
-    ''' Combo3 item is ignored without a message. Setting i to Nothing makes it False, so the scan
-    ''' starts from no match.
+    ''' Combo3 item is ignored without a message. Setting ItemFound to Nothing makes it False, so
+    ''' the scan starts from no match.
     ''' </summary>
     Private Sub Command6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command6.Click
         Dim A As Short
-        Dim i As Boolean
-        i = Nothing
+        Dim ItemFound As Boolean
+        ItemFound = Nothing
         If Trim(Combo3.Text) <> "" Then
             For A = 0 To List5.Items.Count() - 1
                 If Trim(UCase(GetItemString(List5, A))) = Trim(UCase(Combo3.Text)) Then
-                    i = True
+                    ItemFound = True
                 End If
             Next A
-            If Not i Then
-                i = False
+            If Not ItemFound Then
+                ItemFound = False
                 For A = 0 To Combo3.Items.Count() - 1
                     If Trim(UCase(GetItemString(Combo3, A))) = Trim(UCase(Combo3.Text)) Then
-                        i = True
+                        ItemFound = True
                     End If
                 Next A
-                If i Then
+                If ItemFound Then
                     ' The trimmed typed text is stored, not the matching Combo3 item, so the list
                     ' keeps the casing the user typed.
                     List5.Items.Add(Trim(Combo3.Text))
@@ -73,8 +73,8 @@ Partial Friend Class Sales
     ''' </summary>
     Private Sub Command1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command1.Click
         Dim A As Short
-        Dim i As Boolean
-        i = Nothing
+        Dim RangeFound As Boolean
+        RangeFound = Nothing
         Dim FromDate, ToDate As Date
         ' And evaluates both sides, so both boxes must be non-blank or the click is ignored
         ' without a message.
@@ -89,10 +89,10 @@ Partial Friend Class Sales
                         ' Duplicates are found by comparing the text rather than the dates, so the
                         ' same day typed with and without leading zeros counts as two entries.
                         If Trim(UCase(GetItemString(List2, A))) = Trim(UCase(Trim(Text6.Text) & " - " & Trim(Text1.Text))) Then
-                            i = True
+                            RangeFound = True
                         End If
                     Next A
-                    If Not i Then
+                    If Not RangeFound Then
                         List2.Items.Add(Trim(Text6.Text) & " - " & Trim(Text1.Text))
                     End If
                 Else
@@ -129,8 +129,8 @@ Partial Friend Class Sales
     ''' </summary>
     Private Sub Command2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command2.Click
         Dim J As Short
-        Dim I As String
-        Dim i2 As String
+        Dim FromTime As String
+        Dim ToTime As String
         Dim K As Boolean
         Dim N As Boolean
         Dim M As Boolean
@@ -174,36 +174,36 @@ Partial Friend Class Sales
             ' showing, it becomes PM. For example, Text2 '9', Text7 '30' and ImgChk1 visible give
             ' '9:30 AM'. Parts are joined as typed, so '9' and '09' make different entries.
             If ImgChk1.Visible = True Then
-                I = CStr(Text2.Text) & ":" & CStr(Text7.Text) & " AM"
+                FromTime = Text2.Text & ":" & Text7.Text & " AM"
             Else
-                I = CStr(Text2.Text) & ":" & CStr(Text7.Text) & " PM"
+                FromTime = Text2.Text & ":" & Text7.Text & " PM"
             End If
 
             ' Same rule for the to time, based on ImgChk3. For example, '5', '00' with ImgChk3
             ' hidden gives '5:00 PM', and the entry becomes '9:30 AM - 5:00 PM'.
             If ImgChk3.Visible = True Then
-                i2 = CStr(Text9.Text) & ":" & CStr(Text8.Text) & " AM"
+                ToTime = Text9.Text & ":" & Text8.Text & " AM"
             Else
-                i2 = CStr(Text9.Text) & ":" & CStr(Text8.Text) & " PM"
+                ToTime = Text9.Text & ":" & Text8.Text & " PM"
             End If
 
             For J = 0 To List3.Items.Count() - 1
-                If Trim(UCase(GetItemString(List3, J))) = Trim(UCase(I & " - " & i2)) Then
+                If Trim(UCase(GetItemString(List3, J))) = Trim(UCase(FromTime & " - " & ToTime)) Then
                     K = True
                 End If
             Next J
             If Not K Then
-                List3.Items.Add(I & " - " & i2)
+                List3.Items.Add(FromTime & " - " & ToTime)
             End If
         Else
             ' When both times are invalid, both messages appear in turn and focus ends on Text9.
             If N = False Then
-                MsgBox("'" & CStr(Text2.Text) & " : " & CStr(Text7.Text) & "' is not a valid time!" & vbLf & "Please input a valid ""from time""!", MsgBoxStyle.Critical, "Error")
+                MsgBox("'" & Text2.Text & " : " & Text7.Text & "' is not a valid time!" & vbLf & "Please input a valid ""from time""!", MsgBoxStyle.Critical, "Error")
                 Text2.Focus()
             End If
 
             If M = False Then
-                MsgBox("'" & CStr(Text9.Text) & " : " & CStr(Text8.Text) & "' is not a valid time!" & vbLf & "Please input a valid ""to time""!", MsgBoxStyle.Critical, "Error")
+                MsgBox("'" & Text9.Text & " : " & Text8.Text & "' is not a valid time!" & vbLf & "Please input a valid ""to time""!", MsgBoxStyle.Critical, "Error")
                 Text9.Focus()
             End If
         End If
@@ -408,10 +408,8 @@ Partial Friend Class Sales
     ''' the chosen name matches a stored sale, so both buttons end in the same handler.
     ''' </summary>
     Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
-        Dim Start As Single
         Button21.Top = Button21.Top + 1
-        Start = 0.04
-        Pause(Start)
+        Pause(0.04)
         Button21.Top = Button21.Top - 1
         Button18_Click(Button18, New System.EventArgs())
     End Sub
@@ -482,7 +480,7 @@ Partial Friend Class Sales
         If Combo2.Text = "" Or Combo2.Text = "Name a New or Select an Existing Sale" Then
         Else
             found = False
-            Dim SaleName, SalePer As String
+            Dim SaleBuyQty, SalePercentOff As String
             ' The connection and command are built from SQLConnectionString and SqlCommandString
             ' right after OpenAutomatedSales runs. Rows are read until the first whose trimmed
             ' SaleName matches the chosen name case-insensitively.
@@ -496,10 +494,8 @@ Partial Friend Class Sales
             While reader.Read
                 If UCase(Trim(Combo2.Text)) = UCase(Trim(reader("SaleName").ToString)) Then
                     found = True
-                    ' SaleName holds the BuyQty column and SalePer holds the GetPercentageOff
-                    ' column.
-                    SaleName = Trim(reader("BuyQty").ToString)
-                    SalePer = Trim(reader("GetPercentageOff").ToString)
+                    SaleBuyQty = Trim(reader("BuyQty").ToString)
+                    SalePercentOff = Trim(reader("GetPercentageOff").ToString)
                     Exit While
                 End If
             End While
@@ -517,20 +513,20 @@ Partial Friend Class Sales
                 ' and 25 in Text10. Otherwise a percent of 50 selects option 1 and 100 selects
                 ' option 2. Any other percent, such as 30, selects option 3 and puts 30 in
                 ' TextBox2.
-                If SaleName = 0 Then
+                If SaleBuyQty = 0 Then
                     ImgUnOpt5_Click(ImgUnOpt5, New System.EventArgs())
-                    TextBox1.Text = SalePer
-                ElseIf SaleName > 1 Then
+                    TextBox1.Text = SalePercentOff
+                ElseIf SaleBuyQty > 1 Then
                     ImgUnOpt4_Click(ImgUnOpt4, New System.EventArgs())
-                    TextBox3.Text = SaleName
-                    Text10.Text = SalePer
-                ElseIf SalePer = 50 Then
+                    TextBox3.Text = SaleBuyQty
+                    Text10.Text = SalePercentOff
+                ElseIf SalePercentOff = 50 Then
                     ImgUnOpt1_Click(ImgUnOpt1, New System.EventArgs())
-                ElseIf SalePer = 100 Then
+                ElseIf SalePercentOff = 100 Then
                     ImgUnOpt2_Click(ImgUnOpt2, New System.EventArgs())
                 Else
                     ImgUnOpt3_Click(ImgUnOpt3, New System.EventArgs())
-                    TextBox2.Text = SalePer
+                    TextBox2.Text = SalePercentOff
                 End If
 
                 ' Inventory rows whose AutomatedSale equals the sale name are listed in List5 by
@@ -540,7 +536,7 @@ Partial Friend Class Sales
                 commandwhA.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
                 readerA = commandwhA.ExecuteReader()
                 While readerA.Read
-                    List5.Items.Add(CStr(readerA("ItemId").ToString))
+                    List5.Items.Add(readerA("ItemId").ToString)
                 End While
                 readerA.Close()
 
@@ -557,7 +553,7 @@ Partial Friend Class Sales
                 commandwhB.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
                 readerB = commandwhB.ExecuteReader()
                 While readerB.Read
-                    List4.Items.Remove(CStr(readerB("Class").ToString))
+                    List4.Items.Remove(readerB("Class").ToString)
                 End While
                 readerB.Close()
 
@@ -567,7 +563,7 @@ Partial Friend Class Sales
                 commandwhC.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
                 readerC = commandwhC.ExecuteReader()
                 While readerC.Read
-                    List2.Items.Add(CStr(readerC("SaleDate").ToString))
+                    List2.Items.Add(readerC("SaleDate").ToString)
                 End While
                 readerC.Close()
 
@@ -578,19 +574,19 @@ Partial Friend Class Sales
                 ' Each SaleDay row checks one weekday box through its unchecked-image handler. The
                 ' day name must match exactly, including case; any other value is ignored.
                 While readerD.Read
-                    If CStr(readerD("SaleDay").ToString) = "Monday" Then
+                    If readerD("SaleDay").ToString = "Monday" Then
                         ImgUnChk5_Click(ImgUnChk5, New System.EventArgs())
-                    ElseIf CStr(readerD("SaleDay").ToString) = "Tuesday" Then
+                    ElseIf readerD("SaleDay").ToString = "Tuesday" Then
                         ImgUnChk6_Click(ImgUnChk6, New System.EventArgs())
-                    ElseIf CStr(readerD("SaleDay").ToString) = "Wednesday" Then
+                    ElseIf readerD("SaleDay").ToString = "Wednesday" Then
                         ImgUnChk7_Click(ImgUnChk7, New System.EventArgs())
-                    ElseIf CStr(readerD("SaleDay").ToString) = "Thursday" Then
+                    ElseIf readerD("SaleDay").ToString = "Thursday" Then
                         ImgUnChk8_Click(ImgUnChk8, New System.EventArgs())
-                    ElseIf CStr(readerD("SaleDay").ToString) = "Friday" Then
+                    ElseIf readerD("SaleDay").ToString = "Friday" Then
                         ImgUnChk9_Click(ImgUnChk9, New System.EventArgs())
-                    ElseIf CStr(readerD("SaleDay").ToString) = "Saturday" Then
+                    ElseIf readerD("SaleDay").ToString = "Saturday" Then
                         ImgUnChk10_Click(ImgUnChk10, New System.EventArgs())
-                    ElseIf CStr(readerD("SaleDay").ToString) = "Sunday" Then
+                    ElseIf readerD("SaleDay").ToString = "Sunday" Then
                         ImgUnChk11_Click(ImgUnChk11, New System.EventArgs())
                     End If
                 End While
@@ -602,7 +598,7 @@ Partial Friend Class Sales
                 commandwhE.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
                 readerE = commandwhE.ExecuteReader()
                 While readerE.Read
-                    List3.Items.Add(CStr(readerE("SaleTime").ToString))
+                    List3.Items.Add(readerE("SaleTime").ToString)
                 End While
                 readerE.Close()
 
