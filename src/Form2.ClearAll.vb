@@ -33,13 +33,12 @@ Partial Friend Class Form2
 	
 	''' <summary>
 	''' Selects the whole content on entry so typing replaces it. For example, the default "none"
-	''' gives Len 4, so all 4 characters are selected. The length goes through CStr, Trim and
-	''' CShort, so text longer than 32767 characters would overflow the Short conversion.
+	''' gives Len 4, so all 4 characters are selected.
 	''' </summary>
 	Private Sub Text18_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text18.Enter
 		'Text18 - Deposit - New Item - Inventory
 		Text18.SelectionStart = 0
-		Text18.SelectionLength = CShort(Trim(CStr(Len(Text18.Text))))
+		Text18.SelectionLength = Len(Text18.Text)
 	End Sub
 	''' <summary>
 	''' Same select-all on entry. The cleared default "0" has length 1, so a typed digit replaces
@@ -48,7 +47,7 @@ Partial Friend Class Form2
 	Private Sub Text20_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text20.Enter
 		'Text20 - Tax 2% - New Item - Inventory
 		Text20.SelectionStart = 0
-		Text20.SelectionLength = CShort(Trim(CStr(Len(Text20.Text))))
+		Text20.SelectionLength = Len(Text20.Text)
 	End Sub
 	''' <summary>
 	''' Restores every field, check image, button and list to the new-item defaults, then refills

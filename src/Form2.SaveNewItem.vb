@@ -557,14 +557,13 @@ Partial Friend Class Form2
 	
 	
 	''' <summary>
-	''' Selects the whole text when the box is entered, so typing replaces it. Len gives the length,
-	''' which is turned into text and back into a Short for SelectionLength.
+	''' Selects the whole text when the box is entered, so typing replaces it.
 	''' </summary>
 	Private Sub Text2_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text2.Enter
 		
 		Text2.SelectionStart = 0
 		
-		Text2.SelectionLength = CShort(Trim((CStr(Len(Text2.Text)))))
+		Text2.SelectionLength = Len(Text2.Text)
 		
 	End Sub
 	
@@ -577,7 +576,7 @@ Partial Friend Class Form2
 		
 		Text12.SelectionStart = 0
 		
-		Text12.SelectionLength = CShort(Trim((CStr(Len(Text12.Text)))))
+		Text12.SelectionLength = Len(Text12.Text)
 		
 	End Sub
 	
@@ -589,7 +588,7 @@ Partial Friend Class Form2
 		
 		Text16.SelectionStart = 0
 		
-		Text16.SelectionLength = CShort(Trim((CStr(Len(Text16.Text)))))
+		Text16.SelectionLength = Len(Text16.Text)
 		
 	End Sub
 	
@@ -601,7 +600,7 @@ Partial Friend Class Form2
 		
 		Text17.SelectionStart = 0
 		
-		Text17.SelectionLength = CShort(Trim((CStr(Len(Text17.Text)))))
+		Text17.SelectionLength = Len(Text17.Text)
 		
 	End Sub
 End Class
