@@ -62,7 +62,7 @@ Partial Friend Class Form2
 
             'Input Validations
             If Microsoft.VisualBasic.Trim(Text2.Text) = "" Then
-                MsgBox("Please enter an item description", 64, "Information")
+                MsgBox("Please enter an item description", MsgBoxStyle.Information, "Information")
                 Text2.Focus()
                 Exit Sub
 
@@ -73,7 +73,7 @@ Partial Friend Class Form2
             ' retypes from empty. Text fields that are only checked for blank keep their text.
             If IsNumeric(Text3.Text) = False Then
 
-                MsgBox("Please enter a supply price", 64, "Information")
+                MsgBox("Please enter a supply price", MsgBoxStyle.Information, "Information")
                 Text3.Text = ""
 
                 Text3.Focus()
@@ -88,7 +88,7 @@ Partial Friend Class Form2
 
             'check if ds is a date
             If Not ValidDate Then
-                MsgBox("Please enter a valid date", 64, "Information")
+                MsgBox("Please enter a valid date", MsgBoxStyle.Information, "Information")
                 Text4.Text = ""
 
                 Text4.Focus()
@@ -100,7 +100,7 @@ Partial Friend Class Form2
             ' only appears when something was typed and it is not numeric.
             If (Not IsNumeric(Text8.Text)) And Len(Microsoft.VisualBasic.Trim(Text8.Text)) Then
 
-                MsgBox("Please enter the commission as a (%)from the products price, or just enter ""0"" for no commission on this item", 64, "Information")
+                MsgBox("Please enter the commission as a (%)from the products price, or just enter ""0"" for no commission on this item", MsgBoxStyle.Information, "Information")
 
 
                 Text8.Focus()
@@ -112,7 +112,7 @@ Partial Friend Class Form2
 
             If IsNumeric(Text11.Text) = False Then
 
-                MsgBox("Please enter the new quantity added to the inventory", 64, "Information")
+                MsgBox("Please enter the new quantity added to the inventory", MsgBoxStyle.Information, "Information")
                 Text11.Text = ""
 
                 Text11.Focus()
@@ -125,7 +125,7 @@ Partial Friend Class Form2
             If Microsoft.VisualBasic.Trim(Text12.Text) = "" Then
                 ' The invoice path cannot be blank, so the prompt tells the user to type the
                 ' literal word none when there is no invoice.
-                MsgBox("Please enter the invoice path or just type in ""none""", 64, "Information")
+                MsgBox("Please enter the invoice path or just type in ""none""", MsgBoxStyle.Information, "Information")
 
                 Text12.Focus()
 
@@ -136,7 +136,7 @@ Partial Friend Class Form2
             If IsNumeric(Text14.Text) = False Then
 
 
-                MsgBox("Please enter the desired markup percentage for this class of products", 64, "Information")
+                MsgBox("Please enter the desired markup percentage for this class of products", MsgBoxStyle.Information, "Information")
                 Text14.Text = ""
 
                 Text14.Focus()
@@ -148,7 +148,7 @@ Partial Friend Class Form2
 
             If IsNumeric(Text15.Text) = False Then
 
-                MsgBox("Please enter the desired tax percentage for this class of products", 64, "Information")
+                MsgBox("Please enter the desired tax percentage for this class of products", MsgBoxStyle.Information, "Information")
                 Text15.Text = ""
 
                 Text15.Focus()
@@ -161,7 +161,7 @@ Partial Friend Class Form2
             ' writes whatever Text5 holds, even when Text5 is hidden.
             If IsNumeric(Text5.Text) = False And Text5.Visible = True Then
 
-                MsgBox("Please enter the desired secondary tax percentage for this class of products", 64, "Information")
+                MsgBox("Please enter the desired secondary tax percentage for this class of products", MsgBoxStyle.Information, "Information")
                 Text5.Text = ""
 
                 Text5.Focus()
@@ -173,7 +173,7 @@ Partial Friend Class Form2
             ' The supplier web link and the supplier comment accept the word none, but the
             ' supplier phone must be actual text. All three are written to the supplier row later.
             If Microsoft.VisualBasic.Trim(Text16.Text) = "" Then
-                MsgBox("Please enter supplier's web link or just type in ""none""", 64, "Information")
+                MsgBox("Please enter supplier's web link or just type in ""none""", MsgBoxStyle.Information, "Information")
 
                 Text16.Focus()
 
@@ -182,7 +182,7 @@ Partial Friend Class Form2
             End If
 
             If Microsoft.VisualBasic.Trim(Text17.Text) = "" Then
-                MsgBox("Please enter supplier's phone", 64, "Information")
+                MsgBox("Please enter supplier's phone", MsgBoxStyle.Information, "Information")
 
                 Text17.Focus()
 
@@ -190,7 +190,7 @@ Partial Friend Class Form2
             End If
 
             If Microsoft.VisualBasic.Trim(Text18.Text) = "" Then
-                MsgBox("Please enter a comment regarding this supplier or just type in ""none""", 64, "Information")
+                MsgBox("Please enter a comment regarding this supplier or just type in ""none""", MsgBoxStyle.Information, "Information")
 
                 Text18.Focus()
 
@@ -199,7 +199,7 @@ Partial Friend Class Form2
 
             If IsNumeric(Text20.Text) = False Then
 
-                MsgBox("Please enter the number of items in stock of this kind that should be alarmig for low stock", 64, "Information")
+                MsgBox("Please enter the number of items in stock of this kind that should be alarmig for low stock", MsgBoxStyle.Information, "Information")
                 Text20.Text = ""
 
                 Text20.Focus()
@@ -213,7 +213,7 @@ Partial Friend Class Form2
             ' block at the end rebuilds its menu rows only from that list. Focus goes to Combo3,
             ' where menus are picked.
             If UCase(Microsoft.VisualBasic.Trim(Combo1.Text)) = "MODIFIER" And List1.Items.Count = 0 Then
-                MsgBox("Please enter the menu(s) in which you would like this modifier to be visible.", 64, "Information")
+                MsgBox("Please enter the menu(s) in which you would like this modifier to be visible.", MsgBoxStyle.Information, "Information")
 
                 Combo3.Focus()
 
@@ -608,7 +608,7 @@ Partial Friend Class Form2
 
             ' This message is shown after all blocks have run. None of the blocks above checks its
             ' row count for failure, apart from deciding whether to insert.
-            MsgBox("Database Succesfully updated!", 64, "Information")
+            MsgBox("Database Succesfully updated!", MsgBoxStyle.Information, "Information")
 
 
             'go to Add Mode
