@@ -31,14 +31,14 @@ Partial Friend Class Form2
     ''' </summary>
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Dim connection As SQLiteConnection
-        Dim tableE As String
+        Dim IdInUseMessage As String
         Dim IDExists As Boolean
         ' The reserved-ID check trims and ignores case, so " deleted item " is refused too.
         If Trim(UCase(Text1.Text)) = "DELETED ITEM" Or Trim(UCase(Text1.Text)) = "PARTIAL APPROVAL" Then
             MsgBox("This is a 'special' ItemId to be used only by the software, it cannot be edited!", MsgBoxStyle.Critical, "Error")
         Else
             Dim OldID, NewID As String
-            Dim strMsg3100 As String
+            Dim ConfirmMessage As String
             Dim command As SQLiteCommand
             Dim n As Integer
             Dim updateCommand, updateCommand2, updateCommand3, deleteModif As SQLiteCommand
@@ -60,13 +60,13 @@ Partial Friend Class Form2
             n = command.ExecuteScalar()
             If n > 0 Then
                 IDExists = True
-                tableE = "The ItemID """ & NewID & """ already exists in Inventory, you cannot use it twice!"
+                IdInUseMessage = "The ItemID """ & NewID & """ already exists in Inventory, you cannot use it twice!"
             End If
             connection.Close()
 
             ' The coupon check always runs after the inventory check. If the new ID matches both
-            ' an item and a coupon, the inventory message in tableE is overwritten, so only the
-            ' coupon message is shown.
+            ' an item and a coupon, the inventory message in IdInUseMessage is overwritten, so only
+            ' the coupon message is shown.
             OpenCoupons()
             connection = New SQLiteConnection(SQLConnectionString)
             command = New SQLiteCommand("SELECT COUNT(*) FROM " & TableString & " WHERE upper(cpncode) = @cpncode", connection)
@@ -75,7 +75,7 @@ Partial Friend Class Form2
             n = command.ExecuteScalar()
             If n > 0 Then
                 IDExists = True
-                tableE = "You cannot create an Item in Inventory using an ItemID that matches a Coupon Code in Coupons!"
+                IdInUseMessage = "You cannot create an Item in Inventory using an ItemID that matches a Coupon Code in Coupons!"
             End If
             connection.Close()
 
@@ -83,9 +83,9 @@ Partial Friend Class Form2
             ' Both lookups above run even when the prompt was cancelled or left blank. Nothing is
             ' changed in those cases, and no error is shown.
             If CnclChck = False And Trim(NewID) <> "" Then
-                strMsg3100 = "Are you sure you want to do this? This option will change the unique ID of the item, not only for all the future sales, but for the past ones as well!"
+                ConfirmMessage = "Are you sure you want to do this? This option will change the unique ID of the item, not only for all the future sales, but for the past ones as well!"
                 If IDExists = False Then
-                    If msgboxYN(strMsg3100, "Yes", "No", False) = "vbYes" Then
+                    If msgboxYN(ConfirmMessage, "Yes", "No", False) = "vbYes" Then
                         ' For a modifier, the rows keyed by the old ID are deleted outright rather
                         ' than renamed. This uses Text1 before it is reassigned below.
                         If UCase(Trim(Combo1.Text)) = "MODIFIER" Then
@@ -151,7 +151,7 @@ Partial Friend Class Form2
                         connection.Close()
                     End If
                 Else
-                    MsgBox(tableE, MsgBoxStyle.Critical, "Error")
+                    MsgBox(IdInUseMessage, MsgBoxStyle.Critical, "Error")
                     Text1.Focus()
                 End If
             End If

@@ -373,8 +373,7 @@ Partial Friend Class Form2
         If Trim(UCase(Combo1.Text)) <> "TIP" And Trim(UCase(Combo1.Text)) <> "SERVICE" And Trim(UCase(Combo1.Text)) <> "MODIFIER" And Trim(UCase(Combo1.Text)) <> "DELETED" And Trim(UCase(Combo1.Text)) <> "PARTIAL APPROVAL" And Trim(UCase(Combo1.Text)) <> "SERVICE CHARGE" Then
             If Trim(Combo1.Text) <> "" And Trim(Combo1.Text) <> "Select or create a new class" Then
                 Dim i As Integer
-                ' This local string hides the Text2 textbox for the whole method.
-                Dim Text2 As String
+                Dim NewClass As String
                 Dim OldClass As String = Combo1.Text
                 AutoComplete = False
                 Timer1.Enabled = False
@@ -383,10 +382,10 @@ Partial Friend Class Form2
                 Dim b As String
                 a = "Please enter the new Class name (to replace " & Chr(34) & OldClass & Chr(34) & "):"
                 b = ""
-                Text2 = Trim(UCase(inputbox1(a, b)))
+                NewClass = Trim(UCase(inputbox1(a, b)))
                 ' CnclChck is read as the cancel flag of inputbox1. A cancelled or blank entry
                 ' changes nothing.
-                If CnclChck = False And Trim(Text2) <> "" Then
+                If CnclChck = False And Trim(NewClass) <> "" Then
                     a = "Are you sure you want to do this? This option will change the Class name, not only for all the future sales, but for the past ones as well!"
                     b = "Yes"
                     s = "No"
@@ -408,7 +407,7 @@ Partial Friend Class Form2
                         ' The WHERE clause matches the trimmed old name exactly, so rows stored
                         ' with different case are not renamed.
                         sqliteCmd = New SQLiteCommand("UPDATE " & TableString & " SET class = @class WHERE class = @class2", consqlite)
-                        sqliteCmd.Parameters.AddWithValue("@class", UCase(Text2))
+                        sqliteCmd.Parameters.AddWithValue("@class", UCase(NewClass))
                         sqliteCmd.Parameters.AddWithValue("@class2", Trim(OldClass))
                         sqliteCmd.ExecuteNonQuery()
 
@@ -421,7 +420,7 @@ Partial Friend Class Form2
                         consqlite.Open()
 
                         sqliteCmd = New SQLiteCommand("UPDATE " & TableString & " SET class = @class WHERE class = @class2", consqlite)
-                        sqliteCmd.Parameters.AddWithValue("@class", UCase(Text2))
+                        sqliteCmd.Parameters.AddWithValue("@class", UCase(NewClass))
                         sqliteCmd.Parameters.AddWithValue("@class2", Trim(OldClass))
                         sqliteCmd.ExecuteNonQuery()
 
@@ -436,7 +435,7 @@ Partial Friend Class Form2
                         ' The count compares upper(class) with the uppercased new name, so an
                         ' existing row of any case counts.
                         Dim sqlCmdCnt As New SQLiteCommand("SELECT COUNT(*) FROM " & TableString & " WHERE upper(class) = @class", consqlite)
-                        sqlCmdCnt.Parameters.AddWithValue("@class", UCase(Text2))
+                        sqlCmdCnt.Parameters.AddWithValue("@class", UCase(NewClass))
                         Dim count As Integer
                         count = CInt(sqlCmdCnt.ExecuteScalar)
                         ' If the markup table already has a row for the new name, the old class's
@@ -447,12 +446,12 @@ Partial Friend Class Form2
                             sqliteCmd.Parameters.AddWithValue("@Class", Trim(UCase(OldClass)))
                             sqliteCmd.ExecuteNonQuery()
                         Else
-                            Combo1.Items.Add(Text2)
+                            Combo1.Items.Add(NewClass)
                             Combo1.Text = ""
-                            Combo1.SelectedText = Text2
+                            Combo1.SelectedText = NewClass
 
                             sqliteCmd = New SQLiteCommand("UPDATE " & TableString & " SET class = @class WHERE class = @class2", consqlite)
-                            sqliteCmd.Parameters.AddWithValue("@class", UCase(Text2))
+                            sqliteCmd.Parameters.AddWithValue("@class", UCase(NewClass))
                             sqliteCmd.Parameters.AddWithValue("@class2", Trim(OldClass))
                             sqliteCmd.ExecuteNonQuery()
 

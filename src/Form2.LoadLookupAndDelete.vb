@@ -20,7 +20,7 @@ Partial Friend Class Form2
 
         Dim rDeleteAnswer, DeleteItem, Found As Boolean
         Dim RetDel, DelSucc, DelUnsucc As String
-        Dim ItemID_Exists As Integer
+        Dim DeletedItemRows As Integer
 
         ' Moves the button down one pixel and back after a short pause to give a pressed look; the
         ' other button handlers open with the same three lines.
@@ -69,9 +69,9 @@ Partial Friend Class Form2
                 cn1.Open()
 
                 ' ExecuteScalar returns an Object and is converted to Integer implicitly.
-                ItemID_Exists = cmdc.ExecuteScalar
+                DeletedItemRows = cmdc.ExecuteScalar
 
-                If ItemID_Exists > 0 Then
+                If DeletedItemRows > 0 Then
 
                     DeleteItem = True
 

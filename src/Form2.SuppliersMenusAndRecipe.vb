@@ -19,7 +19,7 @@ Partial Friend Class Form2
         If Not Trim(Combo2.Text) = "" And Not Trim(Combo2.Text) = "Select or create a new supplier" Then
             Dim SupplierReplacementInput As String
             Dim SupplierString As String
-            Dim a, loopnum As Integer
+            Dim a, MatchingSuppliers As Integer
             SupplierString = Combo2.Text
             AutoComplete = False
             Timer1.Enabled = False
@@ -49,11 +49,11 @@ Partial Friend Class Form2
                     Dim MyCommandToFindSupplierNumber As New Data.SQLite.SQLiteCommand("SELECT COUNT(*) FROM " & TableString & " WHERE upper(supplierid) = @supplierid AND upper(supplierid) <> @supplierid2", objConn2)
                     MyCommandToFindSupplierNumber.Parameters.AddWithValue("@supplierid", Trim(UCase(SupplierReplacementInput)))
                     MyCommandToFindSupplierNumber.Parameters.AddWithValue("@supplierid2", Trim(UCase(SupplierString)))
-                    loopnum = MyCommandToFindSupplierNumber.ExecuteScalar
-                    ' Example: renaming "ACME" to "BOLT" while "BOLT" already exists gives loopnum
-                    ' 1. The ACME row is deleted, BOLT keeps its own web, service and comment
-                    ' values, and ACME's inventory is moved to BOLT below.
-                    If loopnum > 0 Then
+                    MatchingSuppliers = MyCommandToFindSupplierNumber.ExecuteScalar
+                    ' Example: renaming "ACME" to "BOLT" while "BOLT" already exists gives
+                    ' MatchingSuppliers 1. The ACME row is deleted, BOLT keeps its own web, service and
+                    ' comment values, and ACME's inventory is moved to BOLT below.
+                    If MatchingSuppliers > 0 Then
                         Dim MyCommand3 As New Data.SQLite.SQLiteCommand("DELETE FROM " & TableString & " WHERE upper(supplierid) = @supplierid", objConn2)
                         MyCommand3.Parameters.AddWithValue("@supplierid", Trim(UCase(SupplierString)))
                         MyCommand3.ExecuteNonQuery()
@@ -105,7 +105,7 @@ Partial Friend Class Form2
             Timer1.Enabled = False
             AutoComplete = False
             If msgboxYN("Are you sure you want to do this?" & vbCrLf & "This option will delete this Supplier, not only for all future purposes, but also in the past instances where it could have been potentially used already!", "Yes", "No", False) = "vbYes" Then
-                Dim loopnum As Integer
+                Dim MatchingSuppliers As Integer
                 Call OpenSupplier()
                 Dim objConn2 As New Data.SQLite.SQLiteConnection(SQLConnectionString)
                 objConn2.Open()
@@ -115,8 +115,8 @@ Partial Friend Class Form2
                 ' this path.
                 Dim MyCommandToFindSupplierNumber As New Data.SQLite.SQLiteCommand("SELECT COUNT(*) FROM " & TableString & " WHERE upper(supplierid) = @supplierid", objConn2)
                 MyCommandToFindSupplierNumber.Parameters.AddWithValue("@supplierid", "DELETED")
-                loopnum = MyCommandToFindSupplierNumber.ExecuteScalar
-                If loopnum > 0 Then
+                MatchingSuppliers = MyCommandToFindSupplierNumber.ExecuteScalar
+                If MatchingSuppliers > 0 Then
                     Dim MyCommand3 As New Data.SQLite.SQLiteCommand("DELETE FROM " & TableString & " WHERE upper(supplierid) = @supplierid", objConn2)
                     MyCommand3.Parameters.AddWithValue("@supplierid", Trim(UCase(Combo2.Text)))
                     MyCommand3.ExecuteNonQuery()

@@ -34,11 +34,11 @@ Partial Friend Class Form2
 
         Dim Decision As String
 
-        ' TaxChanged and SupplierChanged end up true when the UPDATE for the class or supplier
+        ' ClassRowFound and SupplierRowFound end up true when the UPDATE for the class or supplier
         ' matched at least one row, and stay false when it matched none. A false value is what
         ' decides that an INSERT of a new row is needed.
-        Dim TaxChanged As Boolean = False
-        Dim SupplierChanged As Boolean = False
+        Dim ClassRowFound As Boolean = False
+        Dim SupplierRowFound As Boolean = False
         Dim EventChanged As Boolean = False
 
         Dim ID As Short
@@ -246,7 +246,7 @@ Partial Friend Class Form2
             BindingSource1.DataSource = dtinv
 
             Dim current As DataRowView = DirectCast(BindingSource1.Current, DataRowView)
-            Dim newStock As Single
+            Dim AverageSupplyPrice As Single
 
             If IsNumeric(Text11.Text) Then
                 ' The average price is offered only when three things hold: the item still has
@@ -257,25 +257,25 @@ Partial Friend Class Form2
                     'we are restocking old items and adding new stock form a different supplier with different supply price
                     'we need to calculate avg stock price
 
-                    newStock = (CDbl(Text11.Text) * CDbl(Text3.Text) + CDbl(current.Row("stock")) * CDbl(current.Row("supplyprice"))) / (CDbl(current.Row("stock")) + CDbl(Text11.Text))
+                    AverageSupplyPrice = (CDbl(Text11.Text) * CDbl(Text3.Text) + CDbl(current.Row("stock")) * CDbl(current.Row("supplyprice"))) / (CDbl(current.Row("stock")) + CDbl(Text11.Text))
                     'when updating there is no option to chose if to charge this avg stock supply price to item or not
                     'so we will always charge the avg stock price for the item
                     'msg will be displayed only to inform the user that he will have more than one price on this item if he chooses to 
                     'mark this item without changing it's price - happens only when adding new stock to exiting resulting to new mixed stock with different avg price then the excisting stock
                     Dim msqasking As String
-                    ' For example, with 10 in stock at 2.00 and 30 new units at 3.00, newStock is
-                    ' (30*3 + 10*2) / (10 + 30) = 110 / 40 = 2.75. The message shows 10, 2.00, 30,
-                    ' 3.00 and 2.75.
-                    msqasking = "You still have " & current.Row("stock") & " qty. in stock of this item at the supply price of " & current.Row("supplyprice") & ", yet your new stock of " & CDbl(Text11.Text) & " qty. has a " & "different supply price, which is " & CDbl(Text3.Text) & ". It is highly recommended that the new MIXED stock is actually labeled with the new Average Supply" & " Price of " & newStock & ", which would be the exact average supply price for this new MIXED stock, so that all of the profit reports actually reflect your profit exactly" & " and remain accurate."
+                    ' For example, with 10 in stock at 2.00 and 30 new units at 3.00, AverageSupplyPrice
+                    ' is (30*3 + 10*2) / (10 + 30) = 110 / 40 = 2.75. The message shows 10, 2.00, 30, 3.00
+                    ' and 2.75.
+                    msqasking = "You still have " & current.Row("stock") & " qty. in stock of this item at the supply price of " & current.Row("supplyprice") & ", yet your new stock of " & CDbl(Text11.Text) & " qty. has a " & "different supply price, which is " & CDbl(Text3.Text) & ". It is highly recommended that the new MIXED stock is actually labeled with the new Average Supply" & " Price of " & AverageSupplyPrice & ", which would be the exact average supply price for this new MIXED stock, so that all of the profit reports actually reflect your profit exactly" & " and remain accurate."
                     Dim msgTitleasking As String = "Supply Price change on existing while adding new stock"
                     ' OK replaces the typed supply price with the weighted average and recomputes
                     ' the markup. Cancel saves the typed new price and markup unchanged.
                     If MsgBox(msqasking, vbOKCancel, msgTitleasking) = vbOK Then
-                        Text3.Text = newStock
+                        Text3.Text = AverageSupplyPrice
                         'change markup too because supply price changed where is no much we can do to
                         'change the price because we dont know a new price for the item we got more from different supplier for cheaper then what we first got for this item
                         'so we have to keep the current exact price of this item, thus we have to change the markup to the new % total markuo differance of this item
-                        Text14.Text = ((Text19.Text - newStock) * (100) / newStock)
+                        Text14.Text = ((Text19.Text - AverageSupplyPrice) * (100) / AverageSupplyPrice)
                     End If
 
 
@@ -452,13 +452,13 @@ Partial Friend Class Form2
 
             TaxRows = sqlCommT.ExecuteNonQuery()
 
-            ' TaxChanged really means that a class row already existed. It is true even when the
-            ' rates were rewritten with identical values.
+            ' ClassRowFound is true when a class row already existed, even when the rates were
+            ' rewritten with identical values.
             If TaxRows > 0 Then
-                TaxChanged = True
+                ClassRowFound = True
             End If
 
-            If Not TaxChanged Then
+            If Not ClassRowFound Then
                 'If no record is update then it must be a new record
                 Dim sqlCommTax As New SQLiteCommand("INSERT INTO " & TableString & " (Class,tax,tax2,KitchenPrinter,BarPrinter,ReceiptPrinter) VALUES (@Class,@tax,@tax2,@KitchenPrinter,@BarPrinter,@ReceiptPrinter)", SQLconnect2)
                 sqlCommTax.Parameters.AddWithValue("@Class", Microsoft.VisualBasic.Trim(UCase(Combo1.Text)))
@@ -500,13 +500,13 @@ Partial Friend Class Form2
             SupplierRows = sqlCommSUP.ExecuteNonQuery()
 
             If SupplierRows > 0 Then
-                SupplierChanged = True
+                SupplierRowFound = True
                 EventChanged = True
             End If
 
             ' When no supplier row matched, a new one is created with the same four values. This
             ' way every supplier named on an item ends up with a row.
-            If Not SupplierChanged Then
+            If Not SupplierRowFound Then
                 'If no record is update then it must be a new record
                 Dim sqlCommSUP2 As New SQLiteCommand("INSERT INTO " & TableString & " (supplierweb,supplierservice,Comments,supplierid) VALUES (@supplierweb,@supplierservice,@Comments,@supplierid)", SQLconnect2)
 
