@@ -336,7 +336,7 @@ Partial Friend Class Form22
         Dim StartTime As Date
         Dim EndTime As Date
         Dim Duration As TimeSpan
-        Dim Students() As String
+        Dim EmployeeNames() As String
         Dim SlotText As String
         Dim SlotTime As Date
         NumEmployees = 0
@@ -348,7 +348,7 @@ Partial Friend Class Form22
             SQLconnect = New SQLite.SQLiteConnection(SQLConnectionString)
             SQLcommand = New SQLite.SQLiteCommand(SqlCommandString, SQLconnect)
             ' Both the row query and the COUNT use the same open connection. The count sizes the
-            ' Students array before the reader fills it.
+            ' EmployeeNames array before the reader fills it.
             SQLcount = New SQLite.SQLiteCommand("SELECT COUNT(*) FROM " & TableString, SQLconnect)
 
             SQLconnect.Open()
@@ -357,7 +357,7 @@ Partial Friend Class Form22
             NumEmployees = SQLcount.ExecuteScalar
             If NumEmployees > 0 Then
                 'Redim, to accomodate as many students as the count we just performed
-                ReDim Students(NumEmployees - 1)
+                ReDim EmployeeNames(NumEmployees - 1)
                 ' The index starts at -1 so that the first increment inside the loop stores the
                 ' first name at index 0.
                 i = -1
@@ -365,7 +365,7 @@ Partial Friend Class Form22
                 'The index i is global
                 Do While SQLreader.Read
                     i = i + 1
-                    Students(i) = SQLreader.Item("empfn") & " " & SQLreader.Item("empln")
+                    EmployeeNames(i) = SQLreader.Item("empfn") & " " & SQLreader.Item("empln")
                 Loop
             End If
             'Close the SQLite reader
@@ -388,8 +388,8 @@ Partial Friend Class Form22
 
             Do While NameReader.Read
                 NumEmployees = 1
-                ReDim Students(NumEmployees - 1)
-                Students(0) = NameReader.Item("FullName")
+                ReDim EmployeeNames(NumEmployees - 1)
+                EmployeeNames(0) = NameReader.Item("FullName")
             Loop
             'Close the SQLite reader
             NameReader.Close()
@@ -409,7 +409,7 @@ Partial Friend Class Form22
                 .ColumnCount = NumEmployees
                 For i = 0 To NumEmployees - 1
                     'Header text
-                    DataGridView1.Columns(i).HeaderText = Students(i)
+                    DataGridView1.Columns(i).HeaderText = EmployeeNames(i)
                 Next i
 
                 'define time
@@ -459,7 +459,7 @@ Partial Friend Class Form22
         Dim SQLreader As SQLite.SQLiteDataReader
         Dim SQLcount As SQLite.SQLiteCommand
         Dim RowIndex As Short
-        Dim Students() As String
+        Dim EmployeeNames() As String
         Dim DateText As String
         NumEmployees = 0
 
@@ -474,13 +474,13 @@ Partial Friend Class Form22
             NumEmployees = SQLcount.ExecuteScalar
             If NumEmployees > 0 Then
                 'Redim, to accomodate as many students as the count we just performed
-                ReDim Students(NumEmployees - 1)
+                ReDim EmployeeNames(NumEmployees - 1)
                 i = -1
                 'Loop through the filtered incidents, adding to the array of students
                 'The index i is global
                 Do While SQLreader.Read
                     i = i + 1
-                    Students(i) = SQLreader.Item("empfn") & " " & SQLreader.Item("empln")
+                    EmployeeNames(i) = SQLreader.Item("empfn") & " " & SQLreader.Item("empln")
                 Loop
             End If
             'Close the SQLite reader
@@ -501,8 +501,8 @@ Partial Friend Class Form22
 
             Do While NameReader.Read
                 NumEmployees = 1
-                ReDim Students(NumEmployees - 1)
-                Students(0) = NameReader.Item("FullName")
+                ReDim EmployeeNames(NumEmployees - 1)
+                EmployeeNames(0) = NameReader.Item("FullName")
             Loop
             'Close the SQLite reader
             NameReader.Close()
@@ -519,7 +519,7 @@ Partial Friend Class Form22
                 .ColumnCount = NumEmployees
                 For i = 0 To NumEmployees - 1
                     'Header text
-                    DataGridView1.Columns(i).HeaderText = Students(i)
+                    DataGridView1.Columns(i).HeaderText = EmployeeNames(i)
                 Next i
                 'Add the rows i.e. the dates
                 For RowIndex = 0 To d2.ToOADate - d1.ToOADate
@@ -553,7 +553,7 @@ Partial Friend Class Form22
         Dim SQLreader As SQLite.SQLiteDataReader
         Dim SQLcount As SQLite.SQLiteCommand
         Dim RowIndex As Short
-        Dim Students() As String
+        Dim EmployeeNames() As String
         Dim DateText As String
         NumEmployees = 0
 
@@ -568,13 +568,13 @@ Partial Friend Class Form22
             NumEmployees = SQLcount.ExecuteScalar
             If NumEmployees > 0 Then
                 'Redim, to accomodate as many students as the count we just performed
-                ReDim Students(NumEmployees - 1)
+                ReDim EmployeeNames(NumEmployees - 1)
                 i = -1
                 'Loop through the filtered incidents, adding to the array of students
                 'The index i is global
                 Do While SQLreader.Read
                     i = i + 1
-                    Students(i) = SQLreader.Item("empfn") & " " & SQLreader.Item("empln")
+                    EmployeeNames(i) = SQLreader.Item("empfn") & " " & SQLreader.Item("empln")
                 Loop
             End If
             'Close the SQLite reader
@@ -595,8 +595,8 @@ Partial Friend Class Form22
 
             Do While NameReader.Read
                 NumEmployees = 1
-                ReDim Students(NumEmployees - 1)
-                Students(0) = NameReader.Item("FullName")
+                ReDim EmployeeNames(NumEmployees - 1)
+                EmployeeNames(0) = NameReader.Item("FullName")
             Loop
             'Close the SQLite reader
             NameReader.Close()
@@ -613,7 +613,7 @@ Partial Friend Class Form22
                 .ColumnCount = NumEmployees
                 For i = 0 To NumEmployees - 1
                     'Header text
-                    DataGridView1.Columns(i).HeaderText = Students(i)
+                    DataGridView1.Columns(i).HeaderText = EmployeeNames(i)
                 Next i
                 'Add the rows i.e. the dates
                 For RowIndex = 0 To d2.ToOADate - d1.ToOADate

@@ -11,7 +11,7 @@ Partial Class Form22
     Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
         Dim Nwrds As Short
         Dim i As Short
-        Dim test2 As Boolean
+        Dim CustomerFound As Boolean
         Dim t(2) As String
         Dim Tname As String
 
@@ -58,14 +58,14 @@ Partial Class Form22
             ' The loop only records whether at least one row matched; the row values are never
             ' read.
             Do While Objdtrsql.Read
-                test2 = True
+                CustomerFound = True
             Loop
             Finally
                 If Objdtrsql IsNot Nothing Then Objdtrsql.Close()
                 Objcnsql.Close()
             End Try
             ' With two words, Form21 opens only when the customer exists.
-            If test2 = True Then
+            If CustomerFound = True Then
                 With Form21
                     .Text1.Text = t(0)
                     .Text2.Text = t(1)
@@ -90,7 +90,7 @@ Partial Class Form22
             Objdtrsql = Objcmdsql.ExecuteReader
 
             Do While Objdtrsql.Read
-                test2 = True
+                CustomerFound = True
             Loop
             Finally
                 If Objdtrsql IsNot Nothing Then Objdtrsql.Close()
@@ -99,7 +99,7 @@ Partial Class Form22
             ' With three words the result is reversed: Form21 opens only when no customer matched
             ' the whole text. It receives the first and third words, and the middle word is
             ' dropped.
-            If test2 = False Then
+            If CustomerFound = False Then
                 With Form21
                     .Text1.Text = t(0)
                     .Text2.Text = t(2)
@@ -190,13 +190,13 @@ Partial Class Form22
         Dim j As Short
         Dim Rng As Short
         Dim ThisDate As Date
-        Dim FromTimeCol As Short
-        Dim ToTimeCol As Short
+        Dim FromTimeRow As Short
+        Dim ToTimeRow As Short
         Dim StartingTime As String
         Dim EnddingTime As String
         Dim midstring As String
         Dim column As DataGridViewColumn
-        Dim UseA As Boolean
+        Dim SpanTaken As Boolean
 
         ' Implicit conversion from the text box; text that is not a date throws here.
         ThisDate = Text1.Text
@@ -225,8 +225,8 @@ Partial Class Form22
         While Objdtrsql.Read
             ' Both slot indexes start at -1 for each record, so a booking whose times both match no
             ' row header is not written. Despite the Col in their names, they hold row numbers.
-            FromTimeCol = -1
-            ToTimeCol = -1
+            FromTimeRow = -1
+            ToTimeRow = -1
             For i = 0 To NumEmployees - 1
 
                 ' The appointment is written only in the column whose header equals the employee's
@@ -283,33 +283,33 @@ Partial Class Form22
                         ' match, the last one wins.
                         If Strings.Left(StartingTime, 2) = Strings.Left(midstring, 2) And Strings.Right(StartingTime, 2) = Strings.Right(midstring, 2) _
                         AndAlso Mid(StartingTime, 4, 2) = Mid(midstring, 4, 2) Then
-                            FromTimeCol = j
+                            FromTimeRow = j
                         End If
 
                         If Strings.Left(EnddingTime, 2) = Strings.Left(midstring, 2) And Strings.Right(EnddingTime, 2) = Strings.Right(midstring, 2) _
                         AndAlso Mid(EnddingTime, 4, 2) = Mid(midstring, 4, 2) Then
-                            ToTimeCol = j
+                            ToTimeRow = j
                         End If
 
                     Next j
 
                     ' A booking that runs past the last slot, or starts before the first, is shown
                     ' up to the grid's edge.
-                    If FromTimeCol >= 0 And ToTimeCol < 0 Then ToTimeCol = DataGridView1.RowCount - 1
-                    If ToTimeCol >= 0 And FromTimeCol < 0 Then FromTimeCol = 0
-                    If FromTimeCol >= 0 And ToTimeCol >= 0 Then
+                    If FromTimeRow >= 0 And ToTimeRow < 0 Then ToTimeRow = DataGridView1.RowCount - 1
+                    If ToTimeRow >= 0 And FromTimeRow < 0 Then FromTimeRow = 0
+                    If FromTimeRow >= 0 And ToTimeRow >= 0 Then
 
                         ' Number of rows the booking covers, counting both ends: a start slot of
                         ' row 4 and an end slot of row 7 give Rng 4.
-                        Rng = ToTimeCol - FromTimeCol + 1
-                        UseA = False
-                        For j = FromTimeCol To ToTimeCol
+                        Rng = ToTimeRow - FromTimeRow + 1
+                        SpanTaken = False
+                        For j = FromTimeRow To ToTimeRow
                             ' If any cell in the span already holds text, another booking overlaps
                             ' it, and the new text is appended rather than overwriting.
                             If Trim(DataGridView1.Item(i, j).Value) <> "" Then
 
                                 ' There is something there
-                                UseA = True
+                                SpanTaken = True
                             End If
                         Next j
 
@@ -324,28 +324,28 @@ Partial Class Form22
                         Text11.Font = VB6.FontChangeStrikeout(Text11.Font, DataGridView1.Font.Strikeout)
                         Text11.Font = VB6.FontChangeUnderline(Text11.Font, DataGridView1.Font.Underline)
                         '<><><><><><><><><><><><><><><><><><><><><><><><><><><><><><><><><><><>
-                        If UseA = False Then ' No concatenation necessary
+                        If SpanTaken = False Then ' No concatenation necessary
                             ' Layout of a booking: its first row holds the name, the second the
                             ' comments, the third "FromTime-ToTime", and any later rows are only
                             ' coloured.
-                            DataGridView1.Rows(FromTimeCol).Cells(i).Value = Objdtrsql("Name")
-                            DataGridView1.Item(i, FromTimeCol).Style.BackColor = ColorTranslator.FromOle(&HFFC0C0)
+                            DataGridView1.Rows(FromTimeRow).Cells(i).Value = Objdtrsql("Name")
+                            DataGridView1.Item(i, FromTimeRow).Style.BackColor = ColorTranslator.FromOle(&HFFC0C0)
                             If Rng > 1 Then
                                 DataGridView1.DefaultCellStyle.WrapMode = DataGridViewTriState.True
-                                DataGridView1.Item(i, (FromTimeCol + 1)).Style.BackColor = ColorTranslator.FromOle(&HFFC0C0)
+                                DataGridView1.Item(i, (FromTimeRow + 1)).Style.BackColor = ColorTranslator.FromOle(&HFFC0C0)
                                 Text11.Text = Objdtrsql("comments1")
-                                DataGridView1.Rows(FromTimeCol + 1).Cells(i).Value = Objdtrsql("comments1")
+                                DataGridView1.Rows(FromTimeRow + 1).Cells(i).Value = Objdtrsql("comments1")
                                 ' Raises the comment row to at least one line of grid text; rows
                                 ' that are already taller are left alone.
                                 NewHeight = (Text11.Font.Height)
-                                If DataGridView1.Rows(FromTimeCol + 1).Height < NewHeight Then
-                                    DataGridView1.Rows(FromTimeCol + 1).Height = NewHeight
+                                If DataGridView1.Rows(FromTimeRow + 1).Height < NewHeight Then
+                                    DataGridView1.Rows(FromTimeRow + 1).Height = NewHeight
                                 End If
                                 If Rng > 2 Then
-                                    DataGridView1.Rows(FromTimeCol + 2).Cells(i).Value = Objdtrsql("FromTime") & "-" & Objdtrsql("ToTime")
-                                    DataGridView1.Item(i, FromTimeCol + 2).Style.BackColor = ColorTranslator.FromOle(&HFFC0C0)
+                                    DataGridView1.Rows(FromTimeRow + 2).Cells(i).Value = Objdtrsql("FromTime") & "-" & Objdtrsql("ToTime")
+                                    DataGridView1.Item(i, FromTimeRow + 2).Style.BackColor = ColorTranslator.FromOle(&HFFC0C0)
                                     If Rng > 3 Then
-                                        For j = (FromTimeCol + 3) To ToTimeCol
+                                        For j = (FromTimeRow + 3) To ToTimeRow
                                             DataGridView1.Item(i, j).Style.BackColor = ColorTranslator.FromOle(&HFFC0C0)
                                         Next j
                                     End If
@@ -355,22 +355,22 @@ Partial Class Form22
                             ' For overlapping bookings, each new value is joined to the cell's
                             ' existing text with three Chr(1) characters between them. The cells
                             ' are coloured the same as a single booking.
-                            DataGridView1.Rows(FromTimeCol).Cells(i).Value = DataGridView1.Item(i, FromTimeCol).Value & Chr(1) & Chr(1) & Chr(1) & Objdtrsql("Name")
-                            DataGridView1.Item(i, FromTimeCol).Style.BackColor = ColorTranslator.FromOle(&HFFC0C0)
+                            DataGridView1.Rows(FromTimeRow).Cells(i).Value = DataGridView1.Item(i, FromTimeRow).Value & Chr(1) & Chr(1) & Chr(1) & Objdtrsql("Name")
+                            DataGridView1.Item(i, FromTimeRow).Style.BackColor = ColorTranslator.FromOle(&HFFC0C0)
                             If Rng > 1 Then
                                 DataGridView1.DefaultCellStyle.WrapMode = DataGridViewTriState.True
-                                DataGridView1.Item(i, (FromTimeCol + 1)).Style.BackColor = ColorTranslator.FromOle(&HFFC0C0)
-                                Text11.Text = DataGridView1.Item(i, (FromTimeCol + 1)).Value & "|" & Objdtrsql("comments1")
-                                DataGridView1.Rows(FromTimeCol + 1).Cells(i).Value = DataGridView1.Item(i, (FromTimeCol + 1)).Value & Chr(1) & Chr(1) & Chr(1) & Objdtrsql("comments1")
+                                DataGridView1.Item(i, (FromTimeRow + 1)).Style.BackColor = ColorTranslator.FromOle(&HFFC0C0)
+                                Text11.Text = DataGridView1.Item(i, (FromTimeRow + 1)).Value & "|" & Objdtrsql("comments1")
+                                DataGridView1.Rows(FromTimeRow + 1).Cells(i).Value = DataGridView1.Item(i, (FromTimeRow + 1)).Value & Chr(1) & Chr(1) & Chr(1) & Objdtrsql("comments1")
                                 NewHeight = (Text11.Font.Height)
-                                If DataGridView1.Rows(FromTimeCol + 1).Height < NewHeight Then
-                                    DataGridView1.Rows(FromTimeCol + 1).Height = NewHeight
+                                If DataGridView1.Rows(FromTimeRow + 1).Height < NewHeight Then
+                                    DataGridView1.Rows(FromTimeRow + 1).Height = NewHeight
                                 End If
                                 If Rng > 2 Then
-                                    DataGridView1.Rows(FromTimeCol + 2).Cells(i).Value = DataGridView1.Item(i, (FromTimeCol + 2)).Value & Chr(1) & Chr(1) & Chr(1) & Objdtrsql("FromTime") & "-" & Objdtrsql("ToTime")
-                                    DataGridView1.Item(i, FromTimeCol + 2).Style.BackColor = ColorTranslator.FromOle(&HFFC0C0)
+                                    DataGridView1.Rows(FromTimeRow + 2).Cells(i).Value = DataGridView1.Item(i, (FromTimeRow + 2)).Value & Chr(1) & Chr(1) & Chr(1) & Objdtrsql("FromTime") & "-" & Objdtrsql("ToTime")
+                                    DataGridView1.Item(i, FromTimeRow + 2).Style.BackColor = ColorTranslator.FromOle(&HFFC0C0)
                                     If Rng > 3 Then
-                                        For j = (FromTimeCol + 3) To ToTimeCol
+                                        For j = (FromTimeRow + 3) To ToTimeRow
                                             DataGridView1.Item(i, j).Style.BackColor = ColorTranslator.FromOle(&HFFC0C0)
                                         Next j
                                     End If
@@ -384,7 +384,7 @@ Partial Class Form22
                 ' Cleared after every column, so no text or overlap flag carries over to the next
                 ' column or record.
                 Text11.Text = ""
-                UseA = False
+                SpanTaken = False
 
             Next i
         End While
@@ -409,7 +409,7 @@ Partial Class Form22
     Private Sub PopulateMultiDayGrid()
         Dim j As Short
         Dim ThisDate As Date
-        Dim UseA As Boolean
+        Dim PastFoundDay As Boolean
         Dim column As DataGridViewColumn
 
         SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
@@ -429,16 +429,16 @@ Partial Class Form22
         Try
         Objdtrsql = Objcmdsql.ExecuteReader
         While Objdtrsql.Read
-            UseA = False
-            Dim YodaTheSith As Boolean = False
+            PastFoundDay = False
+            Dim DayFound As Boolean = False
             ' OADate values count whole days as units, so the difference d2 - d1 is the number of
             ' day rows after the first, and row j is d1 plus j days.
             For j = 0 To d2.ToOADate - d1.ToOADate
                 ThisDate = Date.FromOADate(d1.ToOADate + j)
-                ' YodaTheSith records that this record's day has been found. Because the rows are
+                ' DayFound records that this record's day has been found. Because the rows are
                 ' ordered by date, the next day cannot match, so the loop can stop.
                 If Objdtrsql("Date") = ThisDate Then
-                    YodaTheSith = True
+                    DayFound = True
                     For i = 0 To NumEmployees - 1
                         ' Only the first column whose header matches is filled; Exit For skips the
                         ' rest.
@@ -480,15 +480,15 @@ Partial Class Form22
                     Next i
 
                 Else
-                    ' On the first day after the matching one, UseA is set so that the loop stops
-                    ' below.
-                    If YodaTheSith = True Then
-                        UseA = True
+                    ' On the first day after the matching one, PastFoundDay is set so that the loop
+                    ' stops below.
+                    If DayFound = True Then
+                        PastFoundDay = True
                     End If
                 End If
 
-                If YodaTheSith = True Then
-                    If UseA = True Then
+                If DayFound = True Then
+                    If PastFoundDay = True Then
                         ' Jumps j past the last day offset, so the For loop ends after this pass
                         ' without checking the remaining days.
                         j = d2.ToOADate - d1.ToOADate + 1
