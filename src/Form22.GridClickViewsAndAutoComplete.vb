@@ -435,8 +435,8 @@ Partial Friend Class Form22
 	''' with the typed text is appended, and the appended part is left selected.
 	''' </summary>
 	Private Sub Text4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Text4.TextChanged
-        Dim Typedcap As Short
-        Dim deltacap As Short
+        Dim CompletionLen As Short
+        Dim TypedLen As Short
         If AutoComplete = True Then
             ' The flag is cleared first so that assigning Text4.Text below does not run this
             ' handler again.
@@ -463,17 +463,17 @@ Partial Friend Class Form22
                 If BindingSource1.Count > 0 Then
                     BindingSource1.MoveFirst()
                     tmprow2 = BindingSource1.Current
-                    ' Typedcap becomes the number of characters still to add. If "Jo" is typed and
-                    ' the first match is "John Smith" (10 characters), Typedcap is 8, so "hn
-                    ' Smith" is appended.
-                    Typedcap = Len(tmprow2.Row("FName") & " " & tmprow2.Row("Lname"))
-                    deltacap = Len(Text4.Text)
-                    Typedcap = Typedcap - deltacap
-                    Text4.Text = Text4.Text & Microsoft.VisualBasic.Right(tmprow2.Row("FName") & " " & tmprow2.Row("Lname"), Typedcap)
+                    ' CompletionLen becomes the number of characters still to add. If "Jo" is typed
+                    ' and the first match is "John Smith" (10 characters), CompletionLen is 8, so
+                    ' "hn Smith" is appended.
+                    CompletionLen = Len(tmprow2.Row("FName") & " " & tmprow2.Row("Lname"))
+                    TypedLen = Len(Text4.Text)
+                    CompletionLen = CompletionLen - TypedLen
+                    Text4.Text = Text4.Text & Microsoft.VisualBasic.Right(tmprow2.Row("FName") & " " & tmprow2.Row("Lname"), CompletionLen)
                     ' The appended tail is selected from the end of the typed text, so the next
                     ' keystroke replaces the suggestion.
-                    Text4.SelectionStart = deltacap
-                    Text4.SelectionLength = Typedcap
+                    Text4.SelectionStart = TypedLen
+                    Text4.SelectionLength = CompletionLen
                 End If
                 r2.Close()
                 conn.Close()
@@ -576,8 +576,8 @@ Partial Friend Class Form22
 	''' ordering by the customer's home column.
 	''' </summary>
 	Private Sub Text6_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Text6.TextChanged
-        Dim Typedcap As Short
-        Dim deltacap As Short
+        Dim CompletionLen As Short
+        Dim TypedLen As Short
         If AutoComplete = True Then
             AutoComplete = False
             If Trim(Text6.Text) <> "" Then
@@ -599,12 +599,12 @@ Partial Friend Class Form22
                 If BindingSource1.Count > 0 Then
                     BindingSource1.MoveFirst()
                     tmprow2 = BindingSource1.Current
-                    Typedcap = Len(tmprow2.Row("home"))
-                    deltacap = Len(Text6.Text)
-                    Typedcap = Typedcap - deltacap
-                    Text6.Text = Text6.Text & Microsoft.VisualBasic.Right(tmprow2.Row("home"), Typedcap)
-                    Text6.SelectionStart = deltacap
-                    Text6.SelectionLength = Typedcap
+                    CompletionLen = Len(tmprow2.Row("home"))
+                    TypedLen = Len(Text6.Text)
+                    CompletionLen = CompletionLen - TypedLen
+                    Text6.Text = Text6.Text & Microsoft.VisualBasic.Right(tmprow2.Row("home"), CompletionLen)
+                    Text6.SelectionStart = TypedLen
+                    Text6.SelectionLength = CompletionLen
                 End If
                 r2.Close()
                 conn.Close()
