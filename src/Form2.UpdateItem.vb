@@ -34,11 +34,11 @@ Partial Friend Class Form2
 
         Dim Decision As String
 
-        ' TaxChanged and SupplierChanged end up true when the UPDATE for the class or supplier
+        ' ClassRowFound and SupplierRowFound end up true when the UPDATE for the class or supplier
         ' matched at least one row, and stay false when it matched none. A false value is what
         ' decides that an INSERT of a new row is needed.
-        Dim TaxChanged As Boolean = False
-        Dim SupplierChanged As Boolean = False
+        Dim ClassRowFound As Boolean = False
+        Dim SupplierRowFound As Boolean = False
         Dim EventChanged As Boolean = False
 
         Dim ID As Short
@@ -62,7 +62,7 @@ Partial Friend Class Form2
 
             'Input Validations
             If Microsoft.VisualBasic.Trim(Text2.Text) = "" Then
-                MsgBox("Please enter an item description", 64, "Information")
+                MsgBox("Please enter an item description", MsgBoxStyle.Information, "Information")
                 Text2.Focus()
                 Exit Sub
 
@@ -73,7 +73,7 @@ Partial Friend Class Form2
             ' retypes from empty. Text fields that are only checked for blank keep their text.
             If IsNumeric(Text3.Text) = False Then
 
-                MsgBox("Please enter a supply price", 64, "Information")
+                MsgBox("Please enter a supply price", MsgBoxStyle.Information, "Information")
                 Text3.Text = ""
 
                 Text3.Focus()
@@ -88,7 +88,7 @@ Partial Friend Class Form2
 
             'check if ds is a date
             If Not ValidDate Then
-                MsgBox("Please enter a valid date", 64, "Information")
+                MsgBox("Please enter a valid date", MsgBoxStyle.Information, "Information")
                 Text4.Text = ""
 
                 Text4.Focus()
@@ -100,7 +100,7 @@ Partial Friend Class Form2
             ' only appears when something was typed and it is not numeric.
             If (Not IsNumeric(Text8.Text)) And Len(Microsoft.VisualBasic.Trim(Text8.Text)) Then
 
-                MsgBox("Please enter the commission as a (%)from the products price, or just enter ""0"" for no commission on this item", 64, "Information")
+                MsgBox("Please enter the commission as a (%)from the products price, or just enter ""0"" for no commission on this item", MsgBoxStyle.Information, "Information")
 
 
                 Text8.Focus()
@@ -112,7 +112,7 @@ Partial Friend Class Form2
 
             If IsNumeric(Text11.Text) = False Then
 
-                MsgBox("Please enter the new quantity added to the inventory", 64, "Information")
+                MsgBox("Please enter the new quantity added to the inventory", MsgBoxStyle.Information, "Information")
                 Text11.Text = ""
 
                 Text11.Focus()
@@ -125,7 +125,7 @@ Partial Friend Class Form2
             If Microsoft.VisualBasic.Trim(Text12.Text) = "" Then
                 ' The invoice path cannot be blank, so the prompt tells the user to type the
                 ' literal word none when there is no invoice.
-                MsgBox("Please enter the invoice path or just type in ""none""", 64, "Information")
+                MsgBox("Please enter the invoice path or just type in ""none""", MsgBoxStyle.Information, "Information")
 
                 Text12.Focus()
 
@@ -136,7 +136,7 @@ Partial Friend Class Form2
             If IsNumeric(Text14.Text) = False Then
 
 
-                MsgBox("Please enter the desired markup percentage for this class of products", 64, "Information")
+                MsgBox("Please enter the desired markup percentage for this class of products", MsgBoxStyle.Information, "Information")
                 Text14.Text = ""
 
                 Text14.Focus()
@@ -148,7 +148,7 @@ Partial Friend Class Form2
 
             If IsNumeric(Text15.Text) = False Then
 
-                MsgBox("Please enter the desired tax percentage for this class of products", 64, "Information")
+                MsgBox("Please enter the desired tax percentage for this class of products", MsgBoxStyle.Information, "Information")
                 Text15.Text = ""
 
                 Text15.Focus()
@@ -161,7 +161,7 @@ Partial Friend Class Form2
             ' writes whatever Text5 holds, even when Text5 is hidden.
             If IsNumeric(Text5.Text) = False And Text5.Visible = True Then
 
-                MsgBox("Please enter the desired secondary tax percentage for this class of products", 64, "Information")
+                MsgBox("Please enter the desired secondary tax percentage for this class of products", MsgBoxStyle.Information, "Information")
                 Text5.Text = ""
 
                 Text5.Focus()
@@ -173,7 +173,7 @@ Partial Friend Class Form2
             ' The supplier web link and the supplier comment accept the word none, but the
             ' supplier phone must be actual text. All three are written to the supplier row later.
             If Microsoft.VisualBasic.Trim(Text16.Text) = "" Then
-                MsgBox("Please enter supplier's web link or just type in ""none""", 64, "Information")
+                MsgBox("Please enter supplier's web link or just type in ""none""", MsgBoxStyle.Information, "Information")
 
                 Text16.Focus()
 
@@ -182,7 +182,7 @@ Partial Friend Class Form2
             End If
 
             If Microsoft.VisualBasic.Trim(Text17.Text) = "" Then
-                MsgBox("Please enter supplier's phone", 64, "Information")
+                MsgBox("Please enter supplier's phone", MsgBoxStyle.Information, "Information")
 
                 Text17.Focus()
 
@@ -190,7 +190,7 @@ Partial Friend Class Form2
             End If
 
             If Microsoft.VisualBasic.Trim(Text18.Text) = "" Then
-                MsgBox("Please enter a comment regarding this supplier or just type in ""none""", 64, "Information")
+                MsgBox("Please enter a comment regarding this supplier or just type in ""none""", MsgBoxStyle.Information, "Information")
 
                 Text18.Focus()
 
@@ -199,7 +199,7 @@ Partial Friend Class Form2
 
             If IsNumeric(Text20.Text) = False Then
 
-                MsgBox("Please enter the number of items in stock of this kind that should be alarmig for low stock", 64, "Information")
+                MsgBox("Please enter the number of items in stock of this kind that should be alarmig for low stock", MsgBoxStyle.Information, "Information")
                 Text20.Text = ""
 
                 Text20.Focus()
@@ -213,7 +213,7 @@ Partial Friend Class Form2
             ' block at the end rebuilds its menu rows only from that list. Focus goes to Combo3,
             ' where menus are picked.
             If UCase(Microsoft.VisualBasic.Trim(Combo1.Text)) = "MODIFIER" And List1.Items.Count = 0 Then
-                MsgBox("Please enter the menu(s) in which you would like this modifier to be visible.", 64, "Information")
+                MsgBox("Please enter the menu(s) in which you would like this modifier to be visible.", MsgBoxStyle.Information, "Information")
 
                 Combo3.Focus()
 
@@ -246,7 +246,7 @@ Partial Friend Class Form2
             BindingSource1.DataSource = dtinv
 
             Dim current As DataRowView = DirectCast(BindingSource1.Current, DataRowView)
-            Dim newStock As Single
+            Dim AverageSupplyPrice As Single
 
             If IsNumeric(Text11.Text) Then
                 ' The average price is offered only when three things hold: the item still has
@@ -257,25 +257,25 @@ Partial Friend Class Form2
                     'we are restocking old items and adding new stock form a different supplier with different supply price
                     'we need to calculate avg stock price
 
-                    newStock = (CDbl(Text11.Text) * CDbl(Text3.Text) + CDbl(current.Row("stock")) * CDbl(current.Row("supplyprice"))) / (CDbl(current.Row("stock")) + CDbl(Text11.Text))
+                    AverageSupplyPrice = (CDbl(Text11.Text) * CDbl(Text3.Text) + CDbl(current.Row("stock")) * CDbl(current.Row("supplyprice"))) / (CDbl(current.Row("stock")) + CDbl(Text11.Text))
                     'when updating there is no option to chose if to charge this avg stock supply price to item or not
                     'so we will always charge the avg stock price for the item
                     'msg will be displayed only to inform the user that he will have more than one price on this item if he chooses to 
                     'mark this item without changing it's price - happens only when adding new stock to exiting resulting to new mixed stock with different avg price then the excisting stock
                     Dim msqasking As String
-                    ' For example, with 10 in stock at 2.00 and 30 new units at 3.00, newStock is
-                    ' (30*3 + 10*2) / (10 + 30) = 110 / 40 = 2.75. The message shows 10, 2.00, 30,
-                    ' 3.00 and 2.75.
-                    msqasking = "You still have " & current.Row("stock") & " qty. in stock of this item at the supply price of " & current.Row("supplyprice") & ", yet your new stock of " & CDbl(Text11.Text) & " qty. has a " & "different supply price, which is " & CDbl(Text3.Text) & ". It is highly recommended that the new MIXED stock is actually labeled with the new Average Supply" & " Price of " & newStock & ", which would be the exact average supply price for this new MIXED stock, so that all of the profit reports actually reflect your profit exactly" & " and remain accurate."
+                    ' For example, with 10 in stock at 2.00 and 30 new units at 3.00, AverageSupplyPrice
+                    ' is (30*3 + 10*2) / (10 + 30) = 110 / 40 = 2.75. The message shows 10, 2.00, 30, 3.00
+                    ' and 2.75.
+                    msqasking = "You still have " & current.Row("stock") & " qty. in stock of this item at the supply price of " & current.Row("supplyprice") & ", yet your new stock of " & CDbl(Text11.Text) & " qty. has a " & "different supply price, which is " & CDbl(Text3.Text) & ". It is highly recommended that the new MIXED stock is actually labeled with the new Average Supply" & " Price of " & AverageSupplyPrice & ", which would be the exact average supply price for this new MIXED stock, so that all of the profit reports actually reflect your profit exactly" & " and remain accurate."
                     Dim msgTitleasking As String = "Supply Price change on existing while adding new stock"
                     ' OK replaces the typed supply price with the weighted average and recomputes
                     ' the markup. Cancel saves the typed new price and markup unchanged.
                     If MsgBox(msqasking, vbOKCancel, msgTitleasking) = vbOK Then
-                        Text3.Text = newStock
+                        Text3.Text = AverageSupplyPrice
                         'change markup too because supply price changed where is no much we can do to
                         'change the price because we dont know a new price for the item we got more from different supplier for cheaper then what we first got for this item
                         'so we have to keep the current exact price of this item, thus we have to change the markup to the new % total markuo differance of this item
-                        Text14.Text = ((Text19.Text - newStock) * (100) / newStock)
+                        Text14.Text = ((Text19.Text - AverageSupplyPrice) * (100) / AverageSupplyPrice)
                     End If
 
 
@@ -452,13 +452,13 @@ Partial Friend Class Form2
 
             TaxRows = sqlCommT.ExecuteNonQuery()
 
-            ' TaxChanged really means that a class row already existed. It is true even when the
-            ' rates were rewritten with identical values.
+            ' ClassRowFound is true when a class row already existed, even when the rates were
+            ' rewritten with identical values.
             If TaxRows > 0 Then
-                TaxChanged = True
+                ClassRowFound = True
             End If
 
-            If Not TaxChanged Then
+            If Not ClassRowFound Then
                 'If no record is update then it must be a new record
                 Dim sqlCommTax As New SQLiteCommand("INSERT INTO " & TableString & " (Class,tax,tax2,KitchenPrinter,BarPrinter,ReceiptPrinter) VALUES (@Class,@tax,@tax2,@KitchenPrinter,@BarPrinter,@ReceiptPrinter)", SQLconnect2)
                 sqlCommTax.Parameters.AddWithValue("@Class", Microsoft.VisualBasic.Trim(UCase(Combo1.Text)))
@@ -500,13 +500,13 @@ Partial Friend Class Form2
             SupplierRows = sqlCommSUP.ExecuteNonQuery()
 
             If SupplierRows > 0 Then
-                SupplierChanged = True
+                SupplierRowFound = True
                 EventChanged = True
             End If
 
             ' When no supplier row matched, a new one is created with the same four values. This
             ' way every supplier named on an item ends up with a row.
-            If Not SupplierChanged Then
+            If Not SupplierRowFound Then
                 'If no record is update then it must be a new record
                 Dim sqlCommSUP2 As New SQLiteCommand("INSERT INTO " & TableString & " (supplierweb,supplierservice,Comments,supplierid) VALUES (@supplierweb,@supplierservice,@Comments,@supplierid)", SQLconnect2)
 
@@ -608,7 +608,7 @@ Partial Friend Class Form2
 
             ' This message is shown after all blocks have run. None of the blocks above checks its
             ' row count for failure, apart from deciding whether to insert.
-            MsgBox("Database Succesfully updated!", 64, "Information")
+            MsgBox("Database Succesfully updated!", MsgBoxStyle.Information, "Information")
 
 
             'go to Add Mode
