@@ -11,10 +11,11 @@
 -- file has no upgrade work to do. RepairDatabase still runs at every start.
 
 -- ---------------------------------------------------------------------------------------------
--- Tables the upgrade ladder (Form1.17-Form1.31) and RepairDatabase (Form1.32) create or rebuild
+-- Tables the upgrade ladder (Form1's ExecuteUpgradeDB pieces, Form1.DiscountPagingAndServiceCharge
+-- to Form1.Upgrades2352To2358) and RepairDatabase (Form1.RepairDatabase) create or rebuild
 -- ---------------------------------------------------------------------------------------------
 
--- Setup: step 2.356 (Form1.30, Form1.31)
+-- Setup: step 2.356 (Form1.Upgrades235To2352, Form1.Upgrades2352To2358)
 CREATE TABLE Setup (
   Pass text NOT NULL DEFAULT 0,
   CompanyName text NOT NULL DEFAULT 'Your Company Name Goes Here',
@@ -74,7 +75,7 @@ CREATE TABLE Setup (
   DBver text NOT NULL DEFAULT '2.341'
 );
 
--- Setup6: step 2.357 (Form1.31)
+-- Setup6: step 2.357 (Form1.Upgrades2352To2358)
 CREATE TABLE Setup6 (
   DateFormat text NOT NULL DEFAULT 'none',
   PostTaxInsertion logical NOT NULL DEFAULT 0,
@@ -91,7 +92,7 @@ CREATE TABLE Setup6 (
   CompressReceipt logical NOT NULL DEFAULT 1
 );
 
--- SalesGrid: step 2.347 (Form1.26)
+-- SalesGrid: step 2.347 (Form1.Upgrade2347)
 CREATE TABLE SalesGrid (
   ItemNo integer primary key NOT NULL DEFAULT '0',
   Description text NULL DEFAULT 'none',
@@ -104,7 +105,7 @@ CREATE TABLE SalesGrid (
   PrintTo text NULL DEFAULT ''
 );
 
--- Inventory: step 2.356 (Form1.30)
+-- Inventory: step 2.356 (Form1.Upgrades235To2352)
 CREATE TABLE Inventory (
   ItemID text NOT NULL DEFAULT 'none',
   ItemDescription text NOT NULL DEFAULT 'none',
@@ -124,7 +125,7 @@ CREATE TABLE Inventory (
   PRIMARY KEY('ItemID')
 );
 
--- Markup: step 2.347 (Form1.26)
+-- Markup: step 2.347 (Form1.Upgrade2347)
 CREATE TABLE Markup (
   Class text NOT NULL DEFAULT none,
   Tax real NOT NULL DEFAULT 0,
@@ -135,14 +136,14 @@ CREATE TABLE Markup (
   PRIMARY KEY('Class')
 );
 
--- RecipeDeductions: step 2.357 (Form1.31)
+-- RecipeDeductions: step 2.357 (Form1.Upgrades2352To2358)
 CREATE TABLE RecipeDeductions (
   MainItem text NOT NULL DEFAULT 'none',
   RecipeIngredient text NOT NULL DEFAULT 'none',
   Qty real NOT NULL DEFAULT '0'
 );
 
--- [Cross]: step 2.337 (Form1.19)
+-- [Cross]: step 2.337 (Form1.Upgrades2336To2337)
 CREATE TABLE [Cross] (
   InvoiceID integer NOT NULL DEFAULT 0,
   LineID integer NOT NULL DEFAULT 0,
@@ -156,7 +157,7 @@ CREATE TABLE [Cross] (
   PRIMARY KEY('InvoiceID','LineID')
 );
 
--- Customer: step 2.352 (Form1.30)
+-- Customer: step 2.352 (Form1.Upgrades235To2352)
 CREATE TABLE Customer (
   FName text NOT NULL DEFAULT 'none',
   LName text NOT NULL DEFAULT 'none',
@@ -180,7 +181,7 @@ CREATE TABLE Customer (
   Carrier text NOT NULL DEFAULT 'none'
 );
 
--- Employee: step 2.3481 (Form1.28)
+-- Employee: step 2.3481 (Form1.KitchenPrintingAndUpgrade23481)
 CREATE TABLE Employee (
   EmpNumber text NOT NULL DEFAULT 'none',
   EmpFN text NOT NULL DEFAULT 'none',
@@ -220,7 +221,7 @@ CREATE TABLE Employee (
   PRIMARY KEY('EmpNumber')
 );
 
--- DeletedOrders: step RepairDatabase, 2.358 (Form1.32)
+-- DeletedOrders: step RepairDatabase, 2.358 (Form1.RepairDatabase)
 CREATE TABLE DeletedOrders (
   DT datetime NOT NULL DEFAULT current_timestamp,
   Employee text NOT NULL DEFAULT 'none',
@@ -229,7 +230,7 @@ CREATE TABLE DeletedOrders (
   Reason text NOT NULL DEFAULT 'none'
 );
 
--- CashBalance: step 2.357 (Form1.31)
+-- CashBalance: step 2.357 (Form1.Upgrades2352To2358)
 CREATE TABLE CashBalance (
   coin1 text NOT NULL DEFAULT '0',
   coin2 text NOT NULL DEFAULT '0',
@@ -255,7 +256,7 @@ CREATE TABLE CashBalance (
   BalanceAmount text NOT NULL DEFAULT '0.00'
 );
 
--- CCTransactionLog: step 2.337 (Form1.19)
+-- CCTransactionLog: step 2.337 (Form1.Upgrades2336To2337)
 CREATE TABLE CCTransactionLog (
   DT datetime NULL DEFAULT current_timestamp,
   Integration text NULL DEFAULT 'none',
@@ -272,7 +273,7 @@ CREATE TABLE CCTransactionLog (
   ErrorMessage text NULL DEFAULT 'none'
 );
 
--- AccountingTemp: step 2.344 (Form1.21)
+-- AccountingTemp: step 2.344 (Form1.Upgrades2341To2344)
 CREATE TABLE AccountingTemp (
   checkID text NULL DEFAULT 'none',
   date datetime NULL DEFAULT CURRENT_TIMESTAMP,
@@ -288,7 +289,7 @@ CREATE TABLE AccountingTemp (
   TempPrimaryKey INTEGER PRIMARY KEY
 );
 
--- AutomatedSales: step 2.356 (Form1.30)
+-- AutomatedSales: step 2.356 (Form1.Upgrades235To2352)
 CREATE TABLE AutomatedSales (
   SaleName text NOT NULL DEFAULT 'none',
   BuyQty real NOT NULL DEFAULT '0',
@@ -310,7 +311,7 @@ CREATE TABLE AutomatedSalesDay (
   SaleDay text NOT NULL DEFAULT 'none'
 );
 
--- QuickButtons: step 2.347 (Form1.26)
+-- QuickButtons: step 2.347 (Form1.Upgrade2347)
 CREATE TABLE QuickButtons (
   ButtonPicture text NOT NULL DEFAULT none,
   ButtonName text NOT NULL DEFAULT none,
@@ -325,7 +326,7 @@ CREATE TABLE QuickSubMenuButtons (
   IdentityColumn INTEGER PRIMARY KEY AUTOINCREMENT NOT NULL
 );
 
--- emailSetup: step 2.352 (Form1.30)
+-- emailSetup: step 2.352 (Form1.Upgrades235To2352)
 CREATE TABLE emailSetup (
   email text NOT NULL DEFAULT 'none',
   server text NOT NULL DEFAULT 'none',
@@ -335,7 +336,7 @@ CREATE TABLE emailSetup (
   ssl logical NOT NULL DEFAULT '0'
 );
 
--- KYC: step 2.3581 (Form1.31)
+-- KYC: step 2.3581 (Form1.Upgrades2352To2358)
 CREATE TABLE KYC (
   FirstName VARCHAR(100),
   LastName VARCHAR(100),
@@ -349,7 +350,7 @@ CREATE TABLE KYC (
   LastInvoiceDate DATE
 );
 
--- MerchantWare: step 2.3483 (Form1.28)
+-- MerchantWare: step 2.3483 (Form1.KitchenPrintingAndUpgrade23481)
 CREATE TABLE MerchantWare (
   SiteID text NOT NULL DEFAULT 'none',
   AccountName text NOT NULL DEFAULT 'none',
@@ -361,7 +362,7 @@ CREATE TABLE MerchantWare (
   PRIMARY KEY('SiteID')
 );
 
--- MercuryPay: step 2.342 (Form1.21)
+-- MercuryPay: step 2.342 (Form1.Upgrades2341To2344)
 CREATE TABLE MercuryPay (
   UserID text NOT NULL DEFAULT 'none',
   Password text NOT NULL DEFAULT 'none',
@@ -377,7 +378,7 @@ CREATE TABLE MercuryPay (
   KeyedTransaction logical NOT NULL DEFAULT '0'
 );
 
--- MercuryPay2: step 2.349 (Form1.29)
+-- MercuryPay2: step 2.349 (Form1.Upgrades23483To2349)
 CREATE TABLE MercuryPay2 (
   TerminalID text NOT NULL DEFAULT 'none',
   TerminalSerial text NOT NULL DEFAULT 'none',
