@@ -427,7 +427,7 @@ Handler:
                 response_String = Strings.Left(response_String, 7)
                 response_String = CDbl(response_String)
                 If response_String > 0 Then
-                    Text7.Text = CStr(response_String)
+                    Text7.Text = response_String
                 End If
             End If
             .Close()

@@ -599,10 +599,10 @@ Partial Class Form1
 
         Do While cd.Read()
             ' Rows whose modifier, trimmed and lowercased, is "none" add no button.
-            If Trim(LCase(CStr(cd("modifier").ToString))) <> "none" Then
+            If Trim(LCase(cd("modifier").ToString)) <> "none" Then
                 ' A True return from AddModifierButton ends the loop. Any modifier other than
                 ' "none" sets NoButtons, whichever way the call returns.
-                If AddModifierButton(Trim(CStr(cd("modifier").ToString))) Then
+                If AddModifierButton(Trim(cd("modifier").ToString)) Then
                     NoButtons = True
                     Exit Do
 
@@ -660,7 +660,7 @@ Partial Class Form1
             ' The matching row itself is also skipped. If none matches, the buttons stay as they
             ' are.
             If Not breakpoint Then
-                If Trim(Button33.Text) = Trim(CStr(cd("modifier").ToString)) Then breakpoint = True
+                If Trim(Button33.Text) = Trim(cd("modifier").ToString) Then breakpoint = True
 
 
             Else
@@ -679,8 +679,8 @@ Partial Class Form1
                     Button33.Visible = False
                     NoButtons = True
                 End If
-                If Trim(LCase(CStr(cd("modifier").ToString))) <> "none" Then
-                    If AddModifierButton(Trim(CStr(cd("modifier").ToString))) Then
+                If Trim(LCase(cd("modifier").ToString)) <> "none" Then
+                    If AddModifierButton(Trim(cd("modifier").ToString)) Then
 
                         Exit Do
                     End If
