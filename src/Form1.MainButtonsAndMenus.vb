@@ -280,7 +280,7 @@ Partial Friend Class Form1
                 .Activate()
             End With
         Else
-            MsgBox("Access Denied!", 16, "Error")
+            MsgBox("Access Denied!", MsgBoxStyle.Critical, "Error")
         End If
 
     End Sub
@@ -340,7 +340,7 @@ Partial Friend Class Form1
                 .Activate()
             End With
         Else
-            MsgBox("Access Denied!", 16, "Error")
+            MsgBox("Access Denied!", MsgBoxStyle.Critical, "Error")
         End If
 
     End Sub
@@ -416,7 +416,7 @@ Partial Friend Class Form1
                 .Activate()
             End With
         Else
-            MsgBox("Access Denied!", 16, "Error")
+            MsgBox("Access Denied!", MsgBoxStyle.Critical, "Error")
         End If
 
     End Sub
@@ -479,7 +479,7 @@ Partial Friend Class Form1
                 .Activate()
             End With
         Else
-            MsgBox("Access Denied!", 16, "Error")
+            MsgBox("Access Denied!", MsgBoxStyle.Critical, "Error")
         End If
 
     End Sub
@@ -531,7 +531,7 @@ Partial Friend Class Form1
                 .Activate()
             End With
         Else
-            MsgBox("Access Denied!", 16, "Error")
+            MsgBox("Access Denied!", MsgBoxStyle.Critical, "Error")
         End If
 
     End Sub
@@ -583,7 +583,7 @@ Partial Friend Class Form1
                 .Activate()
             End With
         Else
-            MsgBox("Access Denied!", 16, "Error")
+            MsgBox("Access Denied!", MsgBoxStyle.Critical, "Error")
         End If
 
     End Sub
@@ -637,7 +637,7 @@ Partial Friend Class Form1
                 .Frame1.Visible = False
             End With
         Else
-            MsgBox("Access Denied!", 16, "Error")
+            MsgBox("Access Denied!", MsgBoxStyle.Critical, "Error")
         End If
 
     End Sub
@@ -689,7 +689,7 @@ Partial Friend Class Form1
                 .Activate()
             End With
         Else
-            MsgBox("Access Denied!", 16, "Error")
+            MsgBox("Access Denied!", MsgBoxStyle.Critical, "Error")
         End If
 
     End Sub
