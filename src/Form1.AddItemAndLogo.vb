@@ -95,13 +95,13 @@ Partial Class Form1
                     insertIntoSales.ExecuteNonQuery()
 
 
-                    Dim mbiabani As Single = FormatNumber(pprice1 + pprice2 - vatm, Decimals1)
+                    Dim LinePrice As Single = FormatNumber(pprice1 + pprice2 - vatm, Decimals1)
                     ' Lines with both rates at zero are added to Text3, whose current text is read
                     ' back first. Any taxed line is added to t44 and shown in Text4.
                     If array1(8) = 0 And array1(10) = 0 Then
-                        Text3.Text = FormatNumber(Text3.Text + mbiabani, Decimals1)
+                        Text3.Text = FormatNumber(Text3.Text + LinePrice, Decimals1)
                     Else
-                        t44 = t44 + mbiabani
+                        t44 = t44 + LinePrice
                         Text4.Text = FormatNumber(t44, Decimals1)
                         Text3.Text = FormatNumber(Text3.Text, Decimals1)
                     End If
@@ -234,14 +234,14 @@ Partial Class Form1
 
                     vatm = (pprice1 + pprice2) * no / 100
                     cn.Open()
-                    ' The price is computed and rounded once as mbiabani, and that same rounded
+                    ' The price is computed and rounded once as LinePrice, and that same rounded
                     ' value is both inserted and added to the running totals.
-                    Dim mbiabani As Single = FormatNumber(pprice1 + pprice2 - vatm, Decimals1)
+                    Dim LinePrice As Single = FormatNumber(pprice1 + pprice2 - vatm, Decimals1)
                     If ImgChk3.Visible = True Then array1(8) = 0 : array1(10) = 0
                     Dim insertIntoSales As New SQLiteCommand("INSERT INTO " & TableString & " (itemno,Description,price,qty,itemid,tax,tax2) VALUES (@itemno,@Description,@price,@qty,@itemid,@tax,@tax2)", cn)
                     insertIntoSales.Parameters.AddWithValue("@itemno", k + 1)
                     insertIntoSales.Parameters.AddWithValue("@Description", array1(0))
-                    insertIntoSales.Parameters.AddWithValue("@price", mbiabani)
+                    insertIntoSales.Parameters.AddWithValue("@price", LinePrice)
                     insertIntoSales.Parameters.AddWithValue("@qty", Text7.Text)
                     insertIntoSales.Parameters.AddWithValue("@itemid", Trim(UCase(Text1.Text)))
                     insertIntoSales.Parameters.AddWithValue("@tax", array1(8))
@@ -250,10 +250,10 @@ Partial Class Form1
 
 
                     If array1(8) = 0 And array1(10) = 0 Then
-                        Text3.Text = FormatNumber(Text3.Text + mbiabani, Decimals1)
+                        Text3.Text = FormatNumber(Text3.Text + LinePrice, Decimals1)
                     Else
                         Text3.Text = FormatNumber(Text3.Text, Decimals1)
-                        t44 = t44 + mbiabani
+                        t44 = t44 + LinePrice
                         Text4.Text = FormatNumber(t44, Decimals1)
                     End If
 

@@ -410,15 +410,15 @@ Handler:
     Public Sub Scale_Read_Weight()
         On Error GoTo Handler
         Dim response_String As String, response_String1 As String, NoOfChar As Integer
-        Dim resonseData() As Byte, Chars As Integer, charact As Byte
+        Dim responseData() As Byte, Chars As Integer, charact As Byte
         With SerialPort2
             .Open()
             .Write("W" & vbCr)
             Pause(0.3)
             Chars = .BytesToRead
-            ReDim resonseData(Chars - 1)
-            NoOfChar = .Read(resonseData, 0, Chars)
-            For Each charact In resonseData
+            ReDim responseData(Chars - 1)
+            NoOfChar = .Read(responseData, 0, Chars)
+            For Each charact In responseData
                 response_String = response_String & Chr(charact)
                 response_String1 = response_String1 & Hex(charact).PadLeft(2, "0")
             Next

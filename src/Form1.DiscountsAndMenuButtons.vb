@@ -46,7 +46,7 @@ Partial Friend Class Form1
                     Exit Sub
                 End If
 
-                Dim NameReceived333 As String
+                Dim LastDescription As String
                 ' SqlCommandString and TableString are read only after OpenSalesGrid runs, as
                 ' before every sales-ticket query in this class.
                 OpenSalesGrid()
@@ -56,7 +56,7 @@ Partial Friend Class Form1
                 ConnectionFour.Open()
                 Dim ReadFour As SQLiteDataReader = CommandFour.ExecuteReader()
 
-                Dim dtItem As String, ctItem As String, rtItem As String, TotalItem As String
+                Dim LastDiscount As String, LastPrice As String, LastItemNo As String, LastItemID As String
                 ' Rows are updated on the same connection while the reader is still open. The
                 ' values read from each row are the prices as they stood before that row's update.
                 While ReadFour.Read()
@@ -80,12 +80,12 @@ Partial Friend Class Form1
                     ' These variables are overwritten on every pass, so after the loop they hold
                     ' only the last row read: its key, original price, rounded discount and
                     ' original description.
-                    TotalItem = ReadFour("ItemID")
-                    rtItem = ReadFour("ItemNo")
+                    LastItemID = ReadFour("ItemID")
+                    LastItemNo = ReadFour("ItemNo")
 
-                    dtItem = FormatNumber(((CDbl(ReadFour("price")) * CDbl(pass)) / 100), Decimals1)
-                    ctItem = ReadFour("price")
-                    NameReceived333 = ReadFour("description")
+                    LastDiscount = FormatNumber(((CDbl(ReadFour("price")) * CDbl(pass)) / 100), Decimals1)
+                    LastPrice = ReadFour("price")
+                    LastDescription = ReadFour("description")
 
                 End While
 
@@ -109,7 +109,7 @@ Partial Friend Class Form1
                     ' Too much was taken. The last row is priced as its original price minus its
                     ' own discount plus the overshoot, and its label shows its discount minus the
                     ' overshoot.
-                    VP1 = CDbl(ctItem) - dtItem + ((CDbl(d) - (CDbl(Text4.Text) + CDbl(Text3.Text))) - CDbl(Answer))
+                    VP1 = CDbl(LastPrice) - LastDiscount + ((CDbl(d) - (CDbl(Text4.Text) + CDbl(Text3.Text))) - CDbl(Answer))
 
 
                     ' The price and description are rebuilt from the saved originals, so the new
@@ -117,12 +117,12 @@ Partial Friend Class Form1
                     Dim ctCommand2 As New SQLiteCommand("UPDATE " & TableString & " SET price = @price, description = @description WHERE itemid = @itemid and ItemNo = @ItemNo", ConnectionFour)
 
                     ctCommand2.Parameters.AddWithValue("@price", CDbl(FormatNumber(VP1, Decimals1)))
-                    ctCommand2.Parameters.AddWithValue("@description", NameReceived333 & " | " & sign & " " & dtItem - ((CDbl(d) - (CDbl(Text4.Text) + CDbl(Text3.Text))) - CDbl(Answer)) & " Discount")
+                    ctCommand2.Parameters.AddWithValue("@description", LastDescription & " | " & sign & " " & LastDiscount - ((CDbl(d) - (CDbl(Text4.Text) + CDbl(Text3.Text))) - CDbl(Answer)) & " Discount")
 
-                    ctCommand2.Parameters.AddWithValue("@itemid", TotalItem)
+                    ctCommand2.Parameters.AddWithValue("@itemid", LastItemID)
 
 
-                    ctCommand2.Parameters.AddWithValue("@ItemNo", rtItem)
+                    ctCommand2.Parameters.AddWithValue("@ItemNo", LastItemNo)
 
                     ctCommand2.ExecuteNonQuery()
 
@@ -130,16 +130,16 @@ Partial Friend Class Form1
 
                     ' Too little was taken. The shortfall comes off the last row, so 3.34 - 0.33 -
                     ' 0.01 = 3.00, and its label reads 0.33 + 0.01 = 0.34.
-                    VP1 = CDbl(ctItem) - dtItem - (CDbl(Answer) - (CDbl(d) - (CDbl(Text4.Text) + CDbl(Text3.Text))))
+                    VP1 = CDbl(LastPrice) - LastDiscount - (CDbl(Answer) - (CDbl(d) - (CDbl(Text4.Text) + CDbl(Text3.Text))))
                     Dim ctCommand2 As New SQLiteCommand("UPDATE " & TableString & " SET price = @price, description = @description WHERE itemid = @itemid and ItemNo = @ItemNo", ConnectionFour)
 
                     ctCommand2.Parameters.AddWithValue("@price", CDbl(FormatNumber(VP1, Decimals1)))
-                    ctCommand2.Parameters.AddWithValue("@description", NameReceived333 & " | " & sign & " " & dtItem + (CDbl(Answer) - (CDbl(d) - (CDbl(Text4.Text) + CDbl(Text3.Text)))) & " Discount")
+                    ctCommand2.Parameters.AddWithValue("@description", LastDescription & " | " & sign & " " & LastDiscount + (CDbl(Answer) - (CDbl(d) - (CDbl(Text4.Text) + CDbl(Text3.Text)))) & " Discount")
 
-                    ctCommand2.Parameters.AddWithValue("@itemid", TotalItem)
+                    ctCommand2.Parameters.AddWithValue("@itemid", LastItemID)
 
 
-                    ctCommand2.Parameters.AddWithValue("@ItemNo", rtItem)
+                    ctCommand2.Parameters.AddWithValue("@ItemNo", LastItemNo)
 
                     ctCommand2.ExecuteNonQuery()
 

@@ -140,64 +140,64 @@ Partial Friend Class Form1
 
     Private Sub ShowFullMainButtons()
 
-        Dim AnyUstanovkaPechata As Boolean
+        Dim AnyButtonShown As Boolean
 
         If LblCom5.Text <> "Button1" Then
             ShowQuickButton5()
-            AnyUstanovkaPechata = True
+            AnyButtonShown = True
         End If
 
         If LblCom6.Text <> "Button2" Then
             ShowQuickButton6()
-            AnyUstanovkaPechata = True
+            AnyButtonShown = True
         End If
 
         If LblCom7.Text <> "Button3" Then
             ShowQuickButton7()
-            AnyUstanovkaPechata = True
+            AnyButtonShown = True
         End If
 
         If LblCom8.Text <> "Button4" Then
             ShowQuickButton8()
-            AnyUstanovkaPechata = True
+            AnyButtonShown = True
         End If
 
         If LblCom10.Text <> "Button5" Then
             ShowQuickButton10()
-            AnyUstanovkaPechata = True
+            AnyButtonShown = True
         End If
 
         If LblCom11.Text <> "Button6" Then
             ShowQuickButton11()
-            AnyUstanovkaPechata = True
+            AnyButtonShown = True
         End If
 
         If LblCom12.Text <> "Button7" Then
             ShowQuickButton12()
-            AnyUstanovkaPechata = True
+            AnyButtonShown = True
         End If
 
         If LblCom14.Text <> "Button8" Then
             ShowQuickButton14()
-            AnyUstanovkaPechata = True
+            AnyButtonShown = True
         End If
 
         If LblCom15.Text <> "Button9" Then
             ShowQuickButton15()
-            AnyUstanovkaPechata = True
+            AnyButtonShown = True
         End If
 
         If LblCom16.Text <> "Button10" Then
             ShowQuickButton16()
-            AnyUstanovkaPechata = True
+            AnyButtonShown = True
         End If
 
         If LblCom17.Text <> "Button11" Then
             ShowQuickButton17()
-            AnyUstanovkaPechata = True
+            AnyButtonShown = True
         End If
 
-        If AnyUstanovkaPechata = True Then
+        If AnyButtonShown = True Then
             Button14.Visible = True
             Button13.Visible = True
         End If

@@ -53,14 +53,14 @@ Partial Friend Class Form1
         dtsql.Load(readersql)
         BindingSource1.DataSource = dtsql
         Dim lCurrentRow2 As DataRowView = BindingSource1.Current
-        Dim NaN As Boolean
+        Dim NoSaleLines As Boolean
 
-        If BindingSource1.Count > 0 Then NaN = False Else NaN = True
+        If BindingSource1.Count > 0 Then NoSaleLines = False Else NoSaleLines = True
 
         readersql.Close()
         cnsql.Close()
 
-        If NaN = False Then
+        If NoSaleLines = False Then
 
             If ImgOpt2.Visible = True Then
                 payment = "CC:"

@@ -54,21 +54,21 @@ Partial Friend Class Form1
         End If
 
         Dim Invoicenum As String = "Invoice #: "
-        Dim Registro As String = "Register ID: "
+        Dim RegisterTitle As String = "Register ID: "
 
         Dim Top As Single
 
         Dim Location As String = "Location: "
-        Dim DateTimee As String = "Date and time: "
-        Dim Employeee As String = "Employee: "
-        Dim Forr As String = "For: "
+        Dim DateTimeTitle As String = "Date and time: "
+        Dim EmployeeTitle As String = "Employee: "
+        Dim ForTitle As String = "For: "
 
         Dim SQLCmd As SQLiteCommand
         Dim connection As SQLiteConnection
 
         Dim Lefty As Single
         Dim ZWidth, Zheight As Single
-        Dim rImagee As Image
+        Dim LogoImage As Image
 
         Dim FinalHeader As Single
         Dim CenteredText As SizeF
@@ -80,30 +80,30 @@ Partial Friend Class Form1
 
         'Logo
         If Not logo = "none" And FExists(logo) = True And ReceiptLogo = True Then
-            rImagee = System.Drawing.Bitmap.FromFile(logo)
+            LogoImage = System.Drawing.Bitmap.FromFile(logo)
             Try
 
             ' A logo wider than the usable width is scaled by the ratio. Example: a 504x200 image
             ' with usable width 252 gives Lefty 0.5, so it is drawn at 252x100 and Top grows by
             ' 100.
-            If rImagee.Width > PaperWidth - PaperWidth * Hpm / 100 Then
-                Lefty = (PaperWidth - PaperWidth * Hpm / 100) / rImagee.Width
-                ZWidth = rImagee.Width * Lefty
-                Zheight = rImagee.Height * Lefty
-                e.Graphics.DrawImage(rImagee, 0, 0, ZWidth, Zheight)
+            If LogoImage.Width > PaperWidth - PaperWidth * Hpm / 100 Then
+                Lefty = (PaperWidth - PaperWidth * Hpm / 100) / LogoImage.Width
+                ZWidth = LogoImage.Width * Lefty
+                Zheight = LogoImage.Height * Lefty
+                e.Graphics.DrawImage(LogoImage, 0, 0, ZWidth, Zheight)
                 Top = Top + Zheight
-            ElseIf rImagee.Width < PaperWidth - PaperWidth * Hpm / 100 Then
+            ElseIf LogoImage.Width < PaperWidth - PaperWidth * Hpm / 100 Then
                 ' For a narrower image, Lefty becomes the left offset that centres it at its
                 ' natural size. Example: a 152-wide image in 252 gives an offset of 50.
-                Lefty = (PaperWidth - PaperWidth * Hpm / 100 - rImagee.Width) / 2
-                e.Graphics.DrawImage(rImagee, Lefty, 0)
-                Top = Top + rImagee.Height
+                Lefty = (PaperWidth - PaperWidth * Hpm / 100 - LogoImage.Width) / 2
+                e.Graphics.DrawImage(LogoImage, Lefty, 0)
+                Top = Top + LogoImage.Height
             Else
-                e.Graphics.DrawImage(rImagee, 0, 0)
-                Top = Top + rImagee.Height
+                e.Graphics.DrawImage(LogoImage, 0, 0)
+                Top = Top + LogoImage.Height
             End If
             Finally
-                rImagee.Dispose()
+                LogoImage.Dispose()
             End Try
             ' One blank line separates the logo from the next block.
             Top = Top + font.Height
@@ -161,7 +161,7 @@ Partial Friend Class Form1
 
         ' The register id is drawn at the left and the location on the same Top with no advance
         ' between them, so both share one line.
-        e.Graphics.DrawString(Registro & register, font, Brushes.Black, 0, Top)
+        e.Graphics.DrawString(RegisterTitle & register, font, Brushes.Black, 0, Top)
 
         FinalHeader = PaperWidth - PaperWidth * Hpm / 100
         CenteredText = e.Graphics.MeasureString(Location & CompanyLocation, font)
@@ -172,13 +172,13 @@ Partial Friend Class Form1
         e.Graphics.DrawString(Location & CompanyLocation, font, Brushes.Black, CenteredTextFinal, Top)
 
         Top = Top + font.Height
-        e.Graphics.DrawString(DateTimee & dd & " / " & tt, font, Brushes.Black, 0, Top)
+        e.Graphics.DrawString(DateTimeTitle & dd & " / " & tt, font, Brushes.Black, 0, Top)
         Top = Top + font.Height
 
         ' The employee line appears only when salesperson is neither "none" nor empty.
         If Not salesperson = "none" And salesperson <> "" Then
 
-            e.Graphics.DrawString(Employeee & EmpFN & " " & EmpLN, font, Brushes.Black, 0, Top)
+            e.Graphics.DrawString(EmployeeTitle & EmpFN & " " & EmpLN, font, Brushes.Black, 0, Top)
             Top = Top + font.Height
         End If
 
@@ -186,7 +186,7 @@ Partial Friend Class Form1
 
         ' The "For:" line appears only when table1 is not empty.
         If Not table1 = "" Then
-            e.Graphics.DrawString(Forr & table1, font, Brushes.Black, 0, Top)
+            e.Graphics.DrawString(ForTitle & table1, font, Brushes.Black, 0, Top)
             Top = Top + font.Height
         End If
 
@@ -294,10 +294,10 @@ Partial Friend Class Form1
         '-----------------------
         Dim CustomerID1 As String
         Dim Customer As String
-        Dim Hhome As String
+        Dim HomeTitle As String
         Dim CellTitle As String
         Dim WorkTitle As String
-        Dim Rowww As Short
+        Dim PaymentPos As Short
 
         ' vat and vat2 read the same boxes as tx and tx2. TotalAmount comes from Text3 and
         ' TotalAndTip from Text4.
@@ -325,7 +325,7 @@ Partial Friend Class Form1
         '-----------------------
         CustomerID1 = "Customer ID: "
         Customer = "Customer: "
-        Hhome = "Home: "
+        HomeTitle = "Home: "
         CellTitle = "Cell: "
         WorkTitle = "Work: "
 
@@ -397,14 +397,14 @@ Partial Friend Class Form1
             e.Graphics.DrawString(PaymentTitle & payment, font, Brushes.Black, 0, Top)
             Top = Top + font.Height
         Else
-            Dim tores As String() = Trim(payment).Split(New Char() {" "c})
+            Dim PaymentWords As String() = Trim(payment).Split(New Char() {" "c})
 
-            For t As Integer = 0 To UBound(tores)
+            For t As Integer = 0 To UBound(PaymentWords)
                 If t = 0 Then
-                    e.Graphics.DrawString(PaymentTitle & tores(t), font, Brushes.Black, 0, Top)
+                    e.Graphics.DrawString(PaymentTitle & PaymentWords(t), font, Brushes.Black, 0, Top)
                     Top = Top + font.Height
                 Else
-                    e.Graphics.DrawString(tores(t), font, Brushes.Black, 0, Top)
+                    e.Graphics.DrawString(PaymentWords(t), font, Brushes.Black, 0, Top)
                     Top = Top + font.Height
                 End If
             Next
@@ -463,10 +463,10 @@ Partial Friend Class Form1
                     If Not home = "none" Then
 
                         FinalHeader = PaperWidth - PaperWidth * Hpm / 100
-                        CenteredText = e.Graphics.MeasureString(Hhome & home, font)
+                        CenteredText = e.Graphics.MeasureString(HomeTitle & home, font)
                         CenteredTextFinal = FinalHeader - CenteredText.Width
 
-                        e.Graphics.DrawString(Hhome & home, font, Brushes.Black, CenteredTextFinal, Top)
+                        e.Graphics.DrawString(HomeTitle & home, font, Brushes.Black, CenteredTextFinal, Top)
                         Top = Top + font.Height
 
                     End If
@@ -500,35 +500,35 @@ Partial Friend Class Form1
         ' Looks at each two-character slice of payment for "CC". Example: "CC Visa" (length 7)
         ' checks positions 1 to 6 and matches at 1. The PreAuthorization block runs only on the
         ' first pass.
-        For Rowww = 1 To Len(Trim(payment)) - 1
+        For PaymentPos = 1 To Len(Trim(payment)) - 1
 
-            If Trim(UCase(Mid(payment, Rowww, 2))) = "CC" And EMV = True Then
+            If Trim(UCase(Mid(payment, PaymentPos, 2))) = "CC" And EMV = True Then
 
                 ' EmvReceipt holds "~"-separated name=value entries. Each name is printed with a
                 ' capital first letter, the rest lower case and a colon, and its value is
                 ' right-aligned. Example: "TERMINAL=5" gives "Terminal:" and "5". An entry with no
                 ' "=" throws an index error.
-                Dim tores2 As String() = Trim(EmvReceipt).Split(New Char() {"~"c})
-                Dim tores21 As String()
+                Dim EmvEntries As String() = Trim(EmvReceipt).Split(New Char() {"~"c})
+                Dim EmvNameValue As String()
 
                 Top = Top + font.Height
 
-                For t As Integer = 0 To UBound(tores2)
+                For t As Integer = 0 To UBound(EmvEntries)
 
-                    tores21 = Trim(tores2(t)).Split(New Char() {"="c})
-                    e.Graphics.DrawString(UCase(Strings.Left(tores21(0), 1)) & LCase(Strings.Right(tores21(0), Len(tores21(0)) - 1)) & ":", font, Brushes.Black, 0, Top)
+                    EmvNameValue = Trim(EmvEntries(t)).Split(New Char() {"="c})
+                    e.Graphics.DrawString(UCase(Strings.Left(EmvNameValue(0), 1)) & LCase(Strings.Right(EmvNameValue(0), Len(EmvNameValue(0)) - 1)) & ":", font, Brushes.Black, 0, Top)
                     FinalHeader = PaperWidth - PaperWidth * Hpm / 100
-                    CenteredText = e.Graphics.MeasureString(tores21(1), font)
+                    CenteredText = e.Graphics.MeasureString(EmvNameValue(1), font)
                     CenteredTextFinal = FinalHeader - CenteredText.Width
 
-                    e.Graphics.DrawString(tores21(1), font, Brushes.Black, CenteredTextFinal, Top)
+                    e.Graphics.DrawString(EmvNameValue(1), font, Brushes.Black, CenteredTextFinal, Top)
                     Top = Top + font.Height
                 Next
             End If
 
 
             ' Blank tip and total lines are right-aligned for the customer to fill in.
-            If PreAuthorization = True And Rowww = 1 Then
+            If PreAuthorization = True And PaymentPos = 1 Then
                 Top = Top + font.Height
 
                 FinalHeader = PaperWidth - PaperWidth * Hpm / 100
@@ -550,7 +550,7 @@ Partial Friend Class Form1
             End If
 
             ' The signature line and the three agreement lines are centred.
-            If Trim(UCase(Mid(payment, Rowww, 2))) = "CC" Then
+            If Trim(UCase(Mid(payment, PaymentPos, 2))) = "CC" Then
 
                 Top = Top + font.Height
 
@@ -586,9 +586,9 @@ Partial Friend Class Form1
 
                 Top = Top + font.Height
 
-                ' Setting Rowww to length−1 makes the Next step exceed the loop's upper bound, so
+                ' Setting PaymentPos to length−1 makes the Next step exceed the loop's upper bound, so
                 ' the card slip prints at most once.
-                Rowww = Len(Trim(payment)) - 1
+                PaymentPos = Len(Trim(payment)) - 1
             End If
 
         Next
