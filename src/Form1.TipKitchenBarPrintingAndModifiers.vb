@@ -585,7 +585,7 @@ Partial Class Form1
         Dim cm As SQLiteCommand
 
         Dim cd As SQLiteDataReader
-        Dim NoButtons As Boolean
+        Dim HasModifier As Boolean
         cn = New SQLiteConnection(SQLConnectionString)
 
         ' The submenu is matched ignoring case and outer spaces. MainSubMenu " Burgers " matches a
@@ -601,14 +601,14 @@ Partial Class Form1
             ' Rows whose modifier, trimmed and lowercased, is "none" add no button.
             If Trim(LCase(cd("modifier").ToString)) <> "none" Then
                 ' A True return from AddModifierButton ends the loop. Any modifier other than
-                ' "none" sets NoButtons, whichever way the call returns.
+                ' "none" sets HasModifier, whichever way the call returns.
                 If AddModifierButton(Trim(cd("modifier").ToString)) Then
-                    NoButtons = True
+                    HasModifier = True
                     Exit Do
 
                 Else
 
-                    NoButtons = True
+                    HasModifier = True
                 End If
 
             End If
@@ -617,7 +617,7 @@ Partial Class Form1
         cd.Close()
         cn.Close()
         ' Button34 and Button35 become visible once at least one real modifier was met.
-        If NoButtons Then
+        If HasModifier Then
             Button34.Visible = True
             Button35.Visible = True
         End If
@@ -631,9 +631,9 @@ Partial Class Form1
         Dim cn As SQLiteConnection
 
         Dim cd As SQLiteDataReader
-        Dim NoButtons As Boolean
+        Dim ButtonsCleared As Boolean
 
-        Dim breakpoint As Boolean
+        Dim PassedLastShown As Boolean
         Dim cm As SQLiteCommand
 
         ' Moves the button down one pixel for 0.04 and then back, as a pressed effect.
@@ -659,16 +659,16 @@ Partial Class Form1
             ' Rows are skipped until one whose trimmed modifier equals Button33's trimmed text.
             ' The matching row itself is also skipped. If none matches, the buttons stay as they
             ' are.
-            If Not breakpoint Then
-                If Trim(Button33.Text) = Trim(cd("modifier").ToString) Then breakpoint = True
+            If Not PassedLastShown Then
+                If Trim(Button33.Text) = Trim(cd("modifier").ToString) Then PassedLastShown = True
 
 
             Else
 
                 ' On the first row after the match, Button26 to Button33 are hidden once, and
-                ' NoButtons records that this was done. Button34 and Button35 stay visible. If the
+                ' ButtonsCleared records that this was done. Button34 and Button35 stay visible. If the
                 ' match is the last row, nothing is hidden.
-                If Not NoButtons Then
+                If Not ButtonsCleared Then
                     Button26.Visible = False
                     Button27.Visible = False
                     Button28.Visible = False
@@ -677,7 +677,7 @@ Partial Class Form1
                     Button31.Visible = False
                     Button32.Visible = False
                     Button33.Visible = False
-                    NoButtons = True
+                    ButtonsCleared = True
                 End If
                 If Trim(LCase(cd("modifier").ToString)) <> "none" Then
                     If AddModifierButton(Trim(cd("modifier").ToString)) Then
