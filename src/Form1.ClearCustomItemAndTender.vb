@@ -63,8 +63,8 @@ Partial Class Form1
             If managepasscheck = True Then
                 CnclChck = False
                 creprint = False
-                Dim boo As Boolean
-                Dim Ite As String
+                Dim SalesEmpty As Boolean
+                Dim DeletedItemID As String
 
                 Dim Qty As Single
                 Dim ItemNO As Integer
@@ -76,9 +76,9 @@ Partial Class Form1
                 Button11.ForeColor = Color.White
                 Button11.BackgroundImage = PictureBox3.Image
 
-                boo = False
+                SalesEmpty = False
                 '''''''''''''''start loop to delete each record.
-                Do Until boo = True
+                Do Until SalesEmpty = True
 
                     ' The table is queried again on every pass, because the previous pass deleted
                     ' a row and Current must point to a line that still exists.
@@ -105,19 +105,19 @@ Partial Class Form1
                     ' is never used and the loop ends.
                     If BindingSource1.Count > 0 Then
 
-                        Ite = row.Row.Item("itemid")
+                        DeletedItemID = row.Row.Item("itemid")
                         Qty = row.Row.Item("qty")
 
                         ItemNO = row.Row.Item("ItemNo")
-                        ' The line is deleted by its ItemNo. Ite and Qty are read first so the
+                        ' The line is deleted by its ItemNo. DeletedItemID and Qty are read first so the
                         ' stock can be restored after the row is gone.
                         Dim command4 = New SQLite.SQLiteCommand("DELETE FROM " & TableString & " WHERE ItemNo = @ItemNo", conn)
                         command4.Parameters.AddWithValue("@ItemNo", ItemNO)
                         command4.ExecuteNonQuery()
 
-                        boo = False
+                        SalesEmpty = False
                     Else
-                        boo = True
+                        SalesEmpty = True
                     End If
 
                     reader.Close()
@@ -125,7 +125,7 @@ Partial Class Form1
                     ' Stock goes back only for a line that was just deleted, and only when the
                     ' sale was not loaded from a table (FromTable). Table orders are deleted
                     ' without restocking.
-                    If boo = False And FromTable = False Then
+                    If SalesEmpty = False And FromTable = False Then
 
                         OpenInventory()
 
@@ -138,7 +138,7 @@ Partial Class Form1
                         ' them.
                         Dim command7 As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET stock = stock + @stock WHERE itemid = @itemid and dtq = @dtq", conn)
                         command7.Parameters.AddWithValue("@stock", Qty)
-                        command7.Parameters.AddWithValue("@itemid", Ite)
+                        command7.Parameters.AddWithValue("@itemid", DeletedItemID)
                         command7.Parameters.AddWithValue("@dtq", 0)
                         command7.ExecuteNonQuery()
                         conn.Close()
@@ -150,7 +150,7 @@ Partial Class Form1
                         ' Recipe rows are matched on the trimmed, upper-cased item id, the same
                         ' form Button9_Click uses when it stores item ids.
                         cmd = New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE MainItem = @MainItem", conn)
-                        cmd.Parameters.AddWithValue("@MainItem", Trim(UCase(Ite)))
+                        cmd.Parameters.AddWithValue("@MainItem", Trim(UCase(DeletedItemID)))
 
                         Dim ingredient As String = ""
                         Dim qtyy As String = ""
@@ -291,8 +291,8 @@ Partial Class Form1
             ' pending or when tendering has already started.
             CnclChck = False
             creprint = False
-            Dim boo As Boolean
-            Dim Ite As String
+            Dim SalesEmpty As Boolean
+            Dim DeletedItemID As String
 
             Dim Qty As Single
             Dim ItemNO As Integer
@@ -302,9 +302,9 @@ Partial Class Form1
             Button11.ForeColor = Color.White
             Button11.BackgroundImage = PictureBox3.Image
 
-            boo = False
+            SalesEmpty = False
             '''''''''''''''start loop to delete each record.
-            Do Until boo = True
+            Do Until SalesEmpty = True
 
                 OpenSalesGrid()
 
@@ -327,7 +327,7 @@ Partial Class Form1
 
                 If BindingSource1.Count > 0 Then
 
-                    Ite = row.Row.Item("itemid")
+                    DeletedItemID = row.Row.Item("itemid")
                     Qty = row.Row.Item("qty")
 
                     ItemNO = row.Row.Item("ItemNo")
@@ -335,16 +335,16 @@ Partial Class Form1
                     command4.Parameters.AddWithValue("@ItemNo", ItemNO)
                     command4.ExecuteNonQuery()
 
-                    boo = False
+                    SalesEmpty = False
                 Else
-                    boo = True
+                    SalesEmpty = True
                 End If
 
                 reader.Close()
                 conn.Close()
                 ' As in the password branch, lines from a table order are deleted without
                 ' restocking.
-                If boo = False And FromTable = False Then
+                If SalesEmpty = False And FromTable = False Then
 
                     OpenInventory()
 
@@ -356,7 +356,7 @@ Partial Class Form1
                     ' items (dtq 1) are not restocked.
                     Dim command7 As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET stock = stock + @stock WHERE itemid = @itemid and dtq = @dtq", conn)
                     command7.Parameters.AddWithValue("@stock", Qty)
-                    command7.Parameters.AddWithValue("@itemid", Ite)
+                    command7.Parameters.AddWithValue("@itemid", DeletedItemID)
                     command7.Parameters.AddWithValue("@dtq", 0)
                     command7.ExecuteNonQuery()
                     conn.Close()
@@ -365,7 +365,7 @@ Partial Class Form1
 
                     conn = New SQLite.SQLiteConnection(SQLConnectionString)
                     cmd = New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE MainItem = @MainItem", conn)
-                    cmd.Parameters.AddWithValue("@MainItem", Trim(UCase(Ite)))
+                    cmd.Parameters.AddWithValue("@MainItem", Trim(UCase(DeletedItemID)))
 
                     Dim ingredient As String = ""
                     Dim qtyy As String = ""
