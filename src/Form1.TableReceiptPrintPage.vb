@@ -209,7 +209,7 @@ Partial Friend Class Form1
                 itemnoreceipt = CShort(te("itemno").ToString())
                 price = CType(te("price").ToString(), Single)
                 qty = CType(te("qty").ToString(), Single)
-                itemidreceipt = CType(te("ItemID").ToString(), String)
+                itemidreceipt = te("ItemID").ToString()
                 ' gt is taken from Text5 on every pass, so it holds the same form value and not a
                 ' sum of the prices.
                 gt = CSng(FormatNumber(CType(Text5.Text, Single), Decimals1))
