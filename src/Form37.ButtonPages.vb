@@ -237,7 +237,7 @@ Partial Class Form37
     Public Sub RefreshQuickButtons()
         ' Starts False and becomes True for any row placed, whether or not the page filled. An
         ' empty result, or only rows named "none", leaves both arrows hidden.
-        Dim ShowBackArrow As Boolean
+        Dim ShowArrows As Boolean
 
         ' All slots must be marked free first, so that AddQuickButton starts placing rows at slot
         ' 1.
@@ -282,10 +282,10 @@ Partial Class Form37
                 ' example, with 20 rows, rows 1–17 fill the page and rows 18–20 are reached only
                 ' through the next-page arrow.
                 If AddQuickButton(Trim(reader("ButtonName").ToString()), Trim(reader("ButtonPicture").ToString())) = True Then
-                    ShowBackArrow = True
+                    ShowArrows = True
                     Exit Do
                 Else
-                    ShowBackArrow = True
+                    ShowArrows = True
                 End If
             End If
         Loop
@@ -296,7 +296,7 @@ Partial Class Form37
 
         ' Both arrows are shown together; neither checks whether an earlier or later page actually
         ' exists.
-        If ShowBackArrow = True Then
+        If ShowArrows = True Then
             ImgCom72.Visible = True
             ImgCom73.Visible = True
 

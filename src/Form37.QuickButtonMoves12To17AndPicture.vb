@@ -75,24 +75,23 @@ Partial Friend Class Form37
         Cmd2.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd2.Parameters.AddWithValue("@ButtonOrder", qCurrentButtonOrder)
 
-        ' Holds the neighbour's order, despite its name, and holds it as a String. The assignments
-        ' below and the comparison with 0 depend on Visual Basic's implicit conversion between
-        ' text and numbers.
-        Dim qPreviousButtonOrder As String
+        ' Holds the neighbour's order as a String. The assignments below and the comparison with 0
+        ' depend on Visual Basic's implicit conversion between text and numbers.
+        Dim qNextButtonOrder As String
 
         ' MIN over no rows yields NULL, which arrives as DBNull, meaning no later button exists;
         ' that case is mapped to 0. The query runs a second time in the Else branch to fetch the
         ' value itself.
         If IsDBNull(Cmd2.ExecuteScalar()) = True Then
-            qPreviousButtonOrder = 0
+            qNextButtonOrder = 0
         Else
-            qPreviousButtonOrder = Cmd2.ExecuteScalar()
+            qNextButtonOrder = Cmd2.ExecuteScalar()
         End If
 
         ' A value of 0 signals the button is already last, so all three updates are skipped. The
         ' jump still lands on the cleanup, which closes the reader and connection and refreshes
         ' the buttons.
-        If qPreviousButtonOrder = 0 Then
+        If qNextButtonOrder = 0 Then
             GoTo getout
         End If
 
@@ -111,14 +110,14 @@ Partial Friend Class Form37
         Dim Cmd4 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", Con)
         Cmd4.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd4.Parameters.AddWithValue("@NewButtonOrder", qCurrentButtonOrder)
-        Cmd4.Parameters.AddWithValue("@NextButtonOrder", qPreviousButtonOrder)
+        Cmd4.Parameters.AddWithValue("@NextButtonOrder", qNextButtonOrder)
         Cmd4.ExecuteNonQuery()
 
         ' The parked row takes the neighbour's old order, which completes the swap and leaves 0
         ' unused again.
         Dim Cmd5 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", Con)
         Cmd5.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        Cmd5.Parameters.AddWithValue("@NewButtonOrder", qPreviousButtonOrder)
+        Cmd5.Parameters.AddWithValue("@NewButtonOrder", qNextButtonOrder)
         Cmd5.Parameters.AddWithValue("@TempButtonOrder", 0)
         Cmd5.ExecuteNonQuery()
 
@@ -174,15 +173,15 @@ getout:
         Cmd2.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd2.Parameters.AddWithValue("@ButtonOrder", qCurrentButtonOrder)
 
-        Dim qPreviousButtonOrder As String
+        Dim qNextButtonOrder As String
 
         If IsDBNull(Cmd2.ExecuteScalar()) = True Then
-            qPreviousButtonOrder = 0
+            qNextButtonOrder = 0
         Else
-            qPreviousButtonOrder = Cmd2.ExecuteScalar()
+            qNextButtonOrder = Cmd2.ExecuteScalar()
         End If
 
-        If qPreviousButtonOrder = 0 Then
+        If qNextButtonOrder = 0 Then
             GoTo getout
         End If
 
@@ -195,12 +194,12 @@ getout:
         Dim Cmd4 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", Con)
         Cmd4.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd4.Parameters.AddWithValue("@NewButtonOrder", qCurrentButtonOrder)
-        Cmd4.Parameters.AddWithValue("@NextButtonOrder", qPreviousButtonOrder)
+        Cmd4.Parameters.AddWithValue("@NextButtonOrder", qNextButtonOrder)
         Cmd4.ExecuteNonQuery()
 
         Dim Cmd5 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", Con)
         Cmd5.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        Cmd5.Parameters.AddWithValue("@NewButtonOrder", qPreviousButtonOrder)
+        Cmd5.Parameters.AddWithValue("@NewButtonOrder", qNextButtonOrder)
         Cmd5.Parameters.AddWithValue("@TempButtonOrder", 0)
         Cmd5.ExecuteNonQuery()
 
@@ -253,15 +252,15 @@ getout:
         Cmd2.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd2.Parameters.AddWithValue("@ButtonOrder", qCurrentButtonOrder)
 
-        Dim qPreviousButtonOrder As String
+        Dim qNextButtonOrder As String
 
         If IsDBNull(Cmd2.ExecuteScalar()) = True Then
-            qPreviousButtonOrder = 0
+            qNextButtonOrder = 0
         Else
-            qPreviousButtonOrder = Cmd2.ExecuteScalar()
+            qNextButtonOrder = Cmd2.ExecuteScalar()
         End If
 
-        If qPreviousButtonOrder = 0 Then
+        If qNextButtonOrder = 0 Then
             GoTo getout
         End If
 
@@ -274,12 +273,12 @@ getout:
         Dim Cmd4 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", Con)
         Cmd4.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd4.Parameters.AddWithValue("@NewButtonOrder", qCurrentButtonOrder)
-        Cmd4.Parameters.AddWithValue("@NextButtonOrder", qPreviousButtonOrder)
+        Cmd4.Parameters.AddWithValue("@NextButtonOrder", qNextButtonOrder)
         Cmd4.ExecuteNonQuery()
 
         Dim Cmd5 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", Con)
         Cmd5.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        Cmd5.Parameters.AddWithValue("@NewButtonOrder", qPreviousButtonOrder)
+        Cmd5.Parameters.AddWithValue("@NewButtonOrder", qNextButtonOrder)
         Cmd5.Parameters.AddWithValue("@TempButtonOrder", 0)
         Cmd5.ExecuteNonQuery()
 
@@ -331,15 +330,15 @@ getout:
         Cmd2.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd2.Parameters.AddWithValue("@ButtonOrder", qCurrentButtonOrder)
 
-        Dim qPreviousButtonOrder As String
+        Dim qNextButtonOrder As String
 
         If IsDBNull(Cmd2.ExecuteScalar()) = True Then
-            qPreviousButtonOrder = 0
+            qNextButtonOrder = 0
         Else
-            qPreviousButtonOrder = Cmd2.ExecuteScalar()
+            qNextButtonOrder = Cmd2.ExecuteScalar()
         End If
 
-        If qPreviousButtonOrder = 0 Then
+        If qNextButtonOrder = 0 Then
             GoTo getout
         End If
 
@@ -352,12 +351,12 @@ getout:
         Dim Cmd4 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", Con)
         Cmd4.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd4.Parameters.AddWithValue("@NewButtonOrder", qCurrentButtonOrder)
-        Cmd4.Parameters.AddWithValue("@NextButtonOrder", qPreviousButtonOrder)
+        Cmd4.Parameters.AddWithValue("@NextButtonOrder", qNextButtonOrder)
         Cmd4.ExecuteNonQuery()
 
         Dim Cmd5 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", Con)
         Cmd5.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        Cmd5.Parameters.AddWithValue("@NewButtonOrder", qPreviousButtonOrder)
+        Cmd5.Parameters.AddWithValue("@NewButtonOrder", qNextButtonOrder)
         Cmd5.Parameters.AddWithValue("@TempButtonOrder", 0)
         Cmd5.ExecuteNonQuery()
 
@@ -409,15 +408,15 @@ getout:
         Cmd2.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd2.Parameters.AddWithValue("@ButtonOrder", qCurrentButtonOrder)
 
-        Dim qPreviousButtonOrder As String
+        Dim qNextButtonOrder As String
 
         If IsDBNull(Cmd2.ExecuteScalar()) = True Then
-            qPreviousButtonOrder = 0
+            qNextButtonOrder = 0
         Else
-            qPreviousButtonOrder = Cmd2.ExecuteScalar()
+            qNextButtonOrder = Cmd2.ExecuteScalar()
         End If
 
-        If qPreviousButtonOrder = 0 Then
+        If qNextButtonOrder = 0 Then
             GoTo getout
         End If
 
@@ -430,12 +429,12 @@ getout:
         Dim Cmd4 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", Con)
         Cmd4.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd4.Parameters.AddWithValue("@NewButtonOrder", qCurrentButtonOrder)
-        Cmd4.Parameters.AddWithValue("@NextButtonOrder", qPreviousButtonOrder)
+        Cmd4.Parameters.AddWithValue("@NextButtonOrder", qNextButtonOrder)
         Cmd4.ExecuteNonQuery()
 
         Dim Cmd5 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", Con)
         Cmd5.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        Cmd5.Parameters.AddWithValue("@NewButtonOrder", qPreviousButtonOrder)
+        Cmd5.Parameters.AddWithValue("@NewButtonOrder", qNextButtonOrder)
         Cmd5.Parameters.AddWithValue("@TempButtonOrder", 0)
         Cmd5.ExecuteNonQuery()
 
@@ -487,15 +486,15 @@ getout:
         Cmd2.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd2.Parameters.AddWithValue("@ButtonOrder", qCurrentButtonOrder)
 
-        Dim qPreviousButtonOrder As String
+        Dim qNextButtonOrder As String
 
         If IsDBNull(Cmd2.ExecuteScalar()) = True Then
-            qPreviousButtonOrder = 0
+            qNextButtonOrder = 0
         Else
-            qPreviousButtonOrder = Cmd2.ExecuteScalar()
+            qNextButtonOrder = Cmd2.ExecuteScalar()
         End If
 
-        If qPreviousButtonOrder = 0 Then
+        If qNextButtonOrder = 0 Then
             GoTo getout
         End If
 
@@ -508,12 +507,12 @@ getout:
         Dim Cmd4 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", Con)
         Cmd4.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         Cmd4.Parameters.AddWithValue("@NewButtonOrder", qCurrentButtonOrder)
-        Cmd4.Parameters.AddWithValue("@NextButtonOrder", qPreviousButtonOrder)
+        Cmd4.Parameters.AddWithValue("@NextButtonOrder", qNextButtonOrder)
         Cmd4.ExecuteNonQuery()
 
         Dim Cmd5 As New SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", Con)
         Cmd5.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        Cmd5.Parameters.AddWithValue("@NewButtonOrder", qPreviousButtonOrder)
+        Cmd5.Parameters.AddWithValue("@NewButtonOrder", qNextButtonOrder)
         Cmd5.Parameters.AddWithValue("@TempButtonOrder", 0)
         Cmd5.ExecuteNonQuery()
 

@@ -40,15 +40,15 @@ Partial Class Form37
             SQLCommand = New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " + TableString + " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", SQLConnect)
             SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             SQLCommand.Parameters.AddWithValue("@ButtonOrder", CurrentButtonOrder)
-            Dim NextButtonOrder As String
+            Dim PreviousButtonOrder As String
             ' MAX returns NULL when no row in the submenu has a smaller order, and NULL arrives as
             ' DBNull. Mapping it to 0 makes the check below skip the swap.
             If IsDBNull(SQLCommand.ExecuteScalar) Then
-                NextButtonOrder = 0
+                PreviousButtonOrder = 0
             Else
-                NextButtonOrder = SQLCommand.ExecuteScalar
+                PreviousButtonOrder = SQLCommand.ExecuteScalar
             End If
-            If NextButtonOrder <> 0 Then
+            If PreviousButtonOrder <> 0 Then
                 ' A three-step swap that uses 0 as a parking value. With current 5 and previous 3,
                 ' the row at 5 becomes 0, the row at 3 becomes 5, then the row at 0 becomes 3.
                 ' Doing this in two steps would leave both rows at the same order, and the second
@@ -62,11 +62,11 @@ Partial Class Form37
                 SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", SQLConnect)
                 SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@NewButtonOrder", CurrentButtonOrder)
-                SQLCommand.Parameters.AddWithValue("@PreviousButtonOrder", NextButtonOrder)
+                SQLCommand.Parameters.AddWithValue("@PreviousButtonOrder", PreviousButtonOrder)
                 SQLCommand.ExecuteNonQuery()
                 SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", SQLConnect)
                 SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-                SQLCommand.Parameters.AddWithValue("@NewButtonOrder", NextButtonOrder)
+                SQLCommand.Parameters.AddWithValue("@NewButtonOrder", PreviousButtonOrder)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
                 SQLCommand.ExecuteNonQuery()
             End If
@@ -107,17 +107,17 @@ Partial Class Form37
             SQLCommand = New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " + TableString + " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", SQLConnect)
             SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             SQLCommand.Parameters.AddWithValue("@ButtonOrder", CurrentButtonOrder)
-            Dim NextButtonOrder As String
+            Dim PreviousButtonOrder As String
             ' ExecuteScalar runs the MAX query once for the NULL test and a second time for the
             ' value. Both runs see the same data, because nothing writes between them.
             If IsDBNull(SQLCommand.ExecuteScalar) Then
-                NextButtonOrder = 0
+                PreviousButtonOrder = 0
             Else
-                NextButtonOrder = SQLCommand.ExecuteScalar
+                PreviousButtonOrder = SQLCommand.ExecuteScalar
             End If
-            ' NextButtonOrder is a String, so it holds "0" or the text of the MAX result. The
+            ' PreviousButtonOrder is a String, so it holds "0" or the text of the MAX result. The
             ' comparison with 0 converts that text back to a number.
-            If NextButtonOrder <> 0 Then
+            If PreviousButtonOrder <> 0 Then
                 ' Each of the three UPDATEs matches rows by SubMenu and ButtonOrder, so only rows
                 ' in MainSubMenu whose order equals the value are changed.
                 SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", SQLConnect)
@@ -128,11 +128,11 @@ Partial Class Form37
                 SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", SQLConnect)
                 SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@NewButtonOrder", CurrentButtonOrder)
-                SQLCommand.Parameters.AddWithValue("@PreviousButtonOrder", NextButtonOrder)
+                SQLCommand.Parameters.AddWithValue("@PreviousButtonOrder", PreviousButtonOrder)
                 SQLCommand.ExecuteNonQuery()
                 SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", SQLConnect)
                 SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-                SQLCommand.Parameters.AddWithValue("@NewButtonOrder", NextButtonOrder)
+                SQLCommand.Parameters.AddWithValue("@NewButtonOrder", PreviousButtonOrder)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
                 SQLCommand.ExecuteNonQuery()
             End If
@@ -173,15 +173,15 @@ Partial Class Form37
             SQLCommand = New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " + TableString + " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", SQLConnect)
             SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             SQLCommand.Parameters.AddWithValue("@ButtonOrder", CurrentButtonOrder)
-            Dim NextButtonOrder As String
+            Dim PreviousButtonOrder As String
             If IsDBNull(SQLCommand.ExecuteScalar) Then
-                NextButtonOrder = 0
+                PreviousButtonOrder = 0
             Else
-                NextButtonOrder = SQLCommand.ExecuteScalar
+                PreviousButtonOrder = SQLCommand.ExecuteScalar
             End If
             ' A non-zero predecessor means a real neighbour exists. Zero is reserved for parking,
             ' so it never counts as a valid order to swap with.
-            If NextButtonOrder <> 0 Then
+            If PreviousButtonOrder <> 0 Then
                 SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", SQLConnect)
                 SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
@@ -193,13 +193,13 @@ Partial Class Form37
                 SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", SQLConnect)
                 SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@NewButtonOrder", CurrentButtonOrder)
-                SQLCommand.Parameters.AddWithValue("@PreviousButtonOrder", NextButtonOrder)
+                SQLCommand.Parameters.AddWithValue("@PreviousButtonOrder", PreviousButtonOrder)
                 SQLCommand.ExecuteNonQuery()
                 ' The parked row is the one that started at CurrentButtonOrder. It now takes the
                 ' neighbour's old order, which completes the exchange.
                 SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", SQLConnect)
                 SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-                SQLCommand.Parameters.AddWithValue("@NewButtonOrder", NextButtonOrder)
+                SQLCommand.Parameters.AddWithValue("@NewButtonOrder", PreviousButtonOrder)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
                 SQLCommand.ExecuteNonQuery()
             End If
@@ -235,15 +235,15 @@ Partial Class Form37
             SQLCommand = New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " + TableString + " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", SQLConnect)
             SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             SQLCommand.Parameters.AddWithValue("@ButtonOrder", CurrentButtonOrder)
-            Dim NextButtonOrder As String
+            Dim PreviousButtonOrder As String
             ' IsDBNull tests the boxed scalar result directly, so the empty-aggregate case is
             ' caught before any conversion to String.
             If IsDBNull(SQLCommand.ExecuteScalar) Then
-                NextButtonOrder = 0
+                PreviousButtonOrder = 0
             Else
-                NextButtonOrder = SQLCommand.ExecuteScalar
+                PreviousButtonOrder = SQLCommand.ExecuteScalar
             End If
-            If NextButtonOrder <> 0 Then
+            If PreviousButtonOrder <> 0 Then
                 ' After this step no row holds CurrentButtonOrder, so the next update cannot catch
                 ' the moving row by mistake.
                 SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", SQLConnect)
@@ -254,11 +254,11 @@ Partial Class Form37
                 SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", SQLConnect)
                 SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@NewButtonOrder", CurrentButtonOrder)
-                SQLCommand.Parameters.AddWithValue("@PreviousButtonOrder", NextButtonOrder)
+                SQLCommand.Parameters.AddWithValue("@PreviousButtonOrder", PreviousButtonOrder)
                 SQLCommand.ExecuteNonQuery()
                 SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", SQLConnect)
                 SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-                SQLCommand.Parameters.AddWithValue("@NewButtonOrder", NextButtonOrder)
+                SQLCommand.Parameters.AddWithValue("@NewButtonOrder", PreviousButtonOrder)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
                 SQLCommand.ExecuteNonQuery()
             End If
@@ -297,13 +297,13 @@ Partial Class Form37
             SQLCommand = New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " + TableString + " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", SQLConnect)
             SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             SQLCommand.Parameters.AddWithValue("@ButtonOrder", CurrentButtonOrder)
-            Dim NextButtonOrder As String
+            Dim PreviousButtonOrder As String
             If IsDBNull(SQLCommand.ExecuteScalar) Then
-                NextButtonOrder = 0
+                PreviousButtonOrder = 0
             Else
-                NextButtonOrder = SQLCommand.ExecuteScalar
+                PreviousButtonOrder = SQLCommand.ExecuteScalar
             End If
-            If NextButtonOrder <> 0 Then
+            If PreviousButtonOrder <> 0 Then
                 ' The first of three updates. The row being moved is parked at 0 so that two rows
                 ' never share an order in the middle of the exchange.
                 SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", SQLConnect)
@@ -314,11 +314,11 @@ Partial Class Form37
                 SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", SQLConnect)
                 SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@NewButtonOrder", CurrentButtonOrder)
-                SQLCommand.Parameters.AddWithValue("@PreviousButtonOrder", NextButtonOrder)
+                SQLCommand.Parameters.AddWithValue("@PreviousButtonOrder", PreviousButtonOrder)
                 SQLCommand.ExecuteNonQuery()
                 SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", SQLConnect)
                 SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-                SQLCommand.Parameters.AddWithValue("@NewButtonOrder", NextButtonOrder)
+                SQLCommand.Parameters.AddWithValue("@NewButtonOrder", PreviousButtonOrder)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
                 SQLCommand.ExecuteNonQuery()
             End If
@@ -354,13 +354,13 @@ Partial Class Form37
             SQLCommand = New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " + TableString + " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", SQLConnect)
             SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             SQLCommand.Parameters.AddWithValue("@ButtonOrder", CurrentButtonOrder)
-            Dim NextButtonOrder As String
+            Dim PreviousButtonOrder As String
             If IsDBNull(SQLCommand.ExecuteScalar) Then
-                NextButtonOrder = 0
+                PreviousButtonOrder = 0
             Else
-                NextButtonOrder = SQLCommand.ExecuteScalar
+                PreviousButtonOrder = SQLCommand.ExecuteScalar
             End If
-            If NextButtonOrder <> 0 Then
+            If PreviousButtonOrder <> 0 Then
                 ' For example, with current 6 and previous 4: the row at 6 becomes 0, the row at 4
                 ' becomes 6, and the row at 0 becomes 4.
                 SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", SQLConnect)
@@ -371,11 +371,11 @@ Partial Class Form37
                 SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", SQLConnect)
                 SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@NewButtonOrder", CurrentButtonOrder)
-                SQLCommand.Parameters.AddWithValue("@PreviousButtonOrder", NextButtonOrder)
+                SQLCommand.Parameters.AddWithValue("@PreviousButtonOrder", PreviousButtonOrder)
                 SQLCommand.ExecuteNonQuery()
                 SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", SQLConnect)
                 SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-                SQLCommand.Parameters.AddWithValue("@NewButtonOrder", NextButtonOrder)
+                SQLCommand.Parameters.AddWithValue("@NewButtonOrder", PreviousButtonOrder)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
                 SQLCommand.ExecuteNonQuery()
             End If
@@ -413,13 +413,13 @@ Partial Class Form37
             SQLCommand = New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " + TableString + " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", SQLConnect)
             SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             SQLCommand.Parameters.AddWithValue("@ButtonOrder", CurrentButtonOrder)
-            Dim NextButtonOrder As String
+            Dim PreviousButtonOrder As String
             If IsDBNull(SQLCommand.ExecuteScalar) Then
-                NextButtonOrder = 0
+                PreviousButtonOrder = 0
             Else
-                NextButtonOrder = SQLCommand.ExecuteScalar
+                PreviousButtonOrder = SQLCommand.ExecuteScalar
             End If
-            If NextButtonOrder <> 0 Then
+            If PreviousButtonOrder <> 0 Then
                 ' The same parked exchange as the other handlers. The @TempButtonOrder value 0
                 ' must match in the first and third statements for the parked row to be found
                 ' again.
@@ -431,11 +431,11 @@ Partial Class Form37
                 SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", SQLConnect)
                 SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 SQLCommand.Parameters.AddWithValue("@NewButtonOrder", CurrentButtonOrder)
-                SQLCommand.Parameters.AddWithValue("@PreviousButtonOrder", NextButtonOrder)
+                SQLCommand.Parameters.AddWithValue("@PreviousButtonOrder", PreviousButtonOrder)
                 SQLCommand.ExecuteNonQuery()
                 SQLCommand = New SQLite.SQLiteCommand("UPDATE " + TableString + " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", SQLConnect)
                 SQLCommand.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-                SQLCommand.Parameters.AddWithValue("@NewButtonOrder", NextButtonOrder)
+                SQLCommand.Parameters.AddWithValue("@NewButtonOrder", PreviousButtonOrder)
                 SQLCommand.Parameters.AddWithValue("@TempButtonOrder", 0)
                 SQLCommand.ExecuteNonQuery()
             End If

@@ -69,16 +69,16 @@ Partial Friend Class Form37
             Dim PreviousButtonOrderValue As String
             ' MAX over the orders below the current one picks the immediate predecessor even
             ' across gaps. With orders 1, 3 and 5 and the button at 5, the result is 3.
-            Dim NextCmd As New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", cn)
-            NextCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-            NextCmd.Parameters.AddWithValue("@ButtonOrder", ButtonOrderValue)
+            Dim PreviousCmd As New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", cn)
+            PreviousCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+            PreviousCmd.Parameters.AddWithValue("@ButtonOrder", ButtonOrderValue)
             ' MAX over no rows yields NULL rather than an empty result, so NULL is mapped to 0 to
             ' mean no predecessor. When it is not NULL, the query runs a second time to fetch the
             ' value.
-            If IsDBNull(NextCmd.ExecuteScalar) = True Then
+            If IsDBNull(PreviousCmd.ExecuteScalar) = True Then
                 PreviousButtonOrderValue = 0
             Else
-                PreviousButtonOrderValue = NextCmd.ExecuteScalar
+                PreviousButtonOrderValue = PreviousCmd.ExecuteScalar
             End If
             ' Zero is the no-predecessor marker here and the parking value in the swap below, so
             ' real orders are expected to start above 0.
@@ -145,13 +145,13 @@ Partial Friend Class Form37
             ' Declared as String, so the scalar and the 0 are held as text, and the <> 0 test
             ' below relies on VB converting the text back to a number.
             Dim PreviousButtonOrderValue As String
-            Dim NextCmd As New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", cn)
-            NextCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-            NextCmd.Parameters.AddWithValue("@ButtonOrder", ButtonOrderValue)
-            If IsDBNull(NextCmd.ExecuteScalar) = True Then
+            Dim PreviousCmd As New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", cn)
+            PreviousCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+            PreviousCmd.Parameters.AddWithValue("@ButtonOrder", ButtonOrderValue)
+            If IsDBNull(PreviousCmd.ExecuteScalar) = True Then
                 PreviousButtonOrderValue = 0
             Else
-                PreviousButtonOrderValue = NextCmd.ExecuteScalar
+                PreviousButtonOrderValue = PreviousCmd.ExecuteScalar
             End If
             ' The swap happens only when a predecessor exists, so a click on the first button
             ' changes nothing in the table.
@@ -210,15 +210,15 @@ Partial Friend Class Form37
         ' the redraw without any update.
         If ButtonOrderValue > 1 Then
             Dim PreviousButtonOrderValue As String
-            Dim NextCmd As New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", cn)
-            NextCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-            NextCmd.Parameters.AddWithValue("@ButtonOrder", ButtonOrderValue)
+            Dim PreviousCmd As New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", cn)
+            PreviousCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+            PreviousCmd.Parameters.AddWithValue("@ButtonOrder", ButtonOrderValue)
             ' A NULL here means no smaller order exists in MainSubMenu, for example when the
             ' button's order is the lowest even though it is above 1.
-            If IsDBNull(NextCmd.ExecuteScalar) = True Then
+            If IsDBNull(PreviousCmd.ExecuteScalar) = True Then
                 PreviousButtonOrderValue = 0
             Else
-                PreviousButtonOrderValue = NextCmd.ExecuteScalar
+                PreviousButtonOrderValue = PreviousCmd.ExecuteScalar
             End If
             ' Example: with orders 2, 7 and 9 and this button at 7, the previous order is 2. After
             ' the swap this button holds 2 and the other holds 7.
@@ -275,13 +275,13 @@ Partial Friend Class Form37
         ' value.
         If ButtonOrderValue > 1 Then
             Dim PreviousButtonOrderValue As String
-            Dim NextCmd As New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", cn)
-            NextCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-            NextCmd.Parameters.AddWithValue("@ButtonOrder", ButtonOrderValue)
-            If IsDBNull(NextCmd.ExecuteScalar) = True Then
+            Dim PreviousCmd As New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", cn)
+            PreviousCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+            PreviousCmd.Parameters.AddWithValue("@ButtonOrder", ButtonOrderValue)
+            If IsDBNull(PreviousCmd.ExecuteScalar) = True Then
                 PreviousButtonOrderValue = 0
             Else
-                PreviousButtonOrderValue = NextCmd.ExecuteScalar
+                PreviousButtonOrderValue = PreviousCmd.ExecuteScalar
             End If
             ' The three updates run one after another on the same open connection, and their order
             ' is fixed: park, shift the neighbour, then unpark.
@@ -339,13 +339,13 @@ Partial Friend Class Form37
         ' a higher order, the MAX query yields NULL and the swap is skipped.
         If ButtonOrderValue > 1 Then
             Dim PreviousButtonOrderValue As String
-            Dim NextCmd As New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", cn)
-            NextCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-            NextCmd.Parameters.AddWithValue("@ButtonOrder", ButtonOrderValue)
-            If IsDBNull(NextCmd.ExecuteScalar) = True Then
+            Dim PreviousCmd As New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", cn)
+            PreviousCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+            PreviousCmd.Parameters.AddWithValue("@ButtonOrder", ButtonOrderValue)
+            If IsDBNull(PreviousCmd.ExecuteScalar) = True Then
                 PreviousButtonOrderValue = 0
             Else
-                PreviousButtonOrderValue = NextCmd.ExecuteScalar
+                PreviousButtonOrderValue = PreviousCmd.ExecuteScalar
             End If
             ' Example: current 4 and previous 3 give row 4 → 0, row 3 → 4, then row 0 → 3, so
             ' adjacent orders simply trade places.
