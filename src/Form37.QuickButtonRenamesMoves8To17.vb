@@ -25,7 +25,7 @@ Partial Friend Class Form37
     ''' leaves the database untouched.
     ''' </summary>
     Private Sub PictureBox91_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox91.Click
-        Dim tmps, tmpOld, tmpd1, tmpd2 As String
+        Dim NewButtonName, OldButtonName, tmpd1, tmpd2 As String
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase As SQLiteCommand
 
@@ -36,13 +36,13 @@ Partial Friend Class Form37
         PictureBox91.Top = PictureBox91.Top - 1
         ' The old name must be read before the prompt and before RefreshQuickButtons, since it is
         ' the only key the UPDATE has for finding the row.
-        tmpOld = LblCom8.Text
+        OldButtonName = LblCom8.Text
         tmpd1 = "Enter the desired name for this Button :"
         tmpd2 = ""
 
         ' A cancel is detected only through the shared CnclChck flag, not through the returned
         ' text.
-        tmps = inputbox1(tmpd1, tmpd2)
+        NewButtonName = inputbox1(tmpd1, tmpd2)
         ' CnclChck is reset to False after the cancel message, so a later prompt on this or
         ' another control does not see a stale cancel.
         If CnclChck = True Then
@@ -60,8 +60,8 @@ Partial Friend Class Form37
             cmdDatabase = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonName = @NewButtonName WHERE ButtonName = @OldButtonName", conDatabase)
             ' Trim strips surrounding spaces, so typing "  Print  " stores "Print". An empty entry
             ' that is not a cancel is not rejected and renames the row to an empty string.
-            cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
-            cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
+            cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
+            cmdDatabase.Parameters.AddWithValue("@OldButtonName", OldButtonName)
             conDatabase.Open()
             Try
                 cmdDatabase.ExecuteNonQuery()
@@ -71,7 +71,7 @@ Partial Friend Class Form37
             ' RefreshQuickButtons is called only after the connection is closed, so it sees the
             ' updated row.
             Call RefreshQuickButtons()
-            Call ChangePicture(tmps)
+            Call ChangePicture(NewButtonName)
         End If
     End Sub
 
@@ -81,7 +81,7 @@ Partial Friend Class Form37
     ''' it was.
     ''' </summary>
     Private Sub PictureBox87_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox87.Click
-        Dim tmps, tmpOld, tmpd1, tmpd2 As String
+        Dim NewButtonName, OldButtonName, tmpd1, tmpd2 As String
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase As SQLiteCommand
 
@@ -90,11 +90,11 @@ Partial Friend Class Form37
         PictureBox87.Top = PictureBox87.Top - 1
         ' LblCom9 supplies the key here; changing which label this handler reads changes which row
         ' it renames.
-        tmpOld = LblCom9.Text
+        OldButtonName = LblCom9.Text
         tmpd1 = "Enter the desired name for this Button :"
         tmpd2 = ""
 
-        tmps = inputbox1(tmpd1, tmpd2)
+        NewButtonName = inputbox1(tmpd1, tmpd2)
         If CnclChck = True Then
             MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
             CnclChck = False
@@ -102,8 +102,8 @@ Partial Friend Class Form37
             OpenQuickButtons()
             conDatabase = New SQLite.SQLiteConnection(SQLConnectionString)
             cmdDatabase = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonName = @NewButtonName WHERE ButtonName = @OldButtonName", conDatabase)
-            cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
-            cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
+            cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
+            cmdDatabase.Parameters.AddWithValue("@OldButtonName", OldButtonName)
             conDatabase.Open()
             Try
                 cmdDatabase.ExecuteNonQuery()
@@ -111,7 +111,7 @@ Partial Friend Class Form37
                 conDatabase.Close()
             End Try
             Call RefreshQuickButtons()
-            Call ChangePicture(tmps)
+            Call ChangePicture(NewButtonName)
         End If
     End Sub
 
@@ -120,18 +120,18 @@ Partial Friend Class Form37
     ''' order as the LblCom8 handler.
     ''' </summary>
     Private Sub PictureBox83_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox83.Click
-        Dim tmps, tmpOld, tmpd1, tmpd2 As String
+        Dim NewButtonName, OldButtonName, tmpd1, tmpd2 As String
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase As SQLiteCommand
 
         PictureBox83.Top = PictureBox83.Top + 1
         Call Pause(0.04)
         PictureBox83.Top = PictureBox83.Top - 1
-        tmpOld = LblCom10.Text
+        OldButtonName = LblCom10.Text
         tmpd1 = "Enter the desired name for this Button :"
         tmpd2 = ""
 
-        tmps = inputbox1(tmpd1, tmpd2)
+        NewButtonName = inputbox1(tmpd1, tmpd2)
         ' As in the other rename handlers, the flag is cleared after the cancel message so the
         ' next prompt starts clean.
         If CnclChck = True Then
@@ -141,8 +141,8 @@ Partial Friend Class Form37
             OpenQuickButtons()
             conDatabase = New SQLite.SQLiteConnection(SQLConnectionString)
             cmdDatabase = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonName = @NewButtonName WHERE ButtonName = @OldButtonName", conDatabase)
-            cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
-            cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
+            cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
+            cmdDatabase.Parameters.AddWithValue("@OldButtonName", OldButtonName)
             conDatabase.Open()
             Try
                 cmdDatabase.ExecuteNonQuery()
@@ -150,7 +150,7 @@ Partial Friend Class Form37
                 conDatabase.Close()
             End Try
             Call RefreshQuickButtons()
-            Call ChangePicture(tmps)
+            Call ChangePicture(NewButtonName)
         End If
     End Sub
 
@@ -159,18 +159,18 @@ Partial Friend Class Form37
     ''' nudge is seen even when the user then cancels.
     ''' </summary>
     Private Sub PictureBox79_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox79.Click
-        Dim tmps, tmpOld, tmpd1, tmpd2 As String
+        Dim NewButtonName, OldButtonName, tmpd1, tmpd2 As String
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase As SQLiteCommand
 
         PictureBox79.Top = PictureBox79.Top + 1
         Call Pause(0.04)
         PictureBox79.Top = PictureBox79.Top - 1
-        tmpOld = LblCom11.Text
+        OldButtonName = LblCom11.Text
         tmpd1 = "Enter the desired name for this Button :"
         tmpd2 = ""
 
-        tmps = inputbox1(tmpd1, tmpd2)
+        NewButtonName = inputbox1(tmpd1, tmpd2)
         If CnclChck = True Then
             MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
             CnclChck = False
@@ -180,8 +180,8 @@ Partial Friend Class Form37
             ' Matching by old name means two buttons that share a name are renamed together by one
             ' click.
             cmdDatabase = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonName = @NewButtonName WHERE ButtonName = @OldButtonName", conDatabase)
-            cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
-            cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
+            cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
+            cmdDatabase.Parameters.AddWithValue("@OldButtonName", OldButtonName)
             conDatabase.Open()
             Try
                 cmdDatabase.ExecuteNonQuery()
@@ -189,7 +189,7 @@ Partial Friend Class Form37
                 conDatabase.Close()
             End Try
             Call RefreshQuickButtons()
-            Call ChangePicture(tmps)
+            Call ChangePicture(NewButtonName)
         End If
     End Sub
 
@@ -197,18 +197,18 @@ Partial Friend Class Form37
     ''' Renames the button shown in LblCom12, the last label that also has a move-earlier control.
     ''' </summary>
     Private Sub PictureBox75_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox75.Click
-        Dim tmps, tmpOld, tmpd1, tmpd2 As String
+        Dim NewButtonName, OldButtonName, tmpd1, tmpd2 As String
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase As SQLiteCommand
 
         PictureBox75.Top = PictureBox75.Top + 1
         Call Pause(0.04)
         PictureBox75.Top = PictureBox75.Top - 1
-        tmpOld = LblCom12.Text
+        OldButtonName = LblCom12.Text
         tmpd1 = "Enter the desired name for this Button :"
         tmpd2 = ""
 
-        tmps = inputbox1(tmpd1, tmpd2)
+        NewButtonName = inputbox1(tmpd1, tmpd2)
         If CnclChck = True Then
             MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
             CnclChck = False
@@ -216,8 +216,8 @@ Partial Friend Class Form37
             OpenQuickButtons()
             conDatabase = New SQLite.SQLiteConnection(SQLConnectionString)
             cmdDatabase = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonName = @NewButtonName WHERE ButtonName = @OldButtonName", conDatabase)
-            cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
-            cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
+            cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
+            cmdDatabase.Parameters.AddWithValue("@OldButtonName", OldButtonName)
             ' The connection is opened only for this one UPDATE and closed straight after, before
             ' the refresh.
             conDatabase.Open()
@@ -227,7 +227,7 @@ Partial Friend Class Form37
                 conDatabase.Close()
             End Try
             Call RefreshQuickButtons()
-            Call ChangePicture(tmps)
+            Call ChangePicture(NewButtonName)
         End If
     End Sub
 
@@ -235,18 +235,18 @@ Partial Friend Class Form37
     ''' Renames the button shown in LblCom13; this label has only a rename control in this class.
     ''' </summary>
     Private Sub PictureBox71_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox71.Click
-        Dim tmps, tmpOld, tmpd1, tmpd2 As String
+        Dim NewButtonName, OldButtonName, tmpd1, tmpd2 As String
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase As SQLiteCommand
 
         PictureBox71.Top = PictureBox71.Top + 1
         Call Pause(0.04)
         PictureBox71.Top = PictureBox71.Top - 1
-        tmpOld = LblCom13.Text
+        OldButtonName = LblCom13.Text
         tmpd1 = "Enter the desired name for this Button :"
         tmpd2 = ""
 
-        tmps = inputbox1(tmpd1, tmpd2)
+        NewButtonName = inputbox1(tmpd1, tmpd2)
         If CnclChck = True Then
             MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
             CnclChck = False
@@ -256,8 +256,8 @@ Partial Friend Class Form37
             cmdDatabase = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonName = @NewButtonName WHERE ButtonName = @OldButtonName", conDatabase)
             ' Example: entering " Backup " while LblCom13 reads "Save" changes every row named
             ' "Save" to "Backup".
-            cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
-            cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
+            cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
+            cmdDatabase.Parameters.AddWithValue("@OldButtonName", OldButtonName)
             conDatabase.Open()
             Try
                 cmdDatabase.ExecuteNonQuery()
@@ -265,7 +265,7 @@ Partial Friend Class Form37
                 conDatabase.Close()
             End Try
             Call RefreshQuickButtons()
-            Call ChangePicture(tmps)
+            Call ChangePicture(NewButtonName)
         End If
     End Sub
 
@@ -273,18 +273,18 @@ Partial Friend Class Form37
     ''' Renames the button shown in LblCom14 by the same steps as the other rename handlers.
     ''' </summary>
     Private Sub PictureBox67_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox67.Click
-        Dim tmps, tmpOld, tmpd1, tmpd2 As String
+        Dim NewButtonName, OldButtonName, tmpd1, tmpd2 As String
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase As SQLiteCommand
 
         PictureBox67.Top = PictureBox67.Top + 1
         Call Pause(0.04)
         PictureBox67.Top = PictureBox67.Top - 1
-        tmpOld = LblCom14.Text
+        OldButtonName = LblCom14.Text
         tmpd1 = "Enter the desired name for this Button :"
         tmpd2 = ""
 
-        tmps = inputbox1(tmpd1, tmpd2)
+        NewButtonName = inputbox1(tmpd1, tmpd2)
         If CnclChck = True Then
             MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
             CnclChck = False
@@ -292,8 +292,8 @@ Partial Friend Class Form37
             OpenQuickButtons()
             conDatabase = New SQLite.SQLiteConnection(SQLConnectionString)
             cmdDatabase = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonName = @NewButtonName WHERE ButtonName = @OldButtonName", conDatabase)
-            cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
-            cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
+            cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
+            cmdDatabase.Parameters.AddWithValue("@OldButtonName", OldButtonName)
             conDatabase.Open()
             Try
                 cmdDatabase.ExecuteNonQuery()
@@ -301,7 +301,7 @@ Partial Friend Class Form37
                 conDatabase.Close()
             End Try
             Call RefreshQuickButtons()
-            Call ChangePicture(tmps)
+            Call ChangePicture(NewButtonName)
         End If
     End Sub
 
@@ -310,18 +310,18 @@ Partial Friend Class Form37
     ''' as the labels they serve run upward (15, 16, 17).
     ''' </summary>
     Private Sub PictureBox128_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox128.Click
-        Dim tmps, tmpOld, tmpd1, tmpd2 As String
+        Dim NewButtonName, OldButtonName, tmpd1, tmpd2 As String
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase As SQLiteCommand
 
         PictureBox128.Top = PictureBox128.Top + 1
         Call Pause(0.04)
         PictureBox128.Top = PictureBox128.Top - 1
-        tmpOld = LblCom15.Text
+        OldButtonName = LblCom15.Text
         tmpd1 = "Enter the desired name for this Button :"
         tmpd2 = ""
 
-        tmps = inputbox1(tmpd1, tmpd2)
+        NewButtonName = inputbox1(tmpd1, tmpd2)
         If CnclChck = True Then
             MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
             CnclChck = False
@@ -329,8 +329,8 @@ Partial Friend Class Form37
             OpenQuickButtons()
             conDatabase = New SQLite.SQLiteConnection(SQLConnectionString)
             cmdDatabase = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonName = @NewButtonName WHERE ButtonName = @OldButtonName", conDatabase)
-            cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
-            cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
+            cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
+            cmdDatabase.Parameters.AddWithValue("@OldButtonName", OldButtonName)
             conDatabase.Open()
             Try
                 cmdDatabase.ExecuteNonQuery()
@@ -338,7 +338,7 @@ Partial Friend Class Form37
                 conDatabase.Close()
             End Try
             Call RefreshQuickButtons()
-            Call ChangePicture(tmps)
+            Call ChangePicture(NewButtonName)
         End If
     End Sub
 
@@ -347,18 +347,18 @@ Partial Friend Class Form37
     ''' prompt.
     ''' </summary>
     Private Sub PictureBox124_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox124.Click
-        Dim tmps, tmpOld, tmpd1, tmpd2 As String
+        Dim NewButtonName, OldButtonName, tmpd1, tmpd2 As String
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase As SQLiteCommand
 
         PictureBox124.Top = PictureBox124.Top + 1
         Call Pause(0.04)
         PictureBox124.Top = PictureBox124.Top - 1
-        tmpOld = LblCom16.Text
+        OldButtonName = LblCom16.Text
         tmpd1 = "Enter the desired name for this Button :"
         tmpd2 = ""
 
-        tmps = inputbox1(tmpd1, tmpd2)
+        NewButtonName = inputbox1(tmpd1, tmpd2)
         If CnclChck = True Then
             MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
             CnclChck = False
@@ -366,8 +366,8 @@ Partial Friend Class Form37
             OpenQuickButtons()
             conDatabase = New SQLite.SQLiteConnection(SQLConnectionString)
             cmdDatabase = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonName = @NewButtonName WHERE ButtonName = @OldButtonName", conDatabase)
-            cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
-            cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
+            cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
+            cmdDatabase.Parameters.AddWithValue("@OldButtonName", OldButtonName)
             conDatabase.Open()
             Try
                 cmdDatabase.ExecuteNonQuery()
@@ -375,7 +375,7 @@ Partial Friend Class Form37
                 conDatabase.Close()
             End Try
             Call RefreshQuickButtons()
-            Call ChangePicture(tmps)
+            Call ChangePicture(NewButtonName)
         End If
     End Sub
 
@@ -383,18 +383,18 @@ Partial Friend Class Form37
     ''' Renames the button shown in LblCom17, the last of the rename controls.
     ''' </summary>
     Private Sub PictureBox120_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox120.Click
-        Dim tmps, tmpOld, tmpd1, tmpd2 As String
+        Dim NewButtonName, OldButtonName, tmpd1, tmpd2 As String
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase As SQLiteCommand
 
         PictureBox120.Top = PictureBox120.Top + 1
         Call Pause(0.04)
         PictureBox120.Top = PictureBox120.Top - 1
-        tmpOld = LblCom17.Text
+        OldButtonName = LblCom17.Text
         tmpd1 = "Enter the desired name for this Button :"
         tmpd2 = ""
 
-        tmps = inputbox1(tmpd1, tmpd2)
+        NewButtonName = inputbox1(tmpd1, tmpd2)
         If CnclChck = True Then
             MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
             CnclChck = False
@@ -402,8 +402,8 @@ Partial Friend Class Form37
             OpenQuickButtons()
             conDatabase = New SQLite.SQLiteConnection(SQLConnectionString)
             cmdDatabase = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonName = @NewButtonName WHERE ButtonName = @OldButtonName", conDatabase)
-            cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(tmps))
-            cmdDatabase.Parameters.AddWithValue("@OldButtonName", tmpOld)
+            cmdDatabase.Parameters.AddWithValue("@NewButtonName", Trim(NewButtonName))
+            cmdDatabase.Parameters.AddWithValue("@OldButtonName", OldButtonName)
             conDatabase.Open()
             Try
                 cmdDatabase.ExecuteNonQuery()
@@ -413,7 +413,7 @@ Partial Friend Class Form37
             ' RefreshQuickButtons and then ChangePicture run only on the confirmed path; neither
             ' is reached after a cancel.
             Call RefreshQuickButtons()
-            Call ChangePicture(tmps)
+            Call ChangePicture(NewButtonName)
         End If
     End Sub
 
@@ -425,21 +425,21 @@ Partial Friend Class Form37
     ''' rather than needing to be closed.
     ''' </summary>
     Private Sub PictureBox93_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox93.Click
-        Dim tmps As String
-        Dim tempOr As Integer
+        Dim ButtonName As String
+        Dim CurrentButtonOrder As Integer
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase, cmdTemp As SQLiteCommand
         Dim rdrDatabase As SQLiteDataReader
-        ' belkaOr holds the predecessor's ButtonOrder, or 0 when there is none; 0 doubles as the
-        ' marker for nothing to swap.
-        Dim belkaOr As String
+        ' PreviousButtonOrder holds the predecessor's ButtonOrder, or 0 when there is none; 0
+        ' doubles as the marker for nothing to swap.
+        Dim PreviousButtonOrder As String
 
         PictureBox93.Top = PictureBox93.Top + 1
         Call Pause(0.04)
         PictureBox93.Top = PictureBox93.Top - 1
         ' The label text is trimmed before the lookup, so stray spaces around the displayed name
         ' still match the stored name.
-        tmps = LblCom8.Text
+        ButtonName = LblCom8.Text
         Call OpenQuickButtons()
         conDatabase = New SQLite.SQLiteConnection(SQLConnectionString)
         ' Filtering on both SubMenu and ButtonName limits the lookup to the button as it appears
@@ -447,56 +447,58 @@ Partial Friend Class Form37
         cmdDatabase = New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", conDatabase)
 
         cmdDatabase.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        cmdDatabase.Parameters.AddWithValue("@ButtonName", Trim(tmps))
+        cmdDatabase.Parameters.AddWithValue("@ButtonName", Trim(ButtonName))
 
         conDatabase.Open()
         rdrDatabase = cmdDatabase.ExecuteReader
 
         ' Only the first matching row is read, so if the name occurs more than once in the submenu
-        ' the later rows are ignored. If none match, tempOr keeps its default of 0.
+        ' the later rows are ignored. If none match, CurrentButtonOrder keeps its default of 0.
         While rdrDatabase.Read
-            tempOr = rdrDatabase("ButtonOrder")
+            CurrentButtonOrder = rdrDatabase("ButtonOrder")
             Exit While
         End While
 
-        ' A button at order 1, or one not found (tempOr 0), is left where it is. Only larger
-        ' orders go on to look for a predecessor.
-        If tempOr > 1 Then
-            ' MAX over orders below tempOr picks the nearest earlier button even when the numbers
-            ' are not contiguous. With orders 1, 3 and 5 and tempOr 5, the result is 3.
+        ' A button at order 1, or one not found (CurrentButtonOrder 0), is left where it is. Only
+        ' larger orders go on to look for a predecessor.
+        If CurrentButtonOrder > 1 Then
+            ' MAX over orders below CurrentButtonOrder picks the nearest earlier button even when
+            ' the numbers are not contiguous. With orders 1, 3 and 5 and CurrentButtonOrder 5, the
+            ' result is 3.
             cmdTemp = New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", conDatabase)
 
             cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-            cmdTemp.Parameters.AddWithValue("@ButtonOrder", tempOr)
+            cmdTemp.Parameters.AddWithValue("@ButtonOrder", CurrentButtonOrder)
 
             ' MAX yields NULL when no row in the submenu has a smaller order, which becomes 0 here
             ' so the swap is skipped.
             If IsDBNull(cmdTemp.ExecuteScalar()) Then
-                belkaOr = 0
+                PreviousButtonOrder = 0
             Else
-                belkaOr = cmdTemp.ExecuteScalar()
+                PreviousButtonOrder = cmdTemp.ExecuteScalar()
             End If
 
             ' From here the three UPDATEs must run in this order.
-            If belkaOr <> 0 Then
+            If PreviousButtonOrder <> 0 Then
                 ' Step one parks the moving button at 0. Without it, step two would give two rows
-                ' order tempOr and step three could not tell them apart. This relies on no other
-                ' row in the submenu already holding order 0, since step three moves every such row at 0.
+                ' order CurrentButtonOrder and step three could not tell them apart. This relies on
+                ' no other row in the submenu already holding order 0, since step three moves every
+                ' such row at 0.
                 cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", conDatabase)
 
                 cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
-                cmdTemp.Parameters.AddWithValue("@CurrentButtonOrder", tempOr)
+                cmdTemp.Parameters.AddWithValue("@CurrentButtonOrder", CurrentButtonOrder)
 
                 cmdTemp.ExecuteNonQuery()
 
-                ' Step two gives the predecessor the moving button's old order: with tempOr 5 and
-                ' belkaOr 3, rows at 3 become 5.
+                ' Step two gives the predecessor the moving button's old order: with
+                ' CurrentButtonOrder 5 and PreviousButtonOrder 3, rows at 3 become 5.
                 cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", conDatabase)
 
                 cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-                cmdTemp.Parameters.AddWithValue("@NewButtonOrder", tempOr)
-                cmdTemp.Parameters.AddWithValue("@PreviousButtonOrder", belkaOr)
+                cmdTemp.Parameters.AddWithValue("@NewButtonOrder", CurrentButtonOrder)
+                cmdTemp.Parameters.AddWithValue("@PreviousButtonOrder", PreviousButtonOrder)
 
                 cmdTemp.ExecuteNonQuery()
 
@@ -506,7 +508,7 @@ Partial Friend Class Form37
                 cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", conDatabase)
 
                 cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-                cmdTemp.Parameters.AddWithValue("@NewButtonOrder", belkaOr)
+                cmdTemp.Parameters.AddWithValue("@NewButtonOrder", PreviousButtonOrder)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
 
                 cmdTemp.ExecuteNonQuery()
@@ -529,69 +531,69 @@ Partial Friend Class Form37
     ''' swap as the LblCom8 handler.
     ''' </summary>
     Private Sub PictureBox89_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox89.Click
-        Dim tmps As String
-        Dim tempOr As Integer
+        Dim ButtonName As String
+        Dim CurrentButtonOrder As Integer
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase, cmdTemp As SQLiteCommand
         Dim rdrDatabase As SQLiteDataReader
-        Dim belkaOr As String
+        Dim PreviousButtonOrder As String
 
         PictureBox89.Top = PictureBox89.Top + 1
         Call Pause(0.04)
         PictureBox89.Top = PictureBox89.Top - 1
-        tmps = LblCom9.Text
+        ButtonName = LblCom9.Text
         Call OpenQuickButtons()
         conDatabase = New SQLite.SQLiteConnection(SQLConnectionString)
         cmdDatabase = New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", conDatabase)
 
         cmdDatabase.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        cmdDatabase.Parameters.AddWithValue("@ButtonName", Trim(tmps))
+        cmdDatabase.Parameters.AddWithValue("@ButtonName", Trim(ButtonName))
 
         conDatabase.Open()
         rdrDatabase = cmdDatabase.ExecuteReader
 
         While rdrDatabase.Read
-            tempOr = rdrDatabase("ButtonOrder")
+            CurrentButtonOrder = rdrDatabase("ButtonOrder")
             Exit While
         End While
 
-        ' Example: if LblCom9's row has order 2 and the only earlier row has order 1, belkaOr is 1
-        ' and the two rows trade orders 1 and 2.
-        If tempOr > 1 Then
+        ' Example: if LblCom9's row has order 2 and the only earlier row has order 1,
+        ' PreviousButtonOrder is 1 and the two rows trade orders 1 and 2.
+        If CurrentButtonOrder > 1 Then
             cmdTemp = New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", conDatabase)
 
             cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-            cmdTemp.Parameters.AddWithValue("@ButtonOrder", tempOr)
+            cmdTemp.Parameters.AddWithValue("@ButtonOrder", CurrentButtonOrder)
 
             If IsDBNull(cmdTemp.ExecuteScalar()) Then
-                belkaOr = 0
+                PreviousButtonOrder = 0
             Else
-                belkaOr = cmdTemp.ExecuteScalar()
+                PreviousButtonOrder = cmdTemp.ExecuteScalar()
             End If
 
-            If belkaOr <> 0 Then
+            If PreviousButtonOrder <> 0 Then
                 ' The parking value of 0 keeps the two rows distinct while their orders are
                 ' exchanged.
                 cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", conDatabase)
 
                 cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
-                cmdTemp.Parameters.AddWithValue("@CurrentButtonOrder", tempOr)
+                cmdTemp.Parameters.AddWithValue("@CurrentButtonOrder", CurrentButtonOrder)
 
                 cmdTemp.ExecuteNonQuery()
 
                 cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", conDatabase)
 
                 cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-                cmdTemp.Parameters.AddWithValue("@NewButtonOrder", tempOr)
-                cmdTemp.Parameters.AddWithValue("@PreviousButtonOrder", belkaOr)
+                cmdTemp.Parameters.AddWithValue("@NewButtonOrder", CurrentButtonOrder)
+                cmdTemp.Parameters.AddWithValue("@PreviousButtonOrder", PreviousButtonOrder)
 
                 cmdTemp.ExecuteNonQuery()
 
                 cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", conDatabase)
 
                 cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-                cmdTemp.Parameters.AddWithValue("@NewButtonOrder", belkaOr)
+                cmdTemp.Parameters.AddWithValue("@NewButtonOrder", PreviousButtonOrder)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
 
                 cmdTemp.ExecuteNonQuery()
@@ -611,67 +613,67 @@ Partial Friend Class Form37
     ''' ButtonOrder values with its nearest predecessor.
     ''' </summary>
     Private Sub PictureBox85_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox85.Click
-        Dim tmps As String
-        Dim tempOr As Integer
+        Dim ButtonName As String
+        Dim CurrentButtonOrder As Integer
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase, cmdTemp As SQLiteCommand
         Dim rdrDatabase As SQLiteDataReader
-        Dim belkaOr As String
+        Dim PreviousButtonOrder As String
 
         PictureBox85.Top = PictureBox85.Top + 1
         Call Pause(0.04)
         PictureBox85.Top = PictureBox85.Top - 1
-        tmps = LblCom10.Text
+        ButtonName = LblCom10.Text
         Call OpenQuickButtons()
         conDatabase = New SQLite.SQLiteConnection(SQLConnectionString)
         cmdDatabase = New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", conDatabase)
 
         cmdDatabase.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        cmdDatabase.Parameters.AddWithValue("@ButtonName", Trim(tmps))
+        cmdDatabase.Parameters.AddWithValue("@ButtonName", Trim(ButtonName))
 
         conDatabase.Open()
         rdrDatabase = cmdDatabase.ExecuteReader
 
         While rdrDatabase.Read
-            tempOr = rdrDatabase("ButtonOrder")
+            CurrentButtonOrder = rdrDatabase("ButtonOrder")
             Exit While
         End While
 
-        If tempOr > 1 Then
+        If CurrentButtonOrder > 1 Then
             cmdTemp = New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", conDatabase)
 
             cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-            cmdTemp.Parameters.AddWithValue("@ButtonOrder", tempOr)
+            cmdTemp.Parameters.AddWithValue("@ButtonOrder", CurrentButtonOrder)
 
             ' If the button is already the earliest in its submenu, even at an order above 1, MAX
             ' returns NULL and nothing changes.
             If IsDBNull(cmdTemp.ExecuteScalar()) Then
-                belkaOr = 0
+                PreviousButtonOrder = 0
             Else
-                belkaOr = cmdTemp.ExecuteScalar()
+                PreviousButtonOrder = cmdTemp.ExecuteScalar()
             End If
 
-            If belkaOr <> 0 Then
+            If PreviousButtonOrder <> 0 Then
                 cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", conDatabase)
 
                 cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
-                cmdTemp.Parameters.AddWithValue("@CurrentButtonOrder", tempOr)
+                cmdTemp.Parameters.AddWithValue("@CurrentButtonOrder", CurrentButtonOrder)
 
                 cmdTemp.ExecuteNonQuery()
 
                 cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", conDatabase)
 
                 cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-                cmdTemp.Parameters.AddWithValue("@NewButtonOrder", tempOr)
-                cmdTemp.Parameters.AddWithValue("@PreviousButtonOrder", belkaOr)
+                cmdTemp.Parameters.AddWithValue("@NewButtonOrder", CurrentButtonOrder)
+                cmdTemp.Parameters.AddWithValue("@PreviousButtonOrder", PreviousButtonOrder)
 
                 cmdTemp.ExecuteNonQuery()
 
                 cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", conDatabase)
 
                 cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-                cmdTemp.Parameters.AddWithValue("@NewButtonOrder", belkaOr)
+                cmdTemp.Parameters.AddWithValue("@NewButtonOrder", PreviousButtonOrder)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
 
                 cmdTemp.ExecuteNonQuery()
@@ -691,50 +693,50 @@ Partial Friend Class Form37
     ''' handler.
     ''' </summary>
     Private Sub PictureBox81_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox81.Click
-        Dim tmps As String
-        Dim tempOr As Integer
+        Dim ButtonName As String
+        Dim CurrentButtonOrder As Integer
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase, cmdTemp As SQLiteCommand
         Dim rdrDatabase As SQLiteDataReader
-        Dim belkaOr As String
+        Dim PreviousButtonOrder As String
 
         PictureBox81.Top = PictureBox81.Top + 1
         Call Pause(0.04)
         PictureBox81.Top = PictureBox81.Top - 1
-        tmps = LblCom11.Text
+        ButtonName = LblCom11.Text
         Call OpenQuickButtons()
         conDatabase = New SQLite.SQLiteConnection(SQLConnectionString)
         cmdDatabase = New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", conDatabase)
 
         cmdDatabase.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        cmdDatabase.Parameters.AddWithValue("@ButtonName", Trim(tmps))
+        cmdDatabase.Parameters.AddWithValue("@ButtonName", Trim(ButtonName))
 
         conDatabase.Open()
         rdrDatabase = cmdDatabase.ExecuteReader
 
         While rdrDatabase.Read
-            tempOr = rdrDatabase("ButtonOrder")
+            CurrentButtonOrder = rdrDatabase("ButtonOrder")
             Exit While
         End While
 
-        If tempOr > 1 Then
+        If CurrentButtonOrder > 1 Then
             cmdTemp = New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", conDatabase)
 
             cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-            cmdTemp.Parameters.AddWithValue("@ButtonOrder", tempOr)
+            cmdTemp.Parameters.AddWithValue("@ButtonOrder", CurrentButtonOrder)
 
             If IsDBNull(cmdTemp.ExecuteScalar()) Then
-                belkaOr = 0
+                PreviousButtonOrder = 0
             Else
-                belkaOr = cmdTemp.ExecuteScalar()
+                PreviousButtonOrder = cmdTemp.ExecuteScalar()
             End If
 
-            If belkaOr <> 0 Then
+            If PreviousButtonOrder <> 0 Then
                 cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", conDatabase)
 
                 cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
-                cmdTemp.Parameters.AddWithValue("@CurrentButtonOrder", tempOr)
+                cmdTemp.Parameters.AddWithValue("@CurrentButtonOrder", CurrentButtonOrder)
 
                 ' Each of the three statements is executed separately on the same open connection.
                 cmdTemp.ExecuteNonQuery()
@@ -742,15 +744,15 @@ Partial Friend Class Form37
                 cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", conDatabase)
 
                 cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-                cmdTemp.Parameters.AddWithValue("@NewButtonOrder", tempOr)
-                cmdTemp.Parameters.AddWithValue("@PreviousButtonOrder", belkaOr)
+                cmdTemp.Parameters.AddWithValue("@NewButtonOrder", CurrentButtonOrder)
+                cmdTemp.Parameters.AddWithValue("@PreviousButtonOrder", PreviousButtonOrder)
 
                 cmdTemp.ExecuteNonQuery()
 
                 cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", conDatabase)
 
                 cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-                cmdTemp.Parameters.AddWithValue("@NewButtonOrder", belkaOr)
+                cmdTemp.Parameters.AddWithValue("@NewButtonOrder", PreviousButtonOrder)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
 
                 cmdTemp.ExecuteNonQuery()
@@ -770,67 +772,67 @@ Partial Friend Class Form37
     ''' their order match the other move handlers.
     ''' </summary>
     Private Sub PictureBox77_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox77.Click
-        Dim tmps As String
-        Dim tempOr As Integer
+        Dim ButtonName As String
+        Dim CurrentButtonOrder As Integer
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase, cmdTemp As SQLiteCommand
         Dim rdrDatabase As SQLiteDataReader
-        Dim belkaOr As String
+        Dim PreviousButtonOrder As String
 
         PictureBox77.Top = PictureBox77.Top + 1
         Call Pause(0.04)
         PictureBox77.Top = PictureBox77.Top - 1
-        tmps = LblCom12.Text
+        ButtonName = LblCom12.Text
         Call OpenQuickButtons()
         conDatabase = New SQLite.SQLiteConnection(SQLConnectionString)
         cmdDatabase = New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", conDatabase)
 
         cmdDatabase.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        cmdDatabase.Parameters.AddWithValue("@ButtonName", Trim(tmps))
+        cmdDatabase.Parameters.AddWithValue("@ButtonName", Trim(ButtonName))
 
         conDatabase.Open()
         rdrDatabase = cmdDatabase.ExecuteReader
 
         While rdrDatabase.Read
-            tempOr = rdrDatabase("ButtonOrder")
+            CurrentButtonOrder = rdrDatabase("ButtonOrder")
             Exit While
         End While
 
-        If tempOr > 1 Then
+        If CurrentButtonOrder > 1 Then
             cmdTemp = New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", conDatabase)
 
             cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-            cmdTemp.Parameters.AddWithValue("@ButtonOrder", tempOr)
+            cmdTemp.Parameters.AddWithValue("@ButtonOrder", CurrentButtonOrder)
 
             If IsDBNull(cmdTemp.ExecuteScalar()) Then
-                belkaOr = 0
+                PreviousButtonOrder = 0
             Else
-                belkaOr = cmdTemp.ExecuteScalar()
+                PreviousButtonOrder = cmdTemp.ExecuteScalar()
             End If
 
             ' Nothing is written unless both a current order above 1 and an earlier order were
             ' found.
-            If belkaOr <> 0 Then
+            If PreviousButtonOrder <> 0 Then
                 cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", conDatabase)
 
                 cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
-                cmdTemp.Parameters.AddWithValue("@CurrentButtonOrder", tempOr)
+                cmdTemp.Parameters.AddWithValue("@CurrentButtonOrder", CurrentButtonOrder)
 
                 cmdTemp.ExecuteNonQuery()
 
                 cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", conDatabase)
 
                 cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-                cmdTemp.Parameters.AddWithValue("@NewButtonOrder", tempOr)
-                cmdTemp.Parameters.AddWithValue("@PreviousButtonOrder", belkaOr)
+                cmdTemp.Parameters.AddWithValue("@NewButtonOrder", CurrentButtonOrder)
+                cmdTemp.Parameters.AddWithValue("@PreviousButtonOrder", PreviousButtonOrder)
 
                 cmdTemp.ExecuteNonQuery()
 
                 cmdTemp = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", conDatabase)
 
                 cmdTemp.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-                cmdTemp.Parameters.AddWithValue("@NewButtonOrder", belkaOr)
+                cmdTemp.Parameters.AddWithValue("@NewButtonOrder", PreviousButtonOrder)
                 cmdTemp.Parameters.AddWithValue("@TempButtonOrder", 0)
 
                 cmdTemp.ExecuteNonQuery()

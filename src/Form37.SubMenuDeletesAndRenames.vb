@@ -41,8 +41,8 @@ Partial Class Form37
         Pause(0.04)
         PictureBox54.Top -= 1
 
-        Dim tempstr As String
-        Dim temp3 As Integer
+        Dim SubMenuName As String
+        Dim SubMenuOrder As Integer
         Dim temp4 As String = "Are you sure you would like to DELETE the selected sub-menu and all of the buttons that potentially belong to it?"
         ' Only the exact string "vbYes" from msgboxYN goes on; any other answer ends the handler
         ' before anything is read or written.
@@ -51,7 +51,7 @@ Partial Class Form37
         End If
         ' The name is taken from the button before any other call, so all three statements use the
         ' name the user saw when confirming.
-        tempstr = Button22.Text
+        SubMenuName = Button22.Text
         ' OpenQuickSubMenuButtons runs before TableString is read to build the queries below.
         OpenQuickSubMenuButtons()
         Dim cnn As SQLiteConnection
@@ -59,34 +59,34 @@ Partial Class Form37
         ' TableString is joined into the SQL text because a table name cannot be a parameter,
         ' while the button name is passed as a parameter, so quotes in it need no escaping.
         Dim SQLCommand1 As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", cnn)
-        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(tempstr))
+        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(SubMenuName))
         cnn.Open()
         Dim reader As SQLiteDataReader = SQLCommand1.ExecuteReader
         ' Only the first matching row is read, so if several rows shared the name, the ButtonOrder
         ' of the first one returned decides which row is removed.
         While reader.Read
-            temp3 = reader("ButtonOrder")
+            SubMenuOrder = reader("ButtonOrder")
             Exit While
         End While
         If reader.HasRows Then
-            ' The row is removed by its position rather than its name, so whatever row holds temp3 is
-            ' the one that goes.
+            ' The row is removed by its position rather than its name, so whatever row holds
+            ' SubMenuOrder is the one that goes.
             SQLCommand1 = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", cnn)
-            SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
+            SQLCommand1.Parameters.AddWithValue("@ButtonOrder", SubMenuOrder)
             SQLCommand1.ExecuteNonQuery()
             SQLCommand1.Dispose()
             ' Quick buttons are matched on the untrimmed button text, unlike the trimmed name used in
             ' the lookup above.
             SQLCommand1 = New SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", cnn)
-            SQLCommand1.Parameters.AddWithValue("@SubMenu", tempstr)
+            SQLCommand1.Parameters.AddWithValue("@SubMenu", SubMenuName)
             SQLCommand1.ExecuteNonQuery()
             SQLCommand1.Dispose()
-            ' Worked example: with sub-menus at ButtonOrder 1, 2, 3 and 4, deleting order 2 leaves 1,
-            ' 3 and 4, and this update turns them into 1, 2 and 3, so the positions stay contiguous.
-            ' It must run after the delete, because otherwise the row at temp3+1 would be shifted onto
-            ' temp3 and the delete would remove it as well.
+            ' Worked example: with sub-menus at ButtonOrder 1, 2, 3 and 4, deleting order 2 leaves
+            ' 1, 3 and 4, and this update turns them into 1, 2 and 3, so the positions stay
+            ' contiguous. It must run after the delete, because otherwise the row at SubMenuOrder+1
+            ' would be shifted onto SubMenuOrder and the delete would remove it as well.
             SQLCommand1 = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", cnn)
-            SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
+            SQLCommand1.Parameters.AddWithValue("@ButtonOrder", SubMenuOrder)
             SQLCommand1.ExecuteNonQuery()
             SQLCommand1.Dispose()
         End If
@@ -108,41 +108,41 @@ Partial Class Form37
         Pause(0.04)
         PictureBox58.Top -= 1
 
-        Dim tempstr As String
-        Dim temp3 As Integer
+        Dim SubMenuName As String
+        Dim SubMenuOrder As Integer
         Dim temp4 As String = "Are you sure you would like to DELETE the selected sub-menu and all of the buttons that potentially belong to it?"
         If Not msgboxYN(temp4, "Yes", "No", False) = "vbYes" Then
             Exit Sub
         End If
         ' Button23's text serves both as the ButtonName looked up (trimmed) and as the SubMenu
         ' whose quick buttons are deleted (as is).
-        tempstr = Button23.Text
+        SubMenuName = Button23.Text
         OpenQuickSubMenuButtons()
         Dim cnn As SQLiteConnection
         cnn = New SQLiteConnection(SQLConnectionString)
         Dim SQLCommand1 As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", cnn)
-        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(tempstr))
+        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(SubMenuName))
         cnn.Open()
         Dim reader As SQLiteDataReader = SQLCommand1.ExecuteReader
         While reader.Read
-            ' ButtonOrder is converted from the reader's value to Integer on assignment, and temp3
-            ' then drives both the delete and the renumbering.
-            temp3 = reader("ButtonOrder")
+            ' ButtonOrder is converted from the reader's value to Integer on assignment, and
+            ' SubMenuOrder then drives both the delete and the renumbering.
+            SubMenuOrder = reader("ButtonOrder")
             Exit While
         End While
         If reader.HasRows Then
             SQLCommand1 = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", cnn)
-            SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
+            SQLCommand1.Parameters.AddWithValue("@ButtonOrder", SubMenuOrder)
             SQLCommand1.ExecuteNonQuery()
             SQLCommand1.Dispose()
             SQLCommand1 = New SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", cnn)
-            SQLCommand1.Parameters.AddWithValue("@SubMenu", tempstr)
+            SQLCommand1.Parameters.AddWithValue("@SubMenu", SubMenuName)
             SQLCommand1.ExecuteNonQuery()
             SQLCommand1.Dispose()
             ' Every sub-menu after the removed one moves up by one, and those before it keep their
             ' ButtonOrder.
             SQLCommand1 = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", cnn)
-            SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
+            SQLCommand1.Parameters.AddWithValue("@ButtonOrder", SubMenuOrder)
             SQLCommand1.ExecuteNonQuery()
             SQLCommand1.Dispose()
         End If
@@ -160,41 +160,41 @@ Partial Class Form37
         Pause(0.04)
         PictureBox62.Top -= 1
 
-        Dim tempstr As String
-        Dim temp3 As Integer
+        Dim SubMenuName As String
+        Dim SubMenuOrder As Integer
         Dim temp4 As String = "Are you sure you would like to DELETE the selected sub-menu and all of the buttons that potentially belong to it?"
         ' A No answer leaves the database untouched, although the press effect above has already
         ' run either way.
         If Not msgboxYN(temp4, "Yes", "No", False) = "vbYes" Then
             Exit Sub
         End If
-        tempstr = Button24.Text
+        SubMenuName = Button24.Text
         OpenQuickSubMenuButtons()
         Dim cnn As SQLiteConnection
         cnn = New SQLiteConnection(SQLConnectionString)
         Dim SQLCommand1 As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", cnn)
-        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(tempstr))
+        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(SubMenuName))
         cnn.Open()
         Dim reader As SQLiteDataReader = SQLCommand1.ExecuteReader
         While reader.Read
-            temp3 = reader("ButtonOrder")
+            SubMenuOrder = reader("ButtonOrder")
             Exit While
         End While
         If reader.HasRows Then
             ' Example: if Button24 shows a sub-menu stored at ButtonOrder 5 among 6 rows, the row at 5
             ' is deleted and the row at 6 becomes 5.
             SQLCommand1 = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", cnn)
-            SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
+            SQLCommand1.Parameters.AddWithValue("@ButtonOrder", SubMenuOrder)
             SQLCommand1.ExecuteNonQuery()
             SQLCommand1.Dispose()
             ' Removing the quick buttons by SubMenu name keeps QuickButtons from holding rows for a
             ' sub-menu that no longer exists.
             SQLCommand1 = New SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", cnn)
-            SQLCommand1.Parameters.AddWithValue("@SubMenu", tempstr)
+            SQLCommand1.Parameters.AddWithValue("@SubMenu", SubMenuName)
             SQLCommand1.ExecuteNonQuery()
             SQLCommand1.Dispose()
             SQLCommand1 = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", cnn)
-            SQLCommand1.Parameters.AddWithValue("@ButtonOrder", temp3)
+            SQLCommand1.Parameters.AddWithValue("@ButtonOrder", SubMenuOrder)
             SQLCommand1.ExecuteNonQuery()
             SQLCommand1.Dispose()
         End If
@@ -215,10 +215,10 @@ Partial Class Form37
 
         ' The old name is read from the button before the prompt, and both updates match on that
         ' name.
-        Dim tempstr1 As String = Button17.Text
+        Dim OldName As String = Button17.Text
         Dim tempstr2 As String = "Enter the new name of the Sub-Menu:"
         ' inputbox1 is given an empty default, so the prompt opens blank.
-        Dim tempstr As String = inputbox1(tempstr2, "")
+        Dim NewName As String = inputbox1(tempstr2, "")
         ' CnclChck is checked right after inputbox1 returns and reset to False here, so a cancel
         ' is reported once and the next prompt starts from a cleared flag.
         If CnclChck = True Then
@@ -234,22 +234,22 @@ Partial Class Form37
         ' upper(), so the count is 1 and the rename is refused. SQLite's built-in upper() folds
         ' only ASCII letters.
         Dim SQLCommand1 As New SQLiteCommand("SELECT COUNT(*) FROM " & TableString & " WHERE upper(ButtonName)=@ButtonName", cnn)
-        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(UCase(tempstr)))
+        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(UCase(NewName)))
         cnn.Open()
         ' ExecuteScalar returns COUNT(*) as an object, which is converted to Integer here, and
         ' zero means the new name is free.
-        Dim temp3 As Integer = SQLCommand1.ExecuteScalar
+        Dim NameCount As Integer = SQLCommand1.ExecuteScalar
         ' Because the current sub-menu also counts, renaming it to its own name, or to the same
         ' name in different case, is refused as a duplicate.
-        If temp3 < 1 Then
+        If NameCount < 1 Then
             ' The stored name receives the trimmed input, while the old name is matched exactly as
             ' Button17 displays it.
             Dim SQLCommand2 As New SQLiteCommand("UPDATE " & TableString & " SET ButtonName = @NewButtonName WHERE ButtonName = @OldButtonName", cnn)
-            SQLCommand2.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
-            SQLCommand2.Parameters.AddWithValue("@OldButtonName", tempstr1)
+            SQLCommand2.Parameters.AddWithValue("@NewButtonName", Trim(NewName))
+            SQLCommand2.Parameters.AddWithValue("@OldButtonName", OldName)
             Dim SQLCommand4 As New SQLiteCommand("UPDATE QuickButtons SET SubMenu = @NewButtonName WHERE SubMenu = @OldButtonName", cnn)
-            SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
-            SQLCommand4.Parameters.AddWithValue("@OldButtonName", tempstr1)
+            SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(NewName))
+            SQLCommand4.Parameters.AddWithValue("@OldButtonName", OldName)
             ' Both updates run only after the duplicate check has passed, the sub-menu row first
             ' and then its quick buttons; the refused path writes nothing.
             SQLCommand2.ExecuteNonQuery()
@@ -274,9 +274,9 @@ Partial Class Form37
         Pause(0.04)
         PictureBox35.Top -= 1
 
-        Dim tempstr1 As String = Button18.Text
+        Dim OldName As String = Button18.Text
         Dim tempstr2 As String = "Enter the new name of the Sub-Menu:"
-        Dim tempstr As String = inputbox1(tempstr2, "")
+        Dim NewName As String = inputbox1(tempstr2, "")
         ' When the user cancels, no connection is opened and nothing is written; only the message
         ' is shown.
         If CnclChck = True Then
@@ -290,18 +290,18 @@ Partial Class Form37
         ' A name that is empty after Trim is checked like any other name and matches only a stored
         ' ButtonName that is itself empty.
         Dim SQLCommand1 As New SQLiteCommand("SELECT COUNT(*) FROM " & TableString & " WHERE upper(ButtonName)=@ButtonName", cnn)
-        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(UCase(tempstr)))
+        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(UCase(NewName)))
         cnn.Open()
-        Dim temp3 As Integer = SQLCommand1.ExecuteScalar
-        If temp3 < 1 Then
+        Dim NameCount As Integer = SQLCommand1.ExecuteScalar
+        If NameCount < 1 Then
             Dim SQLCommand2 As New SQLiteCommand("UPDATE " & TableString & " SET ButtonName = @NewButtonName WHERE ButtonName = @OldButtonName", cnn)
-            SQLCommand2.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
-            SQLCommand2.Parameters.AddWithValue("@OldButtonName", tempstr1)
+            SQLCommand2.Parameters.AddWithValue("@NewButtonName", Trim(NewName))
+            SQLCommand2.Parameters.AddWithValue("@OldButtonName", OldName)
             ' SQLCommand4 moves the quick buttons to the new name, so they stay attached to the
             ' renamed sub-menu.
             Dim SQLCommand4 As New SQLiteCommand("UPDATE QuickButtons SET SubMenu = @NewButtonName WHERE SubMenu = @OldButtonName", cnn)
-            SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
-            SQLCommand4.Parameters.AddWithValue("@OldButtonName", tempstr1)
+            SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(NewName))
+            SQLCommand4.Parameters.AddWithValue("@OldButtonName", OldName)
             SQLCommand2.ExecuteNonQuery()
             SQLCommand4.ExecuteNonQuery()
             SQLCommand2.Dispose()
@@ -322,9 +322,9 @@ Partial Class Form37
         Pause(0.04)
         PictureBox39.Top -= 1
 
-        Dim tempstr1 As String = Button19.Text
+        Dim OldName As String = Button19.Text
         Dim tempstr2 As String = "Enter the new name of the Sub-Menu:"
-        Dim tempstr As String = inputbox1(tempstr2, "")
+        Dim NewName As String = inputbox1(tempstr2, "")
         If CnclChck = True Then
             MsgBox("Operation Canceled!", vbCritical, "Operation Canceled!")
             CnclChck = False
@@ -334,18 +334,18 @@ Partial Class Form37
         Dim cnn As SQLiteConnection
         cnn = New SQLiteConnection(SQLConnectionString)
         Dim SQLCommand1 As New SQLiteCommand("SELECT COUNT(*) FROM " & TableString & " WHERE upper(ButtonName)=@ButtonName", cnn)
-        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(UCase(tempstr)))
+        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(UCase(NewName)))
         cnn.Open()
-        Dim temp3 As Integer = SQLCommand1.ExecuteScalar
+        Dim NameCount As Integer = SQLCommand1.ExecuteScalar
         ' Example: with stored names "Tools" and "Reports", entering "tools" gives a count of 1
         ' and is refused, while entering "Tools2" gives 0 and goes ahead.
-        If temp3 < 1 Then
+        If NameCount < 1 Then
             Dim SQLCommand2 As New SQLiteCommand("UPDATE " & TableString & " SET ButtonName = @NewButtonName WHERE ButtonName = @OldButtonName", cnn)
-            SQLCommand2.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
-            SQLCommand2.Parameters.AddWithValue("@OldButtonName", tempstr1)
+            SQLCommand2.Parameters.AddWithValue("@NewButtonName", Trim(NewName))
+            SQLCommand2.Parameters.AddWithValue("@OldButtonName", OldName)
             Dim SQLCommand4 As New SQLiteCommand("UPDATE QuickButtons SET SubMenu = @NewButtonName WHERE SubMenu = @OldButtonName", cnn)
-            SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
-            SQLCommand4.Parameters.AddWithValue("@OldButtonName", tempstr1)
+            SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(NewName))
+            SQLCommand4.Parameters.AddWithValue("@OldButtonName", OldName)
             SQLCommand2.ExecuteNonQuery()
             SQLCommand4.ExecuteNonQuery()
             SQLCommand2.Dispose()
@@ -369,9 +369,9 @@ Partial Class Form37
 
         ' The old name must equal the stored ButtonName and SubMenu values exactly for the updates
         ' to change any row.
-        Dim tempstr1 As String = Button20.Text
+        Dim OldName As String = Button20.Text
         Dim tempstr2 As String = "Enter the new name of the Sub-Menu:"
-        Dim tempstr As String = inputbox1(tempstr2, "")
+        Dim NewName As String = inputbox1(tempstr2, "")
         If CnclChck = True Then
             MsgBox("Operation Canceled!", vbCritical, "Operation Canceled!")
             CnclChck = False
@@ -381,18 +381,18 @@ Partial Class Form37
         Dim cnn As SQLiteConnection
         cnn = New SQLiteConnection(SQLConnectionString)
         Dim SQLCommand1 As New SQLiteCommand("SELECT COUNT(*) FROM " & TableString & " WHERE upper(ButtonName)=@ButtonName", cnn)
-        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(UCase(tempstr)))
+        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(UCase(NewName)))
         cnn.Open()
-        Dim temp3 As Integer = SQLCommand1.ExecuteScalar
-        If temp3 < 1 Then
+        Dim NameCount As Integer = SQLCommand1.ExecuteScalar
+        If NameCount < 1 Then
             Dim SQLCommand2 As New SQLiteCommand("UPDATE " & TableString & " SET ButtonName = @NewButtonName WHERE ButtonName = @OldButtonName", cnn)
-            SQLCommand2.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
-            SQLCommand2.Parameters.AddWithValue("@OldButtonName", tempstr1)
+            SQLCommand2.Parameters.AddWithValue("@NewButtonName", Trim(NewName))
+            SQLCommand2.Parameters.AddWithValue("@OldButtonName", OldName)
             ' The quick buttons are matched on the same old name as the sub-menu row, so both
             ' tables switch to the new name together.
             Dim SQLCommand4 As New SQLiteCommand("UPDATE QuickButtons SET SubMenu = @NewButtonName WHERE SubMenu = @OldButtonName", cnn)
-            SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
-            SQLCommand4.Parameters.AddWithValue("@OldButtonName", tempstr1)
+            SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(NewName))
+            SQLCommand4.Parameters.AddWithValue("@OldButtonName", OldName)
             SQLCommand2.ExecuteNonQuery()
             SQLCommand4.ExecuteNonQuery()
             SQLCommand2.Dispose()
@@ -413,9 +413,9 @@ Partial Class Form37
         Pause(0.04)
         PictureBox47.Top -= 1
 
-        Dim tempstr1 As String = Button21.Text
+        Dim OldName As String = Button21.Text
         Dim tempstr2 As String = "Enter the new name of the Sub-Menu:"
-        Dim tempstr As String = inputbox1(tempstr2, "")
+        Dim NewName As String = inputbox1(tempstr2, "")
         ' The cancel flag is read before the database is opened, so a cancelled prompt opens no
         ' connection.
         If CnclChck = True Then
@@ -427,16 +427,16 @@ Partial Class Form37
         Dim cnn As SQLiteConnection
         cnn = New SQLiteConnection(SQLConnectionString)
         Dim SQLCommand1 As New SQLiteCommand("SELECT COUNT(*) FROM " & TableString & " WHERE upper(ButtonName)=@ButtonName", cnn)
-        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(UCase(tempstr)))
+        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(UCase(NewName)))
         cnn.Open()
-        Dim temp3 As Integer = SQLCommand1.ExecuteScalar
-        If temp3 < 1 Then
+        Dim NameCount As Integer = SQLCommand1.ExecuteScalar
+        If NameCount < 1 Then
             Dim SQLCommand2 As New SQLiteCommand("UPDATE " & TableString & " SET ButtonName = @NewButtonName WHERE ButtonName = @OldButtonName", cnn)
-            SQLCommand2.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
-            SQLCommand2.Parameters.AddWithValue("@OldButtonName", tempstr1)
+            SQLCommand2.Parameters.AddWithValue("@NewButtonName", Trim(NewName))
+            SQLCommand2.Parameters.AddWithValue("@OldButtonName", OldName)
             Dim SQLCommand4 As New SQLiteCommand("UPDATE QuickButtons SET SubMenu = @NewButtonName WHERE SubMenu = @OldButtonName", cnn)
-            SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
-            SQLCommand4.Parameters.AddWithValue("@OldButtonName", tempstr1)
+            SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(NewName))
+            SQLCommand4.Parameters.AddWithValue("@OldButtonName", OldName)
             SQLCommand2.ExecuteNonQuery()
             SQLCommand4.ExecuteNonQuery()
             SQLCommand2.Dispose()
@@ -459,9 +459,9 @@ Partial Class Form37
         Pause(0.04)
         PictureBox51.Top -= 1
 
-        Dim tempstr1 As String = Button22.Text
+        Dim OldName As String = Button22.Text
         Dim tempstr2 As String = "Enter the new name of the Sub-Menu:"
-        Dim tempstr As String = inputbox1(tempstr2, "")
+        Dim NewName As String = inputbox1(tempstr2, "")
         If CnclChck = True Then
             MsgBox("Operation Canceled!", vbCritical, "Operation Canceled!")
             CnclChck = False
@@ -473,16 +473,16 @@ Partial Class Form37
         Dim cnn As SQLiteConnection
         cnn = New SQLiteConnection(SQLConnectionString)
         Dim SQLCommand1 As New SQLiteCommand("SELECT COUNT(*) FROM " & TableString & " WHERE upper(ButtonName)=@ButtonName", cnn)
-        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(UCase(tempstr)))
+        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(UCase(NewName)))
         cnn.Open()
-        Dim temp3 As Integer = SQLCommand1.ExecuteScalar
-        If temp3 < 1 Then
+        Dim NameCount As Integer = SQLCommand1.ExecuteScalar
+        If NameCount < 1 Then
             Dim SQLCommand2 As New SQLiteCommand("UPDATE " & TableString & " SET ButtonName = @NewButtonName WHERE ButtonName = @OldButtonName", cnn)
-            SQLCommand2.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
-            SQLCommand2.Parameters.AddWithValue("@OldButtonName", tempstr1)
+            SQLCommand2.Parameters.AddWithValue("@NewButtonName", Trim(NewName))
+            SQLCommand2.Parameters.AddWithValue("@OldButtonName", OldName)
             Dim SQLCommand4 As New SQLiteCommand("UPDATE QuickButtons SET SubMenu = @NewButtonName WHERE SubMenu = @OldButtonName", cnn)
-            SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
-            SQLCommand4.Parameters.AddWithValue("@OldButtonName", tempstr1)
+            SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(NewName))
+            SQLCommand4.Parameters.AddWithValue("@OldButtonName", OldName)
             SQLCommand2.ExecuteNonQuery()
             SQLCommand4.ExecuteNonQuery()
             SQLCommand2.Dispose()
@@ -503,9 +503,9 @@ Partial Class Form37
         Pause(0.04)
         PictureBox55.Top -= 1
 
-        Dim tempstr1 As String = Button23.Text
+        Dim OldName As String = Button23.Text
         Dim tempstr2 As String = "Enter the new name of the Sub-Menu:"
-        Dim tempstr As String = inputbox1(tempstr2, "")
+        Dim NewName As String = inputbox1(tempstr2, "")
         If CnclChck = True Then
             MsgBox("Operation Canceled!", vbCritical, "Operation Canceled!")
             CnclChck = False
@@ -515,18 +515,18 @@ Partial Class Form37
         Dim cnn As SQLiteConnection
         cnn = New SQLiteConnection(SQLConnectionString)
         Dim SQLCommand1 As New SQLiteCommand("SELECT COUNT(*) FROM " & TableString & " WHERE upper(ButtonName)=@ButtonName", cnn)
-        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(UCase(tempstr)))
+        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(UCase(NewName)))
         cnn.Open()
-        Dim temp3 As Integer = SQLCommand1.ExecuteScalar
-        If temp3 < 1 Then
+        Dim NameCount As Integer = SQLCommand1.ExecuteScalar
+        If NameCount < 1 Then
             Dim SQLCommand2 As New SQLiteCommand("UPDATE " & TableString & " SET ButtonName = @NewButtonName WHERE ButtonName = @OldButtonName", cnn)
             ' The new name is trimmed before it is stored, so leading and trailing spaces typed at
             ' the prompt are dropped.
-            SQLCommand2.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
-            SQLCommand2.Parameters.AddWithValue("@OldButtonName", tempstr1)
+            SQLCommand2.Parameters.AddWithValue("@NewButtonName", Trim(NewName))
+            SQLCommand2.Parameters.AddWithValue("@OldButtonName", OldName)
             Dim SQLCommand4 As New SQLiteCommand("UPDATE QuickButtons SET SubMenu = @NewButtonName WHERE SubMenu = @OldButtonName", cnn)
-            SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
-            SQLCommand4.Parameters.AddWithValue("@OldButtonName", tempstr1)
+            SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(NewName))
+            SQLCommand4.Parameters.AddWithValue("@OldButtonName", OldName)
             SQLCommand2.ExecuteNonQuery()
             SQLCommand4.ExecuteNonQuery()
             SQLCommand2.Dispose()
@@ -548,9 +548,9 @@ Partial Class Form37
         Pause(0.04)
         PictureBox59.Top -= 1
 
-        Dim tempstr1 As String = Button24.Text
+        Dim OldName As String = Button24.Text
         Dim tempstr2 As String = "Enter the new name of the Sub-Menu:"
-        Dim tempstr As String = inputbox1(tempstr2, "")
+        Dim NewName As String = inputbox1(tempstr2, "")
         If CnclChck = True Then
             MsgBox("Operation Canceled!", vbCritical, "Operation Canceled!")
             CnclChck = False
@@ -560,18 +560,18 @@ Partial Class Form37
         Dim cnn As SQLiteConnection
         cnn = New SQLiteConnection(SQLConnectionString)
         Dim SQLCommand1 As New SQLiteCommand("SELECT COUNT(*) FROM " & TableString & " WHERE upper(ButtonName)=@ButtonName", cnn)
-        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(UCase(tempstr)))
+        SQLCommand1.Parameters.AddWithValue("@ButtonName", Trim(UCase(NewName)))
         cnn.Open()
-        ' temp3 holds the number of sub-menus already using the name, ignoring case, and only 0
+        ' NameCount holds the number of sub-menus already using the name, ignoring case, and only 0
         ' lets the rename go ahead.
-        Dim temp3 As Integer = SQLCommand1.ExecuteScalar
-        If temp3 < 1 Then
+        Dim NameCount As Integer = SQLCommand1.ExecuteScalar
+        If NameCount < 1 Then
             Dim SQLCommand2 As New SQLiteCommand("UPDATE " & TableString & " SET ButtonName = @NewButtonName WHERE ButtonName = @OldButtonName", cnn)
-            SQLCommand2.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
-            SQLCommand2.Parameters.AddWithValue("@OldButtonName", tempstr1)
+            SQLCommand2.Parameters.AddWithValue("@NewButtonName", Trim(NewName))
+            SQLCommand2.Parameters.AddWithValue("@OldButtonName", OldName)
             Dim SQLCommand4 As New SQLiteCommand("UPDATE QuickButtons SET SubMenu = @NewButtonName WHERE SubMenu = @OldButtonName", cnn)
-            SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(tempstr))
-            SQLCommand4.Parameters.AddWithValue("@OldButtonName", tempstr1)
+            SQLCommand4.Parameters.AddWithValue("@NewButtonName", Trim(NewName))
+            SQLCommand4.Parameters.AddWithValue("@OldButtonName", OldName)
             ' The sub-menu row is renamed before its quick buttons, so both carry the new name by
             ' the time the handler finishes.
             SQLCommand2.ExecuteNonQuery()
