@@ -3,7 +3,7 @@ Partial Friend Class Form37
 
     ''' <summary>
     ''' Name of the sub-menu the form is working on. Button5_Click stores it as the SubMenu of each
-    ''' new quick button, RefreshQuickButtnosOnly matches it against the captions of Button17 to
+    ''' new quick button, RefreshQuickButtonsOnly matches it against the captions of Button17 to
     ''' Button24, and Button6_Click replaces it with the name of a newly created sub-menu.
     ''' Button5_Click refuses to insert anything while it is blank after trimming.
     ''' </summary>
@@ -28,7 +28,7 @@ Partial Friend Class Form37
     Friend WithEvents PictureBox33 As System.Windows.Forms.PictureBox
     ''' <summary>
     ''' Button17 to Button24 show sub-menu names. Their Text is the key that the PictureBox handlers
-    ''' look up and that RefreshQuickButtnosOnly compares with MainSubMenu.
+    ''' look up and that RefreshQuickButtonsOnly compares with MainSubMenu.
     ''' </summary>
     Friend WithEvents Button21 As System.Windows.Forms.Button
     Friend WithEvents Button22 As System.Windows.Forms.Button
@@ -95,7 +95,7 @@ Partial Friend Class Form37
                     SQLconnect.Close()
                     ' Reloads the visible quick buttons by replaying the click of whichever
                     ' sub-menu button carries the current MainSubMenu.
-                    RefreshQuickButtnosOnly()
+                    RefreshQuickButtonsOnly()
                     MsgBox("The button was added successfully.", MsgBoxStyle.Information, "Success")
                 Else
                     SQLconnect.Close()
@@ -115,7 +115,7 @@ Partial Friend Class Form37
     ''' calls that button's click handler directly, as if it had been clicked. When no caption
     ''' matches, for example when the sub-menu is not among the eight shown, nothing is refreshed.
     ''' </summary>
-    Private Sub RefreshQuickButtnosOnly()
+    Private Sub RefreshQuickButtonsOnly()
         If MainSubMenu = Button17.Text Then
             button17_Click(Button17, New System.EventArgs)
         ElseIf MainSubMenu = Button18.Text Then
@@ -285,10 +285,10 @@ Partial Friend Class Form37
         Dim command As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", SQLconnect)
         command.Parameters.AddWithValue("@ButtonName", Trim(ButtonName))
         SQLconnect.Open()
-        Dim rader As SQLite.SQLiteDataReader
-        rader = command.ExecuteReader()
-        Do While rader.Read()
-            ButtonOrderDB = rader("ButtonOrder")
+        Dim reader As SQLite.SQLiteDataReader
+        reader = command.ExecuteReader()
+        Do While reader.Read()
+            ButtonOrderDB = reader("ButtonOrder")
             Exit Do
         Loop
         ' ButtonOrderDB stays 0 when no row matches and is 1 for the first sub-menu, so in both
@@ -312,7 +312,7 @@ Partial Friend Class Form37
             SQLcommand.Parameters.AddWithValue("@TempButtonOrder", 0)
             SQLcommand.ExecuteNonQuery()
         End If
-        rader.Close()
+        reader.Close()
         SQLconnect.Close()
         ' Redraws the sub-menu buttons so the new order is visible. The caption of Button17 may
         ' now show a different sub-menu.
@@ -334,10 +334,10 @@ Partial Friend Class Form37
         Dim command As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", SQLconnect)
         command.Parameters.AddWithValue("@ButtonName", Trim(ButtonName))
         SQLconnect.Open()
-        Dim rader As SQLite.SQLiteDataReader
-        rader = command.ExecuteReader()
-        Do While rader.Read()
-            ButtonOrderDB = rader("ButtonOrder")
+        Dim reader As SQLite.SQLiteDataReader
+        reader = command.ExecuteReader()
+        Do While reader.Read()
+            ButtonOrderDB = reader("ButtonOrder")
             Exit Do
         Loop
         ' A missing row or order 1 leaves the table as it is. Otherwise the same park-at-0 swap of
@@ -356,7 +356,7 @@ Partial Friend Class Form37
             SQLcommand.Parameters.AddWithValue("@TempButtonOrder", 0)
             SQLcommand.ExecuteNonQuery()
         End If
-        rader.Close()
+        reader.Close()
         SQLconnect.Close()
         ' The button captions change after the redraw, so a second click acts on whatever Button18
         ' now shows.
@@ -378,10 +378,10 @@ Partial Friend Class Form37
         Dim command As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", SQLconnect)
         command.Parameters.AddWithValue("@ButtonName", Trim(ButtonName))
         SQLconnect.Open()
-        Dim rader As SQLite.SQLiteDataReader
-        rader = command.ExecuteReader()
-        Do While rader.Read()
-            ButtonOrderDB = rader("ButtonOrder")
+        Dim reader As SQLite.SQLiteDataReader
+        reader = command.ExecuteReader()
+        Do While reader.Read()
+            ButtonOrderDB = reader("ButtonOrder")
             Exit Do
         Loop
         ' The first-row read and the 0 sentinel here behave exactly as in PictureBox33_Click.
@@ -399,7 +399,7 @@ Partial Friend Class Form37
             SQLcommand.Parameters.AddWithValue("@TempButtonOrder", 0)
             SQLcommand.ExecuteNonQuery()
         End If
-        rader.Close()
+        reader.Close()
         SQLconnect.Close()
         RefreshSubMenuButtons()
     End Sub
@@ -419,10 +419,10 @@ Partial Friend Class Form37
         Dim command As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", SQLconnect)
         command.Parameters.AddWithValue("@ButtonName", Trim(ButtonName))
         SQLconnect.Open()
-        Dim rader As SQLite.SQLiteDataReader
-        rader = command.ExecuteReader()
-        Do While rader.Read()
-            ButtonOrderDB = rader("ButtonOrder")
+        Dim reader As SQLite.SQLiteDataReader
+        reader = command.ExecuteReader()
+        Do While reader.Read()
+            ButtonOrderDB = reader("ButtonOrder")
             Exit Do
         Loop
         ' With order 5, for example, this swaps the rows at 5 and 4.
@@ -440,7 +440,7 @@ Partial Friend Class Form37
             SQLcommand.Parameters.AddWithValue("@TempButtonOrder", 0)
             SQLcommand.ExecuteNonQuery()
         End If
-        rader.Close()
+        reader.Close()
         SQLconnect.Close()
         RefreshSubMenuButtons()
     End Sub
@@ -460,10 +460,10 @@ Partial Friend Class Form37
         Dim command As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", SQLconnect)
         command.Parameters.AddWithValue("@ButtonName", Trim(ButtonName))
         SQLconnect.Open()
-        Dim rader As SQLite.SQLiteDataReader
-        rader = command.ExecuteReader()
-        Do While rader.Read()
-            ButtonOrderDB = rader("ButtonOrder")
+        Dim reader As SQLite.SQLiteDataReader
+        reader = command.ExecuteReader()
+        Do While reader.Read()
+            ButtonOrderDB = reader("ButtonOrder")
             Exit Do
         Loop
         ' Any rows already at ButtonOrder 0 would be moved along with the parked row in the last
@@ -482,7 +482,7 @@ Partial Friend Class Form37
             SQLcommand.Parameters.AddWithValue("@TempButtonOrder", 0)
             SQLcommand.ExecuteNonQuery()
         End If
-        rader.Close()
+        reader.Close()
         SQLconnect.Close()
         RefreshSubMenuButtons()
     End Sub
@@ -502,10 +502,10 @@ Partial Friend Class Form37
         Dim command As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", SQLconnect)
         command.Parameters.AddWithValue("@ButtonName", Trim(ButtonName))
         SQLconnect.Open()
-        Dim rader As SQLite.SQLiteDataReader
-        rader = command.ExecuteReader()
-        Do While rader.Read()
-            ButtonOrderDB = rader("ButtonOrder")
+        Dim reader As SQLite.SQLiteDataReader
+        reader = command.ExecuteReader()
+        Do While reader.Read()
+            ButtonOrderDB = reader("ButtonOrder")
             Exit Do
         Loop
         ' Changes happen only when the looked-up order is greater than 1.
@@ -523,7 +523,7 @@ Partial Friend Class Form37
             SQLcommand.Parameters.AddWithValue("@TempButtonOrder", 0)
             SQLcommand.ExecuteNonQuery()
         End If
-        rader.Close()
+        reader.Close()
         SQLconnect.Close()
         RefreshSubMenuButtons()
     End Sub
@@ -543,10 +543,10 @@ Partial Friend Class Form37
         Dim command As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", SQLconnect)
         command.Parameters.AddWithValue("@ButtonName", Trim(ButtonName))
         SQLconnect.Open()
-        Dim rader As SQLite.SQLiteDataReader
-        rader = command.ExecuteReader()
-        Do While rader.Read()
-            ButtonOrderDB = rader("ButtonOrder")
+        Dim reader As SQLite.SQLiteDataReader
+        reader = command.ExecuteReader()
+        Do While reader.Read()
+            ButtonOrderDB = reader("ButtonOrder")
             Exit Do
         Loop
         ' The swap reuses the table-wide order numbers assigned at creation as count plus one.
@@ -564,7 +564,7 @@ Partial Friend Class Form37
             SQLcommand.Parameters.AddWithValue("@TempButtonOrder", 0)
             SQLcommand.ExecuteNonQuery()
         End If
-        rader.Close()
+        reader.Close()
         SQLconnect.Close()
         RefreshSubMenuButtons()
     End Sub
@@ -584,10 +584,10 @@ Partial Friend Class Form37
         Dim command As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", SQLconnect)
         command.Parameters.AddWithValue("@ButtonName", Trim(ButtonName))
         SQLconnect.Open()
-        Dim rader As SQLite.SQLiteDataReader
-        rader = command.ExecuteReader()
-        Do While rader.Read()
-            ButtonOrderDB = rader("ButtonOrder")
+        Dim reader As SQLite.SQLiteDataReader
+        reader = command.ExecuteReader()
+        Do While reader.Read()
+            ButtonOrderDB = reader("ButtonOrder")
             Exit Do
         Loop
         ' Moving order 8, for example, parks it at 0, shifts 7 to 8, then sets the parked row to
@@ -606,7 +606,7 @@ Partial Friend Class Form37
             SQLcommand.Parameters.AddWithValue("@TempButtonOrder", 0)
             SQLcommand.ExecuteNonQuery()
         End If
-        rader.Close()
+        reader.Close()
         SQLconnect.Close()
         ' The redraw reflects the swap, so Button24 may now show the sub-menu that was one place
         ' earlier.
