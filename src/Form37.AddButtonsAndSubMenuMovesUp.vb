@@ -217,8 +217,7 @@ Partial Friend Class Form37
         Pause((0.04))
         Button6.Top = Button6.Top - 1
         ' msgboxYN returns a string, and only the exact value "vbYes" continues.
-        Dim r As String = "Would you like to create a new sub-menu?"
-        Dim ANS = msgboxYN(r, "Yes", "No", False)
+        Dim ANS = msgboxYN("Would you like to create a new sub-menu?", "Yes", "No", False)
         If ANS = "vbYes" Then
             ' Clearing MainSubMenu first makes the loop run at least once. The prompt repeats
             ' until inputbox1 returns text that is not blank after trimming.

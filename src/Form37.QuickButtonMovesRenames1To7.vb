@@ -669,11 +669,9 @@ Partial Class Form37
         Pause(0.04)
         PictureBox3.Top = PictureBox3.Top - 1
 
-        Dim msgboxtitle As String
-        msgboxtitle = "Are you sure you would like to DELETE the selected Button?"
         ' msgboxYN returns a string. Only the exact text "vbYes" goes on, and any other reply
         ' leaves the table untouched.
-        If msgboxYN(msgboxtitle, "Yes", "No", False) = "vbYes" Then
+        If msgboxYN("Are you sure you would like to DELETE the selected Button?", "Yes", "No", False) = "vbYes" Then
             Dim selButtonName As String
             selButtonName = LblCom1.Text
 
@@ -728,9 +726,7 @@ Partial Class Form37
         Pause(0.04)
         PictureBox10.Top = PictureBox10.Top - 1
 
-        Dim msgboxtitle As String
-        msgboxtitle = "Are you sure you would like to DELETE the selected Button?"
-        If msgboxYN(msgboxtitle, "Yes", "No", False) = "vbYes" Then
+        If msgboxYN("Are you sure you would like to DELETE the selected Button?", "Yes", "No", False) = "vbYes" Then
             Dim selButtonName As String
             selButtonName = LblCom2.Text
 

@@ -25,7 +25,7 @@ Partial Friend Class Form37
     ''' leaves the database untouched.
     ''' </summary>
     Private Sub PictureBox91_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox91.Click
-        Dim NewButtonName, OldButtonName, tmpd1, tmpd2 As String
+        Dim NewButtonName, OldButtonName As String
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase As SQLiteCommand
 
@@ -37,12 +37,10 @@ Partial Friend Class Form37
         ' The old name must be read before the prompt and before RefreshQuickButtons, since it is
         ' the only key the UPDATE has for finding the row.
         OldButtonName = LblCom8.Text
-        tmpd1 = "Enter the desired name for this Button :"
-        tmpd2 = ""
 
         ' A cancel is detected only through the shared CnclChck flag, not through the returned
         ' text.
-        NewButtonName = inputbox1(tmpd1, tmpd2)
+        NewButtonName = inputbox1("Enter the desired name for this Button :", "")
         ' CnclChck is reset to False after the cancel message, so a later prompt on this or
         ' another control does not see a stale cancel.
         If CnclChck = True Then
@@ -81,7 +79,7 @@ Partial Friend Class Form37
     ''' it was.
     ''' </summary>
     Private Sub PictureBox87_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox87.Click
-        Dim NewButtonName, OldButtonName, tmpd1, tmpd2 As String
+        Dim NewButtonName, OldButtonName As String
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase As SQLiteCommand
 
@@ -91,10 +89,8 @@ Partial Friend Class Form37
         ' LblCom9 supplies the key here; changing which label this handler reads changes which row
         ' it renames.
         OldButtonName = LblCom9.Text
-        tmpd1 = "Enter the desired name for this Button :"
-        tmpd2 = ""
 
-        NewButtonName = inputbox1(tmpd1, tmpd2)
+        NewButtonName = inputbox1("Enter the desired name for this Button :", "")
         If CnclChck = True Then
             MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
             CnclChck = False
@@ -120,7 +116,7 @@ Partial Friend Class Form37
     ''' order as the LblCom8 handler.
     ''' </summary>
     Private Sub PictureBox83_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox83.Click
-        Dim NewButtonName, OldButtonName, tmpd1, tmpd2 As String
+        Dim NewButtonName, OldButtonName As String
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase As SQLiteCommand
 
@@ -128,10 +124,8 @@ Partial Friend Class Form37
         Call Pause(0.04)
         PictureBox83.Top = PictureBox83.Top - 1
         OldButtonName = LblCom10.Text
-        tmpd1 = "Enter the desired name for this Button :"
-        tmpd2 = ""
 
-        NewButtonName = inputbox1(tmpd1, tmpd2)
+        NewButtonName = inputbox1("Enter the desired name for this Button :", "")
         ' As in the other rename handlers, the flag is cleared after the cancel message so the
         ' next prompt starts clean.
         If CnclChck = True Then
@@ -159,7 +153,7 @@ Partial Friend Class Form37
     ''' nudge is seen even when the user then cancels.
     ''' </summary>
     Private Sub PictureBox79_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox79.Click
-        Dim NewButtonName, OldButtonName, tmpd1, tmpd2 As String
+        Dim NewButtonName, OldButtonName As String
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase As SQLiteCommand
 
@@ -167,10 +161,8 @@ Partial Friend Class Form37
         Call Pause(0.04)
         PictureBox79.Top = PictureBox79.Top - 1
         OldButtonName = LblCom11.Text
-        tmpd1 = "Enter the desired name for this Button :"
-        tmpd2 = ""
 
-        NewButtonName = inputbox1(tmpd1, tmpd2)
+        NewButtonName = inputbox1("Enter the desired name for this Button :", "")
         If CnclChck = True Then
             MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
             CnclChck = False
@@ -197,7 +189,7 @@ Partial Friend Class Form37
     ''' Renames the button shown in LblCom12, the last label that also has a move-earlier control.
     ''' </summary>
     Private Sub PictureBox75_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox75.Click
-        Dim NewButtonName, OldButtonName, tmpd1, tmpd2 As String
+        Dim NewButtonName, OldButtonName As String
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase As SQLiteCommand
 
@@ -205,10 +197,8 @@ Partial Friend Class Form37
         Call Pause(0.04)
         PictureBox75.Top = PictureBox75.Top - 1
         OldButtonName = LblCom12.Text
-        tmpd1 = "Enter the desired name for this Button :"
-        tmpd2 = ""
 
-        NewButtonName = inputbox1(tmpd1, tmpd2)
+        NewButtonName = inputbox1("Enter the desired name for this Button :", "")
         If CnclChck = True Then
             MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
             CnclChck = False
@@ -235,7 +225,7 @@ Partial Friend Class Form37
     ''' Renames the button shown in LblCom13; this label has only a rename control in this class.
     ''' </summary>
     Private Sub PictureBox71_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox71.Click
-        Dim NewButtonName, OldButtonName, tmpd1, tmpd2 As String
+        Dim NewButtonName, OldButtonName As String
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase As SQLiteCommand
 
@@ -243,10 +233,8 @@ Partial Friend Class Form37
         Call Pause(0.04)
         PictureBox71.Top = PictureBox71.Top - 1
         OldButtonName = LblCom13.Text
-        tmpd1 = "Enter the desired name for this Button :"
-        tmpd2 = ""
 
-        NewButtonName = inputbox1(tmpd1, tmpd2)
+        NewButtonName = inputbox1("Enter the desired name for this Button :", "")
         If CnclChck = True Then
             MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
             CnclChck = False
@@ -273,7 +261,7 @@ Partial Friend Class Form37
     ''' Renames the button shown in LblCom14 by the same steps as the other rename handlers.
     ''' </summary>
     Private Sub PictureBox67_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox67.Click
-        Dim NewButtonName, OldButtonName, tmpd1, tmpd2 As String
+        Dim NewButtonName, OldButtonName As String
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase As SQLiteCommand
 
@@ -281,10 +269,8 @@ Partial Friend Class Form37
         Call Pause(0.04)
         PictureBox67.Top = PictureBox67.Top - 1
         OldButtonName = LblCom14.Text
-        tmpd1 = "Enter the desired name for this Button :"
-        tmpd2 = ""
 
-        NewButtonName = inputbox1(tmpd1, tmpd2)
+        NewButtonName = inputbox1("Enter the desired name for this Button :", "")
         If CnclChck = True Then
             MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
             CnclChck = False
@@ -310,7 +296,7 @@ Partial Friend Class Form37
     ''' as the labels they serve run upward (15, 16, 17).
     ''' </summary>
     Private Sub PictureBox128_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox128.Click
-        Dim NewButtonName, OldButtonName, tmpd1, tmpd2 As String
+        Dim NewButtonName, OldButtonName As String
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase As SQLiteCommand
 
@@ -318,10 +304,8 @@ Partial Friend Class Form37
         Call Pause(0.04)
         PictureBox128.Top = PictureBox128.Top - 1
         OldButtonName = LblCom15.Text
-        tmpd1 = "Enter the desired name for this Button :"
-        tmpd2 = ""
 
-        NewButtonName = inputbox1(tmpd1, tmpd2)
+        NewButtonName = inputbox1("Enter the desired name for this Button :", "")
         If CnclChck = True Then
             MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
             CnclChck = False
@@ -347,7 +331,7 @@ Partial Friend Class Form37
     ''' prompt.
     ''' </summary>
     Private Sub PictureBox124_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox124.Click
-        Dim NewButtonName, OldButtonName, tmpd1, tmpd2 As String
+        Dim NewButtonName, OldButtonName As String
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase As SQLiteCommand
 
@@ -355,10 +339,8 @@ Partial Friend Class Form37
         Call Pause(0.04)
         PictureBox124.Top = PictureBox124.Top - 1
         OldButtonName = LblCom16.Text
-        tmpd1 = "Enter the desired name for this Button :"
-        tmpd2 = ""
 
-        NewButtonName = inputbox1(tmpd1, tmpd2)
+        NewButtonName = inputbox1("Enter the desired name for this Button :", "")
         If CnclChck = True Then
             MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
             CnclChck = False
@@ -383,7 +365,7 @@ Partial Friend Class Form37
     ''' Renames the button shown in LblCom17, the last of the rename controls.
     ''' </summary>
     Private Sub PictureBox120_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox120.Click
-        Dim NewButtonName, OldButtonName, tmpd1, tmpd2 As String
+        Dim NewButtonName, OldButtonName As String
         Dim conDatabase As SQLiteConnection
         Dim cmdDatabase As SQLiteCommand
 
@@ -391,10 +373,8 @@ Partial Friend Class Form37
         Call Pause(0.04)
         PictureBox120.Top = PictureBox120.Top - 1
         OldButtonName = LblCom17.Text
-        tmpd1 = "Enter the desired name for this Button :"
-        tmpd2 = ""
 
-        NewButtonName = inputbox1(tmpd1, tmpd2)
+        NewButtonName = inputbox1("Enter the desired name for this Button :", "")
         If CnclChck = True Then
             MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
             CnclChck = False

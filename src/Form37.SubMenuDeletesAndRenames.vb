@@ -43,10 +43,9 @@ Partial Class Form37
 
         Dim SubMenuName As String
         Dim SubMenuOrder As Integer
-        Dim temp4 As String = "Are you sure you would like to DELETE the selected sub-menu and all of the buttons that potentially belong to it?"
         ' Only the exact string "vbYes" from msgboxYN goes on; any other answer ends the handler
         ' before anything is read or written.
-        If Not msgboxYN(temp4, "Yes", "No", False) = "vbYes" Then
+        If Not msgboxYN("Are you sure you would like to DELETE the selected sub-menu and all of the buttons that potentially belong to it?", "Yes", "No", False) = "vbYes" Then
             Exit Sub
         End If
         ' The name is taken from the button before any other call, so all three statements use the
@@ -110,8 +109,7 @@ Partial Class Form37
 
         Dim SubMenuName As String
         Dim SubMenuOrder As Integer
-        Dim temp4 As String = "Are you sure you would like to DELETE the selected sub-menu and all of the buttons that potentially belong to it?"
-        If Not msgboxYN(temp4, "Yes", "No", False) = "vbYes" Then
+        If Not msgboxYN("Are you sure you would like to DELETE the selected sub-menu and all of the buttons that potentially belong to it?", "Yes", "No", False) = "vbYes" Then
             Exit Sub
         End If
         ' Button23's text serves both as the ButtonName looked up (trimmed) and as the SubMenu
@@ -162,10 +160,9 @@ Partial Class Form37
 
         Dim SubMenuName As String
         Dim SubMenuOrder As Integer
-        Dim temp4 As String = "Are you sure you would like to DELETE the selected sub-menu and all of the buttons that potentially belong to it?"
         ' A No answer leaves the database untouched, although the press effect above has already
         ' run either way.
-        If Not msgboxYN(temp4, "Yes", "No", False) = "vbYes" Then
+        If Not msgboxYN("Are you sure you would like to DELETE the selected sub-menu and all of the buttons that potentially belong to it?", "Yes", "No", False) = "vbYes" Then
             Exit Sub
         End If
         SubMenuName = Button24.Text
@@ -216,9 +213,8 @@ Partial Class Form37
         ' The old name is read from the button before the prompt, and both updates match on that
         ' name.
         Dim OldName As String = Button17.Text
-        Dim tempstr2 As String = "Enter the new name of the Sub-Menu:"
         ' inputbox1 is given an empty default, so the prompt opens blank.
-        Dim NewName As String = inputbox1(tempstr2, "")
+        Dim NewName As String = inputbox1("Enter the new name of the Sub-Menu:", "")
         ' CnclChck is checked right after inputbox1 returns and reset to False here, so a cancel
         ' is reported once and the next prompt starts from a cleared flag.
         If CnclChck = True Then
@@ -275,8 +271,7 @@ Partial Class Form37
         PictureBox35.Top -= 1
 
         Dim OldName As String = Button18.Text
-        Dim tempstr2 As String = "Enter the new name of the Sub-Menu:"
-        Dim NewName As String = inputbox1(tempstr2, "")
+        Dim NewName As String = inputbox1("Enter the new name of the Sub-Menu:", "")
         ' When the user cancels, no connection is opened and nothing is written; only the message
         ' is shown.
         If CnclChck = True Then
@@ -323,8 +318,7 @@ Partial Class Form37
         PictureBox39.Top -= 1
 
         Dim OldName As String = Button19.Text
-        Dim tempstr2 As String = "Enter the new name of the Sub-Menu:"
-        Dim NewName As String = inputbox1(tempstr2, "")
+        Dim NewName As String = inputbox1("Enter the new name of the Sub-Menu:", "")
         If CnclChck = True Then
             MsgBox("Operation Canceled!", vbCritical, "Operation Canceled!")
             CnclChck = False
@@ -370,8 +364,7 @@ Partial Class Form37
         ' The old name must equal the stored ButtonName and SubMenu values exactly for the updates
         ' to change any row.
         Dim OldName As String = Button20.Text
-        Dim tempstr2 As String = "Enter the new name of the Sub-Menu:"
-        Dim NewName As String = inputbox1(tempstr2, "")
+        Dim NewName As String = inputbox1("Enter the new name of the Sub-Menu:", "")
         If CnclChck = True Then
             MsgBox("Operation Canceled!", vbCritical, "Operation Canceled!")
             CnclChck = False
@@ -414,8 +407,7 @@ Partial Class Form37
         PictureBox47.Top -= 1
 
         Dim OldName As String = Button21.Text
-        Dim tempstr2 As String = "Enter the new name of the Sub-Menu:"
-        Dim NewName As String = inputbox1(tempstr2, "")
+        Dim NewName As String = inputbox1("Enter the new name of the Sub-Menu:", "")
         ' The cancel flag is read before the database is opened, so a cancelled prompt opens no
         ' connection.
         If CnclChck = True Then
@@ -460,8 +452,7 @@ Partial Class Form37
         PictureBox51.Top -= 1
 
         Dim OldName As String = Button22.Text
-        Dim tempstr2 As String = "Enter the new name of the Sub-Menu:"
-        Dim NewName As String = inputbox1(tempstr2, "")
+        Dim NewName As String = inputbox1("Enter the new name of the Sub-Menu:", "")
         If CnclChck = True Then
             MsgBox("Operation Canceled!", vbCritical, "Operation Canceled!")
             CnclChck = False
@@ -504,8 +495,7 @@ Partial Class Form37
         PictureBox55.Top -= 1
 
         Dim OldName As String = Button23.Text
-        Dim tempstr2 As String = "Enter the new name of the Sub-Menu:"
-        Dim NewName As String = inputbox1(tempstr2, "")
+        Dim NewName As String = inputbox1("Enter the new name of the Sub-Menu:", "")
         If CnclChck = True Then
             MsgBox("Operation Canceled!", vbCritical, "Operation Canceled!")
             CnclChck = False
@@ -549,8 +539,7 @@ Partial Class Form37
         PictureBox59.Top -= 1
 
         Dim OldName As String = Button24.Text
-        Dim tempstr2 As String = "Enter the new name of the Sub-Menu:"
-        Dim NewName As String = inputbox1(tempstr2, "")
+        Dim NewName As String = inputbox1("Enter the new name of the Sub-Menu:", "")
         If CnclChck = True Then
             MsgBox("Operation Canceled!", vbCritical, "Operation Canceled!")
             CnclChck = False

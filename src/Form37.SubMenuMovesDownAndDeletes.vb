@@ -528,11 +528,9 @@ Partial Class Form37
         PictureBox34.Top = PictureBox34.Top - 1
 
         ' The same confirmation text is used by every delete handler.
-        Dim msgboxConfirm As String
-        msgboxConfirm = "Are you sure you would like to DELETE the selected sub-menu and all of the buttons that potentially belong to it?"
         ' Nothing is read or changed unless msgboxYN returns the string "vbYes". Any other answer
         ' leaves the database as it was.
-        If msgboxYN(msgboxConfirm, "Yes", "No", False) = "vbYes" Then
+        If msgboxYN("Are you sure you would like to DELETE the selected sub-menu and all of the buttons that potentially belong to it?", "Yes", "No", False) = "vbYes" Then
             ' The name is read inside the If, so the caption is only used once the deletion is
             ' confirmed.
             Dim sSubMenuName As String : sSubMenuName = Button17.Text
@@ -593,10 +591,8 @@ Partial Class Form37
         Pause(0.04)
         PictureBox38.Top = PictureBox38.Top - 1
 
-        Dim msgboxConfirm As String
-        msgboxConfirm = "Are you sure you would like to DELETE the selected sub-menu and all of the buttons that potentially belong to it?"
         ' Only the string "vbYes" leads to deletion.
-        If msgboxYN(msgboxConfirm, "Yes", "No", False) = "vbYes" Then
+        If msgboxYN("Are you sure you would like to DELETE the selected sub-menu and all of the buttons that potentially belong to it?", "Yes", "No", False) = "vbYes" Then
             ' Button18's caption names both the TableString row and the QuickButtons rows to
             ' delete.
             Dim sSubMenuName As String : sSubMenuName = Button18.Text
@@ -650,9 +646,7 @@ Partial Class Form37
         Pause(0.04)
         PictureBox42.Top = PictureBox42.Top - 1
 
-        Dim msgboxConfirm As String
-        msgboxConfirm = "Are you sure you would like to DELETE the selected sub-menu and all of the buttons that potentially belong to it?"
-        If msgboxYN(msgboxConfirm, "Yes", "No", False) = "vbYes" Then
+        If msgboxYN("Are you sure you would like to DELETE the selected sub-menu and all of the buttons that potentially belong to it?", "Yes", "No", False) = "vbYes" Then
             ' Button19's caption is read only after the Yes answer.
             Dim sSubMenuName As String : sSubMenuName = Button19.Text
             Dim iMenuItemOrder As Integer
@@ -707,9 +701,7 @@ Partial Class Form37
         Pause(0.04)
         PictureBox46.Top = PictureBox46.Top - 1
 
-        Dim msgboxConfirm As String
-        msgboxConfirm = "Are you sure you would like to DELETE the selected sub-menu and all of the buttons that potentially belong to it?"
-        If msgboxYN(msgboxConfirm, "Yes", "No", False) = "vbYes" Then
+        If msgboxYN("Are you sure you would like to DELETE the selected sub-menu and all of the buttons that potentially belong to it?", "Yes", "No", False) = "vbYes" Then
             ' Button20's caption gives the name used by both deletes.
             Dim sSubMenuName As String : sSubMenuName = Button20.Text
             Dim iMenuItemOrder As Integer
@@ -763,9 +755,7 @@ Partial Class Form37
         Pause(0.04)
         PictureBox50.Top = PictureBox50.Top - 1
 
-        Dim msgboxConfirm As String
-        msgboxConfirm = "Are you sure you would like to DELETE the selected sub-menu and all of the buttons that potentially belong to it?"
-        If msgboxYN(msgboxConfirm, "Yes", "No", False) = "vbYes" Then
+        If msgboxYN("Are you sure you would like to DELETE the selected sub-menu and all of the buttons that potentially belong to it?", "Yes", "No", False) = "vbYes" Then
             ' Button21's caption names the sub-menu being removed.
             Dim sSubMenuName As String : sSubMenuName = Button21.Text
             Dim iMenuItemOrder As Integer
