@@ -47,7 +47,7 @@ Partial Friend Class Form37
         ' Moving the control down one pixel and back, with the Pause call between the two moves,
         ' gives a pressed look. The same three lines start every click handler in this form.
         Button5.Top = Button5.Top + 1
-        Pause((0.04))
+        Pause(0.04)
         Button5.Top = Button5.Top - 1
 
         ' Checks run in a fixed order: a sub-menu must be selected, then the picture value is
@@ -214,7 +214,7 @@ Partial Friend Class Form37
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Button6.Top = Button6.Top + 1
-        Pause((0.04))
+        Pause(0.04)
         Button6.Top = Button6.Top - 1
         ' msgboxYN returns a string, and only the exact value "vbYes" continues.
         Dim ANS = msgboxYN("Would you like to create a new sub-menu?", "Yes", "No", False)
@@ -272,7 +272,7 @@ Partial Friend Class Form37
     ''' </summary>
     Private Sub PictureBox33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox33.Click
         PictureBox33.Top = PictureBox33.Top + 1
-        Pause((0.04))
+        Pause(0.04)
         PictureBox33.Top = PictureBox33.Top - 1
         Dim ButtonName As String
         ButtonName = Button17.Text
@@ -323,7 +323,7 @@ Partial Friend Class Form37
     ''' </summary>
     Private Sub PictureBox37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox37.Click
         PictureBox37.Top = PictureBox37.Top + 1
-        Pause((0.04))
+        Pause(0.04)
         PictureBox37.Top = PictureBox37.Top - 1
         Dim ButtonName As String
         ButtonName = Button18.Text
@@ -367,7 +367,7 @@ Partial Friend Class Form37
     ''' </summary>
     Private Sub PictureBox41_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox41.Click
         PictureBox41.Top = PictureBox41.Top + 1
-        Pause((0.04))
+        Pause(0.04)
         PictureBox41.Top = PictureBox41.Top - 1
         Dim ButtonName As String
         ButtonName = Button19.Text
@@ -408,7 +408,7 @@ Partial Friend Class Form37
     ''' </summary>
     Private Sub PictureBox45_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox45.Click
         PictureBox45.Top = PictureBox45.Top + 1
-        Pause((0.04))
+        Pause(0.04)
         PictureBox45.Top = PictureBox45.Top - 1
         Dim ButtonName As String
         ButtonName = Button20.Text
@@ -449,7 +449,7 @@ Partial Friend Class Form37
     ''' </summary>
     Private Sub PictureBox49_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox49.Click
         PictureBox49.Top = PictureBox49.Top + 1
-        Pause((0.04))
+        Pause(0.04)
         PictureBox49.Top = PictureBox49.Top - 1
         Dim ButtonName As String
         ButtonName = Button21.Text
@@ -491,7 +491,7 @@ Partial Friend Class Form37
     ''' </summary>
     Private Sub PictureBox53_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox53.Click
         PictureBox53.Top = PictureBox53.Top + 1
-        Pause((0.04))
+        Pause(0.04)
         PictureBox53.Top = PictureBox53.Top - 1
         Dim ButtonName As String
         ButtonName = Button22.Text
@@ -532,7 +532,7 @@ Partial Friend Class Form37
     ''' </summary>
     Private Sub PictureBox57_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox57.Click
         PictureBox57.Top = PictureBox57.Top + 1
-        Pause((0.04))
+        Pause(0.04)
         PictureBox57.Top = PictureBox57.Top - 1
         Dim ButtonName As String
         ButtonName = Button23.Text
@@ -573,7 +573,7 @@ Partial Friend Class Form37
     ''' </summary>
     Private Sub PictureBox61_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox61.Click
         PictureBox61.Top = PictureBox61.Top + 1
-        Pause((0.04))
+        Pause(0.04)
         PictureBox61.Top = PictureBox61.Top - 1
         Dim ButtonName As String
         ButtonName = Button24.Text

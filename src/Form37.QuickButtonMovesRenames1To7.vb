@@ -63,7 +63,7 @@ Partial Class Form37
         sqlCommGetMin.Parameters.AddWithValue("@ButtonOrder", iButtonOrderCurrent)
         ' MIN over zero rows gives NULL, which happens when the button already has the highest
         ' order in its sub-menu. Storing 0 then marks "no next button" and skips the swap.
-        If IsDBNull((sqlCommGetMin.ExecuteScalar)) Then
+        If IsDBNull(sqlCommGetMin.ExecuteScalar) Then
             iButtonOrderNext = 0
         Else
             iButtonOrderNext = sqlCommGetMin.ExecuteScalar
@@ -142,7 +142,7 @@ Partial Class Form37
         sqlCommGetMin.Parameters.AddWithValue("@ButtonOrder", iButtonOrderCurrent)
         ' If this button is last, for example at 4 among orders 1 to 4, the result is NULL and the
         ' order stays unchanged.
-        If IsDBNull((sqlCommGetMin.ExecuteScalar)) Then
+        If IsDBNull(sqlCommGetMin.ExecuteScalar) Then
             iButtonOrderNext = 0
         Else
             iButtonOrderNext = sqlCommGetMin.ExecuteScalar
@@ -215,7 +215,7 @@ Partial Class Form37
         sqlCommGetMin.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         sqlCommGetMin.Parameters.AddWithValue("@ButtonOrder", iButtonOrderCurrent)
         ' A non-NULL result is the order of the button that will change places with this one.
-        If IsDBNull((sqlCommGetMin.ExecuteScalar)) Then
+        If IsDBNull(sqlCommGetMin.ExecuteScalar) Then
             iButtonOrderNext = 0
         Else
             iButtonOrderNext = sqlCommGetMin.ExecuteScalar
@@ -286,7 +286,7 @@ Partial Class Form37
         Dim sqlCommGetMin As New SQLiteCommand("SELECT MIN(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder > @ButtonOrder", sqlConnection1)
         sqlCommGetMin.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         sqlCommGetMin.Parameters.AddWithValue("@ButtonOrder", iButtonOrderCurrent)
-        If IsDBNull((sqlCommGetMin.ExecuteScalar)) Then
+        If IsDBNull(sqlCommGetMin.ExecuteScalar) Then
             iButtonOrderNext = 0
         Else
             iButtonOrderNext = sqlCommGetMin.ExecuteScalar
@@ -357,7 +357,7 @@ Partial Class Form37
         Dim sqlCommGetMin As New SQLiteCommand("SELECT MIN(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder > @ButtonOrder", sqlConnection1)
         sqlCommGetMin.Parameters.AddWithValue("@SubMenu", MainSubMenu)
         sqlCommGetMin.Parameters.AddWithValue("@ButtonOrder", iButtonOrderCurrent)
-        If IsDBNull((sqlCommGetMin.ExecuteScalar)) Then
+        If IsDBNull(sqlCommGetMin.ExecuteScalar) Then
             iButtonOrderNext = 0
         Else
             iButtonOrderNext = sqlCommGetMin.ExecuteScalar
