@@ -50,16 +50,16 @@ Partial Friend Class Form37
         ' The bound name is trimmed, so a label padded with spaces still matches the stored
         ' ButtonName exactly. The table name is concatenated into the SQL rather than bound, so
         ' TableString must hold a usable table name.
-        Dim MinCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
-        MinCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        MinCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
+        Dim LookupCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
+        LookupCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+        LookupCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
         cn.Open()
-        Dim MinReader As SQLite.SQLiteDataReader = MinCmd.ExecuteReader
+        Dim LookupReader As SQLite.SQLiteDataReader = LookupCmd.ExecuteReader
         Dim ButtonOrderValue As Integer
         ' Only the first matching row is read. Any further rows with the same name and submenu are
         ' ignored, and if none match, ButtonOrderValue keeps the Integer default of 0.
-        While (MinReader.Read())
-            ButtonOrderValue = MinReader("ButtonOrder")
+        While (LookupReader.Read())
+            ButtonOrderValue = LookupReader("ButtonOrder")
             Exit While
         End While
 
@@ -108,7 +108,7 @@ Partial Friend Class Form37
 
         ' The reader from the name lookup stays open through the updates and is closed only here,
         ' just before the connection.
-        MinReader.Close()
+        LookupReader.Close()
         cn.Close()
         ' Runs after cn.Close, once all three swap updates have executed.
         RefreshQuickButtons()
@@ -128,14 +128,14 @@ Partial Friend Class Form37
         OpenQuickButtons()
         Dim cn As New SQLite.SQLiteConnection(SQLConnectionString)
 
-        Dim MinCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
-        MinCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        MinCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
+        Dim LookupCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
+        LookupCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+        LookupCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
         cn.Open()
-        Dim MinReader As SQLite.SQLiteDataReader = MinCmd.ExecuteReader
+        Dim LookupReader As SQLite.SQLiteDataReader = LookupCmd.ExecuteReader
         Dim ButtonOrderValue As Integer
-        While (MinReader.Read())
-            ButtonOrderValue = MinReader("ButtonOrder")
+        While (LookupReader.Read())
+            ButtonOrderValue = LookupReader("ButtonOrder")
             Exit While
         End While
 
@@ -175,7 +175,7 @@ Partial Friend Class Form37
         End If
 
         ' The reader is closed before the connection it reads from.
-        MinReader.Close()
+        LookupReader.Close()
         cn.Close()
         RefreshQuickButtons()
 
@@ -193,16 +193,16 @@ Partial Friend Class Form37
         OpenQuickButtons()
         Dim cn As New SQLite.SQLiteConnection(SQLConnectionString)
 
-        Dim MinCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
-        MinCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        MinCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
+        Dim LookupCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
+        LookupCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+        LookupCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
         cn.Open()
         ' The reader holds the row located by submenu and name, and only its ButtonOrder column is
         ' used.
-        Dim MinReader As SQLite.SQLiteDataReader = MinCmd.ExecuteReader
+        Dim LookupReader As SQLite.SQLiteDataReader = LookupCmd.ExecuteReader
         Dim ButtonOrderValue As Integer
-        While (MinReader.Read())
-            ButtonOrderValue = MinReader("ButtonOrder")
+        While (LookupReader.Read())
+            ButtonOrderValue = LookupReader("ButtonOrder")
             Exit While
         End While
 
@@ -242,7 +242,7 @@ Partial Friend Class Form37
         End If
 
         ' Closing order matches the other handlers: reader, then connection, then redraw.
-        MinReader.Close()
+        LookupReader.Close()
         cn.Close()
         RefreshQuickButtons()
 
@@ -260,14 +260,14 @@ Partial Friend Class Form37
         OpenQuickButtons()
         Dim cn As New SQLite.SQLiteConnection(SQLConnectionString)
 
-        Dim MinCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
-        MinCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        MinCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
+        Dim LookupCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
+        LookupCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+        LookupCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
         cn.Open()
-        Dim MinReader As SQLite.SQLiteDataReader = MinCmd.ExecuteReader
+        Dim LookupReader As SQLite.SQLiteDataReader = LookupCmd.ExecuteReader
         Dim ButtonOrderValue As Integer
-        While (MinReader.Read())
-            ButtonOrderValue = MinReader("ButtonOrder")
+        While (LookupReader.Read())
+            ButtonOrderValue = LookupReader("ButtonOrder")
             Exit While
         End While
 
@@ -305,7 +305,7 @@ Partial Friend Class Form37
         End If
 
         ' Reached whether or not a swap happened, so the redraw always follows a click.
-        MinReader.Close()
+        LookupReader.Close()
         cn.Close()
         RefreshQuickButtons()
 
@@ -324,14 +324,14 @@ Partial Friend Class Form37
         OpenQuickButtons()
         Dim cn As New SQLite.SQLiteConnection(SQLConnectionString)
 
-        Dim MinCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
-        MinCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        MinCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
+        Dim LookupCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
+        LookupCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+        LookupCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
         cn.Open()
-        Dim MinReader As SQLite.SQLiteDataReader = MinCmd.ExecuteReader
+        Dim LookupReader As SQLite.SQLiteDataReader = LookupCmd.ExecuteReader
         Dim ButtonOrderValue As Integer
-        While (MinReader.Read())
-            ButtonOrderValue = MinReader("ButtonOrder")
+        While (LookupReader.Read())
+            ButtonOrderValue = LookupReader("ButtonOrder")
             Exit While
         End While
 
@@ -368,7 +368,7 @@ Partial Friend Class Form37
             End If
         End If
 
-        MinReader.Close()
+        LookupReader.Close()
         cn.Close()
         ' Called last, after the connection is closed, whatever path the handler took.
         RefreshQuickButtons()
@@ -390,14 +390,14 @@ Partial Friend Class Form37
         OpenQuickButtons()
         Dim cn As New SQLite.SQLiteConnection(SQLConnectionString)
 
-        Dim MinCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
-        MinCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        MinCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
+        Dim LookupCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
+        LookupCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+        LookupCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
         cn.Open()
-        Dim MinReader As SQLite.SQLiteDataReader = MinCmd.ExecuteReader
+        Dim LookupReader As SQLite.SQLiteDataReader = LookupCmd.ExecuteReader
         Dim ButtonOrderValue As Integer
-        While (MinReader.Read())
-            ButtonOrderValue = MinReader("ButtonOrder")
+        While (LookupReader.Read())
+            ButtonOrderValue = LookupReader("ButtonOrder")
             Exit While
         End While
 
@@ -439,7 +439,7 @@ Partial Friend Class Form37
         End If
 
         ' The lookup reader stays open across the updates and is closed only here.
-        MinReader.Close()
+        LookupReader.Close()
         cn.Close()
         RefreshQuickButtons()
 
@@ -459,14 +459,14 @@ Partial Friend Class Form37
         OpenQuickButtons()
         Dim cn As New SQLite.SQLiteConnection(SQLConnectionString)
 
-        Dim MinCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
-        MinCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        MinCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
+        Dim LookupCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
+        LookupCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+        LookupCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
         cn.Open()
-        Dim MinReader As SQLite.SQLiteDataReader = MinCmd.ExecuteReader
+        Dim LookupReader As SQLite.SQLiteDataReader = LookupCmd.ExecuteReader
         Dim ButtonOrderValue As Integer
-        While (MinReader.Read())
-            ButtonOrderValue = MinReader("ButtonOrder")
+        While (LookupReader.Read())
+            ButtonOrderValue = LookupReader("ButtonOrder")
             Exit While
         End While
 
@@ -501,7 +501,7 @@ Partial Friend Class Form37
         End If
 
         ' Closing order: reader, then connection, then RefreshQuickButtons.
-        MinReader.Close()
+        LookupReader.Close()
         cn.Close()
         RefreshQuickButtons()
 
@@ -519,16 +519,16 @@ Partial Friend Class Form37
         OpenQuickButtons()
         Dim cn As New SQLite.SQLiteConnection(SQLConnectionString)
 
-        Dim MinCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
-        MinCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        MinCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
+        Dim LookupCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
+        LookupCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+        LookupCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
         cn.Open()
-        Dim MinReader As SQLite.SQLiteDataReader = MinCmd.ExecuteReader
+        Dim LookupReader As SQLite.SQLiteDataReader = LookupCmd.ExecuteReader
         Dim ButtonOrderValue As Integer
         ' Exit While stops after the first row, so duplicate names in one submenu resolve to
         ' whichever row SQLite returns first.
-        While (MinReader.Read())
-            ButtonOrderValue = MinReader("ButtonOrder")
+        While (LookupReader.Read())
+            ButtonOrderValue = LookupReader("ButtonOrder")
             Exit While
         End While
 
@@ -563,7 +563,7 @@ Partial Friend Class Form37
 
         ' Reached on both paths, so the reader and the connection are closed even when no swap
         ' happened.
-        MinReader.Close()
+        LookupReader.Close()
         cn.Close()
         RefreshQuickButtons()
 
@@ -581,16 +581,16 @@ Partial Friend Class Form37
         OpenQuickButtons()
         Dim cn As New SQLite.SQLiteConnection(SQLConnectionString)
 
-        Dim MinCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
-        MinCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        MinCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
+        Dim LookupCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
+        LookupCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+        LookupCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
         cn.Open()
-        Dim MinReader As SQLite.SQLiteDataReader = MinCmd.ExecuteReader
+        Dim LookupReader As SQLite.SQLiteDataReader = LookupCmd.ExecuteReader
         Dim ButtonOrderValue As Integer
         ' ButtonOrder is converted to Integer here, so the neighbour queries compare against a
         ' whole number.
-        While (MinReader.Read())
-            ButtonOrderValue = MinReader("ButtonOrder")
+        While (LookupReader.Read())
+            ButtonOrderValue = LookupReader("ButtonOrder")
             Exit While
         End While
 
@@ -623,7 +623,7 @@ Partial Friend Class Form37
             UpdCmd.ExecuteNonQuery()
         End If
 
-        MinReader.Close()
+        LookupReader.Close()
         cn.Close()
         ' Runs after the swap is written and the connection is closed, so it follows the completed
         ' reorder.
