@@ -436,7 +436,7 @@ Partial Friend Class Form53
 		' end on every path.
 		Timer1.Enabled = False
 		Button11.Top = Button11.Top + 1
-		Dim response_Renamed As String
+		Dim Destination As String
 		Dim msgstr As String
 		Dim titlestr As String
 		Dim Mycons As SQLiteConnection
@@ -449,7 +449,7 @@ Partial Friend Class Form53
 		' There is a single destination prompt; a blank answer is not asked again, unlike the
 		' custom-item prompts.
 		If msgboxYN(msgstr, "Yes", "No", False) = "vbYes" Then
-			response_Renamed = inputbox1(titlestr, "")
+			Destination = inputbox1(titlestr, "")
 			' Cancel shows the message, resets CnclChck, and skips both the update and
 			' Button5_Click.
 			If CnclChck = True Then
@@ -458,7 +458,7 @@ Partial Friend Class Form53
 			Else
 				' A blank or whitespace-only answer skips the database update, but Button5_Click
 				' below still runs.
-				If Trim(response_Renamed) <> "" Then
+				If Trim(Destination) <> "" Then
 					' OpenTableGrid comes first so that TableString names the table-grid table for
 					' the UPDATE.
 					OpenTableGrid()
@@ -471,7 +471,7 @@ Partial Friend Class Form53
 					' " Patio " move all T4 rows to "Patio"; if no row matches Text3, nothing
 					' changes.
 					cmd1 = New SQLiteCommand("UPDATE " & TableString & " SET tablename = @tablename WHERE tablename = @tablename2", Mycons)
-					cmd1.Parameters.AddWithValue("@tablename", Trim(response_Renamed))
+					cmd1.Parameters.AddWithValue("@tablename", Trim(Destination))
 					cmd1.Parameters.AddWithValue("@tablename2", Text3.Text)
 					cmd1.ExecuteNonQuery()
 					Mycons.Close()

@@ -33,7 +33,7 @@ Partial Friend Class Form53
         Timer1.Enabled = False
 
         Dim bar, kitchen As Boolean
-        Dim fds As Int16
+        Dim i As Int16
         Dim knb, rcp As Boolean
         Dim waiterprint, kitchenprint, barprint As String
 
@@ -42,13 +42,13 @@ Partial Friend Class Form53
         Pause(0.04)
         Button2.Top = Button2.Top - 1
 
-        Dim adl As String
-        Dim adp As String
+        Dim DeliveryText As String
+        Dim PickupText As String
 
         ' These two strings are compared against Label10.Text to choose the delivery or pickup
         ' block on every ticket, and again to decide whether Button3_Click runs.
-        adl = "DELIVERY"
-        adp = "PICKUP"
+        DeliveryText = "DELIVERY"
+        PickupText = "PICKUP"
 
         ' When List2 is empty, nothing is written or printed; only the timer and the click stamp
         ' are reset.
@@ -56,16 +56,16 @@ Partial Friend Class Form53
             'Save to pending
             'Update inventory
 
-            For fds = 0 To List5.Items.Count - 1
+            For i = 0 To List5.Items.Count - 1
                 ' A flag string can hold several letters, so "KB" sets both kitchen and bar.
                 ' Contains is case-sensitive, so lowercase letters never match.
-                If GetItemString(List5, fds).ToString.Contains("R") Then
+                If GetItemString(List5, i).ToString.Contains("R") Then
                     rcp = True
                 End If
-                If GetItemString(List5, fds).ToString.Contains("K") Then
+                If GetItemString(List5, i).ToString.Contains("K") Then
                     kitchen = True
                 End If
-                If GetItemString(List5, fds).ToString.Contains("B") Then
+                If GetItemString(List5, i).ToString.Contains("B") Then
                     bar = True
                 End If
             Next
@@ -74,7 +74,7 @@ Partial Friend Class Form53
             ' For each row, the inventory update runs first and the table-grid write second. Each
             ' statement runs on its own connection with no transaction, so if row 3 fails, rows 0
             ' to 2 have already been written.
-            For fds = 0 To List1.Items.Count - 1
+            For i = 0 To List1.Items.Count - 1
                 ' The UPDATE below takes its table name from TableString, which is read after
                 ' OpenInventory runs, so that call must come before the command is built.
                 OpenInventory()
@@ -87,8 +87,8 @@ Partial Friend Class Form53
                 ' update. Example: quantity "2" for item id " A12 " subtracts 2 from the stock of
                 ' the row whose itemid is "A12" and whose dtq is 0. Rows with any other dtq are
                 ' never touched.
-                cm3.Parameters.AddWithValue("@stock", CDbl(GetItemString(List2, fds)))
-                cm3.Parameters.AddWithValue("@itemid", Trim(GetItemString(List4, fds)))
+                cm3.Parameters.AddWithValue("@stock", CDbl(GetItemString(List2, i)))
+                cm3.Parameters.AddWithValue("@itemid", Trim(GetItemString(List4, i)))
                 cm3.Parameters.AddWithValue("@dtq", 0)
                 cm3.ExecuteNonQuery()
                 cn.Close()
@@ -116,7 +116,7 @@ Partial Friend Class Form53
                     ' Text3 and the waiter. The inventory update above uses the item id without
                     ' UCase.
                     cm = New SQLiteCommand("SELECT COUNT(*) FROM " & TableString & " WHERE itemid = @itemid and tablename = @tablename and waiter = @waiter", cn)
-                    cm.Parameters.AddWithValue("@itemid", Trim(UCase(GetItemString(List4, fds))))
+                    cm.Parameters.AddWithValue("@itemid", Trim(UCase(GetItemString(List4, i))))
                     cm.Parameters.AddWithValue("@tablename", Trim(Text3.Text))
                     cm.Parameters.AddWithValue("@waiter", tw)
                     cn.Open()
@@ -130,16 +130,16 @@ Partial Friend Class Form53
 
                     If Not tablepresent Then
                         cm3 = New SQLiteCommand("INSERT INTO " & TableString & " (itemno,tablename,qty,ItemID,waiter) VALUES (@itemno, @tablename, @qty, @ItemID, @waiter)", cn)
-                        cm3.Parameters.AddWithValue("@itemno", GetItemString(List1, fds))
+                        cm3.Parameters.AddWithValue("@itemno", GetItemString(List1, i))
                         cm3.Parameters.AddWithValue("@tablename", Trim(Text3.Text))
-                        cm3.Parameters.AddWithValue("@qty", GetItemString(List2, fds))
-                        cm3.Parameters.AddWithValue("@ItemID", Trim(UCase(GetItemString(List4, fds))))
+                        cm3.Parameters.AddWithValue("@qty", GetItemString(List2, i))
+                        cm3.Parameters.AddWithValue("@ItemID", Trim(UCase(GetItemString(List4, i))))
                         cm3.Parameters.AddWithValue("@waiter", tw)
                         cm3.ExecuteNonQuery()
                     Else
                         cm3 = New SQLiteCommand("UPDATE " & TableString & " SET qty = qty + @qty WHERE itemid = @itemid and tablename = @tablename and waiter = @waiter", cn)
-                        cm3.Parameters.AddWithValue("@qty", GetItemString(List2, fds))
-                        cm3.Parameters.AddWithValue("@itemid", Trim(UCase(GetItemString(List4, fds))))
+                        cm3.Parameters.AddWithValue("@qty", GetItemString(List2, i))
+                        cm3.Parameters.AddWithValue("@itemid", Trim(UCase(GetItemString(List4, i))))
                         cm3.Parameters.AddWithValue("@tablename", Trim(Text3.Text))
                         cm3.Parameters.AddWithValue("@waiter", tw)
                         cm3.ExecuteNonQuery()
@@ -154,10 +154,10 @@ Partial Friend Class Form53
                     cm = New SQLiteCommand(SqlCommandString, cn)
                     cn.Open()
                     cm3 = New SQLiteCommand("INSERT INTO " & TableString & " (itemno,tablename,qty,ItemID,waiter) VALUES (@itemno, @tablename, @qty, @ItemID, @waiter)", cn)
-                    cm3.Parameters.AddWithValue("@itemno", GetItemString(List1, fds))
+                    cm3.Parameters.AddWithValue("@itemno", GetItemString(List1, i))
                     cm3.Parameters.AddWithValue("@tablename", Trim(Text3.Text))
-                    cm3.Parameters.AddWithValue("@qty", GetItemString(List2, fds))
-                    cm3.Parameters.AddWithValue("@ItemID", Trim(UCase(GetItemString(List4, fds))))
+                    cm3.Parameters.AddWithValue("@qty", GetItemString(List2, i))
+                    cm3.Parameters.AddWithValue("@ItemID", Trim(UCase(GetItemString(List4, i))))
                     cm3.Parameters.AddWithValue("@waiter", tw)
                     cm3.ExecuteNonQuery()
                     cn.Close()
@@ -169,12 +169,12 @@ Partial Friend Class Form53
             ' name (EmpFN, EmpLN) on every ticket.
             waiterprint = "Employee: "
             kitchenprint = "For: "
-            Dim sdf As String
-            sdf = "Waiter's copy"
-            Dim dsf As String
-            dsf = "Kitchen copy"
-            Dim dfs As String
-            dfs = "Bar copy"
+            Dim WaiterCopyTitle As String
+            WaiterCopyTitle = "Waiter's copy"
+            Dim KitchenCopyTitle As String
+            KitchenCopyTitle = "Kitchen copy"
+            Dim BarCopyTitle As String
+            BarCopyTitle = "Bar copy"
 
             'print for the waiter
             'check if flagged receipt
@@ -204,7 +204,7 @@ Partial Friend Class Form53
                 ' date and time, the table and the employee.
                 SharePrinter.Printer.Print()
                 SharePrinter.Printer.Print()
-                SharePrinter.Printer.Print(sdf)
+                SharePrinter.Printer.Print(WaiterCopyTitle)
                 SharePrinter.Printer.Print()
                 SharePrinter.Printer.Print(Today & " " & TimeOfDay)
                 SharePrinter.Printer.Print()
@@ -217,9 +217,9 @@ Partial Friend Class Form53
                 ' trimmed "home" column, so for delivery the table name is the customer's home
                 ' value. Only the first match is printed. With no match, only the two banner lines
                 ' appear.
-                If Label10.Text = adl Then
+                If Label10.Text = DeliveryText Then
                     SharePrinter.Printer.Print()
-                    SharePrinter.Printer.Print("*** " & adl & " ***")
+                    SharePrinter.Printer.Print("*** " & DeliveryText & " ***")
                     OpenCustomer()
                     Dim cn6 As New SQLiteConnection(SQLConnectionString)
                     Dim cm6 As New SQLiteCommand(SqlCommandString, cn6)
@@ -245,11 +245,11 @@ Partial Friend Class Form53
                     End While
                     dr6.Close()
                     cn6.Close()
-                    SharePrinter.Printer.Print("*** " & adl & " ***")
+                    SharePrinter.Printer.Print("*** " & DeliveryText & " ***")
                     SharePrinter.Printer.Print()
-                ElseIf Label10.Text = adp Then
+                ElseIf Label10.Text = PickupText Then
                     SharePrinter.Printer.Print()
-                    SharePrinter.Printer.Print("*** " & adp & " ***")
+                    SharePrinter.Printer.Print("*** " & PickupText & " ***")
                     OpenCustomer()
                     Dim cn6 As New SQLiteConnection(SQLConnectionString)
                     Dim cm6 As New SQLiteCommand(SqlCommandString, cn6)
@@ -265,15 +265,15 @@ Partial Friend Class Form53
                     End While
                     dr6.Close()
                     cn6.Close()
-                    SharePrinter.Printer.Print("*** " & adp & " ***")
+                    SharePrinter.Printer.Print("*** " & PickupText & " ***")
                     SharePrinter.Printer.Print()
                 End If
 
                 ' Only rows flagged R appear here, each as quantity, a space and the List3 text.
                 ' For example, quantity 2 with text X prints "2 X".
-                For fds = 0 To List1.Items.Count - 1
-                    If GetItemString(List5, fds).ToString.Contains("R") Then
-                        SharePrinter.Printer.Print(GetItemString(List2, fds) & " " & GetItemString(List3, fds))
+                For i = 0 To List1.Items.Count - 1
+                    If GetItemString(List5, i).ToString.Contains("R") Then
+                        SharePrinter.Printer.Print(GetItemString(List2, i) & " " & GetItemString(List3, i))
                     End If
                 Next
 
@@ -307,7 +307,7 @@ Partial Friend Class Form53
                 SharePrinter.Printer.Print()
                 SharePrinter.Printer.Print()
                 ' The header matches the waiter copy except for the title.
-                SharePrinter.Printer.Print(dsf)
+                SharePrinter.Printer.Print(KitchenCopyTitle)
                 SharePrinter.Printer.Print()
                 SharePrinter.Printer.Print(Today & " " & TimeOfDay)
                 SharePrinter.Printer.Print()
@@ -316,9 +316,9 @@ Partial Friend Class Form53
                 SharePrinter.Printer.Print(waiterprint & " " & EmpFN & " " & EmpLN)
                 SharePrinter.Printer.Print()
 
-                If Label10.Text = adl Then
+                If Label10.Text = DeliveryText Then
                     SharePrinter.Printer.Print()
-                    SharePrinter.Printer.Print("*** " & adl & " ***")
+                    SharePrinter.Printer.Print("*** " & DeliveryText & " ***")
                     OpenCustomer()
                     Dim cn6 As New SQLiteConnection(SQLConnectionString)
                     Dim cm6 As New SQLiteCommand(SqlCommandString, cn6)
@@ -343,11 +343,11 @@ Partial Friend Class Form53
                     End While
                     dr6.Close()
                     cn6.Close()
-                    SharePrinter.Printer.Print("*** " & adl & " ***")
+                    SharePrinter.Printer.Print("*** " & DeliveryText & " ***")
                     SharePrinter.Printer.Print()
-                ElseIf Label10.Text = adp Then
+                ElseIf Label10.Text = PickupText Then
                     SharePrinter.Printer.Print()
-                    SharePrinter.Printer.Print("*** " & adp & " ***")
+                    SharePrinter.Printer.Print("*** " & PickupText & " ***")
                     OpenCustomer()
                     Dim cn6 As New SQLiteConnection(SQLConnectionString)
                     Dim cm6 As New SQLiteCommand(SqlCommandString, cn6)
@@ -363,7 +363,7 @@ Partial Friend Class Form53
                     End While
                     dr6.Close()
                     cn6.Close()
-                    SharePrinter.Printer.Print("*** " & adp & " ***")
+                    SharePrinter.Printer.Print("*** " & PickupText & " ***")
                     SharePrinter.Printer.Print()
                 End If
 
@@ -371,9 +371,9 @@ Partial Friend Class Form53
                 ' This ticket has one extra blank line before its item list, which holds only
                 ' K-flagged rows.
                 SharePrinter.Printer.Print()
-                For fds = 0 To List1.Items.Count - 1
-                    If GetItemString(List5, fds).ToString.Contains("K") Then
-                        SharePrinter.Printer.Print(GetItemString(List2, fds) & " " & GetItemString(List3, fds))
+                For i = 0 To List1.Items.Count - 1
+                    If GetItemString(List5, i).ToString.Contains("K") Then
+                        SharePrinter.Printer.Print(GetItemString(List2, i) & " " & GetItemString(List3, i))
                     End If
                 Next
                 SharePrinter.Printer.Print()
@@ -403,7 +403,7 @@ Partial Friend Class Form53
 
                 SharePrinter.Printer.Print()
                 SharePrinter.Printer.Print()
-                SharePrinter.Printer.Print(dfs)
+                SharePrinter.Printer.Print(BarCopyTitle)
                 SharePrinter.Printer.Print()
                 SharePrinter.Printer.Print(Today & " " & TimeOfDay)
                 SharePrinter.Printer.Print()
@@ -412,9 +412,9 @@ Partial Friend Class Form53
                 SharePrinter.Printer.Print(waiterprint & " " & EmpFN & " " & EmpLN)
                 SharePrinter.Printer.Print()
 
-                If Label10.Text = adl Then
+                If Label10.Text = DeliveryText Then
                     SharePrinter.Printer.Print()
-                    SharePrinter.Printer.Print("*** " & adl & " ***")
+                    SharePrinter.Printer.Print("*** " & DeliveryText & " ***")
                     OpenCustomer()
                     Dim cn6 As New SQLiteConnection(SQLConnectionString)
                     Dim cm6 As New SQLiteCommand(SqlCommandString, cn6)
@@ -439,11 +439,11 @@ Partial Friend Class Form53
                     End While
                     dr6.Close()
                     cn6.Close()
-                    SharePrinter.Printer.Print("*** " & adl & " ***")
+                    SharePrinter.Printer.Print("*** " & DeliveryText & " ***")
                     SharePrinter.Printer.Print()
-                ElseIf Label10.Text = adp Then
+                ElseIf Label10.Text = PickupText Then
                     SharePrinter.Printer.Print()
-                    SharePrinter.Printer.Print("*** " & adp & " ***")
+                    SharePrinter.Printer.Print("*** " & PickupText & " ***")
                     OpenCustomer()
                     Dim cn6 As New SQLiteConnection(SQLConnectionString)
                     Dim cm6 As New SQLiteCommand(SqlCommandString, cn6)
@@ -459,13 +459,13 @@ Partial Friend Class Form53
                     End While
                     dr6.Close()
                     cn6.Close()
-                    SharePrinter.Printer.Print("*** " & adp & " ***")
+                    SharePrinter.Printer.Print("*** " & PickupText & " ***")
                     SharePrinter.Printer.Print()
                 End If
                 ' Only rows whose flag contains B are listed.
-                For fds = 0 To List1.Items.Count - 1
-                    If GetItemString(List5, fds).ToString.Contains("B") Then
-                        SharePrinter.Printer.Print(GetItemString(List2, fds) & " " & GetItemString(List3, fds))
+                For i = 0 To List1.Items.Count - 1
+                    If GetItemString(List5, i).ToString.Contains("B") Then
+                        SharePrinter.Printer.Print(GetItemString(List2, i) & " " & GetItemString(List3, i))
                     End If
                 Next
                 SharePrinter.Printer.Print()
@@ -476,7 +476,7 @@ Partial Friend Class Form53
 
             ' Delivery orders also run Button3_Click. Label10 is cleared only afterwards, so both
             ' handlers still see the delivery or pickup label.
-            If Label10.Text = adl Then
+            If Label10.Text = DeliveryText Then
                 Button3_Click(Button3, New EventArgs())
             End If
 
