@@ -22,17 +22,17 @@ Partial Friend Class Form53
 		' Moving the button down one pixel, pausing and moving it back gives a pressed look before
 		' any prompt opens.
 		Button29.Top = Button29.Top + 1
-		Dim products As String
+		Dim DefaultText As String
 		Dim LSA As String
 		Dim LSAn As String
 		Dim STOCK As String
 		Dim Message As String
-		Dim Title As String
-		Dim DefaultValue As String
+		Dim NamePrompt As String
+		Dim PricePrompt As String
 		Dim Response As String
 		Dim ny As Boolean
 		Dim MAXCOM As Short
-		Dim description As String
+		Dim DescriptionPrompt As String
 		Dim CC As Boolean
 		Dim ModFound As Boolean
 		Dim supplyprice As String
@@ -74,7 +74,7 @@ Partial Friend Class Form53
 		Dim TaxPrompt As String
 		Dim Tax2Prompt As String
 		Dim NumOfModsPrompt As String
-		Dim nm As String
+		Dim ModifierPrompt As String
 		Dim NumOfMods As String
 		' ModArr is sized only once the modifier count is known and is Nothing until then; the
 		' fill loop never touches it when the count is 0.
@@ -82,13 +82,13 @@ Partial Friend Class Form53
 		Dim cnt As Short
 		
 		Message = "Are you sure you want to create a ""Custom Item""?"
-		Title = "Please Input the Name of the custom item:"
-		description = "Please input the Description for the custom item:"
-		DefaultValue = "Please input the ""Sale Price"":"
+		NamePrompt = "Please Input the Name of the custom item:"
+		DescriptionPrompt = "Please input the Description for the custom item:"
+		PricePrompt = "Please input the ""Sale Price"":"
 		TaxPrompt = "Please input the amount of the " & NewTaxStr & " in percent:"
 		Tax2Prompt = "Please input the amount of the " & NewTaxStr2 & " in percent:"
 		NumOfModsPrompt = "How many modifiers do you need to enter for this item?"
-		nm = "Please state your modifier:"
+		ModifierPrompt = "Please state your modifier:"
 		' msgboxYN returns the text "vbYes" for the first button; any other answer skips straight
 		' to the end of the method.
 		If msgboxYN(Message, "Yes", "No", False) = "vbYes" Then
@@ -96,16 +96,16 @@ Partial Friend Class Form53
 			' least once and again after every blank answer. Cancel sets it to "none" only to
 			' leave the loop, and CnclChck then skips every later prompt block.
 			Do While Response = ""
-				products = ""
-				Response = inputbox1(Title, products)
+				DefaultText = ""
+				Response = inputbox1(NamePrompt, DefaultText)
 				If CnclChck = True Then
 					Response = "none"
 				End If
 			Loop
 			If CnclChck = False Then
 				Do While Item_Description = ""
-					products = ""
-					Item_Description = inputbox1(description, products)
+					DefaultText = ""
+					Item_Description = inputbox1(DescriptionPrompt, DefaultText)
 					If CnclChck = True Then
 						Item_Description = "none"
 					End If
@@ -116,8 +116,8 @@ Partial Friend Class Form53
 				' asked at least once. "12.50" ends the loop, while "abc" or a blank asks again;
 				' on cancel, 0 ends it.
 				Do While IsNumeric(Trim(supplyprice)) = False
-					products = ""
-					supplyprice = inputbox1(DefaultValue, products)
+					DefaultText = ""
+					supplyprice = inputbox1(PricePrompt, DefaultText)
 					If CnclChck = True Then
 						supplyprice = 0
 					End If
@@ -125,8 +125,8 @@ Partial Friend Class Form53
 			End If
 			If CnclChck = False Then
 				Do While IsNumeric(Trim(TaxPercent)) = False
-					products = ""
-					TaxPercent = inputbox1(TaxPrompt, products)
+					DefaultText = ""
+					TaxPercent = inputbox1(TaxPrompt, DefaultText)
 					If CnclChck = True Then
 						TaxPercent = 0
 					End If
@@ -137,8 +137,8 @@ Partial Friend Class Form53
 				' is 0, so the markup rows always receive a numeric tax2.
 				If Tax2 = True Then
 					Do While IsNumeric(Trim(Tax2Percent)) = False
-						products = ""
-						Tax2Percent = inputbox1(Tax2Prompt, products)
+						DefaultText = ""
+						Tax2Percent = inputbox1(Tax2Prompt, DefaultText)
 						If CnclChck = True Then
 							Tax2Percent = 0
 						End If
@@ -149,8 +149,8 @@ Partial Friend Class Form53
 			End If
 			If CnclChck = False Then
 				Do While IsNumeric(Trim(NumOfMods)) = False
-					products = ""
-					NumOfMods = inputbox1(NumOfModsPrompt, products)
+					DefaultText = ""
+					NumOfMods = inputbox1(NumOfModsPrompt, DefaultText)
 					If CnclChck = True Then
 						NumOfMods = 0
 					End If
@@ -162,14 +162,14 @@ Partial Friend Class Form53
 					ReDim ModArr(CInt(NumOfMods))
 				End If
 				For cnt = 0 To NumOfMods - 1
-					products = ""
+					DefaultText = ""
 					' Each entry gets a " - " prefix, so an empty answer leaves exactly " - " and
 					' the inner loop asks again; cancelling there stores "none".
-					ModArr(cnt) = " - " & inputbox1(nm, products)
+					ModArr(cnt) = " - " & inputbox1(ModifierPrompt, DefaultText)
 					If CnclChck = False Then
 						Do While ModArr(cnt) = " - "
-							products = ""
-							ModArr(cnt) = " - " & inputbox1(nm, products)
+							DefaultText = ""
+							ModArr(cnt) = " - " & inputbox1(ModifierPrompt, DefaultText)
 							If CnclChck = True Then
 								ModArr(cnt) = "none"
 							End If

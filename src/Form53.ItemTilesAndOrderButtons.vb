@@ -176,13 +176,13 @@ Partial Friend Class Form53
         Pause(0.04)
         Button5.Top = Button5.Top - 1
 
-        ' figure takes the ticked state of the check image ImgChk3 and becomes the WaiterCopy
-        ' value stored below.
-        Dim figure As Boolean
+        ' WaiterCopy takes the ticked state of the check image ImgChk3 and is the value stored
+        ' below.
+        Dim WaiterCopy As Boolean
         If ImgChk3.Visible = True Then
-            figure = True
+            WaiterCopy = True
         Else
-            figure = False
+            WaiterCopy = False
         End If
         ' OpenSetup6 comes first because the connection and the UPDATE below are built from
         ' SQLConnectionString and TableString, which are read only after that call.
@@ -197,7 +197,7 @@ Partial Friend Class Form53
         Dim updateCommand As New System.Data.SQLite.SQLiteCommand("UPDATE " + TableString +
                                  " SET WaiterCopy = @WaiterCopy",
                                  sqLiteConnection1)
-        updateCommand.Parameters.AddWithValue("@WaiterCopy", figure)
+        updateCommand.Parameters.AddWithValue("@WaiterCopy", WaiterCopy)
         updateCommand.ExecuteNonQuery()
         sqLiteConnection1.Close()
 

@@ -116,7 +116,7 @@ Partial Friend Class Form53
     ''' </summary>
     Private Sub button15_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button15.Click
         Dim added As Boolean
-        Dim startBool As Boolean
+        Dim ButtonsHidden As Boolean
         ' The button drops one pixel for Pause(0.04) to look pressed, then returns.
         Button15.Top = Button15.Top + 1
         Call Pause(0.04)
@@ -128,16 +128,16 @@ Partial Friend Class Form53
         Dim SQLcommand As New SQLiteCommand("SELECT * FROM " & TableString & " ORDER BY ButtonOrder,ButtonName", SQLconnection)
         Dim SQLreader As SQLiteDataReader = Nothing
         Dim index, startX As Integer
-        Dim startI As Boolean
+        Dim FoundStart As Boolean
         Try
         SQLconnection.Open()
         SQLreader = SQLcommand.ExecuteReader()
         While SQLreader.Read()
             If Not Trim(LCase(SQLreader("ButtonName").ToString)) = "none" Then index = index + 1
             ' Both sides are trimmed before comparing. A match at position 8 or lower leaves
-            ' startI False, so on the first page nothing is hidden or redrawn.
+            ' FoundStart False, so on the first page nothing is hidden or redrawn.
             If Trim(Button17.Text) = Trim(SQLreader("ButtonName").ToString) And index > 8 Then
-                startI = True
+                FoundStart = True
                 startX = index - 8
                 ' index is reset so that the second reader counts from 1 again, matching the
                 ' positions used to compute startX.
@@ -146,14 +146,14 @@ Partial Friend Class Form53
             End If
         End While
         SQLreader.Close()
-        If startI Then
+        If FoundStart Then
             ' Re-running the command restarts from the first row, because the first reader was
             ' closed mid-scan.
             SQLreader = SQLcommand.ExecuteReader()
             While SQLreader.Read()
                 If Not Trim(LCase(SQLreader("ButtonName").ToString)) = "none" Then index = index + 1
                 ' The buttons are hidden on the first row read, before any rows are added.
-                If startBool = False Then
+                If ButtonsHidden = False Then
                     Call HideSubMenuButton17()
                     Call HideSubMenuButton18()
                     Call HideSubMenuButton19()
@@ -162,7 +162,7 @@ Partial Friend Class Form53
                     Call HideSubMenuButton22()
                     Call HideSubMenuButton23()
                     Call HideSubMenuButton24()
-                    startBool = True
+                    ButtonsHidden = True
                 End If
                 ' A "none" row is skipped and not counted in index, so startX and
                 ' index stay aligned.
@@ -202,7 +202,7 @@ Partial Friend Class Form53
     ''' </summary>
     Private Sub button16_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button16.Click
         Dim added As Boolean
-        Dim startBool As Boolean
+        Dim ButtonsHidden As Boolean
         Button16.Top = Button16.Top + 1
         Call Pause(0.04)
         Button16.Top = Button16.Top - 1
@@ -222,7 +222,7 @@ Partial Friend Class Form53
             If start Then
                 ' The buttons are hidden only once a non-"none" row after the anchor is read. On
                 ' the last page nothing follows, so the current buttons stay visible.
-                If startBool = False And Trim(LCase(SQLreader("ButtonName").ToString)) <> "none" Then
+                If ButtonsHidden = False And Trim(LCase(SQLreader("ButtonName").ToString)) <> "none" Then
                     Call HideSubMenuButton17()
                     Call HideSubMenuButton18()
                     Call HideSubMenuButton19()
@@ -231,7 +231,7 @@ Partial Friend Class Form53
                     Call HideSubMenuButton22()
                     Call HideSubMenuButton23()
                     Call HideSubMenuButton24()
-                    startBool = True
+                    ButtonsHidden = True
                 End If
                 If Trim(LCase(SQLreader("ButtonName").ToString)) = "none" Then
                 Else
