@@ -437,19 +437,15 @@ Partial Friend Class Form53
 		Timer1.Enabled = False
 		Button11.Top = Button11.Top + 1
 		Dim Destination As String
-		Dim msgstr As String
-		Dim titlestr As String
 		Dim Mycons As SQLiteConnection
 		Dim cmd As SQLiteCommand
 		Dim cmd1 As SQLiteCommand
 		Pause(0.04)
 		Button11.Top = Button11.Top - 1
-		msgstr = "Are you sure you want to move the customer(s)?"
-		titlestr = "Which table/area would you like to move the customer(s) to?"
 		' There is a single destination prompt; a blank answer is not asked again, unlike the
 		' custom-item prompts.
-		If msgboxYN(msgstr, "Yes", "No", False) = "vbYes" Then
-			Destination = inputbox1(titlestr, "")
+		If msgboxYN("Are you sure you want to move the customer(s)?", "Yes", "No", False) = "vbYes" Then
+			Destination = inputbox1("Which table/area would you like to move the customer(s) to?", "")
 			' Cancel shows the message, resets CnclChck, and skips both the update and
 			' Button5_Click.
 			If CnclChck = True Then

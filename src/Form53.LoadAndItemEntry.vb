@@ -665,17 +665,9 @@ Partial Friend Class Form53
                         k = k + 1
                     End If
                 Else
-                    Dim temp1 As String
-                    Dim temp2 As String
-                    Dim temp3 As Boolean
-
-                    temp1 = "Yes"
-                    temp2 = "No"
-                    temp3 = False
-
                     ' An unknown code offers to open Form2, with the typed code filled in, so the
                     ' item can be created in inventory.
-                    If msgboxYN(itemmessage, temp1, temp2, temp3) = "vbYes" Then
+                    If msgboxYN(itemmessage, "Yes", "No", False) = "vbYes" Then
 
                         With Form2
                             .Text1.Text = Text1.Text

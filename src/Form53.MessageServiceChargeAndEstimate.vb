@@ -17,10 +17,7 @@ Partial Class Form53
         Pause(0.04)
         Button34.Top = Button34.Top - 1
 
-        Dim msg, style As String
-        msg = "Please Input the Message for the Kitchen/Bar:"
-        style = ""
-        Dim Message As String = inputbox1(msg, style)
+        Dim Message As String = inputbox1("Please Input the Message for the Kitchen/Bar:", "")
         ' CnclChck is read as the cancel signal after inputbox1 returns and must be cleared here;
         ' if it stayed set, Button35's prompt loop would stop at once and treat the next entry as
         ' cancelled.
