@@ -201,7 +201,7 @@ Partial Friend Class Form53
 				' time part.
 				cmd1.Parameters.AddWithValue("@datesupplied", CDate(Today.ToShortDateString))
 				cmd1.Parameters.AddWithValue("@Class", "CUSTOM")
-				cmd1.Parameters.AddWithValue("@dtq", CBool(True))
+				cmd1.Parameters.AddWithValue("@dtq", True)
 				cmd1.Parameters.AddWithValue("@stock", 0)
 				cmd1.Parameters.AddWithValue("@lsa", 0)
 				cmd1.Parameters.AddWithValue("@lsan", 0)
@@ -227,9 +227,9 @@ Partial Friend Class Form53
 						cmd1.Parameters.AddWithValue("@tax", TaxPercent)
 						cmd1.Parameters.AddWithValue("@tax2", Tax2Percent)
 						cmd1.Parameters.AddWithValue("@Class", "CUSTOM")
-						cmd1.Parameters.AddWithValue("@KitchenPrinter", CBool(True))
-						cmd1.Parameters.AddWithValue("@BarPrinter", CBool(True))
-						cmd1.Parameters.AddWithValue("@ReceiptPrinter", CBool(True))
+						cmd1.Parameters.AddWithValue("@KitchenPrinter", True)
+						cmd1.Parameters.AddWithValue("@BarPrinter", True)
+						cmd1.Parameters.AddWithValue("@ReceiptPrinter", True)
 						cmd1.ExecuteNonQuery()
 						Exit Do
 					End If
@@ -239,9 +239,9 @@ Partial Friend Class Form53
 					cmd1.Parameters.AddWithValue("@Class", "CUSTOM")
 					cmd1.Parameters.AddWithValue("@tax", TaxPercent)
 					cmd1.Parameters.AddWithValue("@tax2", Tax2Percent)
-					cmd1.Parameters.AddWithValue("@KitchenPrinter", CBool(True))
-					cmd1.Parameters.AddWithValue("@BarPrinter", CBool(True))
-					cmd1.Parameters.AddWithValue("@ReceiptPrinter", CBool(True))
+					cmd1.Parameters.AddWithValue("@KitchenPrinter", True)
+					cmd1.Parameters.AddWithValue("@BarPrinter", True)
+					cmd1.Parameters.AddWithValue("@ReceiptPrinter", True)
 					cmd1.ExecuteNonQuery()
 				End If
 				' The reader is closed only after the update or insert, both of which ran on the
@@ -333,9 +333,9 @@ Partial Friend Class Form53
 							cmd1.Parameters.AddWithValue("@tax", TaxPercent)
 							cmd1.Parameters.AddWithValue("@tax2", Tax2Percent)
 							cmd1.Parameters.AddWithValue("@Class", "MODIFIER")
-							cmd1.Parameters.AddWithValue("@KitchenPrinter", CBool(True))
-							cmd1.Parameters.AddWithValue("@BarPrinter", CBool(True))
-							cmd1.Parameters.AddWithValue("@ReceiptPrinter", CBool(True))
+							cmd1.Parameters.AddWithValue("@KitchenPrinter", True)
+							cmd1.Parameters.AddWithValue("@BarPrinter", True)
+							cmd1.Parameters.AddWithValue("@ReceiptPrinter", True)
 							cmd1.ExecuteNonQuery()
 							Exit Do
 						End If
@@ -345,9 +345,9 @@ Partial Friend Class Form53
 						cmd1.Parameters.AddWithValue("@Class", "MODIFIER")
 						cmd1.Parameters.AddWithValue("@tax", TaxPercent)
 						cmd1.Parameters.AddWithValue("@tax2", Tax2Percent)
-						cmd1.Parameters.AddWithValue("@KitchenPrinter", CBool(True))
-						cmd1.Parameters.AddWithValue("@BarPrinter", CBool(True))
-						cmd1.Parameters.AddWithValue("@ReceiptPrinter", CBool(True))
+						cmd1.Parameters.AddWithValue("@KitchenPrinter", True)
+						cmd1.Parameters.AddWithValue("@BarPrinter", True)
+						cmd1.Parameters.AddWithValue("@ReceiptPrinter", True)
 						cmd1.ExecuteNonQuery()
 					End If
 					myread.Close()

@@ -675,7 +675,7 @@ Partial Friend Class Form53
 
                         Else
 
-                            inputbox1("Cancelled " + Trim(GetItemString(List4, j)) + " order, on " + CStr(Now()) + ", approved by " + CStr(EmpFN + " " + EmpLN) + ".", "TYPE REASON FOR CANCELLATION HERE...")
+                            inputbox1("Cancelled " + Trim(GetItemString(List4, j)) + " order, on " + CStr(Now()) + ", approved by " + EmpFN + " " + EmpLN + ".", "TYPE REASON FOR CANCELLATION HERE...")
                             Name1 = EmpFN + " " + EmpLN
                         End If
                         ' A blank reason is replaced by the placeholder text, so the log never

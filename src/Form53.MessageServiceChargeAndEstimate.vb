@@ -32,7 +32,7 @@ Partial Class Form53
                 SharePrinter.Printer.Print()
                 SharePrinter.Printer.Print("Waiter's copy")
                 ' Date and time are joined as text, so their format follows the current culture.
-                SharePrinter.Printer.Print(CStr(Today() & " " & TimeOfDay))
+                SharePrinter.Printer.Print(Today() & " " & TimeOfDay)
                 SharePrinter.Printer.Print("Table#: " & Trim(Text3.Text))
                 SharePrinter.Printer.Print("Waiter: " & Trim(Text4.Text))
                 SharePrinter.Printer.Print()
@@ -49,7 +49,7 @@ Partial Class Form53
                 KitchenPrintSet()
                 SharePrinter.Printer.Print()
                 SharePrinter.Printer.Print("Kitchen copy")
-                SharePrinter.Printer.Print(CStr(Today() & " " & TimeOfDay))
+                SharePrinter.Printer.Print(Today() & " " & TimeOfDay)
                 SharePrinter.Printer.Print("Table#: " & Trim(Text3.Text))
                 SharePrinter.Printer.Print("Waiter: " & Trim(Text4.Text))
                 SharePrinter.Printer.Print()
@@ -67,7 +67,7 @@ Partial Class Form53
                 BarPrintSet()
                 SharePrinter.Printer.Print()
                 SharePrinter.Printer.Print("Bar copy")
-                SharePrinter.Printer.Print(CStr(Today() & " " & TimeOfDay))
+                SharePrinter.Printer.Print(Today() & " " & TimeOfDay)
                 SharePrinter.Printer.Print("Table#: " & Trim(Text3.Text))
                 SharePrinter.Printer.Print("Waiter: " & Trim(Text4.Text))
                 SharePrinter.Printer.Print()
@@ -117,8 +117,8 @@ Partial Class Form53
             Item1 = Item2 & " " & CStr(Service1) & "%"
             ItemCategory = CStr(Service1) & "% " & Item2
             ItemP = servicecharge
-            string1 = CStr(0)
-            string2 = CStr(0)
+            string1 = "0"
+            string2 = "0"
 
             ' Each Open* call comes just before the SQL that joins TableString, because
             ' TableString is read at the moment the command text is built.
