@@ -12,8 +12,8 @@ Partial Friend Class Form53
 
     ''' <summary>
     ''' ClkImgCom1 replaces ImgCom1 for Pause(0.04) to show a press. AutoComplete is cleared before
-    ''' the synthetic Enter (Chr(13)), so Text1_KeyPress runs with it off. It is set back to True
-    ''' only when AutoCompleteSetting is True; otherwise it stays False after the click.
+    ''' the synthetic Enter (Keys.Return), so Text1_KeyPress runs with it off. It is set back to
+    ''' True only when AutoCompleteSetting is True; otherwise it stays False after the click.
     ''' </summary>
     Private Sub ImgCom1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgCom1.Click
         ImgCom1.Visible = False
@@ -23,7 +23,7 @@ Partial Friend Class Form53
         ClkImgCom1.Visible = False
         AutoComplete = False
         Text1.Text = LblCom1.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting = True Then
             AutoComplete = True
         End If
@@ -39,7 +39,7 @@ Partial Friend Class Form53
         ClkImgCom10.Visible = False
         AutoComplete = False
         Text1.Text = LblCom10.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting = True Then
             AutoComplete = True
         End If
@@ -55,7 +55,7 @@ Partial Friend Class Form53
         ClkImgCom11.Visible = False
         AutoComplete = False
         Text1.Text = LblCom11.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting = True Then
             AutoComplete = True
         End If
@@ -71,7 +71,7 @@ Partial Friend Class Form53
         ClkImgCom12.Visible = False
         AutoComplete = False
         Text1.Text = LblCom12.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting = True Then
             AutoComplete = True
         End If
@@ -87,7 +87,7 @@ Partial Friend Class Form53
         ClkImgCom13.Visible = False
         AutoComplete = False
         Text1.Text = LblCom13.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting = True Then
             AutoComplete = True
         End If
@@ -103,7 +103,7 @@ Partial Friend Class Form53
         ClkImgCom14.Visible = False
         AutoComplete = False
         Text1.Text = LblCom14.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting = True Then
             AutoComplete = True
         End If
@@ -273,7 +273,7 @@ Partial Friend Class Form53
         ClkImgCom17.Visible = False
         AutoComplete = False
         Text1.Text = LblCom17.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting = True Then
             AutoComplete = True
         End If
@@ -290,7 +290,7 @@ Partial Friend Class Form53
         ClkImgCom18.Visible = False
         AutoComplete = False
         Text1.Text = LblCom18.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting = True Then
             AutoComplete = True
         End If

@@ -735,7 +735,7 @@ Partial Friend Class Form53
         Dim keyascii As Short = Asc(eventArgs.KeyChar)
         eventArgs.KeyChar = Chr(keyascii)
         If (Trim(Text1.Text) <> "") And IsNumeric((Text7.Text)) AndAlso (keyascii = System.Windows.Forms.Keys.Enter And (Trim(Text1.Text) <> "")) Then
-            Call Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(13)))
+            Call Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         End If
 
     End Sub

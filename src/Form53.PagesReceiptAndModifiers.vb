@@ -369,7 +369,7 @@ Partial Friend Class Form53
 
     ''' <summary>
     ''' Each modifier and quick-item handler submits its caption as if it were typed. The text goes
-    ''' into Text1, and Text1_KeyPress receives a Chr(13) Enter. AutoComplete is forced off for that
+    ''' into Text1, and Text1_KeyPress receives an Enter key. AutoComplete is forced off for that
     ''' call and turned back on only when AutoCompleteSetting is set, so otherwise it ends False.
     ''' </summary>
     Private Sub Button6_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles Button6.Click
@@ -378,7 +378,7 @@ Partial Friend Class Form53
         Button6.Top = Button6.Top - 1
         AutoComplete = False
         Text1.Text = Button6.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting Then AutoComplete = True
     End Sub
 
@@ -391,7 +391,7 @@ Partial Friend Class Form53
         Button7.Top = Button7.Top - 1
         AutoComplete = False
         Text1.Text = Button7.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting Then AutoComplete = True
     End Sub
 
@@ -401,7 +401,7 @@ Partial Friend Class Form53
         Button8.Top = Button8.Top - 1
         AutoComplete = False
         Text1.Text = Button8.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting Then AutoComplete = True
     End Sub
 
@@ -417,7 +417,7 @@ Partial Friend Class Form53
         ClkImgCom8.Visible = False
         AutoComplete = False
         Text1.Text = LblCom8.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting Then AutoComplete = True
     End Sub
 
@@ -427,7 +427,7 @@ Partial Friend Class Form53
         Button27.Top = Button27.Top - 1
         AutoComplete = False
         Text1.Text = Button27.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting Then AutoComplete = True
     End Sub
 
@@ -437,7 +437,7 @@ Partial Friend Class Form53
         Button26.Top = Button26.Top - 1
         AutoComplete = False
         Text1.Text = Button26.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting Then AutoComplete = True
     End Sub
 
@@ -447,7 +447,7 @@ Partial Friend Class Form53
         Button14.Top = Button14.Top - 1
         AutoComplete = False
         Text1.Text = Button14.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting Then AutoComplete = True
     End Sub
 
@@ -457,7 +457,7 @@ Partial Friend Class Form53
         Button25.Top = Button25.Top - 1
         AutoComplete = False
         Text1.Text = Button25.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting Then AutoComplete = True
     End Sub
 
@@ -467,7 +467,7 @@ Partial Friend Class Form53
         Button13.Top = Button13.Top - 1
         AutoComplete = False
         Text1.Text = Button13.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting Then AutoComplete = True
     End Sub
 
@@ -482,7 +482,7 @@ Partial Friend Class Form53
         ClkImgCom16.Visible = False
         AutoComplete = False
         Text1.Text = LblCom16.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting Then AutoComplete = True
     End Sub
 
@@ -494,7 +494,7 @@ Partial Friend Class Form53
         ClkImgCom15.Visible = False
         AutoComplete = False
         Text1.Text = LblCom15.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting Then AutoComplete = True
     End Sub
 
@@ -506,7 +506,7 @@ Partial Friend Class Form53
         ClkImgCom9.Visible = False
         AutoComplete = False
         Text1.Text = LblCom9.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting Then AutoComplete = True
     End Sub
 
