@@ -304,7 +304,7 @@ Partial Friend Class Form53
                 ' are not entered as items. The amount passed on starts at character 16 with
                 ' length Len − 16: for "Service Charge 12.5%" (20 characters) that is Mid(…, 16,
                 ' 4), giving "12.5".
-                If Microsoft.VisualBasic.Left((Trim(LCase(GetItemString(List4, i)))), 14) = "service charge" Then
+                If Microsoft.VisualBasic.Left(Trim(LCase(GetItemString(List4, i))), 14) = "service charge" Then
 
                     Form1.ForcedServiceCharge(Mid(Trim(LCase(GetItemString(List4, i))), 16, Len(Trim(GetItemString(List4, i))) - 16))
                 Else

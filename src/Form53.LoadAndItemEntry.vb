@@ -249,7 +249,7 @@ Partial Friend Class Form53
         While ds2.Read
             CompressedReceipt = ds2("CompressReceipt")
 
-            WaiterCopy = ((ds2("WaiterCopy")))
+            WaiterCopy = ds2("WaiterCopy")
 
             Exit While
         End While
@@ -711,9 +711,9 @@ Partial Friend Class Form53
 
         While ds2.Read
 
-            If (ds2("tablename").ToString) = Trim((Text3.Text)) Then
+            If (ds2("tablename").ToString) = Trim(Text3.Text) Then
 
-                Text4.Text = ((ds2("waiter")).ToString)
+                Text4.Text = ds2("waiter").ToString
 
                 Exit While
             End If
@@ -734,7 +734,7 @@ Partial Friend Class Form53
     Private Sub Text7_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Text7.KeyPress
         Dim keyascii As Short = Asc(eventArgs.KeyChar)
         eventArgs.KeyChar = Chr(keyascii)
-        If (Trim(Text1.Text) <> "") And IsNumeric((Text7.Text)) AndAlso (keyascii = System.Windows.Forms.Keys.Enter And (Trim(Text1.Text) <> "")) Then
+        If (Trim(Text1.Text) <> "") And IsNumeric(Text7.Text) AndAlso (keyascii = System.Windows.Forms.Keys.Enter And (Trim(Text1.Text) <> "")) Then
             Call Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         End If
 
@@ -776,12 +776,12 @@ Partial Friend Class Form53
         While ds2.Read
 
             ' Rows whose modifier is "none", in any case, are skipped.
-            If Trim((LCase(ds2("modifier").ToString))) <> "none" Then
+            If Trim(LCase(ds2("modifier").ToString)) <> "none" Then
 
                 ' Clicked becomes True for every modifier added, whatever AddModifierButton
                 ' returns. A True result also ends the loop, so no further modifiers are added
                 ' after it.
-                If AddModifierButton(Trim((ds2("modifier").ToString))) Then
+                If AddModifierButton(Trim(ds2("modifier").ToString)) Then
                     Clicked = True
                     Exit While
                 Else
