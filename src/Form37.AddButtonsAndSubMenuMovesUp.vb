@@ -3,7 +3,7 @@ Partial Friend Class Form37
 
     ''' <summary>
     ''' Name of the sub-menu the form is working on. Button5_Click stores it as the SubMenu of each
-    ''' new quick button, RefreshQuickButtnosOnly matches it against the captions of Button17 to
+    ''' new quick button, RefreshQuickButtonsOnly matches it against the captions of Button17 to
     ''' Button24, and Button6_Click replaces it with the name of a newly created sub-menu.
     ''' Button5_Click refuses to insert anything while it is blank after trimming.
     ''' </summary>
@@ -28,7 +28,7 @@ Partial Friend Class Form37
     Friend WithEvents PictureBox33 As System.Windows.Forms.PictureBox
     ''' <summary>
     ''' Button17 to Button24 show sub-menu names. Their Text is the key that the PictureBox handlers
-    ''' look up and that RefreshQuickButtnosOnly compares with MainSubMenu.
+    ''' look up and that RefreshQuickButtonsOnly compares with MainSubMenu.
     ''' </summary>
     Friend WithEvents Button21 As System.Windows.Forms.Button
     Friend WithEvents Button22 As System.Windows.Forms.Button
@@ -47,7 +47,7 @@ Partial Friend Class Form37
         ' Moving the control down one pixel and back, with the Pause call between the two moves,
         ' gives a pressed look. The same three lines start every click handler in this form.
         Button5.Top = Button5.Top + 1
-        Pause((0.04))
+        Pause(0.04)
         Button5.Top = Button5.Top - 1
 
         ' Checks run in a fixed order: a sub-menu must be selected, then the picture value is
@@ -95,7 +95,7 @@ Partial Friend Class Form37
                     SQLconnect.Close()
                     ' Reloads the visible quick buttons by replaying the click of whichever
                     ' sub-menu button carries the current MainSubMenu.
-                    RefreshQuickButtnosOnly()
+                    RefreshQuickButtonsOnly()
                     MsgBox("The button was added successfully.", MsgBoxStyle.Information, "Success")
                 Else
                     SQLconnect.Close()
@@ -115,7 +115,7 @@ Partial Friend Class Form37
     ''' calls that button's click handler directly, as if it had been clicked. When no caption
     ''' matches, for example when the sub-menu is not among the eight shown, nothing is refreshed.
     ''' </summary>
-    Private Sub RefreshQuickButtnosOnly()
+    Private Sub RefreshQuickButtonsOnly()
         If MainSubMenu = Button17.Text Then
             button17_Click(Button17, New System.EventArgs)
         ElseIf MainSubMenu = Button18.Text Then
@@ -214,11 +214,10 @@ Partial Friend Class Form37
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Button6.Top = Button6.Top + 1
-        Pause((0.04))
+        Pause(0.04)
         Button6.Top = Button6.Top - 1
         ' msgboxYN returns a string, and only the exact value "vbYes" continues.
-        Dim r As String = "Would you like to create a new sub-menu?"
-        Dim ANS = msgboxYN(r, "Yes", "No", False)
+        Dim ANS = msgboxYN("Would you like to create a new sub-menu?", "Yes", "No", False)
         If ANS = "vbYes" Then
             ' Clearing MainSubMenu first makes the loop run at least once. The prompt repeats
             ' until inputbox1 returns text that is not blank after trimming.
@@ -273,7 +272,7 @@ Partial Friend Class Form37
     ''' </summary>
     Private Sub PictureBox33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox33.Click
         PictureBox33.Top = PictureBox33.Top + 1
-        Pause((0.04))
+        Pause(0.04)
         PictureBox33.Top = PictureBox33.Top - 1
         Dim ButtonName As String
         ButtonName = Button17.Text
@@ -285,10 +284,10 @@ Partial Friend Class Form37
         Dim command As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", SQLconnect)
         command.Parameters.AddWithValue("@ButtonName", Trim(ButtonName))
         SQLconnect.Open()
-        Dim rader As SQLite.SQLiteDataReader
-        rader = command.ExecuteReader()
-        Do While rader.Read()
-            ButtonOrderDB = rader("ButtonOrder")
+        Dim reader As SQLite.SQLiteDataReader
+        reader = command.ExecuteReader()
+        Do While reader.Read()
+            ButtonOrderDB = reader("ButtonOrder")
             Exit Do
         Loop
         ' ButtonOrderDB stays 0 when no row matches and is 1 for the first sub-menu, so in both
@@ -312,7 +311,7 @@ Partial Friend Class Form37
             SQLcommand.Parameters.AddWithValue("@TempButtonOrder", 0)
             SQLcommand.ExecuteNonQuery()
         End If
-        rader.Close()
+        reader.Close()
         SQLconnect.Close()
         ' Redraws the sub-menu buttons so the new order is visible. The caption of Button17 may
         ' now show a different sub-menu.
@@ -324,7 +323,7 @@ Partial Friend Class Form37
     ''' </summary>
     Private Sub PictureBox37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox37.Click
         PictureBox37.Top = PictureBox37.Top + 1
-        Pause((0.04))
+        Pause(0.04)
         PictureBox37.Top = PictureBox37.Top - 1
         Dim ButtonName As String
         ButtonName = Button18.Text
@@ -334,10 +333,10 @@ Partial Friend Class Form37
         Dim command As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", SQLconnect)
         command.Parameters.AddWithValue("@ButtonName", Trim(ButtonName))
         SQLconnect.Open()
-        Dim rader As SQLite.SQLiteDataReader
-        rader = command.ExecuteReader()
-        Do While rader.Read()
-            ButtonOrderDB = rader("ButtonOrder")
+        Dim reader As SQLite.SQLiteDataReader
+        reader = command.ExecuteReader()
+        Do While reader.Read()
+            ButtonOrderDB = reader("ButtonOrder")
             Exit Do
         Loop
         ' A missing row or order 1 leaves the table as it is. Otherwise the same park-at-0 swap of
@@ -356,7 +355,7 @@ Partial Friend Class Form37
             SQLcommand.Parameters.AddWithValue("@TempButtonOrder", 0)
             SQLcommand.ExecuteNonQuery()
         End If
-        rader.Close()
+        reader.Close()
         SQLconnect.Close()
         ' The button captions change after the redraw, so a second click acts on whatever Button18
         ' now shows.
@@ -368,7 +367,7 @@ Partial Friend Class Form37
     ''' </summary>
     Private Sub PictureBox41_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox41.Click
         PictureBox41.Top = PictureBox41.Top + 1
-        Pause((0.04))
+        Pause(0.04)
         PictureBox41.Top = PictureBox41.Top - 1
         Dim ButtonName As String
         ButtonName = Button19.Text
@@ -378,10 +377,10 @@ Partial Friend Class Form37
         Dim command As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", SQLconnect)
         command.Parameters.AddWithValue("@ButtonName", Trim(ButtonName))
         SQLconnect.Open()
-        Dim rader As SQLite.SQLiteDataReader
-        rader = command.ExecuteReader()
-        Do While rader.Read()
-            ButtonOrderDB = rader("ButtonOrder")
+        Dim reader As SQLite.SQLiteDataReader
+        reader = command.ExecuteReader()
+        Do While reader.Read()
+            ButtonOrderDB = reader("ButtonOrder")
             Exit Do
         Loop
         ' The first-row read and the 0 sentinel here behave exactly as in PictureBox33_Click.
@@ -399,7 +398,7 @@ Partial Friend Class Form37
             SQLcommand.Parameters.AddWithValue("@TempButtonOrder", 0)
             SQLcommand.ExecuteNonQuery()
         End If
-        rader.Close()
+        reader.Close()
         SQLconnect.Close()
         RefreshSubMenuButtons()
     End Sub
@@ -409,7 +408,7 @@ Partial Friend Class Form37
     ''' </summary>
     Private Sub PictureBox45_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox45.Click
         PictureBox45.Top = PictureBox45.Top + 1
-        Pause((0.04))
+        Pause(0.04)
         PictureBox45.Top = PictureBox45.Top - 1
         Dim ButtonName As String
         ButtonName = Button20.Text
@@ -419,10 +418,10 @@ Partial Friend Class Form37
         Dim command As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", SQLconnect)
         command.Parameters.AddWithValue("@ButtonName", Trim(ButtonName))
         SQLconnect.Open()
-        Dim rader As SQLite.SQLiteDataReader
-        rader = command.ExecuteReader()
-        Do While rader.Read()
-            ButtonOrderDB = rader("ButtonOrder")
+        Dim reader As SQLite.SQLiteDataReader
+        reader = command.ExecuteReader()
+        Do While reader.Read()
+            ButtonOrderDB = reader("ButtonOrder")
             Exit Do
         Loop
         ' With order 5, for example, this swaps the rows at 5 and 4.
@@ -440,7 +439,7 @@ Partial Friend Class Form37
             SQLcommand.Parameters.AddWithValue("@TempButtonOrder", 0)
             SQLcommand.ExecuteNonQuery()
         End If
-        rader.Close()
+        reader.Close()
         SQLconnect.Close()
         RefreshSubMenuButtons()
     End Sub
@@ -450,7 +449,7 @@ Partial Friend Class Form37
     ''' </summary>
     Private Sub PictureBox49_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox49.Click
         PictureBox49.Top = PictureBox49.Top + 1
-        Pause((0.04))
+        Pause(0.04)
         PictureBox49.Top = PictureBox49.Top - 1
         Dim ButtonName As String
         ButtonName = Button21.Text
@@ -460,10 +459,10 @@ Partial Friend Class Form37
         Dim command As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", SQLconnect)
         command.Parameters.AddWithValue("@ButtonName", Trim(ButtonName))
         SQLconnect.Open()
-        Dim rader As SQLite.SQLiteDataReader
-        rader = command.ExecuteReader()
-        Do While rader.Read()
-            ButtonOrderDB = rader("ButtonOrder")
+        Dim reader As SQLite.SQLiteDataReader
+        reader = command.ExecuteReader()
+        Do While reader.Read()
+            ButtonOrderDB = reader("ButtonOrder")
             Exit Do
         Loop
         ' Any rows already at ButtonOrder 0 would be moved along with the parked row in the last
@@ -482,7 +481,7 @@ Partial Friend Class Form37
             SQLcommand.Parameters.AddWithValue("@TempButtonOrder", 0)
             SQLcommand.ExecuteNonQuery()
         End If
-        rader.Close()
+        reader.Close()
         SQLconnect.Close()
         RefreshSubMenuButtons()
     End Sub
@@ -492,7 +491,7 @@ Partial Friend Class Form37
     ''' </summary>
     Private Sub PictureBox53_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox53.Click
         PictureBox53.Top = PictureBox53.Top + 1
-        Pause((0.04))
+        Pause(0.04)
         PictureBox53.Top = PictureBox53.Top - 1
         Dim ButtonName As String
         ButtonName = Button22.Text
@@ -502,10 +501,10 @@ Partial Friend Class Form37
         Dim command As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", SQLconnect)
         command.Parameters.AddWithValue("@ButtonName", Trim(ButtonName))
         SQLconnect.Open()
-        Dim rader As SQLite.SQLiteDataReader
-        rader = command.ExecuteReader()
-        Do While rader.Read()
-            ButtonOrderDB = rader("ButtonOrder")
+        Dim reader As SQLite.SQLiteDataReader
+        reader = command.ExecuteReader()
+        Do While reader.Read()
+            ButtonOrderDB = reader("ButtonOrder")
             Exit Do
         Loop
         ' Changes happen only when the looked-up order is greater than 1.
@@ -523,7 +522,7 @@ Partial Friend Class Form37
             SQLcommand.Parameters.AddWithValue("@TempButtonOrder", 0)
             SQLcommand.ExecuteNonQuery()
         End If
-        rader.Close()
+        reader.Close()
         SQLconnect.Close()
         RefreshSubMenuButtons()
     End Sub
@@ -533,7 +532,7 @@ Partial Friend Class Form37
     ''' </summary>
     Private Sub PictureBox57_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox57.Click
         PictureBox57.Top = PictureBox57.Top + 1
-        Pause((0.04))
+        Pause(0.04)
         PictureBox57.Top = PictureBox57.Top - 1
         Dim ButtonName As String
         ButtonName = Button23.Text
@@ -543,10 +542,10 @@ Partial Friend Class Form37
         Dim command As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", SQLconnect)
         command.Parameters.AddWithValue("@ButtonName", Trim(ButtonName))
         SQLconnect.Open()
-        Dim rader As SQLite.SQLiteDataReader
-        rader = command.ExecuteReader()
-        Do While rader.Read()
-            ButtonOrderDB = rader("ButtonOrder")
+        Dim reader As SQLite.SQLiteDataReader
+        reader = command.ExecuteReader()
+        Do While reader.Read()
+            ButtonOrderDB = reader("ButtonOrder")
             Exit Do
         Loop
         ' The swap reuses the table-wide order numbers assigned at creation as count plus one.
@@ -564,7 +563,7 @@ Partial Friend Class Form37
             SQLcommand.Parameters.AddWithValue("@TempButtonOrder", 0)
             SQLcommand.ExecuteNonQuery()
         End If
-        rader.Close()
+        reader.Close()
         SQLconnect.Close()
         RefreshSubMenuButtons()
     End Sub
@@ -574,7 +573,7 @@ Partial Friend Class Form37
     ''' </summary>
     Private Sub PictureBox61_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox61.Click
         PictureBox61.Top = PictureBox61.Top + 1
-        Pause((0.04))
+        Pause(0.04)
         PictureBox61.Top = PictureBox61.Top - 1
         Dim ButtonName As String
         ButtonName = Button24.Text
@@ -584,10 +583,10 @@ Partial Friend Class Form37
         Dim command As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE ButtonName=@ButtonName", SQLconnect)
         command.Parameters.AddWithValue("@ButtonName", Trim(ButtonName))
         SQLconnect.Open()
-        Dim rader As SQLite.SQLiteDataReader
-        rader = command.ExecuteReader()
-        Do While rader.Read()
-            ButtonOrderDB = rader("ButtonOrder")
+        Dim reader As SQLite.SQLiteDataReader
+        reader = command.ExecuteReader()
+        Do While reader.Read()
+            ButtonOrderDB = reader("ButtonOrder")
             Exit Do
         Loop
         ' Moving order 8, for example, parks it at 0, shifts 7 to 8, then sets the parked row to
@@ -606,7 +605,7 @@ Partial Friend Class Form37
             SQLcommand.Parameters.AddWithValue("@TempButtonOrder", 0)
             SQLcommand.ExecuteNonQuery()
         End If
-        rader.Close()
+        reader.Close()
         SQLconnect.Close()
         ' The redraw reflects the swap, so Button24 may now show the sub-menu that was one place
         ' earlier.

@@ -17,10 +17,7 @@ Partial Class Form53
         Pause(0.04)
         Button34.Top = Button34.Top - 1
 
-        Dim msg, style As String
-        msg = "Please Input the Message for the Kitchen/Bar:"
-        style = ""
-        Dim Message As String = inputbox1(msg, style)
+        Dim Message As String = inputbox1("Please Input the Message for the Kitchen/Bar:", "")
         ' CnclChck is read as the cancel signal after inputbox1 returns and must be cleared here;
         ' if it stayed set, Button35's prompt loop would stop at once and treat the next entry as
         ' cancelled.
@@ -35,7 +32,7 @@ Partial Class Form53
                 SharePrinter.Printer.Print()
                 SharePrinter.Printer.Print("Waiter's copy")
                 ' Date and time are joined as text, so their format follows the current culture.
-                SharePrinter.Printer.Print(CStr(Today() & " " & TimeOfDay))
+                SharePrinter.Printer.Print(Today() & " " & TimeOfDay)
                 SharePrinter.Printer.Print("Table#: " & Trim(Text3.Text))
                 SharePrinter.Printer.Print("Waiter: " & Trim(Text4.Text))
                 SharePrinter.Printer.Print()
@@ -52,7 +49,7 @@ Partial Class Form53
                 KitchenPrintSet()
                 SharePrinter.Printer.Print()
                 SharePrinter.Printer.Print("Kitchen copy")
-                SharePrinter.Printer.Print(CStr(Today() & " " & TimeOfDay))
+                SharePrinter.Printer.Print(Today() & " " & TimeOfDay)
                 SharePrinter.Printer.Print("Table#: " & Trim(Text3.Text))
                 SharePrinter.Printer.Print("Waiter: " & Trim(Text4.Text))
                 SharePrinter.Printer.Print()
@@ -70,7 +67,7 @@ Partial Class Form53
                 BarPrintSet()
                 SharePrinter.Printer.Print()
                 SharePrinter.Printer.Print("Bar copy")
-                SharePrinter.Printer.Print(CStr(Today() & " " & TimeOfDay))
+                SharePrinter.Printer.Print(Today() & " " & TimeOfDay)
                 SharePrinter.Printer.Print("Table#: " & Trim(Text3.Text))
                 SharePrinter.Printer.Print("Waiter: " & Trim(Text4.Text))
                 SharePrinter.Printer.Print()
@@ -120,8 +117,8 @@ Partial Class Form53
             Item1 = Item2 & " " & CStr(Service1) & "%"
             ItemCategory = CStr(Service1) & "% " & Item2
             ItemP = servicecharge
-            string1 = CStr(0)
-            string2 = CStr(0)
+            string1 = "0"
+            string2 = "0"
 
             ' Each Open* call comes just before the SQL that joins TableString, because
             ' TableString is read at the moment the command text is built.

@@ -12,8 +12,8 @@ Partial Friend Class Form53
 
     ''' <summary>
     ''' ClkImgCom1 replaces ImgCom1 for Pause(0.04) to show a press. AutoComplete is cleared before
-    ''' the synthetic Enter (Chr(13)), so Text1_KeyPress runs with it off. It is set back to True
-    ''' only when AutoCompleteSetting is True; otherwise it stays False after the click.
+    ''' the synthetic Enter (Keys.Return), so Text1_KeyPress runs with it off. It is set back to
+    ''' True only when AutoCompleteSetting is True; otherwise it stays False after the click.
     ''' </summary>
     Private Sub ImgCom1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgCom1.Click
         ImgCom1.Visible = False
@@ -23,7 +23,7 @@ Partial Friend Class Form53
         ClkImgCom1.Visible = False
         AutoComplete = False
         Text1.Text = LblCom1.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting = True Then
             AutoComplete = True
         End If
@@ -39,7 +39,7 @@ Partial Friend Class Form53
         ClkImgCom10.Visible = False
         AutoComplete = False
         Text1.Text = LblCom10.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting = True Then
             AutoComplete = True
         End If
@@ -55,7 +55,7 @@ Partial Friend Class Form53
         ClkImgCom11.Visible = False
         AutoComplete = False
         Text1.Text = LblCom11.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting = True Then
             AutoComplete = True
         End If
@@ -71,7 +71,7 @@ Partial Friend Class Form53
         ClkImgCom12.Visible = False
         AutoComplete = False
         Text1.Text = LblCom12.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting = True Then
             AutoComplete = True
         End If
@@ -87,7 +87,7 @@ Partial Friend Class Form53
         ClkImgCom13.Visible = False
         AutoComplete = False
         Text1.Text = LblCom13.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting = True Then
             AutoComplete = True
         End If
@@ -103,7 +103,7 @@ Partial Friend Class Form53
         ClkImgCom14.Visible = False
         AutoComplete = False
         Text1.Text = LblCom14.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting = True Then
             AutoComplete = True
         End If
@@ -116,7 +116,7 @@ Partial Friend Class Form53
     ''' </summary>
     Private Sub button15_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button15.Click
         Dim added As Boolean
-        Dim startBool As Boolean
+        Dim ButtonsHidden As Boolean
         ' The button drops one pixel for Pause(0.04) to look pressed, then returns.
         Button15.Top = Button15.Top + 1
         Call Pause(0.04)
@@ -128,16 +128,16 @@ Partial Friend Class Form53
         Dim SQLcommand As New SQLiteCommand("SELECT * FROM " & TableString & " ORDER BY ButtonOrder,ButtonName", SQLconnection)
         Dim SQLreader As SQLiteDataReader = Nothing
         Dim index, startX As Integer
-        Dim startI As Boolean
+        Dim FoundStart As Boolean
         Try
         SQLconnection.Open()
         SQLreader = SQLcommand.ExecuteReader()
         While SQLreader.Read()
             If Not Trim(LCase(SQLreader("ButtonName").ToString)) = "none" Then index = index + 1
             ' Both sides are trimmed before comparing. A match at position 8 or lower leaves
-            ' startI False, so on the first page nothing is hidden or redrawn.
+            ' FoundStart False, so on the first page nothing is hidden or redrawn.
             If Trim(Button17.Text) = Trim(SQLreader("ButtonName").ToString) And index > 8 Then
-                startI = True
+                FoundStart = True
                 startX = index - 8
                 ' index is reset so that the second reader counts from 1 again, matching the
                 ' positions used to compute startX.
@@ -146,14 +146,14 @@ Partial Friend Class Form53
             End If
         End While
         SQLreader.Close()
-        If startI Then
+        If FoundStart Then
             ' Re-running the command restarts from the first row, because the first reader was
             ' closed mid-scan.
             SQLreader = SQLcommand.ExecuteReader()
             While SQLreader.Read()
                 If Not Trim(LCase(SQLreader("ButtonName").ToString)) = "none" Then index = index + 1
                 ' The buttons are hidden on the first row read, before any rows are added.
-                If startBool = False Then
+                If ButtonsHidden = False Then
                     Call HideSubMenuButton17()
                     Call HideSubMenuButton18()
                     Call HideSubMenuButton19()
@@ -162,7 +162,7 @@ Partial Friend Class Form53
                     Call HideSubMenuButton22()
                     Call HideSubMenuButton23()
                     Call HideSubMenuButton24()
-                    startBool = True
+                    ButtonsHidden = True
                 End If
                 ' A "none" row is skipped and not counted in index, so startX and
                 ' index stay aligned.
@@ -202,7 +202,7 @@ Partial Friend Class Form53
     ''' </summary>
     Private Sub button16_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button16.Click
         Dim added As Boolean
-        Dim startBool As Boolean
+        Dim ButtonsHidden As Boolean
         Button16.Top = Button16.Top + 1
         Call Pause(0.04)
         Button16.Top = Button16.Top - 1
@@ -222,7 +222,7 @@ Partial Friend Class Form53
             If start Then
                 ' The buttons are hidden only once a non-"none" row after the anchor is read. On
                 ' the last page nothing follows, so the current buttons stay visible.
-                If startBool = False And Trim(LCase(SQLreader("ButtonName").ToString)) <> "none" Then
+                If ButtonsHidden = False And Trim(LCase(SQLreader("ButtonName").ToString)) <> "none" Then
                     Call HideSubMenuButton17()
                     Call HideSubMenuButton18()
                     Call HideSubMenuButton19()
@@ -231,7 +231,7 @@ Partial Friend Class Form53
                     Call HideSubMenuButton22()
                     Call HideSubMenuButton23()
                     Call HideSubMenuButton24()
-                    startBool = True
+                    ButtonsHidden = True
                 End If
                 If Trim(LCase(SQLreader("ButtonName").ToString)) = "none" Then
                 Else
@@ -273,7 +273,7 @@ Partial Friend Class Form53
         ClkImgCom17.Visible = False
         AutoComplete = False
         Text1.Text = LblCom17.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting = True Then
             AutoComplete = True
         End If
@@ -290,7 +290,7 @@ Partial Friend Class Form53
         ClkImgCom18.Visible = False
         AutoComplete = False
         Text1.Text = LblCom18.Text
-        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Text1_KeyPress(Text1, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
         If AutoCompleteSetting = True Then
             AutoComplete = True
         End If

@@ -50,16 +50,16 @@ Partial Friend Class Form37
         ' The bound name is trimmed, so a label padded with spaces still matches the stored
         ' ButtonName exactly. The table name is concatenated into the SQL rather than bound, so
         ' TableString must hold a usable table name.
-        Dim MinCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
-        MinCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        MinCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
+        Dim LookupCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
+        LookupCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+        LookupCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
         cn.Open()
-        Dim MinReader As SQLite.SQLiteDataReader = MinCmd.ExecuteReader
+        Dim LookupReader As SQLite.SQLiteDataReader = LookupCmd.ExecuteReader
         Dim ButtonOrderValue As Integer
         ' Only the first matching row is read. Any further rows with the same name and submenu are
         ' ignored, and if none match, ButtonOrderValue keeps the Integer default of 0.
-        While (MinReader.Read())
-            ButtonOrderValue = MinReader("ButtonOrder")
+        While (LookupReader.Read())
+            ButtonOrderValue = LookupReader("ButtonOrder")
             Exit While
         End While
 
@@ -69,16 +69,16 @@ Partial Friend Class Form37
             Dim PreviousButtonOrderValue As String
             ' MAX over the orders below the current one picks the immediate predecessor even
             ' across gaps. With orders 1, 3 and 5 and the button at 5, the result is 3.
-            Dim NextCmd As New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", cn)
-            NextCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-            NextCmd.Parameters.AddWithValue("@ButtonOrder", ButtonOrderValue)
+            Dim PreviousCmd As New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", cn)
+            PreviousCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+            PreviousCmd.Parameters.AddWithValue("@ButtonOrder", ButtonOrderValue)
             ' MAX over no rows yields NULL rather than an empty result, so NULL is mapped to 0 to
             ' mean no predecessor. When it is not NULL, the query runs a second time to fetch the
             ' value.
-            If IsDBNull(NextCmd.ExecuteScalar) = True Then
+            If IsDBNull(PreviousCmd.ExecuteScalar) = True Then
                 PreviousButtonOrderValue = 0
             Else
-                PreviousButtonOrderValue = NextCmd.ExecuteScalar
+                PreviousButtonOrderValue = PreviousCmd.ExecuteScalar
             End If
             ' Zero is the no-predecessor marker here and the parking value in the swap below, so
             ' real orders are expected to start above 0.
@@ -108,7 +108,7 @@ Partial Friend Class Form37
 
         ' The reader from the name lookup stays open through the updates and is closed only here,
         ' just before the connection.
-        MinReader.Close()
+        LookupReader.Close()
         cn.Close()
         ' Runs after cn.Close, once all three swap updates have executed.
         RefreshQuickButtons()
@@ -128,14 +128,14 @@ Partial Friend Class Form37
         OpenQuickButtons()
         Dim cn As New SQLite.SQLiteConnection(SQLConnectionString)
 
-        Dim MinCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
-        MinCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        MinCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
+        Dim LookupCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
+        LookupCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+        LookupCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
         cn.Open()
-        Dim MinReader As SQLite.SQLiteDataReader = MinCmd.ExecuteReader
+        Dim LookupReader As SQLite.SQLiteDataReader = LookupCmd.ExecuteReader
         Dim ButtonOrderValue As Integer
-        While (MinReader.Read())
-            ButtonOrderValue = MinReader("ButtonOrder")
+        While (LookupReader.Read())
+            ButtonOrderValue = LookupReader("ButtonOrder")
             Exit While
         End While
 
@@ -145,13 +145,13 @@ Partial Friend Class Form37
             ' Declared as String, so the scalar and the 0 are held as text, and the <> 0 test
             ' below relies on VB converting the text back to a number.
             Dim PreviousButtonOrderValue As String
-            Dim NextCmd As New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", cn)
-            NextCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-            NextCmd.Parameters.AddWithValue("@ButtonOrder", ButtonOrderValue)
-            If IsDBNull(NextCmd.ExecuteScalar) = True Then
+            Dim PreviousCmd As New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", cn)
+            PreviousCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+            PreviousCmd.Parameters.AddWithValue("@ButtonOrder", ButtonOrderValue)
+            If IsDBNull(PreviousCmd.ExecuteScalar) = True Then
                 PreviousButtonOrderValue = 0
             Else
-                PreviousButtonOrderValue = NextCmd.ExecuteScalar
+                PreviousButtonOrderValue = PreviousCmd.ExecuteScalar
             End If
             ' The swap happens only when a predecessor exists, so a click on the first button
             ' changes nothing in the table.
@@ -175,7 +175,7 @@ Partial Friend Class Form37
         End If
 
         ' The reader is closed before the connection it reads from.
-        MinReader.Close()
+        LookupReader.Close()
         cn.Close()
         RefreshQuickButtons()
 
@@ -193,16 +193,16 @@ Partial Friend Class Form37
         OpenQuickButtons()
         Dim cn As New SQLite.SQLiteConnection(SQLConnectionString)
 
-        Dim MinCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
-        MinCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        MinCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
+        Dim LookupCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
+        LookupCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+        LookupCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
         cn.Open()
         ' The reader holds the row located by submenu and name, and only its ButtonOrder column is
         ' used.
-        Dim MinReader As SQLite.SQLiteDataReader = MinCmd.ExecuteReader
+        Dim LookupReader As SQLite.SQLiteDataReader = LookupCmd.ExecuteReader
         Dim ButtonOrderValue As Integer
-        While (MinReader.Read())
-            ButtonOrderValue = MinReader("ButtonOrder")
+        While (LookupReader.Read())
+            ButtonOrderValue = LookupReader("ButtonOrder")
             Exit While
         End While
 
@@ -210,15 +210,15 @@ Partial Friend Class Form37
         ' the redraw without any update.
         If ButtonOrderValue > 1 Then
             Dim PreviousButtonOrderValue As String
-            Dim NextCmd As New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", cn)
-            NextCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-            NextCmd.Parameters.AddWithValue("@ButtonOrder", ButtonOrderValue)
+            Dim PreviousCmd As New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", cn)
+            PreviousCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+            PreviousCmd.Parameters.AddWithValue("@ButtonOrder", ButtonOrderValue)
             ' A NULL here means no smaller order exists in MainSubMenu, for example when the
             ' button's order is the lowest even though it is above 1.
-            If IsDBNull(NextCmd.ExecuteScalar) = True Then
+            If IsDBNull(PreviousCmd.ExecuteScalar) = True Then
                 PreviousButtonOrderValue = 0
             Else
-                PreviousButtonOrderValue = NextCmd.ExecuteScalar
+                PreviousButtonOrderValue = PreviousCmd.ExecuteScalar
             End If
             ' Example: with orders 2, 7 and 9 and this button at 7, the previous order is 2. After
             ' the swap this button holds 2 and the other holds 7.
@@ -242,7 +242,7 @@ Partial Friend Class Form37
         End If
 
         ' Closing order matches the other handlers: reader, then connection, then redraw.
-        MinReader.Close()
+        LookupReader.Close()
         cn.Close()
         RefreshQuickButtons()
 
@@ -260,14 +260,14 @@ Partial Friend Class Form37
         OpenQuickButtons()
         Dim cn As New SQLite.SQLiteConnection(SQLConnectionString)
 
-        Dim MinCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
-        MinCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        MinCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
+        Dim LookupCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
+        LookupCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+        LookupCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
         cn.Open()
-        Dim MinReader As SQLite.SQLiteDataReader = MinCmd.ExecuteReader
+        Dim LookupReader As SQLite.SQLiteDataReader = LookupCmd.ExecuteReader
         Dim ButtonOrderValue As Integer
-        While (MinReader.Read())
-            ButtonOrderValue = MinReader("ButtonOrder")
+        While (LookupReader.Read())
+            ButtonOrderValue = LookupReader("ButtonOrder")
             Exit While
         End While
 
@@ -275,13 +275,13 @@ Partial Friend Class Form37
         ' value.
         If ButtonOrderValue > 1 Then
             Dim PreviousButtonOrderValue As String
-            Dim NextCmd As New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", cn)
-            NextCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-            NextCmd.Parameters.AddWithValue("@ButtonOrder", ButtonOrderValue)
-            If IsDBNull(NextCmd.ExecuteScalar) = True Then
+            Dim PreviousCmd As New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", cn)
+            PreviousCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+            PreviousCmd.Parameters.AddWithValue("@ButtonOrder", ButtonOrderValue)
+            If IsDBNull(PreviousCmd.ExecuteScalar) = True Then
                 PreviousButtonOrderValue = 0
             Else
-                PreviousButtonOrderValue = NextCmd.ExecuteScalar
+                PreviousButtonOrderValue = PreviousCmd.ExecuteScalar
             End If
             ' The three updates run one after another on the same open connection, and their order
             ' is fixed: park, shift the neighbour, then unpark.
@@ -305,7 +305,7 @@ Partial Friend Class Form37
         End If
 
         ' Reached whether or not a swap happened, so the redraw always follows a click.
-        MinReader.Close()
+        LookupReader.Close()
         cn.Close()
         RefreshQuickButtons()
 
@@ -324,14 +324,14 @@ Partial Friend Class Form37
         OpenQuickButtons()
         Dim cn As New SQLite.SQLiteConnection(SQLConnectionString)
 
-        Dim MinCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
-        MinCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        MinCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
+        Dim LookupCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
+        LookupCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+        LookupCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
         cn.Open()
-        Dim MinReader As SQLite.SQLiteDataReader = MinCmd.ExecuteReader
+        Dim LookupReader As SQLite.SQLiteDataReader = LookupCmd.ExecuteReader
         Dim ButtonOrderValue As Integer
-        While (MinReader.Read())
-            ButtonOrderValue = MinReader("ButtonOrder")
+        While (LookupReader.Read())
+            ButtonOrderValue = LookupReader("ButtonOrder")
             Exit While
         End While
 
@@ -339,13 +339,13 @@ Partial Friend Class Form37
         ' a higher order, the MAX query yields NULL and the swap is skipped.
         If ButtonOrderValue > 1 Then
             Dim PreviousButtonOrderValue As String
-            Dim NextCmd As New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", cn)
-            NextCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-            NextCmd.Parameters.AddWithValue("@ButtonOrder", ButtonOrderValue)
-            If IsDBNull(NextCmd.ExecuteScalar) = True Then
+            Dim PreviousCmd As New SQLite.SQLiteCommand("SELECT MAX(ButtonOrder) FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonOrder < @ButtonOrder", cn)
+            PreviousCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+            PreviousCmd.Parameters.AddWithValue("@ButtonOrder", ButtonOrderValue)
+            If IsDBNull(PreviousCmd.ExecuteScalar) = True Then
                 PreviousButtonOrderValue = 0
             Else
-                PreviousButtonOrderValue = NextCmd.ExecuteScalar
+                PreviousButtonOrderValue = PreviousCmd.ExecuteScalar
             End If
             ' Example: current 4 and previous 3 give row 4 → 0, row 3 → 4, then row 0 → 3, so
             ' adjacent orders simply trade places.
@@ -368,7 +368,7 @@ Partial Friend Class Form37
             End If
         End If
 
-        MinReader.Close()
+        LookupReader.Close()
         cn.Close()
         ' Called last, after the connection is closed, whatever path the handler took.
         RefreshQuickButtons()
@@ -390,14 +390,14 @@ Partial Friend Class Form37
         OpenQuickButtons()
         Dim cn As New SQLite.SQLiteConnection(SQLConnectionString)
 
-        Dim MinCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
-        MinCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        MinCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
+        Dim LookupCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
+        LookupCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+        LookupCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
         cn.Open()
-        Dim MinReader As SQLite.SQLiteDataReader = MinCmd.ExecuteReader
+        Dim LookupReader As SQLite.SQLiteDataReader = LookupCmd.ExecuteReader
         Dim ButtonOrderValue As Integer
-        While (MinReader.Read())
-            ButtonOrderValue = MinReader("ButtonOrder")
+        While (LookupReader.Read())
+            ButtonOrderValue = LookupReader("ButtonOrder")
             Exit While
         End While
 
@@ -439,7 +439,7 @@ Partial Friend Class Form37
         End If
 
         ' The lookup reader stays open across the updates and is closed only here.
-        MinReader.Close()
+        LookupReader.Close()
         cn.Close()
         RefreshQuickButtons()
 
@@ -459,14 +459,14 @@ Partial Friend Class Form37
         OpenQuickButtons()
         Dim cn As New SQLite.SQLiteConnection(SQLConnectionString)
 
-        Dim MinCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
-        MinCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        MinCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
+        Dim LookupCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
+        LookupCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+        LookupCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
         cn.Open()
-        Dim MinReader As SQLite.SQLiteDataReader = MinCmd.ExecuteReader
+        Dim LookupReader As SQLite.SQLiteDataReader = LookupCmd.ExecuteReader
         Dim ButtonOrderValue As Integer
-        While (MinReader.Read())
-            ButtonOrderValue = MinReader("ButtonOrder")
+        While (LookupReader.Read())
+            ButtonOrderValue = LookupReader("ButtonOrder")
             Exit While
         End While
 
@@ -501,7 +501,7 @@ Partial Friend Class Form37
         End If
 
         ' Closing order: reader, then connection, then RefreshQuickButtons.
-        MinReader.Close()
+        LookupReader.Close()
         cn.Close()
         RefreshQuickButtons()
 
@@ -519,16 +519,16 @@ Partial Friend Class Form37
         OpenQuickButtons()
         Dim cn As New SQLite.SQLiteConnection(SQLConnectionString)
 
-        Dim MinCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
-        MinCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        MinCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
+        Dim LookupCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
+        LookupCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+        LookupCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
         cn.Open()
-        Dim MinReader As SQLite.SQLiteDataReader = MinCmd.ExecuteReader
+        Dim LookupReader As SQLite.SQLiteDataReader = LookupCmd.ExecuteReader
         Dim ButtonOrderValue As Integer
         ' Exit While stops after the first row, so duplicate names in one submenu resolve to
         ' whichever row SQLite returns first.
-        While (MinReader.Read())
-            ButtonOrderValue = MinReader("ButtonOrder")
+        While (LookupReader.Read())
+            ButtonOrderValue = LookupReader("ButtonOrder")
             Exit While
         End While
 
@@ -563,7 +563,7 @@ Partial Friend Class Form37
 
         ' Reached on both paths, so the reader and the connection are closed even when no swap
         ' happened.
-        MinReader.Close()
+        LookupReader.Close()
         cn.Close()
         RefreshQuickButtons()
 
@@ -581,16 +581,16 @@ Partial Friend Class Form37
         OpenQuickButtons()
         Dim cn As New SQLite.SQLiteConnection(SQLConnectionString)
 
-        Dim MinCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
-        MinCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
-        MinCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
+        Dim LookupCmd As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE SubMenu = @SubMenu and ButtonName=@ButtonName", cn)
+        LookupCmd.Parameters.AddWithValue("@SubMenu", MainSubMenu)
+        LookupCmd.Parameters.AddWithValue("@ButtonName", Trim(VButtonName))
         cn.Open()
-        Dim MinReader As SQLite.SQLiteDataReader = MinCmd.ExecuteReader
+        Dim LookupReader As SQLite.SQLiteDataReader = LookupCmd.ExecuteReader
         Dim ButtonOrderValue As Integer
         ' ButtonOrder is converted to Integer here, so the neighbour queries compare against a
         ' whole number.
-        While (MinReader.Read())
-            ButtonOrderValue = MinReader("ButtonOrder")
+        While (LookupReader.Read())
+            ButtonOrderValue = LookupReader("ButtonOrder")
             Exit While
         End While
 
@@ -623,7 +623,7 @@ Partial Friend Class Form37
             UpdCmd.ExecuteNonQuery()
         End If
 
-        MinReader.Close()
+        LookupReader.Close()
         cn.Close()
         ' Runs after the swap is written and the connection is closed, so it follows the completed
         ' reorder.

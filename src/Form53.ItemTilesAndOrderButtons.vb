@@ -176,13 +176,13 @@ Partial Friend Class Form53
         Pause(0.04)
         Button5.Top = Button5.Top - 1
 
-        ' figure takes the ticked state of the check image ImgChk3 and becomes the WaiterCopy
-        ' value stored below.
-        Dim figure As Boolean
+        ' WaiterCopy takes the ticked state of the check image ImgChk3 and is the value stored
+        ' below.
+        Dim WaiterCopy As Boolean
         If ImgChk3.Visible = True Then
-            figure = True
+            WaiterCopy = True
         Else
-            figure = False
+            WaiterCopy = False
         End If
         ' OpenSetup6 comes first because the connection and the UPDATE below are built from
         ' SQLConnectionString and TableString, which are read only after that call.
@@ -197,7 +197,7 @@ Partial Friend Class Form53
         Dim updateCommand As New System.Data.SQLite.SQLiteCommand("UPDATE " + TableString +
                                  " SET WaiterCopy = @WaiterCopy",
                                  sqLiteConnection1)
-        updateCommand.Parameters.AddWithValue("@WaiterCopy", figure)
+        updateCommand.Parameters.AddWithValue("@WaiterCopy", WaiterCopy)
         updateCommand.ExecuteNonQuery()
         sqLiteConnection1.Close()
 
@@ -304,7 +304,7 @@ Partial Friend Class Form53
                 ' are not entered as items. The amount passed on starts at character 16 with
                 ' length Len − 16: for "Service Charge 12.5%" (20 characters) that is Mid(…, 16,
                 ' 4), giving "12.5".
-                If Microsoft.VisualBasic.Left((Trim(LCase(GetItemString(List4, i)))), 14) = "service charge" Then
+                If Microsoft.VisualBasic.Left(Trim(LCase(GetItemString(List4, i))), 14) = "service charge" Then
 
                     Form1.ForcedServiceCharge(Mid(Trim(LCase(GetItemString(List4, i))), 16, Len(Trim(GetItemString(List4, i))) - 16))
                 Else
@@ -675,7 +675,7 @@ Partial Friend Class Form53
 
                         Else
 
-                            inputbox1("Cancelled " + Trim(GetItemString(List4, j)) + " order, on " + CStr(Now()) + ", approved by " + CStr(EmpFN + " " + EmpLN) + ".", "TYPE REASON FOR CANCELLATION HERE...")
+                            inputbox1("Cancelled " + Trim(GetItemString(List4, j)) + " order, on " + CStr(Now()) + ", approved by " + EmpFN + " " + EmpLN + ".", "TYPE REASON FOR CANCELLATION HERE...")
                             Name1 = EmpFN + " " + EmpLN
                         End If
                         ' A blank reason is replaced by the placeholder text, so the log never
