@@ -2452,9 +2452,9 @@ L0:
             While sqlreader.Read
                 ' Trimmed and case-insensitive check, so "None" or " none " also marks a reusable
                 ' blank record.
-                If "none" = Trim(LCase(CStr(sqlreader("Lname").ToString))) Then
+                If "none" = Trim(LCase(sqlreader("Lname").ToString)) Then
                     [rem] = True
-                    custid = CStr(sqlreader("customerid").ToString)
+                    custid = sqlreader("customerid").ToString
                     Exit While
                 End If
             End While
