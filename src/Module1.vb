@@ -2827,9 +2827,7 @@ L0:
     Public Function GetOSMajorVerNum() As String
         ' Returns the OS major version as a string. GetMACs_AdaptInfo compares it numerically with
         ' 6.
-        Dim verno As OperatingSystem = Environment.OSVersion()
-        Dim vermaj As Version = verno.Version
-        Return vermaj.Major
+        Return Environment.OSVersion.Version.Major
     End Function
 
     ''' <summary>
@@ -2855,10 +2853,8 @@ L0:
         ' "", except that "<AmountApproved>" returns "0.00".
         Dim iStart As Integer = EntireString.IndexOf(FirstString) + Len(FirstString)
         Dim iEnd As Integer = EntireString.IndexOf(LastString, iStart)
-        Dim total As String
         If iEnd - iStart > 0 Then
-            total = EntireString.Substring(iStart, iEnd - iStart).Trim()
-            GetStringBetween = total
+            GetStringBetween = EntireString.Substring(iStart, iEnd - iStart).Trim()
         Else
             GetStringBetween = ""
             If FirstString = "<AmountApproved>" Then
