@@ -1494,7 +1494,7 @@ L0:
         ' quantities, may reprint a credit slip, and resets the per-sale globals, so it must run
         ' only once per sale.
         Dim x, w As Integer
-        Dim a2, a3 As String, kitche, bar As Boolean, item, descp As String, pric As Single
+        Dim collectedLabel, changeDueLabel As String, kitche, bar As Boolean, item, descp As String, pric As Single
         Dim pid1 As Short
         Dim qty2, taxp, supp, taxpr2 As Single
         Dim sql_con As SQLiteConnection, sqlcmd As SQLiteCommand
@@ -1527,8 +1527,8 @@ L0:
         tx = 0
         tx2 = 0
         Dim page1 As Short = 1
-        a2 = "Collected: "
-        a3 = "Change Due: "
+        collectedLabel = "Collected: "
+        changeDueLabel = "Change Due: "
         ' One Invoice row per sale. MultiPayAmnts decides whether the extra column is included.
         OpenInvoice()
 
@@ -1695,14 +1695,14 @@ L0:
                         If amtcol > 0 Then
                             frm6.Label19.Visible = True
                             frm6.Label20.Visible = True
-                            frm6.Label19.Text = a2 & sign & " " & FormatNumber(amtcol, Decimals1)
+                            frm6.Label19.Text = collectedLabel & sign & " " & FormatNumber(amtcol, Decimals1)
                             ' Change is amtcol minus gt, so 20.00 collected on a 17.25 total
                             ' prints 2.75.
-                            frm6.Label20.Text = a3 & sign & " " & FormatNumber(amtcol - gt, Decimals1)
+                            frm6.Label20.Text = changeDueLabel & sign & " " & FormatNumber(amtcol - gt, Decimals1)
                         End If
                     Else
                         frm6.Label19.Visible = True
-                        frm6.Label19.Text = a3 & sign & " " & FormatNumber(RefundAmt, Decimals1)
+                        frm6.Label19.Text = changeDueLabel & sign & " " & FormatNumber(RefundAmt, Decimals1)
                     End If
 
 
@@ -1923,18 +1923,18 @@ L0:
     Public Sub ReceiptHeaderNoKick()
         '********************************************
 
-        Dim a1 As String
-        a1 = "Invoice #: "
-        Dim a2 As String
-        a2 = "Register ID: "
-        Dim a3 As String
-        a3 = "Location: "
-        Dim a4 As String
-        a4 = "Date and time: "
-        Dim a5 As String
-        a5 = "Employee: "
-        Dim x As String
-        x = "For: "
+        Dim invoiceLabel As String
+        invoiceLabel = "Invoice #: "
+        Dim registerLabel As String
+        registerLabel = "Register ID: "
+        Dim locationLabel As String
+        locationLabel = "Location: "
+        Dim dateTimeLabel As String
+        dateTimeLabel = "Date and time: "
+        Dim employeeLabel As String
+        employeeLabel = "Employee: "
+        Dim forLabel As String
+        forLabel = "For: "
         Dim prwdth As Single
         'print logo if we have one
         If logo <> "none" And FExists(logo) = True And ReceiptLogo = True Then
@@ -2058,30 +2058,30 @@ L0:
         SharePrinter.Printer.Print()
         ' Table receipts leave out the invoice number.
         If Not TableReceipt = True Then
-            SharePrinter.Printer.Print(a1 & invoiceid)
+            SharePrinter.Printer.Print(invoiceLabel & invoiceid)
             SharePrinter.Printer.Print()
         End If
         ' Saves the row so the location can be printed at the right-hand end of the same line as
         ' the register.
         currY = SharePrinter.Printer.CurrentY
-        SharePrinter.Printer.Print(a2 & register)
+        SharePrinter.Printer.Print(registerLabel & register)
         'If available, print location to the right hand corner
-        SharePrinter.Printer.CurrentX = SharePrinter.Printer.ScaleWidth - (SharePrinter.Printer.ScaleWidth * Hpm / 100) - 86 - SharePrinter.Printer.TextWidth(a3 & CompanyLocation)
+        SharePrinter.Printer.CurrentX = SharePrinter.Printer.ScaleWidth - (SharePrinter.Printer.ScaleWidth * Hpm / 100) - 86 - SharePrinter.Printer.TextWidth(locationLabel & CompanyLocation)
         SharePrinter.Printer.CurrentY = currY
-        SharePrinter.Printer.Print(a3 & CompanyLocation)
+        SharePrinter.Printer.Print(locationLabel & CompanyLocation)
 
         ' Tip and table receipts show the time of printing rather than the stored sale time.
         If TipReceiptFooterVar = True Or TableReceipt = True Then
             dd = CStr(CDate(Today.ToShortDateString))
             tt = CStr(CDate(TimeOfDay.ToShortTimeString))
         End If
-        SharePrinter.Printer.Print(a4 & dd & " / " & tt)
+        SharePrinter.Printer.Print(dateTimeLabel & dd & " / " & tt)
         If Not salesperson = "none" And Not salesperson = "" Then
-            SharePrinter.Printer.Print(a5 & EmpFN & " " & EmpLN)
+            SharePrinter.Printer.Print(employeeLabel & EmpFN & " " & EmpLN)
         End If
         SharePrinter.Printer.Print()
         If Not table1 = "" Then
-            SharePrinter.Printer.Print(x & table1)
+            SharePrinter.Printer.Print(forLabel & table1)
         End If
         SharePrinter.Printer.Print()
         ' Grows by one dash until the rule is at least as wide as the usable width. The footers
@@ -2099,18 +2099,18 @@ L0:
     ''' as the caller left them.
     ''' </summary>
     Public Sub ReceiptHeader()
-        Dim a1 As String
-        a1 = "Invoice #: "
-        Dim a2 As String
-        a2 = "Register ID: "
-        Dim a3 As String
-        a3 = "Location: "
-        Dim a4 As String
-        a4 = "Date and time: "
-        Dim a5 As String
-        a5 = "Employee: "
-        Dim x As String
-        x = "For: "
+        Dim invoiceLabel As String
+        invoiceLabel = "Invoice #: "
+        Dim registerLabel As String
+        registerLabel = "Register ID: "
+        Dim locationLabel As String
+        locationLabel = "Location: "
+        Dim dateTimeLabel As String
+        dateTimeLabel = "Date and time: "
+        Dim employeeLabel As String
+        employeeLabel = "Employee: "
+        Dim forLabel As String
+        forLabel = "For: "
         Dim prwdth As Single
 
         'print logo if we have one
@@ -2209,26 +2209,26 @@ L0:
 
         SharePrinter.Printer.Print()
 
-        SharePrinter.Printer.Print(a1 & invoiceid)
+        SharePrinter.Printer.Print(invoiceLabel & invoiceid)
         SharePrinter.Printer.Print()
         ' Register on the left and location on the right share this row.
         currY = SharePrinter.Printer.CurrentY
-        SharePrinter.Printer.Print(a2 & register)
+        SharePrinter.Printer.Print(registerLabel & register)
         'If available, print location to the right hand corner
-        SharePrinter.Printer.CurrentX = SharePrinter.Printer.ScaleWidth - (SharePrinter.Printer.ScaleWidth * Hpm / 100) - 86 - SharePrinter.Printer.TextWidth(a3 & CompanyLocation)
+        SharePrinter.Printer.CurrentX = SharePrinter.Printer.ScaleWidth - (SharePrinter.Printer.ScaleWidth * Hpm / 100) - 86 - SharePrinter.Printer.TextWidth(locationLabel & CompanyLocation)
         SharePrinter.Printer.CurrentY = currY
-        SharePrinter.Printer.Print(a3 & CompanyLocation)
+        SharePrinter.Printer.Print(locationLabel & CompanyLocation)
 
 
         'print date and employee or salesperson id
         '*****************************************************************************************************************************
-        SharePrinter.Printer.Print(a4 & dd & " / " & tt)
+        SharePrinter.Printer.Print(dateTimeLabel & dd & " / " & tt)
         If Not salesperson = "none" And Not salesperson = "" Then
-            SharePrinter.Printer.Print(a5 & EmpFN & " " & EmpLN)
+            SharePrinter.Printer.Print(employeeLabel & EmpFN & " " & EmpLN)
         End If
         SharePrinter.Printer.Print()
         If Not table1 = "" Then
-            SharePrinter.Printer.Print(x & table1)
+            SharePrinter.Printer.Print(forLabel & table1)
         End If
         SharePrinter.Printer.Print()
         Line1 = "-"
@@ -2258,19 +2258,19 @@ L0:
         supp = FormatNumber(CSng(form1.Text3.Text), Decimals1)
         taxp = FormatNumber(CSng(form1.Text4.Text), Decimals1)
         grandtotal = supp + taxp
-        Dim xlabel As String
-        xlabel = "SubTotal: "
+        Dim subTotalLabel As String
+        subTotalLabel = "SubTotal: "
 
-        Dim y1label As String
-        y1label = "TOTAL: "
-        Dim a3 As String
-        a3 = "Collected: "
-        Dim b3 As String
-        b3 = "Change Due: "
-        Dim c4 As String
-        c4 = "# of Items: "
-        Dim xlabel1 As String
-        xlabel1 = "Payment Method: "
+        Dim totalLabel As String
+        totalLabel = "TOTAL: "
+        Dim collectedLabel As String
+        collectedLabel = "Collected: "
+        Dim changeDueLabel As String
+        changeDueLabel = "Change Due: "
+        Dim itemCountLabel As String
+        itemCountLabel = "# of Items: "
+        Dim paymentMethodLabel As String
+        paymentMethodLabel = "Payment Method: "
         Dim cstm As String
         cstm = "Customer ID: "
         Dim ctmr As String
@@ -2292,7 +2292,7 @@ L0:
         End If
         SharePrinter.Printer.Print(Line1)
         currY = SharePrinter.Printer.CurrentY
-        SharePrinter.Printer.Print(xlabel)
+        SharePrinter.Printer.Print(subTotalLabel)
         ' Measures the amount with two spaces but prints it with one, leaving one space of gap at
         ' the right edge.
         SharePrinter.Printer.CurrentX = SharePrinter.Printer.ScaleWidth - (SharePrinter.Printer.ScaleWidth * Hpm / 100) - 86 - SharePrinter.Printer.TextWidth(sign & "  " & FormatNumber(grandtotal, Decimals1))
@@ -2317,15 +2317,15 @@ L0:
             SharePrinter.Printer.Print(sign & " " & FormatNumber(tx2, Decimals1))
         End If
         currY = SharePrinter.Printer.CurrentY
-        SharePrinter.Printer.Print(y1label)
+        SharePrinter.Printer.Print(totalLabel)
 
         SharePrinter.Printer.CurrentX = SharePrinter.Printer.ScaleWidth - (SharePrinter.Printer.ScaleWidth * Hpm / 100) - 86 - SharePrinter.Printer.TextWidth(sign & "  " & FormatNumber(gt, Decimals1))
         SharePrinter.Printer.CurrentY = currY
         SharePrinter.Printer.Print(sign & " " & FormatNumber(gt, Decimals1))
 
         SharePrinter.Printer.Print(Line1)
-        SharePrinter.Printer.Print(c4 & " " & QtyTotal)
-        SharePrinter.Printer.Print(xlabel1 & payment)
+        SharePrinter.Printer.Print(itemCountLabel & " " & QtyTotal)
+        SharePrinter.Printer.Print(paymentMethodLabel & payment)
         ' A customer ID of 0 means no customer, and the whole customer block is skipped.
         If Trim(CStr(customerid)) <> "0" Then
             SharePrinter.Printer.CurrentX = SharePrinter.Printer.ScaleWidth - (SharePrinter.Printer.ScaleWidth * Hpm / 100) - 86 - SharePrinter.Printer.TextWidth(cstm & CStr(customerid))
@@ -2389,12 +2389,12 @@ L0:
         If payment = "Cash" Then
             If RefundPrint = False Then
                 If amtcol > 0 Then
-                    SharePrinter.Printer.Print(a3 & sign & " " & FormatNumber(amtcol, Decimals1))
-                    SharePrinter.Printer.Print(b3 & sign & " " & FormatNumber(amtcol - gt, Decimals1))
+                    SharePrinter.Printer.Print(collectedLabel & sign & " " & FormatNumber(amtcol, Decimals1))
+                    SharePrinter.Printer.Print(changeDueLabel & sign & " " & FormatNumber(amtcol - gt, Decimals1))
 
                 End If
             Else
-                SharePrinter.Printer.Print(b3 & sign & " " & FormatNumber(RefundAmt, Decimals1))
+                SharePrinter.Printer.Print(changeDueLabel & sign & " " & FormatNumber(RefundAmt, Decimals1))
             End If
         End If
         SharePrinter.Printer.Print()
