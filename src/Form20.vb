@@ -545,7 +545,7 @@ Partial Friend Class Form20
         ' and measure column widths.
         If commission Then
             Text5.Text = Text5.Text & vbNewLine
-            Dim invoiceuboumd As Short = 0
+            Dim invoiceubound As Short = 0
             Dim startdate, enddate As Date
             Dim invdate, invitemid As String
 
@@ -573,14 +573,14 @@ Partial Friend Class Form20
                 ' space, against Text4 rather than by number; only lines dated within the range
                 ' are counted.
                 If startdate <= reader.Item("Date") And reader.Item("Date") <= enddate And reader.Item("empfn").ToString() & " " & reader.Item("empln").ToString() = Text4.Text Then
-                    invoiceuboumd = invoiceuboumd + 1
+                    invoiceubound = invoiceubound + 1
                 End If
             End While
 
 
             ' With no matching lines the table is skipped, and only the reader and connection are
             ' closed below.
-            If invoiceuboumd > 0 Then
+            If invoiceubound > 0 Then
                 reader.Close()
 
                 Dim i1 As Short
@@ -597,33 +597,33 @@ Partial Friend Class Form20
 
                 ' ReDim with the count as the upper bound gives count + 1 slots, indices 0 to
                 ' count, which leaves one spare slot.
-                ReDim invdate1(invoiceuboumd)
-                ReDim invitemid1(invoiceuboumd)
-                ReDim invquantity1(invoiceuboumd)
-                ReDim invprice1(invoiceuboumd)
-                ReDim invcomm1(invoiceuboumd)
+                ReDim invdate1(invoiceubound)
+                ReDim invitemid1(invoiceubound)
+                ReDim invquantity1(invoiceubound)
+                ReDim invprice1(invoiceubound)
+                ReDim invcomm1(invoiceubound)
 
                 ' Starting at -1 lets the pre-increment fill index 0 first. After the loop the
                 ' variable holds the last filled index, which the row loop uses as its upper
                 ' bound.
-                invoiceuboumd = -1
+                invoiceubound = -1
                 ' The same command runs again on the still-open connection for the second pass.
                 reader = mycmd1.ExecuteReader()
 
                 While (reader.Read())
                     If startdate <= reader.Item("Date") And reader.Item("Date") <= enddate And reader.Item("empfn").ToString() & " " & reader.Item("empln").ToString() = Text4.Text Then
 
-                        invoiceuboumd = invoiceuboumd + 1
-                        invdate1(invoiceuboumd) = reader.Item("Date").ToString()
-                        invitemid1(invoiceuboumd) = reader.Item("itemid").ToString()
-                        invquantity1(invoiceuboumd) = reader.Item("qty").ToString()
+                        invoiceubound = invoiceubound + 1
+                        invdate1(invoiceubound) = reader.Item("Date").ToString()
+                        invitemid1(invoiceubound) = reader.Item("itemid").ToString()
+                        invquantity1(invoiceubound) = reader.Item("qty").ToString()
 
-                        invprice1(invoiceuboumd) = reader.Item("price").ToString()
+                        invprice1(invoiceubound) = reader.Item("price").ToString()
                         ' A line's commission is price × comm / 100, without the quantity. It is
                         ' set only when the employee's commision column converts to True;
                         ' otherwise the slot keeps 0.
                         If reader.Item("commision").ToString() Then
-                            invcomm1(invoiceuboumd) = reader.Item("price").ToString() * reader.Item("comm").ToString() / 100
+                            invcomm1(invoiceubound) = reader.Item("price").ToString() * reader.Item("comm").ToString() / 100
                         End If
 
                         ' Each column width is the longest trimmed text seen in that column. The
@@ -673,7 +673,7 @@ Partial Friend Class Form20
 
                 Text5.Text = Text5.Text & vbNewLine
 
-                For row = 0 To invoiceuboumd
+                For row = 0 To invoiceubound
                     ' Each row pads its text columns on the right and its amounts on the left. The
                     ' commission cell uses FormatNumber with -1, which takes the number of decimal
                     ' places from the regional settings.
