@@ -300,7 +300,7 @@ Friend Class CancelledOrders
         Dim oButtonImage As Bitmap
         Dim oComboBoxImage As Bitmap
         Dim oCheckBoxImage As Bitmap
-        Dim oCheckbBoxBitMap As Graphics
+        Dim oTempGraphics As Graphics
         Dim oCellDim As Rectangle
         Dim oImageSize As Size
 
@@ -388,9 +388,9 @@ Friend Class CancelledOrders
                             oCheckbox.Size = New Size(14, 14)
                             oCheckbox.Checked = CBool(oCell.Value)
                             oCheckBoxImage = New Bitmap(oColumnWidths(nColPos), nHeaderHeight)
-                            oCheckbBoxBitMap = Graphics.FromImage(oCheckBoxImage)
-                            oCheckbBoxBitMap.FillRectangle(Brushes.White, New Rectangle(0, 0, oCheckBoxImage.Width, oCheckBoxImage.Height))
-                            oCheckbBoxBitMap.Dispose()
+                            oTempGraphics = Graphics.FromImage(oCheckBoxImage)
+                            oTempGraphics.FillRectangle(Brushes.White, New Rectangle(0, 0, oCheckBoxImage.Width, oCheckBoxImage.Height))
+                            oTempGraphics.Dispose()
                             oCheckbox.DrawToBitmap(oCheckBoxImage, New Rectangle(CInt((oCheckBoxImage.Width - oCheckbox.Width) / 2), CInt((oCheckBoxImage.Height - oCheckbox.Height) / 2), oCheckbox.Width, oCheckbox.Height))
                             e.Graphics.DrawImage(oCheckBoxImage, New Point(oColumnLefts(nColPos), nTop))
                             oCheckBoxImage.Dispose()
