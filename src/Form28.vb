@@ -74,14 +74,14 @@ Friend Class Form28
 		Dim i As Short
 		Dim x As Short
 		Dim Tip1, Partial1 As Single
-		Dim Pric1() As Single
+		Dim SignedQty() As Single
 		Dim dfin As Single
 		Dim tot1, dtot1, dhand, dfinal As Single
 		Dim Str1() As String
 		Dim Str2(4) As String
 		Dim CArr(4) As String
 		Dim Cctr, Cctr_1 As Integer
-		Dim AAsize As Short
+		Dim MinIndex As Short
 		Dim q As Short
         'Declaration of variables!
         Dim conn As System.Data.SQLite.SQLiteConnection
@@ -166,7 +166,7 @@ Friend Class Form28
                     comm1.Parameters.AddWithValue("@List1", GetItemString(List1, i))
                     conn.Open()
 
-                    ' The count sizes Pric1 and Str1 so that each item row read below has a slot
+                    ' The count sizes SignedQty and Str1 so that each item row read below has a slot
                     ' indexed by Cctr_2.
                     Cctr_1 = comm1.ExecuteScalar()
 
@@ -177,7 +177,7 @@ Friend Class Form28
                     Cctr_2 = Cctr_1
 
                     If Cctr_2 > 0 Then
-                        ReDim Pric1(Cctr_2)
+                        ReDim SignedQty(Cctr_2)
                         ReDim Str1(Cctr_2 - 1)
                     End If
 
@@ -234,12 +234,12 @@ Friend Class Form28
                             TtotalD = FormatNumber(CSng(TtotalD), Decimals1)
                             dfin = FormatNumber(CSng(dfin + reader1("price") - FtotalD - TtotalD), Decimals1)
                         End If
-                        ' Pric1 holds the quantity, made negative when the price is negative, so
+                        ' SignedQty holds the quantity, made negative when the price is negative, so
                         ' returned items subtract supply cost.
                         If reader1("price") >= 0 Then
-                            Pric1(Cctr_2) = reader1("qty")
+                            SignedQty(Cctr_2) = reader1("qty")
                         Else
-                            Pric1(Cctr_2) = reader1("qty") * -1
+                            SignedQty(Cctr_2) = reader1("qty") * -1
                         End If
 
                         Str1(Cctr_2) = reader1("itemid")
@@ -257,7 +257,7 @@ Friend Class Form28
                         ' Discounts, tips and partial approvals carry no cost.
                         If reader1("itemid") <> "DISCOUNT" AndAlso reader1("itemid") <> "TIP" AndAlso reader1("itemid") <> "PARTIAL APPROVAL" Then
                             If Val(reader1("supply")) <> 0 Then
-                                dtot1 = dtot1 + reader1("supply") * Pric1(Cctr_2)
+                                dtot1 = dtot1 + reader1("supply") * SignedQty(Cctr_2)
                             End If
                         End If
                         Cctr_2 = Cctr_2 + 1
@@ -298,7 +298,7 @@ Friend Class Form28
 				Text5.Text = FormatNumber(dfinal, Decimals1)
 				' A selection sort by invoice id runs over all four lists at once, so the rows
 				' stay aligned after the date-ordered query. CArr tracks the smallest id found so
-				' far and AAsize its index; ids 7, 3, 5 become 3, 7, 5 after the first pass and 3,
+				' far and MinIndex its index; ids 7, 3, 5 become 3, 7, 5 after the first pass and 3,
 				' 5, 7 after the second. With no invoices q is -1 and nothing runs.
 				q = List1.Items.Count - 1
 				For i = 0 To q - 1
@@ -306,7 +306,7 @@ Friend Class Form28
 					CArr(2) = GetItemString(List2, i)
 					CArr(3) = GetItemString(List3, i)
 					CArr(4) = GetItemString(List5, i)
-					AAsize = i
+					MinIndex = i
 					For x = i + 1 To q
 						' Ids are compared after conversion to Integer, so 10 sorts after 9 rather
 						' than before it as text would.
@@ -317,24 +317,24 @@ Friend Class Form28
 							CArr(2) = GetItemString(List2, x)
 							CArr(3) = GetItemString(List3, x)
 							CArr(4) = GetItemString(List5, x)
-							AAsize = x
+							MinIndex = x
 						End If
 					Next x
 					' The two rows are swapped field by field through Str2, and only when a
 					' smaller id was found.
-					If AAsize <> i Then
+					If MinIndex <> i Then
 						Str2(1) = GetItemString(List1, i)
 						Str2(2) = GetItemString(List2, i)
 						Str2(3) = GetItemString(List3, i)
 						Str2(4) = GetItemString(List5, i)
-						SetItemString((List1), i, GetItemString(List1, AAsize))
-						SetItemString((List2), i, GetItemString(List2, AAsize))
-						SetItemString((List3), i, GetItemString(List3, AAsize))
-						SetItemString((List5), i, GetItemString(List5, AAsize))
-						SetItemString((List1), AAsize, Str2(1))
-						SetItemString((List2), AAsize, Str2(2))
-						SetItemString((List3), AAsize, Str2(3))
-						SetItemString((List5), AAsize, Str2(4))
+						SetItemString((List1), i, GetItemString(List1, MinIndex))
+						SetItemString((List2), i, GetItemString(List2, MinIndex))
+						SetItemString((List3), i, GetItemString(List3, MinIndex))
+						SetItemString((List5), i, GetItemString(List5, MinIndex))
+						SetItemString((List1), MinIndex, Str2(1))
+						SetItemString((List2), MinIndex, Str2(2))
+						SetItemString((List3), MinIndex, Str2(3))
+						SetItemString((List5), MinIndex, Str2(4))
 					End If
 				Next i
 				ProgressBar1.Value = 75
