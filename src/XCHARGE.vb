@@ -1365,7 +1365,7 @@ Friend Class XCHARGE
             PageWidth = PrinterPaperWidthOldWay / 14.39640911223211
         End If
         Const Failed As String = " *** THIS TRANSACTION FAILED *** "
-        Const AtLeast As String = "Date and time: "
+        Const DateTimeLabel As String = "Date and time: "
         Dim PosInline As Integer
         Dim tmpString As String
         YPoint = PrintDocument1.DefaultPageSettings.Margins.Top
@@ -1391,7 +1391,7 @@ Friend Class XCHARGE
             YPoint = YPoint + Fnt.Height
 
             YPoint = YPoint + Fnt.Height
-            e.Graphics.DrawString(AtLeast & dd & " / " & tt, Fnt, System.Drawing.Brushes.Black, 0, YPoint)
+            e.Graphics.DrawString(DateTimeLabel & dd & " / " & tt, Fnt, System.Drawing.Brushes.Black, 0, YPoint)
             YPoint = YPoint + Fnt.Height
             YPoint = YPoint + Fnt.Height
             ' The rule grows one dash at a time until it is at least as wide as the usable width,
