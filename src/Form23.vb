@@ -23,9 +23,9 @@ Partial Class Form23
         Button25.Top += 1
         Call Pause(0.04)
         Button25.Top -= 1
-        ' l holds the prompt text, dbpath the full old file path, folder its file name, f its
-        ' directory, and coll the folder that receives the backup copy.
-        Dim l, dbpath, folder, coll, f As String
+        ' l holds the prompt text, dbpath the full old file path, fileName its file name, f its
+        ' directory, and backupFolder the folder that receives the backup copy.
+        Dim l, dbpath, fileName, backupFolder, f As String
         If UpgradeFrom = 229 Then
             l = "Is your other/old version of this software between versions 2.2997 and 2.29991? (otherwise this upgrade will fail and you may experience data discrepancies)"
             ' msgboxYN returns a string, and only "vbYes" goes ahead. Any other answer leaves the
@@ -35,20 +35,20 @@ Partial Class Form23
 "Please do not shut the software down even if it looks like your PC froze," & vbLf & _
 "this is just a very intensive operation and it may take a long time" & vbLf & _
 "and make the PC look like it froze, but that is not the case.", MsgBoxStyle.Information, "Information")
-                coll = Application.StartupPath & "\"
+                backupFolder = Application.StartupPath & "\"
                 dbpath = "C:\POS\rm229.mdb"
-                folder = "rm229.mdb"
+                fileName = "rm229.mdb"
                 ' Cuts the file name off the end of dbpath to get its directory with the trailing
                 ' backslash. For "C:\POS\rm229.mdb" (16 characters) minus "rm229.mdb" (9), Left
-                ' keeps 7 characters, giving "C:\POS\". So f & folder rebuilds dbpath.
-                f = Microsoft.VisualBasic.Left(dbpath, Len(dbpath) - Len(folder))
+                ' keeps 7 characters, giving "C:\POS\". So f & fileName rebuilds dbpath.
+                f = Microsoft.VisualBasic.Left(dbpath, Len(dbpath) - Len(fileName))
                 ' Backup name is the prefix plus the date as yyyyMMdd and the time as HHmmss, so
                 ' each run makes a new file.
-                Dim folderN As String = "rm229_Upgrade_" & DateTime.Now.ToString("yyyyMMdd") & "_" & DateTime.Now.ToString("HHmmss") & ".mdb"
-                ' The missing-file message appears only when the old database is absent. If coll
+                Dim backupFileName As String = "rm229_Upgrade_" & DateTime.Now.ToString("yyyyMMdd") & "_" & DateTime.Now.ToString("HHmmss") & ".mdb"
+                ' The missing-file message appears only when the old database is absent. If backupFolder
                 ' does not exist as a folder, the branch ends with no message and no copy.
-                If FExists(f & folder) Then
-                    If DirExists(coll) Then
+                If FExists(f & fileName) Then
+                    If DirExists(backupFolder) Then
                         ' Form1's Button7 handler runs and Form1 closes before the file copy, so
                         ' whatever that handler does is done before the backup is taken.
                         Form1.Button7_Click(Nothing, New System.EventArgs)
@@ -57,7 +57,7 @@ Partial Class Form23
                         ' name. The original stays in place, and the table routines below delete
                         ' rows from it once they copy them, so this copy keeps the old data as it
                         ' was.
-                        FileCopy(f & folder, coll & folderN)
+                        FileCopy(f & fileName, backupFolder & backupFileName)
                         ' The wait cursor stays while the chained table copies run on this same
                         ' thread.
                         Me.Cursor = Cursors.WaitCursor
@@ -65,7 +65,7 @@ Partial Class Form23
                         setup()
                     End If
                 Else
-                    MsgBox("The old database (" + f + folder + "), that you need to upgrade from cannot be found!", MsgBoxStyle.Critical, "Error")
+                    MsgBox("The old database (" + f + fileName + "), that you need to upgrade from cannot be found!", MsgBoxStyle.Critical, "Error")
                 End If
             End If
         ElseIf UpgradeFrom = 23 Then
@@ -75,25 +75,25 @@ Partial Class Form23
 "Please do not shut the software down even if it looks like your PC froze," & vbLf & _
 "this is just a very intensive operation and it may take a long time" & vbLf & _
 "and make the PC look like it froze, but that is not the case.", MsgBoxStyle.Information, "Information")
-                coll = Application.StartupPath & "\"
+                backupFolder = Application.StartupPath & "\"
                 dbpath = Application.StartupPath & "\rm.sdf"
-                folder = "rm.sdf"
-                ' dbpath is built from Application.StartupPath here, so f ends up equal to coll
+                fileName = "rm.sdf"
+                ' dbpath is built from Application.StartupPath here, so f ends up equal to backupFolder
                 ' and the backup lands in the same folder as rm.sdf.
-                f = Microsoft.VisualBasic.Left(dbpath, Len(dbpath) - Len(folder))
-                Dim folderN As String = "rmSDF_Upgrade_" & DateTime.Now.ToString("yyyyMMdd") & "_" & DateTime.Now.ToString("HHmmss") & ".sdf"
-                If FExists(f & folder) Then
-                    If DirExists(coll) Then
+                f = Microsoft.VisualBasic.Left(dbpath, Len(dbpath) - Len(fileName))
+                Dim backupFileName As String = "rmSDF_Upgrade_" & DateTime.Now.ToString("yyyyMMdd") & "_" & DateTime.Now.ToString("HHmmss") & ".sdf"
+                If FExists(f & fileName) Then
+                    If DirExists(backupFolder) Then
                         ' Same order as the .mdb case: Form1's handler runs and Form1 closes
                         ' before the backup is copied.
                         Form1.Button7_Click(Nothing, New System.EventArgs)
                         Form1.Close()
-                        FileCopy(f & folder, coll & folderN)
+                        FileCopy(f & fileName, backupFolder & backupFileName)
                         Me.Cursor = Cursors.WaitCursor
                         SetupSDF()
                     End If
                 Else
-                    MsgBox("The old database (" + f + folder + "), that you need to upgrade from cannot be found!", MsgBoxStyle.Critical, "Error")
+                    MsgBox("The old database (" + f + fileName + "), that you need to upgrade from cannot be found!", MsgBoxStyle.Critical, "Error")
                 End If
             End If
         Else
@@ -104,23 +104,23 @@ Partial Class Form23
 "Please do not shut the software down even if it looks like your PC froze," & vbLf & _
 "this is just a very intensive operation and it may take a long time" & vbLf & _
 "and make the PC look like it froze, but that is not the case.", MsgBoxStyle.Information, "Information")
-                coll = Application.StartupPath & "\"
+                backupFolder = Application.StartupPath & "\"
                 dbpath = Application.StartupPath & "\rm.pos"
-                folder = "rm.pos"
-                f = Microsoft.VisualBasic.Left(dbpath, Len(dbpath) - Len(folder))
-                Dim folderN As String = "rmaccdb_Upgrade_" & DateTime.Now.ToString("yyyyMMdd") & "_" & DateTime.Now.ToString("HHmmss") & ".pos"
-                If FExists(f & folder) Then
-                    If DirExists(coll) Then
+                fileName = "rm.pos"
+                f = Microsoft.VisualBasic.Left(dbpath, Len(dbpath) - Len(fileName))
+                Dim backupFileName As String = "rmaccdb_Upgrade_" & DateTime.Now.ToString("yyyyMMdd") & "_" & DateTime.Now.ToString("HHmmss") & ".pos"
+                If FExists(f & fileName) Then
+                    If DirExists(backupFolder) Then
                         ' Same order as the other cases: Form1's handler runs and Form1 closes
                         ' before FileCopy, then SetupACCDB starts the copy.
                         Form1.Button7_Click(Nothing, New System.EventArgs)
                         Form1.Close()
-                        FileCopy(f & folder, coll & folderN)
+                        FileCopy(f & fileName, backupFolder & backupFileName)
                         Me.Cursor = Cursors.WaitCursor
                         SetupACCDB()
                     End If
                 Else
-                    MsgBox("The old database (" + f + folder + "), that you need to upgrade from cannot be found!", MsgBoxStyle.Critical, "Error")
+                    MsgBox("The old database (" + f + fileName + "), that you need to upgrade from cannot be found!", MsgBoxStyle.Critical, "Error")
                 End If
             End If
         End If
