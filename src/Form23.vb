@@ -147,8 +147,7 @@ Partial Class Form23
         Dim reader As SQLite.SQLiteDataReader = cmd.ExecuteReader
         ' Dbq gives only the file name, so the ODBC Access driver resolves it against DefaultDir
         ' and opens C:\POS\rm229.mdb.
-        Dim pp = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
-        connection.Open(pp)
+        connection.Open("Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;")
         myrecordset = connection.Execute("SELECT * FROM [Cross]")
         Dim dt As New DataTable
         ' OleDbDataAdapter.Fill has an overload that reads an ADODB Recordset into a DataTable.
@@ -213,8 +212,7 @@ Partial Class Form23
         Dim cmd As New SQLite.SQLiteCommand("SELECT * FROM Customer", cn)
         cn.Open()
         Dim reader As SQLite.SQLiteDataReader = cmd.ExecuteReader
-        Dim pp = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
-        connection.Open(pp)
+        connection.Open("Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;")
         myrecordset = connection.Execute("SELECT * FROM Customer")
         Dim dt As New DataTable
         Using da As New System.Data.OleDb.OleDbDataAdapter
@@ -286,8 +284,7 @@ Partial Class Form23
         Dim cmd As New SQLite.SQLiteCommand("SELECT * FROM Inventory", cn)
         cn.Open()
         Dim reader As SQLite.SQLiteDataReader = cmd.ExecuteReader
-        Dim pp = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
-        connection.Open(pp)
+        connection.Open("Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;")
         myrecordset = connection.Execute("SELECT * FROM Inventory")
         Dim dt As New DataTable
         Using da As New System.Data.OleDb.OleDbDataAdapter
@@ -349,8 +346,7 @@ Partial Class Form23
         Dim cmd As New SQLite.SQLiteCommand("SELECT * FROM invoice", cn)
         cn.Open()
         Dim reader As SQLite.SQLiteDataReader = cmd.ExecuteReader
-        Dim pp = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
-        connection.Open(pp)
+        connection.Open("Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;")
         myrecordset = connection.Execute("SELECT * FROM invoice")
         Dim dt As New DataTable
         Using da As New System.Data.OleDb.OleDbDataAdapter
