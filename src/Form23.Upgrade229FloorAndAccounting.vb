@@ -14,7 +14,7 @@ Partial Friend Class Form23
     ''' </summary>
     Private Sub floor()
 
-        Dim temppass As String
+        Dim strcn As String
 
         Dim cn As ADODB.Connection
         cn = New ADODB.Connection()
@@ -38,9 +38,9 @@ Partial Friend Class Form23
 
         ' The Access file is named without a folder, and C:\POS is passed as the driver's default
         ' directory.
-        temppass = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
+        strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 
-        cn.Open(temppass, "", "", -1)
+        cn.Open(strcn, "", "", -1)
         rs = cn.Execute("SELECT * FROM floor")
 
         dt = New DataTable()
@@ -177,7 +177,7 @@ Partial Friend Class Form23
     ''' </summary>
     Private Sub accounting()
 
-        Dim temppass As String
+        Dim strcn As String
 
         Dim cn As ADODB.Connection
         cn = New ADODB.Connection()
@@ -195,9 +195,9 @@ Partial Friend Class Form23
         dbcon.Open()
         lreader = MyCommand.ExecuteReader()
 
-        temppass = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
+        strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 
-        cn.Open(temppass, "", "", -1)
+        cn.Open(strcn, "", "", -1)
         rs = cn.Execute("SELECT * FROM accounting")
 
         dt = New DataTable()
@@ -267,7 +267,7 @@ Partial Friend Class Form23
     ''' </summary>
     Private Sub cashbalance()
 
-        Dim temppass As String
+        Dim strcn As String
 
         Dim cn As ADODB.Connection
         cn = New ADODB.Connection()
@@ -285,9 +285,9 @@ Partial Friend Class Form23
         Try
         lreader = MyCommand.ExecuteReader()
 
-        temppass = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
+        strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 
-        cn.Open(temppass, "", "", -1)
+        cn.Open(strcn, "", "", -1)
         rs = cn.Execute("SELECT * FROM cashbalance")
 
         dt = New DataTable()
@@ -363,7 +363,7 @@ Partial Friend Class Form23
     ''' </summary>
     Private Sub mainsubmenubuttons()
 
-        Dim temppass As String
+        Dim strcn As String
 
         Dim cn As ADODB.Connection
         cn = New ADODB.Connection()
@@ -381,9 +381,9 @@ Partial Friend Class Form23
         Try
         lreader = MyCommand.ExecuteReader()
 
-        temppass = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
+        strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 
-        cn.Open(temppass, "", "", -1)
+        cn.Open(strcn, "", "", -1)
         rs = cn.Execute("SELECT * FROM mainsubmenubuttons")
 
         dt = New DataTable()

@@ -10,7 +10,7 @@ Partial Class Form23
     ''' step in a fixed chain of table copies.
     ''' </summary>
     Private Sub refunds()
-        Dim stmt As String, myDR As SQLiteDataReader, sdr As SQLiteCommand
+        Dim strcn As String, myDR As SQLiteDataReader, sdr As SQLiteCommand
         Dim mycnn As SQLiteConnection
         Dim access_cn As New ADODB.Connection
         Dim access_cm As New ADODB.Command
@@ -27,8 +27,8 @@ Partial Class Form23
         ' The source is always rm229.mdb under C:\POS, opened through the Access ODBC driver. If
         ' the file or driver is absent, Open raises an error, and with no handler the remaining
         ' steps of the chain never run.
-        stmt = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
-        access_cn.Open(stmt)
+        strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
+        access_cn.Open(strcn)
         rs = access_cn.Execute("SELECT * FROM Refunds")
         Dim DT As New DataTable
         ' OleDbDataAdapter.Fill has an overload that takes an ADO Recordset. It is the bridge that
@@ -81,7 +81,7 @@ Partial Class Form23
     ''' intact.
     ''' </summary>
     Private Sub setup3()
-        Dim stmt As String, myDR As SQLiteDataReader, sdr As SQLiteCommand
+        Dim strcn As String, myDR As SQLiteDataReader, sdr As SQLiteCommand
         Dim mycnn As SQLiteConnection
         Dim access_cn As New ADODB.Connection
         Dim access_cm As New ADODB.Command
@@ -91,8 +91,8 @@ Partial Class Form23
         mycnn.Open()
         Try
         myDR = sdr.ExecuteReader
-        stmt = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
-        access_cn.Open(stmt)
+        strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
+        access_cn.Open(strcn)
         rs = access_cn.Execute("SELECT * FROM setup3")
         Dim DT As New DataTable
         Using DA As New OleDbDataAdapter
@@ -154,7 +154,7 @@ Partial Class Form23
     ''' deleted.
     ''' </summary>
     Private Sub setup4()
-        Dim stmt As String, myDR As SQLiteDataReader, sdr As SQLiteCommand
+        Dim strcn As String, myDR As SQLiteDataReader, sdr As SQLiteCommand
         Dim mycnn As SQLiteConnection
         Dim access_cn As New ADODB.Connection
         Dim access_cm As New ADODB.Command
@@ -164,8 +164,8 @@ Partial Class Form23
         mycnn.Open()
         Try
         myDR = sdr.ExecuteReader
-        stmt = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
-        access_cn.Open(stmt)
+        strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
+        access_cn.Open(strcn)
         rs = access_cn.Execute("SELECT * FROM setup4")
         Dim DT As New DataTable
         Using DA As New OleDbDataAdapter
@@ -232,7 +232,7 @@ Partial Class Form23
     ''' tables.
     ''' </summary>
     Private Sub setup5()
-        Dim stmt As String, myDR As SQLiteDataReader, sdr As SQLiteCommand
+        Dim strcn As String, myDR As SQLiteDataReader, sdr As SQLiteCommand
         Dim mycnn As SQLiteConnection
         Dim access_cn As New ADODB.Connection
         Dim access_cm As New ADODB.Command
@@ -242,8 +242,8 @@ Partial Class Form23
         mycnn.Open()
         Try
         myDR = sdr.ExecuteReader
-        stmt = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
-        access_cn.Open(stmt)
+        strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
+        access_cn.Open(strcn)
         rs = access_cn.Execute("SELECT * FROM setup5")
         Dim DT As New DataTable
         Using DA As New OleDbDataAdapter
@@ -293,7 +293,7 @@ Partial Class Form23
     ''' MerchantWare instead of another setup step.
     ''' </summary>
     Private Sub setup6()
-        Dim stmt As String, myDR As SQLiteDataReader, sdr As SQLiteCommand
+        Dim strcn As String, myDR As SQLiteDataReader, sdr As SQLiteCommand
         Dim mycnn As SQLiteConnection
         Dim access_cn As New ADODB.Connection
         Dim access_cm As New ADODB.Command
@@ -303,8 +303,8 @@ Partial Class Form23
         mycnn.Open()
         Try
         myDR = sdr.ExecuteReader
-        stmt = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
-        access_cn.Open(stmt)
+        strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
+        access_cn.Open(strcn)
         rs = access_cn.Execute("SELECT * FROM setup6")
         Dim DT As New DataTable
         Using DA As New OleDbDataAdapter
@@ -356,7 +356,7 @@ Partial Class Form23
     ''' data is loaded fresh.
     ''' </summary>
     Private Sub appointments()
-        Dim stmt As String, myDR As SQLiteDataReader, sdr As SQLiteCommand
+        Dim strcn As String, myDR As SQLiteDataReader, sdr As SQLiteCommand
         Dim mycnn As SQLiteConnection
         Dim access_cn As New ADODB.Connection
         Dim access_cm As New ADODB.Command
@@ -366,8 +366,8 @@ Partial Class Form23
         mycnn.Open()
         Try
         myDR = sdr.ExecuteReader
-        stmt = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
-        access_cn.Open(stmt)
+        strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
+        access_cn.Open(strcn)
         rs = access_cn.Execute("SELECT * FROM Appointments")
         Dim DT As New DataTable
         Using DA As New OleDbDataAdapter
