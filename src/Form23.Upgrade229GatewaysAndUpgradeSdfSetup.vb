@@ -24,7 +24,7 @@ Partial Friend Class Form23
         Dim con1 As System.Data.SQLite.SQLiteConnection
         Dim Access As New ADODB.Connection
         Dim dt As DataTable
-        Dim SDFReader As System.Data.SQLite.SQLiteDataReader
+        Dim SQLiteReader As System.Data.SQLite.SQLiteDataReader
         Dim dtrOW As DataRow
         Dim cmdInsertRow As System.Data.SQLite.SQLiteCommand
         Dim dtr As ADODB.Recordset
@@ -37,7 +37,7 @@ Partial Friend Class Form23
         Dim SQLiteCom As New System.Data.SQLite.SQLiteCommand("SELECT * FROM MerchantWare", con1)
         con1.Open()
 
-        SDFReader = SQLiteCom.ExecuteReader
+        SQLiteReader = SQLiteCom.ExecuteReader
 
         ' ODBC connection string for the Access driver. The database file is found through the
         ' given default directory, not through the application folder.
@@ -87,7 +87,7 @@ Partial Friend Class Form23
         dtr = Nothing
         adoCommand = Nothing
         Access = Nothing
-        SDFReader.Close()
+        SQLiteReader.Close()
         con1.Close()
         End Try
         ' MsgBox is modal, so the next table's copy does not start until the user closes this
@@ -115,11 +115,11 @@ Partial Friend Class Form23
         Dim con As New SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False")
         ' The SELECT and DELETE share one source connection, and the DELETE runs only after the
         ' loop has read and inserted every row.
-        Dim SQLiteCom As New SqlServerCe.SqlCeCommand("SELECT * FROM Setup", con)
+        Dim SDFCom As New SqlServerCe.SqlCeCommand("SELECT * FROM Setup", con)
         Dim SQLDelete As New SqlServerCe.SqlCeCommand("DELETE FROM Setup", con)
         Dim SDFReader As SqlServerCe.SqlCeDataReader
         con.Open()
-        SDFReader = SQLiteCom.ExecuteReader
+        SDFReader = SDFCom.ExecuteReader
         'insert data
         Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         ' The existing SQLite Setup table is read first to save its dbver. The delete below clears
@@ -219,11 +219,11 @@ Partial Friend Class Form23
     Private Sub invoiceSDF()
         'Retrieve data
         Dim con As New SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False")
-        Dim SQLiteCom As New SqlServerCe.SqlCeCommand("SELECT * FROM invoice", con)
+        Dim SDFCom As New SqlServerCe.SqlCeCommand("SELECT * FROM invoice", con)
         Dim SQLDelete As New SqlServerCe.SqlCeCommand("DELETE FROM invoice", con)
         Dim SDFReader As SqlServerCe.SqlCeDataReader
         con.Open()
-        SDFReader = SQLiteCom.ExecuteReader
+        SDFReader = SDFCom.ExecuteReader
         'insert data
         Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
@@ -274,11 +274,11 @@ Partial Friend Class Form23
     Private Sub inventorySDF()
         'Retrieve data
         Dim con As New SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False")
-        Dim SQLiteCom As New SqlServerCe.SqlCeCommand("SELECT * FROM inventory", con)
+        Dim SDFCom As New SqlServerCe.SqlCeCommand("SELECT * FROM inventory", con)
         Dim SQLDelete As New SqlServerCe.SqlCeCommand("DELETE FROM inventory", con)
         Dim SDFReader As SqlServerCe.SqlCeDataReader
         con.Open()
-        SDFReader = SQLiteCom.ExecuteReader
+        SDFReader = SDFCom.ExecuteReader
         'insert data
         Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
@@ -332,11 +332,11 @@ Partial Friend Class Form23
     Private Sub supplierSDF()
         'Retrieve data
         Dim con As New SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False")
-        Dim SQLiteCom As New SqlServerCe.SqlCeCommand("SELECT * FROM supplier", con)
+        Dim SDFCom As New SqlServerCe.SqlCeCommand("SELECT * FROM supplier", con)
         Dim SQLDelete As New SqlServerCe.SqlCeCommand("DELETE FROM supplier", con)
         Dim SDFReader As SqlServerCe.SqlCeDataReader
         con.Open()
-        SDFReader = SQLiteCom.ExecuteReader
+        SDFReader = SDFCom.ExecuteReader
         'insert data
         Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
@@ -378,11 +378,11 @@ Partial Friend Class Form23
     Private Sub markupSDF()
         'Retrieve data
         Dim con As New SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False")
-        Dim SQLiteCom As New SqlServerCe.SqlCeCommand("SELECT * FROM Markup", con)
+        Dim SDFCom As New SqlServerCe.SqlCeCommand("SELECT * FROM Markup", con)
         Dim SQLDelete As New SqlServerCe.SqlCeCommand("DELETE FROM Markup", con)
         Dim SDFReader As SqlServerCe.SqlCeDataReader
         con.Open()
-        SDFReader = SQLiteCom.ExecuteReader
+        SDFReader = SDFCom.ExecuteReader
         'insert data
         Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
@@ -423,11 +423,11 @@ Partial Friend Class Form23
     Private Sub customerSDF()
         'Retrieve data
         Dim con As New SqlServerCe.SqlCeConnection("Data Source=" + Application.StartupPath & "\rm.sdf;Encrypt Database=True;Password=rm321;File Mode=shared read;Persist Security Info=False")
-        Dim SQLiteCom As New SqlServerCe.SqlCeCommand("SELECT * FROM Customer", con)
+        Dim SDFCom As New SqlServerCe.SqlCeCommand("SELECT * FROM Customer", con)
         Dim SQLDelete As New SqlServerCe.SqlCeCommand("DELETE FROM Customer", con)
         Dim SDFReader As SqlServerCe.SqlCeDataReader
         con.Open()
-        SDFReader = SQLiteCom.ExecuteReader
+        SDFReader = SDFCom.ExecuteReader
         'insert data
         Dim connection As New System.Data.SQLite.SQLiteConnection("Data Source=" + Application.StartupPath & "\RM.db3;Password=rm321")
         connection.Open()
