@@ -13,8 +13,8 @@ Partial Friend Class Form23
 		Dim strcn As String
 		Dim cmd As ADODB.Command
 		Dim cn As SQLiteConnection
-		Dim rs1 As ADODB.Connection
-		rs1 = New ADODB.Connection
+		Dim adocn As ADODB.Connection
+		adocn = New ADODB.Connection
 		cmd = New ADODB.Command
 		Dim dr1 As SQLiteDataReader
 		Dim table As DataTable
@@ -33,10 +33,10 @@ Partial Friend Class Form23
 		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 		'Open the Access Database..........
 
-		rs1.Open(strcn)
+		adocn.Open(strcn)
 		'Execute the Query here........
 
-		recordSet = rs1.Execute("SELECT * FROM Markup")
+		recordSet = adocn.Execute("SELECT * FROM Markup")
 		' OleDbDataAdapter.Fill has an overload that takes an ADO Recordset and loads its rows
 		' into a DataTable. The adapter needs no connection or command of its own for this.
 		table = New DataTable()
@@ -64,15 +64,15 @@ Partial Friend Class Form23
 
 		' Reached only when every insert succeeded. An exception in the loop skips this delete,
 		' and the Access rows stay in place.
-		recordSet = rs1.Execute("DELETE FROM Markup")
+		recordSet = adocn.Execute("DELETE FROM Markup")
 		Finally
-		If rs1.State <> ADODB.ObjectStateEnum.adStateClosed Then rs1.Close()
+		If adocn.State <> ADODB.ObjectStateEnum.adStateClosed Then adocn.Close()
 		If dr1 IsNot Nothing Then dr1.Close()
 		cn.Close()
 		End Try
 		recordSet = Nothing
 		cmd = Nothing
-		rs1 = Nothing
+		adocn = Nothing
 
 
 		' The MsgBox blocks until the user dismisses it. The next table's copy starts only after
@@ -92,8 +92,8 @@ Partial Friend Class Form23
 		Dim strcn As String
 		Dim cmd As ADODB.Command
 		Dim cn As SQLiteConnection
-		Dim rs1 As ADODB.Connection
-		rs1 = New ADODB.Connection
+		Dim adocn As ADODB.Connection
+		adocn = New ADODB.Connection
 		cmd = New ADODB.Command
 		Dim dr1 As SQLiteDataReader
 		Dim dbver As String
@@ -114,10 +114,10 @@ Partial Friend Class Form23
 		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 		'Open the Access Database..........
 
-		rs1.Open(strcn)
+		adocn.Open(strcn)
 		'Execute the Query here........
 
-		recordSet = rs1.Execute("SELECT * FROM Setup")
+		recordSet = adocn.Execute("SELECT * FROM Setup")
 		table = New DataTable()
 		Using da As New OleDbDataAdapter
 			da.Fill(table, recordSet)
@@ -183,16 +183,16 @@ Partial Friend Class Form23
 		Label11.Text = "Status: " & k & " records copied..."
 
 		' No DELETE is sent to Access for Setup, so the source table keeps its rows.
-		rs1.Close()
+		adocn.Close()
 		recordSet = Nothing
 		cmd = Nothing
-		rs1 = Nothing
+		adocn = Nothing
 
 		dr1.Close()
 		cn.Close()
 		Catch
 			If dr1 IsNot Nothing Then dr1.Close()
-			If rs1 IsNot Nothing AndAlso rs1.State <> ADODB.ObjectStateEnum.adStateClosed Then rs1.Close()
+			If adocn IsNot Nothing AndAlso adocn.State <> ADODB.ObjectStateEnum.adStateClosed Then adocn.Close()
 			cn.Close()
 			Throw
 		End Try
@@ -211,8 +211,8 @@ Partial Friend Class Form23
 		Dim strcn As String
 		Dim cmd As ADODB.Command
 		Dim cn As SQLiteConnection
-		Dim rs1 As ADODB.Connection
-		rs1 = New ADODB.Connection
+		Dim adocn As ADODB.Connection
+		adocn = New ADODB.Connection
 		cmd = New ADODB.Command
 		Dim dr1 As SQLiteDataReader
 		Dim table As DataTable
@@ -227,10 +227,10 @@ Partial Friend Class Form23
 		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 		'Open the Access Database..........
 
-		rs1.Open(strcn)
+		adocn.Open(strcn)
 		'Execute the Query here........
 
-		recordSet = rs1.Execute("SELECT * FROM Supplier")
+		recordSet = adocn.Execute("SELECT * FROM Supplier")
 		table = New DataTable()
 		Using da As New OleDbDataAdapter
 			da.Fill(table, recordSet)
@@ -254,16 +254,16 @@ Partial Friend Class Form23
 		Label11.Text = "Status: " & k & " records copied..."
 
 		' As in markup, this delete runs only after every row was inserted without error.
-		recordSet = rs1.Execute("DELETE FROM Supplier")
-		rs1.Close()
+		recordSet = adocn.Execute("DELETE FROM Supplier")
+		adocn.Close()
 		recordSet = Nothing
 		cmd = Nothing
-		rs1 = Nothing
+		adocn = Nothing
 		dr1.Close()
 		cn.Close()
 		Catch
 			If dr1 IsNot Nothing Then dr1.Close()
-			If rs1 IsNot Nothing AndAlso rs1.State <> ADODB.ObjectStateEnum.adStateClosed Then rs1.Close()
+			If adocn IsNot Nothing AndAlso adocn.State <> ADODB.ObjectStateEnum.adStateClosed Then adocn.Close()
 			cn.Close()
 			Throw
 		End Try
@@ -298,8 +298,8 @@ Partial Friend Class Form23
 		Dim strcn As String
 		Dim cmd As ADODB.Command
 		Dim cn As SQLiteConnection
-		Dim rs1 As ADODB.Connection
-		rs1 = New ADODB.Connection
+		Dim adocn As ADODB.Connection
+		adocn = New ADODB.Connection
 		cmd = New ADODB.Command
 		Dim dr1 As SQLiteDataReader
 		Dim table As DataTable
@@ -314,10 +314,10 @@ Partial Friend Class Form23
 		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 		'Open the Access Database..........
 
-		rs1.Open(strcn)
+		adocn.Open(strcn)
 		'Execute the Query here........
 
-		recordSet = rs1.Execute("SELECT * FROM setup2")
+		recordSet = adocn.Execute("SELECT * FROM setup2")
 		table = New DataTable()
 		Using da As New OleDbDataAdapter
 			da.Fill(table, recordSet)
@@ -374,15 +374,15 @@ Partial Friend Class Form23
 
 		Label11.Text = "Status: " & k & " records copied..."
 
-		rs1.Close()
+		adocn.Close()
 		recordSet = Nothing
 		cmd = Nothing
-		rs1 = Nothing
+		adocn = Nothing
 		dr1.Close()
 		cn.Close()
 		Catch
 			If dr1 IsNot Nothing Then dr1.Close()
-			If rs1 IsNot Nothing AndAlso rs1.State <> ADODB.ObjectStateEnum.adStateClosed Then rs1.Close()
+			If adocn IsNot Nothing AndAlso adocn.State <> ADODB.ObjectStateEnum.adStateClosed Then adocn.Close()
 			cn.Close()
 			Throw
 		End Try
@@ -403,8 +403,8 @@ Partial Friend Class Form23
 		Dim strcn As String
 		Dim cmd As ADODB.Command
 		Dim cn As SQLiteConnection
-		Dim rs1 As ADODB.Connection
-		rs1 = New ADODB.Connection
+		Dim adocn As ADODB.Connection
+		adocn = New ADODB.Connection
 		cmd = New ADODB.Command
 		Dim dr1 As SQLiteDataReader
 		Dim table As DataTable
@@ -419,10 +419,10 @@ Partial Friend Class Form23
 		strcn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=rm229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=rm321;"
 		'Open the Access Database..........
 
-		rs1.Open(strcn)
+		adocn.Open(strcn)
 		'Execute the Query here........
 
-		recordSet = rs1.Execute("SELECT * FROM waitlist")
+		recordSet = adocn.Execute("SELECT * FROM waitlist")
 		table = New DataTable()
 		Using da As New OleDbDataAdapter
 			da.Fill(table, recordSet)
@@ -450,15 +450,15 @@ Partial Friend Class Form23
 
 		' Skipped if any insert threw, which leaves the Access waiting list intact for another
 		' attempt.
-		recordSet = rs1.Execute("DELETE FROM waitlist")
+		recordSet = adocn.Execute("DELETE FROM waitlist")
 		Finally
-		If rs1.State <> ADODB.ObjectStateEnum.adStateClosed Then rs1.Close()
+		If adocn.State <> ADODB.ObjectStateEnum.adStateClosed Then adocn.Close()
 		If dr1 IsNot Nothing Then dr1.Close()
 		cn.Close()
 		End Try
 		recordSet = Nothing
 		cmd = Nothing
-		rs1 = Nothing
+		adocn = Nothing
 
 
 		MsgBox("Table 9 of 28 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")

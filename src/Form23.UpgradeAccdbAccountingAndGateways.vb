@@ -145,7 +145,7 @@ Partial Friend Class Form23
         Dim SQLlite As SQLiteConnection
         Dim reader As System.Data.OleDb.OleDbDataReader
         Dim select2 As New System.Data.OleDb.OleDbCommand("SELECT * FROM cashbalance", access2)
-        Dim txSQLite As SQLiteCommand
+        Dim deleteCmd As SQLiteCommand
         Dim Delete As New System.Data.OleDb.OleDbCommand("DELETE FROM cashbalance", access2)
 
         access2.Open()
@@ -156,8 +156,8 @@ Partial Friend Class Form23
         SQLlite.Open()
         ' The clear runs after the reader is open but before the loop. If the Access table has no
         ' rows, the loop body never runs and SQLite cashbalance ends up empty, with k unchanged.
-        txSQLite = New SQLiteCommand("DELETE FROM cashbalance", SQLlite)
-        txSQLite.ExecuteNonQuery()
+        deleteCmd = New SQLiteCommand("DELETE FROM cashbalance", SQLlite)
+        deleteCmd.ExecuteNonQuery()
 
         Do While reader.Read
 
@@ -215,7 +215,7 @@ Partial Friend Class Form23
         Dim SQLlite As SQLiteConnection
         Dim reader As System.Data.OleDb.OleDbDataReader
         Dim select2 As New System.Data.OleDb.OleDbCommand("SELECT * FROM mainsubmenubuttons", access2)
-        Dim txSQLite As SQLiteCommand
+        Dim deleteCmd As SQLiteCommand
         Dim Delete As New System.Data.OleDb.OleDbCommand("DELETE FROM mainsubmenubuttons", access2)
 
         access2.Open()
@@ -226,8 +226,8 @@ Partial Friend Class Form23
         SQLlite.Open()
         ' Runs before the first insert. Without it, each run of this step would add the Access
         ' rows on top of the rows already in the table.
-        txSQLite = New SQLiteCommand("DELETE FROM mainsubmenubuttons", SQLlite)
-        txSQLite.ExecuteNonQuery()
+        deleteCmd = New SQLiteCommand("DELETE FROM mainsubmenubuttons", SQLlite)
+        deleteCmd.ExecuteNonQuery()
 
         Do While reader.Read
 

@@ -42,19 +42,19 @@ Partial Friend Class Form23
             ' A fresh command is built for each row. Each parameter takes the value of the reader
             ' column with the same name, so a column missing from the Access table raises an
             ' exception on the first row.
-            Using sqliteman = New SQLiteCommand("INSERT INTO CouponLines (cpnname, [lineNo], lntext, fntsize, fntcolor, fntstyle, fnteffect, fntname, txtalignment, LineSpacing) VALUES (@cpnname, @lineNo, @lntext, @fntsize, @fntcolor, @fntstyle, @fnteffect, @fntname, @txtalignment, @LineSpacing)", sqliteconn)
-                sqliteman.Parameters.AddWithValue("@cpnname", dr("cpnname"))
-                sqliteman.Parameters.AddWithValue("@lineNo", dr("lineNo"))
-                sqliteman.Parameters.AddWithValue("@lntext", dr("lntext"))
-                sqliteman.Parameters.AddWithValue("@fntsize", dr("fntsize"))
-                sqliteman.Parameters.AddWithValue("@fntcolor", dr("fntcolor"))
-                sqliteman.Parameters.AddWithValue("@fntstyle", dr("fntstyle"))
-                sqliteman.Parameters.AddWithValue("@fnteffect", dr("fnteffect"))
-                sqliteman.Parameters.AddWithValue("@fntname", dr("fntname"))
-                sqliteman.Parameters.AddWithValue("@txtalignment", dr("txtalignment"))
-                sqliteman.Parameters.AddWithValue("@LineSpacing", dr("LineSpacing"))
+            Using sqlitecmd = New SQLiteCommand("INSERT INTO CouponLines (cpnname, [lineNo], lntext, fntsize, fntcolor, fntstyle, fnteffect, fntname, txtalignment, LineSpacing) VALUES (@cpnname, @lineNo, @lntext, @fntsize, @fntcolor, @fntstyle, @fnteffect, @fntname, @txtalignment, @LineSpacing)", sqliteconn)
+                sqlitecmd.Parameters.AddWithValue("@cpnname", dr("cpnname"))
+                sqlitecmd.Parameters.AddWithValue("@lineNo", dr("lineNo"))
+                sqlitecmd.Parameters.AddWithValue("@lntext", dr("lntext"))
+                sqlitecmd.Parameters.AddWithValue("@fntsize", dr("fntsize"))
+                sqlitecmd.Parameters.AddWithValue("@fntcolor", dr("fntcolor"))
+                sqlitecmd.Parameters.AddWithValue("@fntstyle", dr("fntstyle"))
+                sqlitecmd.Parameters.AddWithValue("@fnteffect", dr("fnteffect"))
+                sqlitecmd.Parameters.AddWithValue("@fntname", dr("fntname"))
+                sqlitecmd.Parameters.AddWithValue("@txtalignment", dr("txtalignment"))
+                sqlitecmd.Parameters.AddWithValue("@LineSpacing", dr("LineSpacing"))
 
-                sqliteman.ExecuteNonQuery()
+                sqlitecmd.ExecuteNonQuery()
             End Using
 
             ' Counted only after ExecuteNonQuery returns, so a failed insert is never counted.
@@ -92,7 +92,7 @@ Partial Friend Class Form23
         Dim sqliteconn As SQLiteConnection
         Dim dr As OleDbDataReader
         Dim mycmd As OleDbCommand = New OleDbCommand("SELECT * FROM Coupons", myaccessconn4)
-        Dim sqliteman As SQLiteCommand
+        Dim sqlitecmd As SQLiteCommand
         Dim mycmd2 As OleDbCommand = New OleDbCommand("DELETE FROM Coupons", myaccessconn4)
 
         myaccessconn4.Open()
@@ -101,10 +101,10 @@ Partial Friend Class Form23
         sqliteconn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteconn.Open()
         'Clean the Coupons table before pasting the contents
-        sqliteman = New SQLiteCommand("DELETE FROM Coupons", sqliteconn)
+        sqlitecmd = New SQLiteCommand("DELETE FROM Coupons", sqliteconn)
         ' Runs before the reader loop, so if the Access table is empty the SQLite Coupons table
         ' ends up empty too.
-        sqliteman.ExecuteNonQuery()
+        sqlitecmd.ExecuteNonQuery()
 
         While dr.Read
 
@@ -155,10 +155,10 @@ Partial Friend Class Form23
 
         While dr.Read
 
-            Using sqliteman = New SQLiteCommand("INSERT INTO CouponTime (cpncode,cpntime) VALUES (@cpncode,@cpntime)", sqliteconn)
-                sqliteman.Parameters.AddWithValue("@cpncode", dr("cpncode"))
-                sqliteman.Parameters.AddWithValue("@cpntime", dr("cpntime"))
-                sqliteman.ExecuteNonQuery()
+            Using sqlitecmd = New SQLiteCommand("INSERT INTO CouponTime (cpncode,cpntime) VALUES (@cpncode,@cpntime)", sqliteconn)
+                sqlitecmd.Parameters.AddWithValue("@cpncode", dr("cpncode"))
+                sqlitecmd.Parameters.AddWithValue("@cpntime", dr("cpntime"))
+                sqlitecmd.ExecuteNonQuery()
             End Using
             k += 1
         End While
@@ -188,7 +188,7 @@ Partial Friend Class Form23
         Dim sqliteconn As SQLiteConnection
         Dim dr As OleDbDataReader
         Dim mycmd As OleDbCommand = New OleDbCommand("SELECT * FROM AppointmentsSetup", myaccessconn4)
-        Dim sqliteman As SQLiteCommand
+        Dim sqlitecmd As SQLiteCommand
         Dim mycmd2 As OleDbCommand = New OleDbCommand("DELETE FROM AppointmentsSetup", myaccessconn4)
 
         myaccessconn4.Open()
@@ -197,10 +197,10 @@ Partial Friend Class Form23
         sqliteconn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteconn.Open()
         'Clean the AppointmentsSetup table before pasting the contents
-        sqliteman = New SQLiteCommand("DELETE FROM AppointmentsSetup", sqliteconn)
+        sqlitecmd = New SQLiteCommand("DELETE FROM AppointmentsSetup", sqliteconn)
         ' Emptying the target first means only the copied TimeFrom and TimeTo rows remain
         ' afterwards.
-        sqliteman.ExecuteNonQuery()
+        sqlitecmd.ExecuteNonQuery()
 
         While dr.Read
 
