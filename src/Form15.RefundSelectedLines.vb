@@ -415,17 +415,17 @@ Partial Class Form15
                         RefundPrint = True
                         If d = False Then Button17_Click(Button17, New System.EventArgs)
                         RefundPrint = False
-                        MsgBox("Transaction completed!", 64, "Information")
+                        MsgBox("Transaction completed!", vbInformation, "Information")
                         ' Button1_Click runs after every completed refund, whether it was paid by
                         ' card or cash.
                         Button1_Click(Button1, New System.EventArgs)
                     Else
                         ' Shown when any selected row failed the check. In that case nothing has
                         ' been written for the batch: no lines, no stock change and no refund log.
-                        MsgBox("This item was already refunded!", 16, "Information")
+                        MsgBox("This item was already refunded!", vbCritical, "Information")
                     End If
                 Else
-                    MsgBox("You need to select a row from the table first!", 16, "Error")
+                    MsgBox("You need to select a row from the table first!", vbCritical, "Error")
                 End If
                 ' Runs whenever rows were selected, whether or not the refund went through. The
                 ' next click therefore needs index set again before this handler will act.
@@ -433,7 +433,7 @@ Partial Class Form15
             Else
                 MsgBox("Please select a row (not just a single cell), from this invoice, first!" & Chr(13) & Chr(10) _
                        & "To select an entire row, you must click on the" & Chr(13) & Chr(10) _
-                       & "very first cell of the row in question.", 16, "Error")
+                       & "very first cell of the row in question.", vbCritical, "Error")
             End If
         End If
     End Sub
