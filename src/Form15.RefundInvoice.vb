@@ -16,8 +16,7 @@ Partial Friend Class Form15
         Button2.Top = Button2.Top + 1
 
 
-        Dim pauseTime As Single = 0.04
-        Pause(pauseTime)
+        Pause(0.04)
 
         Button2.Top = Button2.Top - 1
 

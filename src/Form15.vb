@@ -127,8 +127,8 @@ Partial Friend Class Form15
             sqlconnection1.Close()
             ' CInt throws if Text4 does not hold a number, so the customer id must be numeric.
             customerid = CInt(Text4.Text)
-            invoiceid = CStr(Text12.Text)
-            salesperson1 = CStr(Text9.Text)
+            invoiceid = Text12.Text
+            salesperson1 = Text9.Text
             register = Text11.Text
             location1 = Text7.Text
             payment = Text6.Text
