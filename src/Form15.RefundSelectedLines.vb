@@ -27,7 +27,7 @@ Partial Class Form15
         Button3.Top = Button3.Top + 1
         Pause(0.04)
         Button3.Top = Button3.Top - 1
-        Dim yokaka As Boolean
+        Dim alreadyRefunded As Boolean
         Dim msg As String
         Dim ab, aa, c As Short
         Dim sel, varr As String
@@ -182,8 +182,8 @@ Partial Class Form15
                     ' For each selected row, sums the quantity of every line with the same item.
                     ' Lines with a positive total count as sold (s), and zero or negative ones
                     ' count as refunded (ss). Sold 2 and nothing refunded gives s=2, ss=0 for a
-                    ' line of qty 2, so it passes. After a refund of 1, s-ss=1<2 blocks it. yokaka
-                    ' is never cleared, so one blocked row stops the whole batch.
+                    ' line of qty 2, so it passes. After a refund of 1, s-ss=1<2 blocks it.
+                    ' alreadyRefunded is never cleared, so one blocked row stops the whole batch.
                     For b = 0 To UBound(array_select)
                         index = array_select(b)
                         ' s and ss are Shorts, so fractional Single quantities are rounded when
@@ -207,12 +207,12 @@ Partial Class Form15
                         ' Also catches a selected row that is itself a refund line: sold 1 and
                         ' refunded 1 gives s=1, ss=1, so s<=ss.
                         If s <= ss Then
-                            yokaka = True
+                            alreadyRefunded = True
                         End If
-                        If s - ss < qtyA(index - 1) Then yokaka = True
+                        If s - ss < qtyA(index - 1) Then alreadyRefunded = True
                     Next
                     'calculate
-                    If yokaka = False Then
+                    If alreadyRefunded = False Then
                         For b = 0 To UBound(array_select)
                             index = array_select(b)
                             ' With PostTaxInsertion, the tax columns are used as percentages of
@@ -276,7 +276,7 @@ Partial Class Form15
                             cn.Close()
                         Next
                     End If
-                    If yokaka = False Then
+                    If alreadyRefunded = False Then
                         ' Logs one refund row for the whole batch, with today's date, the summed
                         ' RefundAmt and the invoice number in Text12.
                         OpenRefunds()
