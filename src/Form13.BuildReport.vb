@@ -17,7 +17,7 @@ Partial Friend Class Form13
         ' The three Count variables are the next free column in their explained arrays. Because
         ' they start at zero and the arrays are cut back to one column just below, each run
         ' rewrites those arrays from column 0.
-        Dim i(3), k(3) As String : Dim Tax1Count, Tax2Count, NonTaxedCount, GrandTotal, ChkSum, CCSum, CashSum, LastIndex As Integer
+        Dim i(3), k(3) As String : Dim Tax1Count, Tax2Count, NonTaxedCount, LineCount, ChkSum, CCSum, CashSum, LastIndex As Integer
         ' ReDim Preserve can only resize the last dimension, which is why these arrays are laid
         ' out as (field, row). Cutting back to one cleared column leaves a single blank row if
         ' this run adds nothing.
@@ -28,7 +28,7 @@ Partial Friend Class Form13
         ' Nudging the button down one pixel, pausing briefly and moving it back gives a visual
         ' press effect before the work starts.
         Button3.Top = Button3.Top + 1
-        Dim j, l, r, u, v As Integer, x() As Integer, Tax1, Tax1Insertion, Tax2, Tax2Insertion As Single, RefundPercentage, SaveDiscount As Single, Ko() As Integer, PaymentFound, IsListed As Boolean, Qu, Yt, Tx As Integer, Rb As Boolean, TaxLessTotal, NonTaxedTotal, RefundsRemoved As Single, Ub() As Integer, Tb, Qc, Rc As Single, Rp, Rq As Single, n As Integer, Mn(,) As String, Tax2Total, Mp, Mq As Single, myconnect As SQLite.SQLiteConnection, myreader As SQLite.SQLiteDataReader, Command As SQLite.SQLiteCommand, Kp As Integer, PauseLength As Single = 0.04 : Pause(PauseLength) : Button3.Top = Button3.Top - 1
+        Dim j, l, r, u, v As Integer, x() As Integer, Tax1, Tax1Insertion, Tax2, Tax2Insertion As Single, CashTax1, CashTax2 As Single, Ko() As Integer, PaymentFound, IsListed As Boolean, Qu, Yt, Tx As Integer, Rb As Boolean, TaxLessTotal, NonTaxedTotal, RefundsRemoved As Single, Ub() As Integer, Tb, Qc, Rc As Single, Rp, Rq As Single, n As Integer, Mn(,) As String, InvoiceTotal, Mp, Mq As Single, myconnect As SQLite.SQLiteConnection, myreader As SQLite.SQLiteDataReader, Command As SQLite.SQLiteCommand, Kp As Integer, PauseLength As Single = 0.04 : Pause(PauseLength) : Button3.Top = Button3.Top - 1
         Me.Cursor = Windows.Forms.Cursors.WaitCursor
         Label15.Text = "CHARGES:" : Label16.Text = "CHECKS:" : List1.Items.Clear() : List2.Items.Clear() : List3.Items.Clear() : Text2.Text = "" : Text3.Text = "" : Text4.Text = "" : Text5.Text = "" : Text9.Text = "" : Text10.Text = "" : Text11.Text = ""
         If Text7.Visible = True Then Text7.Text = ""
@@ -138,15 +138,15 @@ Partial Friend Class Form13
                     Label15.Text = CCSum & " " & Label15.Text : Label16.Text = ChkSum & " " & Label16.Text
                     List2.BeginUpdate() 'already sorted above because of reading invoices based on time added or based on sorted datetime (invoiceid)!
                     For j = 0 To List1.Items.Count - 1
-                        ' Each invoice gets its own connection and line-item query. Tax2Total
+                        ' Each invoice gets its own connection and line-item query. InvoiceTotal
                         ' collects this invoice's total, while Qc and Rc collect its tax1 and
                         ' tax2, all reset here.
-                        Tax2Total = 0 : Qc = 0 : Rc = 0 : SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321" : myconnect = New SQLite.SQLiteConnection(SQLConnectionString) : Command = New SQLite.SQLiteCommand("SELECT invoice.[Date] as invoice_date, [cross].lineID as line_id, [cross].price as cross_price, [cross].tax as cross_tax, [cross].tax2 as cross_tax2, [cross].invoiceID as cross_invoiceid FROM invoice,[cross] WHERE invoice.invoiceid=[cross].invoiceid and [cross].invoiceid= @invoiceID order by invoice.[Date]", myconnect)
+                        InvoiceTotal = 0 : Qc = 0 : Rc = 0 : SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321" : myconnect = New SQLite.SQLiteConnection(SQLConnectionString) : Command = New SQLite.SQLiteCommand("SELECT invoice.[Date] as invoice_date, [cross].lineID as line_id, [cross].price as cross_price, [cross].tax as cross_tax, [cross].tax2 as cross_tax2, [cross].invoiceID as cross_invoiceid FROM invoice,[cross] WHERE invoice.invoiceid=[cross].invoiceid and [cross].invoiceid= @invoiceID order by invoice.[Date]", myconnect)
                         Command.Parameters.AddWithValue("@invoiceID", GetItemString(List1, j)) : myconnect.Open() : myreader = Command.ExecuteReader
                         Do While myreader.Read()
                             ' The invoice total is rounded to Decimals1 places after every line,
                             ' not once at the end.
-                            Tax2Total = FormatNumber(CSng(Tax2Total + CDbl((myreader("cross_price")).ToString)), Decimals1)
+                            InvoiceTotal = FormatNumber(CSng(InvoiceTotal + CDbl((myreader("cross_price")).ToString)), Decimals1)
                             ' Only a line with both rates at zero counts as untaxed. It is
                             ' recorded as invoice id, line id and price.
                             If CDbl((myreader("cross_tax")).ToString) = 0 And CDbl((myreader("cross_tax2")).ToString) = 0 Then 'tax free items
@@ -157,7 +157,7 @@ Partial Friend Class Form13
                                 NonTaxedExplainedArray(2, NonTaxedCount) = FormatNumber((myreader("cross_price")).ToString, Decimals1)
                                 NonTaxedCount = NonTaxedCount + 1
                             End If
-                            GrandTotal = GrandTotal + 1
+                            LineCount = LineCount + 1
                             ' Any nonzero tax1 rate, including a negative one, is recorded. The
                             ' tax2 block below records only rates above zero.
                             If CDbl((myreader("cross_tax")).ToString) <> 0 Then 'in split line items below this handles all other tax1 items not nontaxitems according to previous if part of the do loop
@@ -177,12 +177,12 @@ Partial Friend Class Form13
                                 Tax2Count = Tax2Count + 1
                             End If
                         Loop : myreader.Close()
-                        u = 0 : If GrandTotal > 0 Then
+                        u = 0 : If LineCount > 0 Then
                             ' The same lines are read again and grouped by their (tax1, tax2)
                             ' pair, with prices summed and u counting the groups. For example,
                             ' lines (5,0,10), (5,0,4) and (0,8,3) give rows (5,0,14) and (0,8,3),
                             ' with u = 2.
-                            u = 0 : Rb = False : ReDim Mn(GrandTotal - 1, 2) : myreader = Command.ExecuteReader
+                            u = 0 : Rb = False : ReDim Mn(LineCount - 1, 2) : myreader = Command.ExecuteReader
                             Do While myreader.Read()
                                 If u = 0 Then
                                     Mn(0, 0) = (myreader("cross_tax")).ToString 'tax1
@@ -217,7 +217,7 @@ Partial Friend Class Form13
                                     Qc = Qc + FormatNumber(Mn(n, 2) * (-1 * Mn(n, 0)) / 100, Decimals1)
                                     Rc = Rc + FormatNumber(Mn(n, 2) * (-1 * Mn(n, 1)) / 100, Decimals1)
                                 End If
-                            Next n : Qc = CSng(FormatNumber(Qc, Decimals1)) : Rc = CSng(FormatNumber(Rc, Decimals1)) : Tax2Total = CSng(FormatNumber(Tax2Total + Qc + Rc, Decimals1))
+                            Next n : Qc = CSng(FormatNumber(Qc, Decimals1)) : Rc = CSng(FormatNumber(Rc, Decimals1)) : InvoiceTotal = CSng(FormatNumber(InvoiceTotal + Qc + Rc, Decimals1))
                         Else
                             ' Otherwise prices already include tax, so tax is taken back out and
                             ' the invoice total is left as it is.
@@ -251,7 +251,7 @@ Partial Friend Class Form13
                             Next n : Qc = CSng(FormatNumber(Qc, Decimals1)) : Rc = CSng(FormatNumber(Rc, Decimals1))
                         End If
                         ' Qu will count this invoice's lines that belong to a single-card invoice.
-                        GrandTotal = 0 : Qu = 0
+                        LineCount = 0 : Qu = 0
                         If CCSum > 0 Then
                             myreader = Command.ExecuteReader : Do While myreader.Read()
                                 For r = 0 To CCSum - 1
@@ -373,27 +373,27 @@ Partial Friend Class Form13
                                 Loop : myreader.Close()
                             End If
                             If Tx > 0 Then
-                                ' Here RefundPercentage and SaveDiscount hold the tax1 and tax2 of
+                                ' Here CashTax1 and CashTax2 hold the tax1 and tax2 of
                                 ' this invoice's cash lines, which are added to Tb when prices
                                 ' exclude tax.
-                                RefundPercentage = 0 : SaveDiscount = 0
+                                CashTax1 = 0 : CashTax2 = 0
                                 If PostTaxInsertion = True Then
                                     For n = 0 To u - 1
                                         If Mn(n, 2) >= 0 Then
-                                            RefundPercentage = RefundPercentage + FormatNumber(Mn(n, 2) * Mn(n, 0) / 100, Decimals1)
-                                            SaveDiscount = SaveDiscount + FormatNumber(Mn(n, 2) * Mn(n, 1) / 100, Decimals1)
+                                            CashTax1 = CashTax1 + FormatNumber(Mn(n, 2) * Mn(n, 0) / 100, Decimals1)
+                                            CashTax2 = CashTax2 + FormatNumber(Mn(n, 2) * Mn(n, 1) / 100, Decimals1)
                                         Else
-                                            RefundPercentage = RefundPercentage + FormatNumber(Mn(n, 2) * (-1 * Mn(n, 0)) / 100, Decimals1)
-                                            SaveDiscount = SaveDiscount + FormatNumber(Mn(n, 2) * (-1 * Mn(n, 1)) / 100, Decimals1)
+                                            CashTax1 = CashTax1 + FormatNumber(Mn(n, 2) * (-1 * Mn(n, 0)) / 100, Decimals1)
+                                            CashTax2 = CashTax2 + FormatNumber(Mn(n, 2) * (-1 * Mn(n, 1)) / 100, Decimals1)
                                         End If
-                                    Next n : RefundPercentage = CSng(FormatNumber(RefundPercentage, Decimals1)) : SaveDiscount = CSng(FormatNumber(SaveDiscount, Decimals1)) : Tb = CSng(FormatNumber(Tb + RefundPercentage + SaveDiscount, Decimals1))
+                                    Next n : CashTax1 = CSng(FormatNumber(CashTax1, Decimals1)) : CashTax2 = CSng(FormatNumber(CashTax2, Decimals1)) : Tb = CSng(FormatNumber(Tb + CashTax1 + CashTax2, Decimals1))
                                 End If
                             End If
                         End If
                         ' PaymentFound is cleared for the next invoice. The invoice total goes
                         ' into List2 at the same index as List1, and the invoice's taxes are added
                         ' to the report totals.
-                        PaymentFound = False : List2.Items.Add(FormatNumber(Tax2Total, Decimals1)) : Tax1Insertion = CSng(FormatNumber(Tax1Insertion + Qc, Decimals1)) : Tax2Insertion = CSng(FormatNumber(Tax2Insertion + Rc, Decimals1))
+                        PaymentFound = False : List2.Items.Add(FormatNumber(InvoiceTotal, Decimals1)) : Tax1Insertion = CSng(FormatNumber(Tax1Insertion + Qc, Decimals1)) : Tax2Insertion = CSng(FormatNumber(Tax2Insertion + Rc, Decimals1))
                         myreader.Close() : myconnect.Close()
                     Next j : List2.EndUpdate()
                     ' gt is the sum of all invoice totals. The taxed net is gt minus both taxes
