@@ -28,11 +28,11 @@ Partial Friend Class Form13
         ' Nudging the button down one pixel, pausing briefly and moving it back gives a visual
         ' press effect before the work starts.
         Button3.Top = Button3.Top + 1
-        Dim j, l, r, u, v As Integer, x() As Integer, Tax1, Tax1Insertion, Tax2, Tax2Insertion As Single, CashTax1, CashTax2 As Single, Ko() As Integer, PaymentFound, IsListed As Boolean, Qu, Yt, Tx As Integer, Rb As Boolean, TaxLessTotal, NonTaxedTotal, RefundsRemoved As Single, Ub() As Integer, Tb, Qc, Rc As Single, Rp, Rq As Single, n As Integer, Mn(,) As String, InvoiceTotal, Mp, Mq As Single, myconnect As SQLite.SQLiteConnection, myreader As SQLite.SQLiteDataReader, Command As SQLite.SQLiteCommand, Kp As Integer, PauseLength As Single = 0.04 : Pause(PauseLength) : Button3.Top = Button3.Top - 1
+        Dim j, l, r, u, v As Integer, CashInvoices() As Integer, Tax1, Tax1Insertion, Tax2, Tax2Insertion As Single, CashTax1, CashTax2 As Single, CheckInvoices() As Integer, PaymentFound, IsListed As Boolean, CardLines, CheckLines, CashLines As Integer, GroupFound As Boolean, TaxLessTotal, NonTaxedTotal, RefundsRemoved As Single, CardInvoices() As Integer, CashTotal, InvoiceTax1, InvoiceTax2 As Single, CardTax1, CardTax2 As Single, n As Integer, TaxGroups(,) As String, InvoiceTotal, CheckTotal, CardTotal As Single, myconnect As SQLite.SQLiteConnection, myreader As SQLite.SQLiteDataReader, Command As SQLite.SQLiteCommand, RefundRow As Integer, PauseLength As Single = 0.04 : Pause(PauseLength) : Button3.Top = Button3.Top - 1
         Me.Cursor = Windows.Forms.Cursors.WaitCursor
         Label15.Text = "CHARGES:" : Label16.Text = "CHECKS:" : List1.Items.Clear() : List2.Items.Clear() : List3.Items.Clear() : Text2.Text = "" : Text3.Text = "" : Text4.Text = "" : Text5.Text = "" : Text9.Text = "" : Text10.Text = "" : Text11.Text = ""
         If Text7.Visible = True Then Text7.Text = ""
-        ' gt is the running grand total. NonTaxedTotal, Tb, Mq and Mp are locals, so they start at
+        ' gt is the running grand total. NonTaxedTotal, CashTotal, CardTotal and CheckTotal are locals, so they start at
         ' zero on each click.
         Text8.Text = "" : TaxLessTotal = 0 : gt = 0
         If ListBox1.Items.Count > 0 Then
@@ -96,38 +96,38 @@ Partial Friend Class Form13
                             End If
                         End If
                     Loop : List1.EndUpdate() : List3.EndUpdate() : myreader.Close()
-                    If CCSum - 1 > -1 Then ReDim Ub(CCSum - 1)
-                    If ChkSum - 1 > -1 Then ReDim Ko(ChkSum - 1)
-                    If CashSum - 1 > -1 Then ReDim x(CashSum - 1)
+                    If CCSum - 1 > -1 Then ReDim CardInvoices(CCSum - 1)
+                    If ChkSum - 1 > -1 Then ReDim CheckInvoices(ChkSum - 1)
+                    If CashSum - 1 > -1 Then ReDim CashInvoices(CashSum - 1)
                     ' The counters are zeroed so they can serve as fill positions while the same
                     ' command is run again for the second pass.
                     CCSum = 0 : ChkSum = 0 : CashSum = 0 : myreader.Close() : myreader = Command.ExecuteReader
                     Do While myreader.Read 'load payment MultiPayAmnts according to order
                         If (myreader("Refunded")).ToString = "False" Then
                             If Strings.Left((myreader("payment")).ToString, 2) = "CC" Then
-                                ' Single-method invoices have their id stored in Ub, Ko or x in
+                                ' Single-method invoices have their id stored in CardInvoices, CheckInvoices or CashInvoices in
                                 ' query order. Each counter ends with the same value as in the
                                 ' first pass.
-                                Ub(CCSum) = (myreader("invoiceid")).ToString : CCSum = CCSum + 1
+                                CardInvoices(CCSum) = (myreader("invoiceid")).ToString : CCSum = CCSum + 1
                             ElseIf Strings.Left((myreader("payment")).ToString, 3) = "CHK" Then
-                                Ko(ChkSum) = (myreader("invoiceid")).ToString : ChkSum = ChkSum + 1
+                                CheckInvoices(ChkSum) = (myreader("invoiceid")).ToString : ChkSum = ChkSum + 1
                             ElseIf Strings.Left((myreader("payment")).ToString, 4) = "Cash" Then
-                                x(CashSum) = (myreader("invoiceid")).ToString : CashSum = CashSum + 1
+                                CashInvoices(CashSum) = (myreader("invoiceid")).ToString : CashSum = CashSum + 1
                             Else
                                 Dim xo() As String = Trim((myreader("MultiPayAmnts")).ToString).Split(";"c)
                                 For q = LBound(xo) To UBound(xo)
                                     If Trim(xo(q)) <> "" Then
                                         If Strings.Left(Trim(xo(q)), 3) = "CC=" Then
-                                            ' Mixed-payment amounts go straight into Mq (card), Mp
-                                            ' (cheque) or Tb (cash), using the text after the
+                                            ' Mixed-payment amounts go straight into CardTotal (card), CheckTotal
+                                            ' (cheque) or CashTotal (cash), using the text after the
                                             ' prefix. For example, "Cash=5.25" has length 9;
                                             ' removing 5 characters leaves "5.25", which is added
-                                            ' to Tb.
-                                            CCSum = CCSum + 1 : Mq = FormatNumber(CSng(Mq + CDbl(Strings.Right(Trim(xo(q)), Len(Trim(xo(q))) - 3))), Decimals1)
+                                            ' to CashTotal.
+                                            CCSum = CCSum + 1 : CardTotal = FormatNumber(CSng(CardTotal + CDbl(Strings.Right(Trim(xo(q)), Len(Trim(xo(q))) - 3))), Decimals1)
                                         ElseIf Strings.Left(Trim(xo(q)), 4) = "Chk=" Then
-                                            ChkSum = ChkSum + 1 : Mp = FormatNumber(CSng(Mp + CDbl(Strings.Right(Trim(xo(q)), Len(Trim(xo(q))) - 4))), Decimals1)
+                                            ChkSum = ChkSum + 1 : CheckTotal = FormatNumber(CSng(CheckTotal + CDbl(Strings.Right(Trim(xo(q)), Len(Trim(xo(q))) - 4))), Decimals1)
                                         ElseIf Strings.Left(Trim(xo(q)), 5) = "Cash=" Then
-                                            CashSum = CashSum + 1 : Tb = FormatNumber(CSng(Tb + CDbl(Strings.Right(Trim(xo(q)), Len(Trim(xo(q))) - 5))), Decimals1)
+                                            CashSum = CashSum + 1 : CashTotal = FormatNumber(CSng(CashTotal + CDbl(Strings.Right(Trim(xo(q)), Len(Trim(xo(q))) - 5))), Decimals1)
                                         End If
                                     End If
                                 Next q
@@ -139,9 +139,9 @@ Partial Friend Class Form13
                     List2.BeginUpdate() 'already sorted above because of reading invoices based on time added or based on sorted datetime (invoiceid)!
                     For j = 0 To List1.Items.Count - 1
                         ' Each invoice gets its own connection and line-item query. InvoiceTotal
-                        ' collects this invoice's total, while Qc and Rc collect its tax1 and
+                        ' collects this invoice's total, while InvoiceTax1 and InvoiceTax2 collect its tax1 and
                         ' tax2, all reset here.
-                        InvoiceTotal = 0 : Qc = 0 : Rc = 0 : SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321" : myconnect = New SQLite.SQLiteConnection(SQLConnectionString) : Command = New SQLite.SQLiteCommand("SELECT invoice.[Date] as invoice_date, [cross].lineID as line_id, [cross].price as cross_price, [cross].tax as cross_tax, [cross].tax2 as cross_tax2, [cross].invoiceID as cross_invoiceid FROM invoice,[cross] WHERE invoice.invoiceid=[cross].invoiceid and [cross].invoiceid= @invoiceID order by invoice.[Date]", myconnect)
+                        InvoiceTotal = 0 : InvoiceTax1 = 0 : InvoiceTax2 = 0 : SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321" : myconnect = New SQLite.SQLiteConnection(SQLConnectionString) : Command = New SQLite.SQLiteCommand("SELECT invoice.[Date] as invoice_date, [cross].lineID as line_id, [cross].price as cross_price, [cross].tax as cross_tax, [cross].tax2 as cross_tax2, [cross].invoiceID as cross_invoiceid FROM invoice,[cross] WHERE invoice.invoiceid=[cross].invoiceid and [cross].invoiceid= @invoiceID order by invoice.[Date]", myconnect)
                         Command.Parameters.AddWithValue("@invoiceID", GetItemString(List1, j)) : myconnect.Open() : myreader = Command.ExecuteReader
                         Do While myreader.Read()
                             ' The invoice total is rounded to Decimals1 places after every line,
@@ -182,23 +182,23 @@ Partial Friend Class Form13
                             ' pair, with prices summed and u counting the groups. For example,
                             ' lines (5,0,10), (5,0,4) and (0,8,3) give rows (5,0,14) and (0,8,3),
                             ' with u = 2.
-                            u = 0 : Rb = False : ReDim Mn(LineCount - 1, 2) : myreader = Command.ExecuteReader
+                            u = 0 : GroupFound = False : ReDim TaxGroups(LineCount - 1, 2) : myreader = Command.ExecuteReader
                             Do While myreader.Read()
                                 If u = 0 Then
-                                    Mn(0, 0) = (myreader("cross_tax")).ToString 'tax1
-                                    Mn(0, 1) = (myreader("cross_tax2")).ToString 'tax2
-                                    Mn(0, 2) = FormatNumber((myreader("cross_price")).ToString, Decimals1) 'price
+                                    TaxGroups(0, 0) = (myreader("cross_tax")).ToString 'tax1
+                                    TaxGroups(0, 1) = (myreader("cross_tax2")).ToString 'tax2
+                                    TaxGroups(0, 2) = FormatNumber((myreader("cross_price")).ToString, Decimals1) 'price
                                     u = u + 1
                                 Else
                                     For n = u To 0 Step -1
                                         ' Rates are compared as trimmed strings, so "5" and "5.0"
                                         ' form separate groups.
-                                        If Trim((myreader("cross_tax")).ToString) = Trim(Mn(n, 0)) And Trim((myreader("cross_tax2")).ToString) = Trim(Mn(n, 1)) Then Mn(n, 2) = FormatNumber(CDbl(Mn(n, 2)) + CDbl((myreader("cross_price")).ToString), Decimals1) : Rb = True
+                                        If Trim((myreader("cross_tax")).ToString) = Trim(TaxGroups(n, 0)) And Trim((myreader("cross_tax2")).ToString) = Trim(TaxGroups(n, 1)) Then TaxGroups(n, 2) = FormatNumber(CDbl(TaxGroups(n, 2)) + CDbl((myreader("cross_price")).ToString), Decimals1) : GroupFound = True
                                     Next n
                                     ' On a match, u is lowered here and raised again below, so it
                                     ' is unchanged. Otherwise the line opens a new group at row u.
-                                    If Rb = True Then u = u - 1 Else Mn(u, 0) = (myreader("cross_tax")).ToString : Mn(u, 1) = (myreader("cross_tax2")).ToString : Mn(u, 2) = FormatNumber((myreader("cross_price")).ToString, Decimals1)
-                                    Rb = False : u = u + 1
+                                    If GroupFound = True Then u = u - 1 Else TaxGroups(u, 0) = (myreader("cross_tax")).ToString : TaxGroups(u, 1) = (myreader("cross_tax2")).ToString : TaxGroups(u, 2) = FormatNumber((myreader("cross_price")).ToString, Decimals1)
+                                    GroupFound = False : u = u + 1
                                 End If
                             Loop : myreader.Close()
                         End If
@@ -207,193 +207,193 @@ Partial Friend Class Form13
                         ' at tax1 5 gives 0.70, and the tax is then added to the invoice total.
                         If PostTaxInsertion = True Then
                             For n = 0 To u - 1
-                                If Mn(n, 2) >= 0 Then
-                                    Qc = Qc + FormatNumber(Mn(n, 2) * Mn(n, 0) / 100, Decimals1)
-                                    Rc = Rc + FormatNumber(Mn(n, 2) * Mn(n, 1) / 100, Decimals1)
+                                If TaxGroups(n, 2) >= 0 Then
+                                    InvoiceTax1 = InvoiceTax1 + FormatNumber(TaxGroups(n, 2) * TaxGroups(n, 0) / 100, Decimals1)
+                                    InvoiceTax2 = InvoiceTax2 + FormatNumber(TaxGroups(n, 2) * TaxGroups(n, 1) / 100, Decimals1)
                                 Else
                                     ' For a negative group sum the rates are negated before
                                     ' multiplying. For example, -10.00 at tax1 5 gives -10 × -5 /
                                     ' 100 = 0.50.
-                                    Qc = Qc + FormatNumber(Mn(n, 2) * (-1 * Mn(n, 0)) / 100, Decimals1)
-                                    Rc = Rc + FormatNumber(Mn(n, 2) * (-1 * Mn(n, 1)) / 100, Decimals1)
+                                    InvoiceTax1 = InvoiceTax1 + FormatNumber(TaxGroups(n, 2) * (-1 * TaxGroups(n, 0)) / 100, Decimals1)
+                                    InvoiceTax2 = InvoiceTax2 + FormatNumber(TaxGroups(n, 2) * (-1 * TaxGroups(n, 1)) / 100, Decimals1)
                                 End If
-                            Next n : Qc = CSng(FormatNumber(Qc, Decimals1)) : Rc = CSng(FormatNumber(Rc, Decimals1)) : InvoiceTotal = CSng(FormatNumber(InvoiceTotal + Qc + Rc, Decimals1))
+                            Next n : InvoiceTax1 = CSng(FormatNumber(InvoiceTax1, Decimals1)) : InvoiceTax2 = CSng(FormatNumber(InvoiceTax2, Decimals1)) : InvoiceTotal = CSng(FormatNumber(InvoiceTotal + InvoiceTax1 + InvoiceTax2, Decimals1))
                         Else
                             ' Otherwise prices already include tax, so tax is taken back out and
                             ' the invoice total is left as it is.
                             For n = 0 To u - 1
                                 If TaxCodependent = True Then
-                                    If Mn(n, 2) >= 0 Then 'excludes refunds
+                                    If TaxGroups(n, 2) >= 0 Then 'excludes refunds
                                         ' When TaxCodependent is set, tax2 sits on top of a
                                         ' tax1-inclusive amount. For example, 113.40 with tax2 8
-                                        ' and tax1 5: 113.40 / 1.08 = 105, so Rc gains 8.40; then
-                                        ' 105 − 105 / 1.05 gives Qc 5.00.
-                                        Rc = Rc + FormatNumber(Mn(n, 2) - (Mn(n, 2) / (1 + ((Mn(n, 1) / 100)))), Decimals1)
-                                        Qc = Qc + FormatNumber(Mn(n, 2) / (1 + (Mn(n, 1) / 100)) - (Mn(n, 2) / (1 + (Mn(n, 1) / 100))) / (1 + (Mn(n, 0) / 100)), Decimals1)
+                                        ' and tax1 5: 113.40 / 1.08 = 105, so InvoiceTax2 gains 8.40; then
+                                        ' 105 − 105 / 1.05 gives InvoiceTax1 5.00.
+                                        InvoiceTax2 = InvoiceTax2 + FormatNumber(TaxGroups(n, 2) - (TaxGroups(n, 2) / (1 + ((TaxGroups(n, 1) / 100)))), Decimals1)
+                                        InvoiceTax1 = InvoiceTax1 + FormatNumber(TaxGroups(n, 2) / (1 + (TaxGroups(n, 1) / 100)) - (TaxGroups(n, 2) / (1 + (TaxGroups(n, 1) / 100))) / (1 + (TaxGroups(n, 0) / 100)), Decimals1)
                                     Else 'this is ONLY for Refunds
-                                        Rc = Rc + FormatNumber(Mn(n, 2) - (Mn(n, 2) / (1 + (-1 * Mn(n, 1) / 100))), Decimals1)
-                                        Qc = Qc + FormatNumber(Mn(n, 2) / (1 + (-1 * Mn(n, 1) / 100)) - (Mn(n, 2) / (1 + (-1 * Mn(n, 1) / 100))) / (1 + (-1 * Mn(n, 0) / 100)), Decimals1)
+                                        InvoiceTax2 = InvoiceTax2 + FormatNumber(TaxGroups(n, 2) - (TaxGroups(n, 2) / (1 + (-1 * TaxGroups(n, 1) / 100))), Decimals1)
+                                        InvoiceTax1 = InvoiceTax1 + FormatNumber(TaxGroups(n, 2) / (1 + (-1 * TaxGroups(n, 1) / 100)) - (TaxGroups(n, 2) / (1 + (-1 * TaxGroups(n, 1) / 100))) / (1 + (-1 * TaxGroups(n, 0) / 100)), Decimals1)
                                     End If
                                 Else
-                                    If Mn(n, 2) >= 0 Then
+                                    If TaxGroups(n, 2) >= 0 Then
                                         ' Without TaxCodependent, both rates share one base. For
                                         ' example, 113.00 with rates 5 and 8: the base is 113 /
-                                        ' 1.13 = 100, so Qc gains 5.00 and Rc gains 8.00.
-                                        Qc = Qc + FormatNumber(Mn(n, 2) / (1 + (Val(Mn(n, 0)) + Val(Mn(n, 1))) / 100) * Mn(n, 0) / 100, Decimals1)
-                                        Rc = Rc + FormatNumber(Mn(n, 2) / (1 + (Val(Mn(n, 0)) + Val(Mn(n, 1))) / 100) * Mn(n, 1) / 100, Decimals1)
+                                        ' 1.13 = 100, so InvoiceTax1 gains 5.00 and InvoiceTax2 gains 8.00.
+                                        InvoiceTax1 = InvoiceTax1 + FormatNumber(TaxGroups(n, 2) / (1 + (Val(TaxGroups(n, 0)) + Val(TaxGroups(n, 1))) / 100) * TaxGroups(n, 0) / 100, Decimals1)
+                                        InvoiceTax2 = InvoiceTax2 + FormatNumber(TaxGroups(n, 2) / (1 + (Val(TaxGroups(n, 0)) + Val(TaxGroups(n, 1))) / 100) * TaxGroups(n, 1) / 100, Decimals1)
                                     Else 'this handles refunds
                                         ' The negative-sum case uses the negated rates in both the
                                         ' base and the share.
-                                        Qc = Qc + FormatNumber(Mn(n, 2) / (1 + (Val(CStr(-1 * Mn(n, 0))) + Val(CStr(-1 * Mn(n, 1)))) / 100) * (-1 * Mn(n, 0)) / 100, Decimals1)
-                                        Rc = Rc + FormatNumber(Mn(n, 2) / (1 + (Val(CStr(-1 * Mn(n, 0))) + Val(CStr(-1 * Mn(n, 1)))) / 100) * (-1 * Mn(n, 1)) / 100, Decimals1)
+                                        InvoiceTax1 = InvoiceTax1 + FormatNumber(TaxGroups(n, 2) / (1 + (Val(CStr(-1 * TaxGroups(n, 0))) + Val(CStr(-1 * TaxGroups(n, 1)))) / 100) * (-1 * TaxGroups(n, 0)) / 100, Decimals1)
+                                        InvoiceTax2 = InvoiceTax2 + FormatNumber(TaxGroups(n, 2) / (1 + (Val(CStr(-1 * TaxGroups(n, 0))) + Val(CStr(-1 * TaxGroups(n, 1)))) / 100) * (-1 * TaxGroups(n, 1)) / 100, Decimals1)
                                     End If
                                 End If
-                            Next n : Qc = CSng(FormatNumber(Qc, Decimals1)) : Rc = CSng(FormatNumber(Rc, Decimals1))
+                            Next n : InvoiceTax1 = CSng(FormatNumber(InvoiceTax1, Decimals1)) : InvoiceTax2 = CSng(FormatNumber(InvoiceTax2, Decimals1))
                         End If
-                        ' Qu will count this invoice's lines that belong to a single-card invoice.
-                        LineCount = 0 : Qu = 0
+                        ' CardLines will count this invoice's lines that belong to a single-card invoice.
+                        LineCount = 0 : CardLines = 0
                         If CCSum > 0 Then
                             myreader = Command.ExecuteReader : Do While myreader.Read()
                                 For r = 0 To CCSum - 1
-                                    ' Each matching line adds its price to Mq and sets
+                                    ' Each matching line adds its price to CardTotal and sets
                                     ' PaymentFound, which skips the cheque and cash checks for
                                     ' this invoice.
-                                    If Ub(r) = (myreader("cross_invoiceID")).ToString Then PaymentFound = True : Qu = Qu + 1 : Mq = FormatNumber(CSng(Mq + CDbl((myreader("cross_price")).ToString)), Decimals1)
+                                    If CardInvoices(r) = (myreader("cross_invoiceID")).ToString Then PaymentFound = True : CardLines = CardLines + 1 : CardTotal = FormatNumber(CSng(CardTotal + CDbl((myreader("cross_price")).ToString)), Decimals1)
                                 Next r
                             Loop : myreader.Close()
                         End If
-                        If Qu > 0 Then
-                            u = 0 : Rb = False : ReDim Mn(Qu - 1, 2) : myreader = Command.ExecuteReader : Do While myreader.Read() 'invoice lookup arrangement begins here below
+                        If CardLines > 0 Then
+                            u = 0 : GroupFound = False : ReDim TaxGroups(CardLines - 1, 2) : myreader = Command.ExecuteReader : Do While myreader.Read() 'invoice lookup arrangement begins here below
                                 For r = 0 To CCSum - 1
-                                    If Ub(r) = (myreader("cross_invoiceID")).ToString Then
+                                    If CardInvoices(r) = (myreader("cross_invoiceID")).ToString Then
                                         If u = 0 Then
-                                            Mn(0, 0) = (myreader("cross_tax")).ToString 'tax1
-                                            Mn(0, 1) = (myreader("cross_tax2")).ToString 'tax2
-                                            Mn(0, 2) = FormatNumber((myreader("cross_price")).ToString, Decimals1) 'price
+                                            TaxGroups(0, 0) = (myreader("cross_tax")).ToString 'tax1
+                                            TaxGroups(0, 1) = (myreader("cross_tax2")).ToString 'tax2
+                                            TaxGroups(0, 2) = FormatNumber((myreader("cross_price")).ToString, Decimals1) 'price
                                             u = u + 1
                                         Else
                                             For n = u To 0 Step -1
-                                                If Trim((myreader("cross_tax")).ToString) = Trim(Mn(n, 0)) And Trim((myreader("cross_tax2")).ToString) = Trim(Mn(n, 1)) Then Mn(n, 2) = FormatNumber(CDbl(Mn(n, 2)) + CDbl((myreader("cross_price")).ToString), Decimals1) : Rb = True
+                                                If Trim((myreader("cross_tax")).ToString) = Trim(TaxGroups(n, 0)) And Trim((myreader("cross_tax2")).ToString) = Trim(TaxGroups(n, 1)) Then TaxGroups(n, 2) = FormatNumber(CDbl(TaxGroups(n, 2)) + CDbl((myreader("cross_price")).ToString), Decimals1) : GroupFound = True
                                             Next n
-                                            If Rb = True Then u = u - 1 Else Mn(u, 0) = (myreader("cross_tax")).ToString : Mn(u, 1) = (myreader("cross_tax2")).ToString : Mn(u, 2) = FormatNumber((myreader("cross_price")).ToString, Decimals1)
-                                            Rb = False : u = u + 1
+                                            If GroupFound = True Then u = u - 1 Else TaxGroups(u, 0) = (myreader("cross_tax")).ToString : TaxGroups(u, 1) = (myreader("cross_tax2")).ToString : TaxGroups(u, 2) = FormatNumber((myreader("cross_price")).ToString, Decimals1)
+                                            GroupFound = False : u = u + 1
                                         End If
                                     End If
                                 Next r
                             Loop : myreader.Close()
                         End If
-                        If Qu > 0 Then
-                            ' Card tax is added to Mq only when prices exclude tax. With
+                        If CardLines > 0 Then
+                            ' Card tax is added to CardTotal only when prices exclude tax. With
                             ' tax-inclusive prices, the line prices already hold it.
-                            Rp = 0 : Rq = 0 : If PostTaxInsertion = True Then
+                            CardTax1 = 0 : CardTax2 = 0 : If PostTaxInsertion = True Then
                                 For n = 0 To u - 1
-                                    If Mn(n, 2) >= 0 Then 'checks for refunds and places them correctly within
-                                        Rp = Rp + FormatNumber(Mn(n, 2) * Mn(n, 0) / 100, Decimals1)
-                                        Rq = Rq + FormatNumber(Mn(n, 2) * Mn(n, 1) / 100, Decimals1)
+                                    If TaxGroups(n, 2) >= 0 Then 'checks for refunds and places them correctly within
+                                        CardTax1 = CardTax1 + FormatNumber(TaxGroups(n, 2) * TaxGroups(n, 0) / 100, Decimals1)
+                                        CardTax2 = CardTax2 + FormatNumber(TaxGroups(n, 2) * TaxGroups(n, 1) / 100, Decimals1)
                                     Else
-                                        Rp = Rp + FormatNumber(Mn(n, 2) * (-1 * Mn(n, 0)) / 100, Decimals1)
-                                        Rq = Rq + FormatNumber(Mn(n, 2) * (-1 * Mn(n, 1)) / 100, Decimals1)
+                                        CardTax1 = CardTax1 + FormatNumber(TaxGroups(n, 2) * (-1 * TaxGroups(n, 0)) / 100, Decimals1)
+                                        CardTax2 = CardTax2 + FormatNumber(TaxGroups(n, 2) * (-1 * TaxGroups(n, 1)) / 100, Decimals1)
                                     End If
-                                Next n : Rp = CSng(FormatNumber(Rp, Decimals1)) : Rq = CSng(FormatNumber(Rq, Decimals1)) : Mq = CSng(FormatNumber(Mq + Rp + Rq, Decimals1))
+                                Next n : CardTax1 = CSng(FormatNumber(CardTax1, Decimals1)) : CardTax2 = CSng(FormatNumber(CardTax2, Decimals1)) : CardTotal = CSng(FormatNumber(CardTotal + CardTax1 + CardTax2, Decimals1))
                             End If
                         End If
                         If PaymentFound = False Then
                             ' Cheque lines are checked only if the invoice was not found among the
                             ' card invoices. They follow the same count, group and tax steps,
-                            ' feeding Mp.
-                            Yt = 0 : If ChkSum > 0 Then
+                            ' feeding CheckTotal.
+                            CheckLines = 0 : If ChkSum > 0 Then
                                 myreader = Command.ExecuteReader : Do While myreader.Read()
                                     For r = 0 To ChkSum - 1
-                                        If Ko(r) = (myreader("cross_invoiceID")).ToString Then PaymentFound = True : Yt = Yt + 1 : Mp = FormatNumber(CSng(Mp + CDbl((myreader("cross_price")).ToString)), Decimals1)
+                                        If CheckInvoices(r) = (myreader("cross_invoiceID")).ToString Then PaymentFound = True : CheckLines = CheckLines + 1 : CheckTotal = FormatNumber(CSng(CheckTotal + CDbl((myreader("cross_price")).ToString)), Decimals1)
                                     Next r
                                 Loop : myreader.Close()
                             End If
-                            If Yt > 0 Then
-                                u = 0 : Rb = False : ReDim Mn(Yt - 1, 2) : myreader = Command.ExecuteReader : Do While myreader.Read()
+                            If CheckLines > 0 Then
+                                u = 0 : GroupFound = False : ReDim TaxGroups(CheckLines - 1, 2) : myreader = Command.ExecuteReader : Do While myreader.Read()
                                     For r = 0 To ChkSum - 1
-                                        If Ko(r) = (myreader("cross_invoiceID")).ToString Then
+                                        If CheckInvoices(r) = (myreader("cross_invoiceID")).ToString Then
                                             If u = 0 Then
-                                                Mn(0, 0) = (myreader("cross_tax")).ToString 'tax1
-                                                Mn(0, 1) = (myreader("cross_tax2")).ToString 'tax2
-                                                Mn(0, 2) = FormatNumber((myreader("cross_price")).ToString, Decimals1) 'price
+                                                TaxGroups(0, 0) = (myreader("cross_tax")).ToString 'tax1
+                                                TaxGroups(0, 1) = (myreader("cross_tax2")).ToString 'tax2
+                                                TaxGroups(0, 2) = FormatNumber((myreader("cross_price")).ToString, Decimals1) 'price
                                                 u = u + 1
                                             Else
                                                 For n = u To 0 Step -1
-                                                    If Trim((myreader("cross_tax")).ToString) = Trim(Mn(n, 0)) And Trim((myreader("cross_tax2")).ToString) = Trim(Mn(n, 1)) Then Mn(n, 2) = FormatNumber(CDbl(Mn(n, 2)) + CDbl((myreader("cross_price")).ToString), Decimals1) : Rb = True
+                                                    If Trim((myreader("cross_tax")).ToString) = Trim(TaxGroups(n, 0)) And Trim((myreader("cross_tax2")).ToString) = Trim(TaxGroups(n, 1)) Then TaxGroups(n, 2) = FormatNumber(CDbl(TaxGroups(n, 2)) + CDbl((myreader("cross_price")).ToString), Decimals1) : GroupFound = True
                                                 Next n
-                                                If Rb = True Then u = u - 1 Else Mn(u, 0) = (myreader("cross_tax")).ToString : Mn(u, 1) = (myreader("cross_tax2")).ToString : Mn(u, 2) = FormatNumber((myreader("cross_price")).ToString, Decimals1)
-                                                Rb = False : u = u + 1
+                                                If GroupFound = True Then u = u - 1 Else TaxGroups(u, 0) = (myreader("cross_tax")).ToString : TaxGroups(u, 1) = (myreader("cross_tax2")).ToString : TaxGroups(u, 2) = FormatNumber((myreader("cross_price")).ToString, Decimals1)
+                                                GroupFound = False : u = u + 1
                                             End If
                                         End If
                                     Next r
                                 Loop : myreader.Close()
                             End If
-                            If Yt > 0 Then
+                            If CheckLines > 0 Then
                                 Tax1 = 0 : Tax2 = 0 : If PostTaxInsertion = True Then
                                     For n = 0 To u - 1
-                                        If Mn(n, 2) >= 0 Then
-                                            Tax1 = Tax1 + FormatNumber(Mn(n, 2) * Mn(n, 0) / 100, Decimals1)
-                                            Tax2 = Tax2 + FormatNumber(Mn(n, 2) * Mn(n, 1) / 100, Decimals1)
+                                        If TaxGroups(n, 2) >= 0 Then
+                                            Tax1 = Tax1 + FormatNumber(TaxGroups(n, 2) * TaxGroups(n, 0) / 100, Decimals1)
+                                            Tax2 = Tax2 + FormatNumber(TaxGroups(n, 2) * TaxGroups(n, 1) / 100, Decimals1)
                                         Else
-                                            Tax1 = Tax1 + FormatNumber(Mn(n, 2) * (-1 * Mn(n, 0)) / 100, Decimals1)
-                                            Tax2 = Tax2 + FormatNumber(Mn(n, 2) * (-1 * Mn(n, 1)) / 100, Decimals1)
+                                            Tax1 = Tax1 + FormatNumber(TaxGroups(n, 2) * (-1 * TaxGroups(n, 0)) / 100, Decimals1)
+                                            Tax2 = Tax2 + FormatNumber(TaxGroups(n, 2) * (-1 * TaxGroups(n, 1)) / 100, Decimals1)
                                         End If
-                                    Next n : Tax1 = CSng(FormatNumber(Tax1, Decimals1)) : Tax2 = CSng(FormatNumber(Tax2, Decimals1)) : Mp = CSng(FormatNumber(Mp + Tax1 + Tax2, Decimals1))
+                                    Next n : Tax1 = CSng(FormatNumber(Tax1, Decimals1)) : Tax2 = CSng(FormatNumber(Tax2, Decimals1)) : CheckTotal = CSng(FormatNumber(CheckTotal + Tax1 + Tax2, Decimals1))
                                 End If
                             End If
                         End If
                         If PaymentFound = False Then 'if none of the above below exist
                             ' Cash is checked last, only if neither card nor cheque matched, and
-                            ' feeds Tb.
-                            Tx = 0 : If CashSum > 0 Then
+                            ' feeds CashTotal.
+                            CashLines = 0 : If CashSum > 0 Then
                                 myreader = Command.ExecuteReader : Do While myreader.Read()
                                     For r = 0 To CashSum - 1
-                                        If x(r) = (myreader("cross_invoiceID")).ToString Then PaymentFound = True : Tx = Tx + 1 : Tb = FormatNumber(Tb + CSng((myreader("cross_price")).ToString), Decimals1)
+                                        If CashInvoices(r) = (myreader("cross_invoiceID")).ToString Then PaymentFound = True : CashLines = CashLines + 1 : CashTotal = FormatNumber(CashTotal + CSng((myreader("cross_price")).ToString), Decimals1)
                                     Next r
                                 Loop : myreader.Close()
                             End If
-                            If Tx > 0 Then
-                                u = 0 : Rb = False : ReDim Mn(Tx - 1, 2) : myreader = Command.ExecuteReader : Do While myreader.Read()
+                            If CashLines > 0 Then
+                                u = 0 : GroupFound = False : ReDim TaxGroups(CashLines - 1, 2) : myreader = Command.ExecuteReader : Do While myreader.Read()
                                     For r = 0 To CashSum - 1
-                                        If x(r) = (myreader("cross_invoiceID")).ToString Then
+                                        If CashInvoices(r) = (myreader("cross_invoiceID")).ToString Then
                                             If u = 0 Then
-                                                Mn(0, 0) = (myreader("cross_tax")).ToString 'tax1
-                                                Mn(0, 1) = (myreader("cross_tax2")).ToString 'tax2
-                                                Mn(0, 2) = FormatNumber((myreader("cross_price")).ToString, Decimals1) 'price
+                                                TaxGroups(0, 0) = (myreader("cross_tax")).ToString 'tax1
+                                                TaxGroups(0, 1) = (myreader("cross_tax2")).ToString 'tax2
+                                                TaxGroups(0, 2) = FormatNumber((myreader("cross_price")).ToString, Decimals1) 'price
                                                 u = u + 1
                                             Else
                                                 For n = u To 0 Step -1
-                                                    If Trim((myreader("cross_tax")).ToString) = Trim(Mn(n, 0)) And Trim((myreader("cross_tax2")).ToString) = Trim(Mn(n, 1)) Then Mn(n, 2) = FormatNumber(CDbl(Mn(n, 2)) + CDbl((myreader("cross_price")).ToString), Decimals1) : Rb = True
+                                                    If Trim((myreader("cross_tax")).ToString) = Trim(TaxGroups(n, 0)) And Trim((myreader("cross_tax2")).ToString) = Trim(TaxGroups(n, 1)) Then TaxGroups(n, 2) = FormatNumber(CDbl(TaxGroups(n, 2)) + CDbl((myreader("cross_price")).ToString), Decimals1) : GroupFound = True
                                                 Next n
-                                                If Rb = True Then u = u - 1 Else Mn(u, 0) = (myreader("cross_tax")).ToString : Mn(u, 1) = (myreader("cross_tax2")).ToString : Mn(u, 2) = FormatNumber((myreader("cross_price")).ToString, Decimals1)
-                                                Rb = False : u = u + 1
+                                                If GroupFound = True Then u = u - 1 Else TaxGroups(u, 0) = (myreader("cross_tax")).ToString : TaxGroups(u, 1) = (myreader("cross_tax2")).ToString : TaxGroups(u, 2) = FormatNumber((myreader("cross_price")).ToString, Decimals1)
+                                                GroupFound = False : u = u + 1
                                             End If
                                         End If
                                     Next r
                                 Loop : myreader.Close()
                             End If
-                            If Tx > 0 Then
+                            If CashLines > 0 Then
                                 ' Here CashTax1 and CashTax2 hold the tax1 and tax2 of
-                                ' this invoice's cash lines, which are added to Tb when prices
+                                ' this invoice's cash lines, which are added to CashTotal when prices
                                 ' exclude tax.
                                 CashTax1 = 0 : CashTax2 = 0
                                 If PostTaxInsertion = True Then
                                     For n = 0 To u - 1
-                                        If Mn(n, 2) >= 0 Then
-                                            CashTax1 = CashTax1 + FormatNumber(Mn(n, 2) * Mn(n, 0) / 100, Decimals1)
-                                            CashTax2 = CashTax2 + FormatNumber(Mn(n, 2) * Mn(n, 1) / 100, Decimals1)
+                                        If TaxGroups(n, 2) >= 0 Then
+                                            CashTax1 = CashTax1 + FormatNumber(TaxGroups(n, 2) * TaxGroups(n, 0) / 100, Decimals1)
+                                            CashTax2 = CashTax2 + FormatNumber(TaxGroups(n, 2) * TaxGroups(n, 1) / 100, Decimals1)
                                         Else
-                                            CashTax1 = CashTax1 + FormatNumber(Mn(n, 2) * (-1 * Mn(n, 0)) / 100, Decimals1)
-                                            CashTax2 = CashTax2 + FormatNumber(Mn(n, 2) * (-1 * Mn(n, 1)) / 100, Decimals1)
+                                            CashTax1 = CashTax1 + FormatNumber(TaxGroups(n, 2) * (-1 * TaxGroups(n, 0)) / 100, Decimals1)
+                                            CashTax2 = CashTax2 + FormatNumber(TaxGroups(n, 2) * (-1 * TaxGroups(n, 1)) / 100, Decimals1)
                                         End If
-                                    Next n : CashTax1 = CSng(FormatNumber(CashTax1, Decimals1)) : CashTax2 = CSng(FormatNumber(CashTax2, Decimals1)) : Tb = CSng(FormatNumber(Tb + CashTax1 + CashTax2, Decimals1))
+                                    Next n : CashTax1 = CSng(FormatNumber(CashTax1, Decimals1)) : CashTax2 = CSng(FormatNumber(CashTax2, Decimals1)) : CashTotal = CSng(FormatNumber(CashTotal + CashTax1 + CashTax2, Decimals1))
                                 End If
                             End If
                         End If
                         ' PaymentFound is cleared for the next invoice. The invoice total goes
                         ' into List2 at the same index as List1, and the invoice's taxes are added
                         ' to the report totals.
-                        PaymentFound = False : List2.Items.Add(FormatNumber(InvoiceTotal, Decimals1)) : Tax1Insertion = CSng(FormatNumber(Tax1Insertion + Qc, Decimals1)) : Tax2Insertion = CSng(FormatNumber(Tax2Insertion + Rc, Decimals1))
+                        PaymentFound = False : List2.Items.Add(FormatNumber(InvoiceTotal, Decimals1)) : Tax1Insertion = CSng(FormatNumber(Tax1Insertion + InvoiceTax1, Decimals1)) : Tax2Insertion = CSng(FormatNumber(Tax2Insertion + InvoiceTax2, Decimals1))
                         myreader.Close() : myconnect.Close()
                     Next j : List2.EndUpdate()
                     ' gt is the sum of all invoice totals. The taxed net is gt minus both taxes
@@ -401,7 +401,7 @@ Partial Friend Class Form13
                     For j = 0 To List2.Items.Count - 1 : gt = CSng(FormatNumber(CSng(gt + CDbl(GetItemString(List2, j))), Decimals1)) : Next j : TaxLessTotal = CSng(FormatNumber(gt - Tax1Insertion - Tax2Insertion - NonTaxedTotal, Decimals1))
                     ' Text2 shows the grand total, Text3 tax1, Text4 the taxed net, Text5 untaxed
                     ' items, Text9 cash, Text10 card and Text11 cheque.
-                    Text2.Text = FormatNumber(gt, Decimals1) : Text3.Text = FormatNumber(Tax1Insertion, Decimals1) : Text4.Text = FormatNumber(TaxLessTotal, Decimals1) : Text5.Text = FormatNumber(NonTaxedTotal, Decimals1) : Text9.Text = FormatNumber(Tb, Decimals1) : Text10.Text = FormatNumber(Mq, Decimals1) : Text11.Text = FormatNumber(Mp, Decimals1)
+                    Text2.Text = FormatNumber(gt, Decimals1) : Text3.Text = FormatNumber(Tax1Insertion, Decimals1) : Text4.Text = FormatNumber(TaxLessTotal, Decimals1) : Text5.Text = FormatNumber(NonTaxedTotal, Decimals1) : Text9.Text = FormatNumber(CashTotal, Decimals1) : Text10.Text = FormatNumber(CardTotal, Decimals1) : Text11.Text = FormatNumber(CheckTotal, Decimals1)
                     If Text7.Visible = True Then Text7.Text = FormatNumber(Tax2Insertion, Decimals1) 'this is very important do not question next til.end
                     ' Selection sort of the three parallel lists by numeric invoice id, with rows
                     ' swapped at the same index in all three so they stay aligned. With zero or
@@ -422,7 +422,7 @@ Partial Friend Class Form13
                     Next a
                     ' Refunds are filtered by date alone. ToShortDateString drops the times chosen
                     ' in the pickers.
-                    SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321" : myconnect = New SQLite.SQLiteConnection(SQLConnectionString) : Command = New SQLite.SQLiteCommand("SELECT * FROM refunds WHERE Date BETWEEN @dt1 and @dt2 order by Date", myconnect) : Command.Parameters.AddWithValue("@dt1", CDate(ReportsDateFrom.ToShortDateString)) : Command.Parameters.AddWithValue("@dt2", CDate(ReportsDateTo.ToShortDateString)) : myconnect.Open() : Kp = 0 : myreader = Command.ExecuteReader
+                    SQLConnectionString = "Data Source=" + dbpath + ";Password=rm321" : myconnect = New SQLite.SQLiteConnection(SQLConnectionString) : Command = New SQLite.SQLiteCommand("SELECT * FROM refunds WHERE Date BETWEEN @dt1 and @dt2 order by Date", myconnect) : Command.Parameters.AddWithValue("@dt1", CDate(ReportsDateFrom.ToShortDateString)) : Command.Parameters.AddWithValue("@dt2", CDate(ReportsDateTo.ToShortDateString)) : myconnect.Open() : RefundRow = 0 : myreader = Command.ExecuteReader
                     Do While myreader.Read()
                         IsListed = False
                         ' Each refund is checked against the listed invoices by id; the loop stops
@@ -432,12 +432,12 @@ Partial Friend Class Form13
                         Next q
                         If IsListed = False Then
                             ' Only refunds whose invoice is not listed are summed and recorded as
-                            ' invoice id and amount, with Kp as the next row.
+                            ' invoice id and amount, with RefundRow as the next row.
                             RefundsRemoved = RefundsRemoved + CSng((myreader("Amount")).ToString)
-                            ReDim Preserve RefundsExplainedArray(1, Kp)
-                            RefundsExplainedArray(0, Kp) = (myreader("invoiceid")).ToString
-                            RefundsExplainedArray(1, Kp) = FormatNumber((myreader("Amount")).ToString, Decimals1)
-                            Kp = Kp + 1
+                            ReDim Preserve RefundsExplainedArray(1, RefundRow)
+                            RefundsExplainedArray(0, RefundRow) = (myreader("invoiceid")).ToString
+                            RefundsExplainedArray(1, RefundRow) = FormatNumber((myreader("Amount")).ToString, Decimals1)
+                            RefundRow = RefundRow + 1
                         End If
                     Loop : myreader.Close() : myconnect.Close()
                     ' The sum is shown negated; for example, refunds of 25 display as -25.00.
