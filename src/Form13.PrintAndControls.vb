@@ -453,9 +453,9 @@ Partial Friend Class Form13
 			' After the loop, ux1 equals the row count. More than 14 rows adds 18 more pixels of
 			' width; for example, 20 rows gives column widths + 21, and 10 rows gives + 3.
 			If ux1 > 14 Then
-				.DataGridView1.Width = ux2 + CDbl(21)
+				.DataGridView1.Width = ux2 + 21
 			Else
-				.DataGridView1.Width = ux2 + CDbl(3)
+				.DataGridView1.Width = ux2 + 3
 			End If
 			.Label3.Width = .DataGridView1.Width
 			.Width = .DataGridView1.Width + 25
@@ -511,9 +511,9 @@ ErrorHandler:
 			.DataGridView1.ClearSelection()
 			ux2 = .DataGridView1.Columns(0).Width + .DataGridView1.Columns(1).Width + .DataGridView1.Columns(2).Width + .DataGridView1.Columns(3).Width
 			If ux1 > 14 Then
-				.DataGridView1.Width = ux2 + CDbl(21)
+				.DataGridView1.Width = ux2 + 21
 			Else
-				.DataGridView1.Width = ux2 + CDbl(3)
+				.DataGridView1.Width = ux2 + 3
 			End If
 			.Label3.Width = .DataGridView1.Width
 			.Width = .DataGridView1.Width + 25
@@ -568,9 +568,9 @@ ErrorHandler:
 			ux2 = .DataGridView1.Columns(0).Width + .DataGridView1.Columns(1).Width + .DataGridView1.Columns(2).Width + .DataGridView1.Columns(3).Width
 			' ux1 is the row count here; over 14 rows widens the grid by 21 instead of 3.
 			If ux1 > 14 Then
-				.DataGridView1.Width = ux2 + CDbl(21)
+				.DataGridView1.Width = ux2 + 21
 			Else
-				.DataGridView1.Width = ux2 + CDbl(3)
+				.DataGridView1.Width = ux2 + 3
 			End If
 			.Label3.Width = .DataGridView1.Width
 			.Width = .DataGridView1.Width + 25
