@@ -268,8 +268,8 @@ Partial Friend Class Form5
 
                 Dim currentRowView As DataRowView = DirectCast(BindingSource1.Current, DataRowView)
 
-                Dim selstart As Short
-                Dim sellength As Short
+                Dim addedLength As Short
+                Dim typedLength As Short
                 Dim maxlength As Short
                 Dim curlength As Short
                 ' With no matching row the typed text is left unchanged.
@@ -282,15 +282,15 @@ Partial Friend Class Form5
                     currentRowView = DirectCast(BindingSource1.Current, DataRowView)
                     ' display the current name:
                     maxlength = Len(currentRowView.Row("FName"))
-                    ' For a typed jo and a stored John: maxlength is 4, sellength 2 and selstart
-                    ' 2. Right gives hn, so Text1 becomes john with the user's own letters kept.
-                    ' Characters 2 to 4 are then selected, so the next keystroke replaces the
-                    ' suggested hn.
-                    sellength = Len(Text1.Text)
-                    selstart = maxlength - sellength
-                    Text1.Text = Text1.Text & VB.Right(currentRowView.Row("FName"), selstart)
-                    Text1.SelectionStart = sellength
-                    Text1.SelectionLength = selstart
+                    ' For a typed jo and a stored John: maxlength is 4, typedLength 2 and
+                    ' addedLength 2. Right gives hn, so Text1 becomes john with the user's own
+                    ' letters kept. Characters 2 to 4 are then selected, so the next keystroke
+                    ' replaces the suggested hn.
+                    typedLength = Len(Text1.Text)
+                    addedLength = maxlength - typedLength
+                    Text1.Text = Text1.Text & VB.Right(currentRowView.Row("FName"), addedLength)
+                    Text1.SelectionStart = typedLength
+                    Text1.SelectionLength = addedLength
 
                 End If
 
@@ -333,10 +333,10 @@ Partial Friend Class Form5
         ' TextChanged.
         autocomplete = False
         Dim existingCustomer As Boolean
-        Dim jjnumber As Short
+        Dim addressStart As Short
         Dim i As Short
         ' Mid counts from 1, so the first e-mail part starts at character 1.
-        jjnumber = 1
+        addressStart = 1
         ' The lookup needs both a first and a last name, and it runs only while Button18 is
         ' hidden. Button18 is shown below once a record has been loaded, so leaving Text1 again
         ' does not reload over the user's edits.
@@ -423,8 +423,8 @@ Partial Friend Class Form5
                         If Trim(rdr.Item("Email")) <> "none" Then
                             For i = 1 To Len(Trim(rdr.Item("Email")))
                                 If Mid(Trim(rdr.Item("Email")), i, 1) = ";" Then
-                                    Combo1.Items.Add(Mid(Trim(rdr.Item("Email")), jjnumber, i - jjnumber))
-                                    jjnumber = i + 1
+                                    Combo1.Items.Add(Mid(Trim(rdr.Item("Email")), addressStart, i - addressStart))
+                                    addressStart = i + 1
                                 End If
                             Next i
                             ' The first address found is shown as the combo's current text.
@@ -499,14 +499,14 @@ Partial Friend Class Form5
                     If Trim(rdr.Item("Carrier")) <> "none" Then
                         ComboBox1.Text = rdr.Item("Carrier")
                     End If
-                    ' Clearing first means the list holds only this record's addresses. jjnumber
-                    ' is not reset, which holds only because a single row is ever read.
+                    ' Clearing first means the list holds only this record's addresses.
+                    ' addressStart is not reset, which holds only because a single row is ever read.
                     Combo1.Items.Clear()
                     If Trim(rdr.Item("Email")) <> "none" Then
                         For i = 1 To Len(Trim(rdr.Item("Email")))
                             If Mid(Trim(rdr.Item("Email")), i, 1) = ";" Then
-                                Combo1.Items.Add(Mid(Trim(rdr.Item("Email")), jjnumber, i - jjnumber))
-                                jjnumber = i + 1
+                                Combo1.Items.Add(Mid(Trim(rdr.Item("Email")), addressStart, i - addressStart))
+                                addressStart = i + 1
                             End If
                         Next i
                         Combo1.Text = VB6.GetItemString(Combo1, 0)
