@@ -271,7 +271,6 @@ Partial Friend Class Form5
                 Dim addedLength As Short
                 Dim typedLength As Short
                 Dim maxlength As Short
-                Dim curlength As Short
                 ' With no matching row the typed text is left unchanged.
                 If BindingSource1.Count > 0 Then
 
