@@ -23,81 +23,81 @@ Partial Friend Class Form56
         ' which is signalled by Button18 being hidden.
         If (Trim(Text1.Text) <> "" And Trim(Text2.Text) <> "") And Button18.Visible = False Then
             OpenCustomer()
-            Dim x As New SQLite.SQLiteConnection(SQLConnectionString)
-            Dim y As SQLite.SQLiteDataReader
-            Dim z As SQLite.SQLiteCommand
-            Dim c As SQLite.SQLiteCommand
+            Dim connection As New SQLite.SQLiteConnection(SQLConnectionString)
+            Dim reader As SQLite.SQLiteDataReader
+            Dim command As SQLite.SQLiteCommand
+            Dim countCommand As SQLite.SQLiteCommand
             ' Rows with customerid 0 are excluded. Columns and parameters are both upper-cased in
             ' SQL, so a typed "smith" matches a stored "Smith".
-            z = New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE upper(Lname) = upper(@Text2) and upper(FName) = upper(@Text1) and customerid <> 0", x)
-            z.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
-            z.Parameters.AddWithValue("@Text2", Trim(Text2.Text))
-            ' Uses the same filter as z but only counts, so duplicates can be reported before any
-            ' row is read.
-            c = New SQLite.SQLiteCommand("SELECT COUNT(*) FROM Customer WHERE upper(Lname) = upper(@Text2) and upper(FName) = upper(@Text1) and customerid <> 0", x)
-            c.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
-            c.Parameters.AddWithValue("@Text2", Trim(Text2.Text))
+            command = New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE upper(Lname) = upper(@Text2) and upper(FName) = upper(@Text1) and customerid <> 0", connection)
+            command.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
+            command.Parameters.AddWithValue("@Text2", Trim(Text2.Text))
+            ' Uses the same filter as command but only counts, so duplicates can be reported before
+            ' any row is read.
+            countCommand = New SQLite.SQLiteCommand("SELECT COUNT(*) FROM Customer WHERE upper(Lname) = upper(@Text2) and upper(FName) = upper(@Text1) and customerid <> 0", connection)
+            countCommand.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
+            countCommand.Parameters.AddWithValue("@Text2", Trim(Text2.Text))
 
-            x.Open()
+            connection.Open()
 
             ' Both commands run on the one open connection, and the count runs first.
-            Dim Result As Integer = c.ExecuteScalar()
+            Dim Result As Integer = countCommand.ExecuteScalar()
 
-            y = z.ExecuteReader()
+            reader = command.ExecuteReader()
             ' This is only a notice; the loop below still fills the form from a single row.
             If Result > 1 Then
                 MsgBox("There are more than one records matching this name." & vbLf & "You can view more details in the 'Customer'>'Browse Customer Data'" & vbLf & "menu later and see if the two records need to merged or not. ", MsgBoxStyle.Information, "Information")
 
             End If
             ' BeginUpdate stops the combo box redrawing while its items are cleared and refilled;
-            ' EndUpdate at A0 runs whether the loop leaves by GoTo or runs out of rows.
+            ' EndUpdate at EndOfLookup runs whether the loop leaves by GoTo or runs out of rows.
             Combo1.BeginUpdate()
-            Do While y.Read()
+            Do While reader.Read()
                 ' With a middle initial entered, rows are compared by mi and the first match,
                 ' ignoring case, is used; if no row matches, the form is left unchanged. Without
                 ' one, the first row returned is used and its mi is copied into Text12.
                 If Trim(Text12.Text) <> "" And Trim(Text12.Text) <> "none" Then
-                    If UCase(Trim(Text12.Text)) = UCase(Trim(y("mi"))) Then
-                        Text4.Text = y("customerid")
+                    If UCase(Trim(Text12.Text)) = UCase(Trim(reader("mi"))) Then
+                        Text4.Text = reader("customerid")
                         ' Replaces the typed names with the stored spelling and case.
-                        Text1.Text = y("FName")
-                        Text2.Text = y("Lname")
-                        If y("specialssent") Then
+                        Text1.Text = reader("FName")
+                        Text2.Text = reader("Lname")
+                        If reader("specialssent") Then
                             ImgChk1.Visible = True
                             ImgUnChk1.Visible = False
                         End If
                         ' A column holding "none" means no value; such columns leave the existing
                         ' box text as it was instead of clearing it.
-                        If Trim(y("Address")) <> "none" Then
-                            Text9.Text = y("Address")
+                        If Trim(reader("Address")) <> "none" Then
+                            Text9.Text = reader("Address")
                         End If
-                        If Trim(y("city")) <> "none" Then
-                            Text8.Text = y("city")
+                        If Trim(reader("city")) <> "none" Then
+                            Text8.Text = reader("city")
                         End If
-                        If Trim(y("State")) <> "none" Then
-                            Text13.Text = y("State")
+                        If Trim(reader("State")) <> "none" Then
+                            Text13.Text = reader("State")
                         End If
-                        If Trim(y("Zip")) <> "none" Then
-                            Text14.Text = y("Zip")
+                        If Trim(reader("Zip")) <> "none" Then
+                            Text14.Text = reader("Zip")
                         End If
-                        If Trim(y("Country")) <> "none" Then
-                            Text15.Text = y("Country")
+                        If Trim(reader("Country")) <> "none" Then
+                            Text15.Text = reader("Country")
                         End If
-                        If Trim(y("home")) <> "none" Then
-                            Text3.Text = y("home")
+                        If Trim(reader("home")) <> "none" Then
+                            Text3.Text = reader("home")
                         End If
-                        If Trim(y("Cell")) <> "none" Then
-                            Text5.Text = y("Cell")
+                        If Trim(reader("Cell")) <> "none" Then
+                            Text5.Text = reader("Cell")
                         End If
-                        If Trim(y("work")) <> "none" Then
-                            Text7.Text = y("work")
+                        If Trim(reader("work")) <> "none" Then
+                            Text7.Text = reader("work")
                         End If
                         ' The old addresses are cleared even when this row's Email is "none".
                         Combo1.Items.Clear()
-                        If Trim(y("Email")) <> "none" Then
-                            For i = 1 To Len(Trim(y("Email")))
-                                If Mid(Trim(y("Email")), i, 1) = ";" Then
-                                    Combo1.Items.Add(Mid(Trim(y("Email")), j, i - j))
+                        If Trim(reader("Email")) <> "none" Then
+                            For i = 1 To Len(Trim(reader("Email")))
+                                If Mid(Trim(reader("Email")), i, 1) = ";" Then
+                                    Combo1.Items.Add(Mid(Trim(reader("Email")), j, i - j))
                                     j = i + 1
                                 End If
                             Next
@@ -105,28 +105,28 @@ Partial Friend Class Form56
                             Combo1.Text = VB6.GetItemString(Combo1, 0)
                         End If
 
-                        If Trim(y("birthdate")) <> "none" Then
-                            Text16.Text = y("birthdate")
+                        If Trim(reader("birthdate")) <> "none" Then
+                            Text16.Text = reader("birthdate")
                         End If
 
                         ' Unlike the other fields here, a "none" Picture clears Text17, and that
                         ' in turn clears Image1 through Text17_TextChanged.
-                        If Trim(y("Picture")) <> "none" Then
-                            Text17.Text = y("Picture")
+                        If Trim(reader("Picture")) <> "none" Then
+                            Text17.Text = reader("Picture")
                         Else
                             Text17.Text = ""
                         End If
 
-                        If Trim(y("Comments")) <> "none" Then
-                            Text6.Text = y("Comments")
+                        If Trim(reader("Comments")) <> "none" Then
+                            Text6.Text = reader("Comments")
                         End If
 
-                        If Trim(y("Comment2")) <> "none" Then
-                            Text10.Text = y("Comment2")
+                        If Trim(reader("Comment2")) <> "none" Then
+                            Text10.Text = reader("Comment2")
                         End If
 
-                        If Trim(y("comment3")) <> "none" Then
-                            Text11.Text = y("comment3")
+                        If Trim(reader("comment3")) <> "none" Then
+                            Text11.Text = reader("comment3")
                         End If
 
                         ' Swapping the buttons marks the form as holding a found customer; with
@@ -135,93 +135,93 @@ Partial Friend Class Form56
                         Button18.Visible = True
                         Button17.Visible = True
                         ' Leaves the reader loop after the first row used and goes straight to the
-                        ' cleanup at A0.
-                        GoTo A0
+                        ' cleanup at EndOfLookup.
+                        GoTo EndOfLookup
                     End If
                 Else
                     ' The stored mi is upper-cased before the comparison, so any casing of "none"
                     ' blanks the initial.
-                    If Trim(UCase(y("mi"))) <> "NONE" Then
-                        Text12.Text = Trim(y("mi"))
+                    If Trim(UCase(reader("mi"))) <> "NONE" Then
+                        Text12.Text = Trim(reader("mi"))
                     Else
                         Text12.Text = ""
                     End If
 
-                    Text4.Text = y("customerid")
-                    Text1.Text = y("FName")
-                    Text2.Text = y("Lname")
-                    If y("specialssent") Then
+                    Text4.Text = reader("customerid")
+                    Text1.Text = reader("FName")
+                    Text2.Text = reader("Lname")
+                    If reader("specialssent") Then
                         ImgChk1.Visible = True
                         ImgUnChk1.Visible = False
                     End If
-                    If Trim(y("Address")) <> "none" Then
-                        Text9.Text = y("Address")
+                    If Trim(reader("Address")) <> "none" Then
+                        Text9.Text = reader("Address")
                     End If
-                    If Trim(y("city")) <> "none" Then
-                        Text8.Text = y("city")
+                    If Trim(reader("city")) <> "none" Then
+                        Text8.Text = reader("city")
                     End If
-                    If Trim(y("State")) <> "none" Then
-                        Text13.Text = y("State")
+                    If Trim(reader("State")) <> "none" Then
+                        Text13.Text = reader("State")
                     End If
-                    If Trim(y("Zip")) <> "none" Then
-                        Text14.Text = y("Zip")
+                    If Trim(reader("Zip")) <> "none" Then
+                        Text14.Text = reader("Zip")
                     End If
-                    If Trim(y("Country")) <> "none" Then
-                        Text15.Text = y("Country")
+                    If Trim(reader("Country")) <> "none" Then
+                        Text15.Text = reader("Country")
                     End If
-                    If Trim(y("home")) <> "none" Then
-                        Text3.Text = y("home")
+                    If Trim(reader("home")) <> "none" Then
+                        Text3.Text = reader("home")
                     End If
-                    If Trim(y("Cell")) <> "none" Then
-                        Text5.Text = y("Cell")
+                    If Trim(reader("Cell")) <> "none" Then
+                        Text5.Text = reader("Cell")
                     End If
-                    If Trim(y("work")) <> "none" Then
-                        Text7.Text = y("work")
+                    If Trim(reader("work")) <> "none" Then
+                        Text7.Text = reader("work")
                     End If
                     Combo1.Items.Clear()
-                    If Trim(y("Email")) <> "none" Then
-                        For i = 1 To Len(Trim(y("Email")))
-                            If Mid(Trim(y("Email")), i, 1) = ";" Then
-                                Combo1.Items.Add(Mid(Trim(y("Email")), j, i - j))
+                    If Trim(reader("Email")) <> "none" Then
+                        For i = 1 To Len(Trim(reader("Email")))
+                            If Mid(Trim(reader("Email")), i, 1) = ";" Then
+                                Combo1.Items.Add(Mid(Trim(reader("Email")), j, i - j))
                                 j = i + 1
                             End If
                         Next
                         Combo1.Text = VB6.GetItemString(Combo1, 0)
                     End If
 
-                    If Trim(y("birthdate")) <> "none" Then
-                        Text16.Text = y("birthdate")
+                    If Trim(reader("birthdate")) <> "none" Then
+                        Text16.Text = reader("birthdate")
                     End If
 
                     ' In this branch a "none" Picture leaves Text17 unchanged.
-                    If Trim(y("Picture")) <> "none" Then
-                        Text17.Text = y("Picture")
+                    If Trim(reader("Picture")) <> "none" Then
+                        Text17.Text = reader("Picture")
                     End If
 
-                    If Trim(y("Comments")) <> "none" Then
-                        Text6.Text = y("Comments")
+                    If Trim(reader("Comments")) <> "none" Then
+                        Text6.Text = reader("Comments")
                     End If
 
-                    If Trim(y("Comment2")) <> "none" Then
-                        Text10.Text = y("Comment2")
+                    If Trim(reader("Comment2")) <> "none" Then
+                        Text10.Text = reader("Comment2")
                     End If
 
-                    If Trim(y("comment3")) <> "none" Then
-                        Text11.Text = y("comment3")
+                    If Trim(reader("comment3")) <> "none" Then
+                        Text11.Text = reader("comment3")
                     End If
 
                     Button19.Visible = False
                     Button18.Visible = True
                     Button17.Visible = True
-                    GoTo A0
+                    GoTo EndOfLookup
                 End If
             Loop
 ' Common exit for both the GoTo and the normal end of the loop; the reader is closed before its
 ' connection.
-A0:
+EndOfLookup:
             Combo1.EndUpdate()
-            y.Close()
-            x.Close()
+            reader.Close()
+            connection.Close()
         End If
 
         ' Turns autocomplete back on only when the setting allows it; otherwise it stays off after
@@ -244,9 +244,9 @@ A0:
                 ' Rebuilds the shared SQLConnectionString from dbpath; Text1_Leave reads the same
                 ' variable when it opens its connection.
                 SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
-                Dim x As New SQLite.SQLiteConnection(SQLConnectionString)
-                Dim y As SQLite.SQLiteDataReader
-                Dim z As SQLite.SQLiteCommand
+                Dim connection As New SQLite.SQLiteConnection(SQLConnectionString)
+                Dim reader As SQLite.SQLiteDataReader
+                Dim command As SQLite.SQLiteCommand
                 Dim t1 As DataTable
                 Dim r As DataRowView
                 Dim start As Short
@@ -255,17 +255,17 @@ A0:
 
                 ' LIKE with a trailing % is a prefix match, and SQLite's LIKE ignores ASCII case
                 ' by default, so "ca" matches "California".
-                z = New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE State LIKE @Text13 ORDER BY State", x)
+                command = New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE State LIKE @Text13 ORDER BY State", connection)
 
-                z.Parameters.AddWithValue("@Text13", Text13.Text & "%")
+                command.Parameters.AddWithValue("@Text13", Text13.Text & "%")
 
-                x.Open()
+                connection.Open()
 
-                y = z.ExecuteReader()
+                reader = command.ExecuteReader()
                 ' Loading the reader into a DataTable lets the BindingSource walk the rows; ORDER
                 ' BY State makes MoveFirst land on the alphabetically first match.
                 t1 = New DataTable(TableString)
-                t1.Load(y)
+                t1.Load(reader)
                 BindingSource1.DataSource = t1
                 r = BindingSource1.Current
                 ' When nothing matches, the text is left as typed.
@@ -285,8 +285,8 @@ A0:
                     Text13.SelectionStart = start
                     Text13.SelectionLength = cright
                 End If
-                y.Close()
-                x.Close()
+                reader.Close()
+                connection.Close()
             End If
         End If
 
@@ -324,24 +324,24 @@ A0:
             AutoComplete = False
             If Trim(Text14.Text) <> "" Then
                 SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
-                Dim x As New SQLite.SQLiteConnection(SQLConnectionString)
-                Dim y As SQLite.SQLiteDataReader
-                Dim z As SQLite.SQLiteCommand
+                Dim connection As New SQLite.SQLiteConnection(SQLConnectionString)
+                Dim reader As SQLite.SQLiteDataReader
+                Dim command As SQLite.SQLiteCommand
                 Dim t1 As DataTable
                 Dim r As DataRowView
                 Dim start As Short
                 Dim slen As Short
                 Dim cright As Short
 
-                z = New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE zip LIKE @Text14 ORDER BY zip", x)
+                command = New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE zip LIKE @Text14 ORDER BY zip", connection)
 
-                z.Parameters.AddWithValue("@Text14", Text14.Text & "%")
+                command.Parameters.AddWithValue("@Text14", Text14.Text & "%")
 
-                x.Open()
+                connection.Open()
 
-                y = z.ExecuteReader()
+                reader = command.ExecuteReader()
                 t1 = New DataTable(TableString)
-                t1.Load(y)
+                t1.Load(reader)
                 BindingSource1.DataSource = t1
                 r = BindingSource1.Current
                 If BindingSource1.Count > 0 Then
@@ -358,8 +358,8 @@ A0:
                     Text14.SelectionStart = start
                     Text14.SelectionLength = cright
                 End If
-                y.Close()
-                x.Close()
+                reader.Close()
+                connection.Close()
             End If
         End If
 
@@ -393,24 +393,24 @@ A0:
             AutoComplete = False
             If Trim(Text15.Text) <> "" Then
                 SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
-                Dim x As New SQLite.SQLiteConnection(SQLConnectionString)
-                Dim y As SQLite.SQLiteDataReader
-                Dim z As SQLite.SQLiteCommand
+                Dim connection As New SQLite.SQLiteConnection(SQLConnectionString)
+                Dim reader As SQLite.SQLiteDataReader
+                Dim command As SQLite.SQLiteCommand
                 Dim t1 As DataTable
                 Dim r As DataRowView
                 Dim start As Short
                 Dim slen As Short
                 Dim cright As Short
 
-                z = New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE country LIKE @Text15 ORDER BY country", x)
+                command = New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE country LIKE @Text15 ORDER BY country", connection)
 
-                z.Parameters.AddWithValue("@Text15", Text15.Text & "%")
+                command.Parameters.AddWithValue("@Text15", Text15.Text & "%")
 
-                x.Open()
+                connection.Open()
 
-                y = z.ExecuteReader()
+                reader = command.ExecuteReader()
                 t1 = New DataTable(TableString)
-                t1.Load(y)
+                t1.Load(reader)
                 BindingSource1.DataSource = t1
                 r = BindingSource1.Current
                 If BindingSource1.Count > 0 Then
@@ -425,8 +425,8 @@ A0:
                     Text15.SelectionStart = start
                     Text15.SelectionLength = cright
                 End If
-                y.Close()
-                x.Close()
+                reader.Close()
+                connection.Close()
             End If
         End If
 
@@ -479,9 +479,9 @@ A0:
             AutoComplete = False
             If Trim(Text2.Text) <> "" Then
                 SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
-                Dim x As New SQLite.SQLiteConnection(SQLConnectionString)
-                Dim y As SQLite.SQLiteDataReader
-                Dim z As SQLite.SQLiteCommand
+                Dim connection As New SQLite.SQLiteConnection(SQLConnectionString)
+                Dim reader As SQLite.SQLiteDataReader
+                Dim command As SQLite.SQLiteCommand
                 Dim t1 As DataTable
                 Dim r As DataRowView
                 Dim start As Short
@@ -490,16 +490,16 @@ A0:
 
                 ' Rows whose Lname is the "none" placeholder are excluded, so the placeholder is
                 ' never offered as a completion.
-                z = New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE Lname LIKE @Text2 and LName <> @none ORDER BY Lname", x)
+                command = New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE Lname LIKE @Text2 and LName <> @none ORDER BY Lname", connection)
 
-                z.Parameters.AddWithValue("@Text2", Text2.Text & "%")
-                z.Parameters.AddWithValue("@none", "none")
+                command.Parameters.AddWithValue("@Text2", Text2.Text & "%")
+                command.Parameters.AddWithValue("@none", "none")
 
-                x.Open()
+                connection.Open()
 
-                y = z.ExecuteReader()
+                reader = command.ExecuteReader()
                 t1 = New DataTable(TableString)
-                t1.Load(y)
+                t1.Load(reader)
                 BindingSource1.DataSource = t1
                 r = BindingSource1.Current
                 If BindingSource1.Count > 0 Then
@@ -514,8 +514,8 @@ A0:
                     Text2.SelectionStart = start
                     Text2.SelectionLength = cright
                 End If
-                y.Close()
-                x.Close()
+                reader.Close()
+                connection.Close()
             End If
         End If
 

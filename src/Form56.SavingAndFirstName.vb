@@ -274,8 +274,8 @@ Partial Friend Class Form56
         Button18.Top = Button18.Top + 1
         Pause(0.04)
         Button18.Top = Button18.Top - 1
-        Dim errorsent As Boolean
-        errorsent = False
+        Dim customerFound As Boolean
+        customerFound = False
         Dim prompt1 As String
         Dim prompt2 As String
         prompt1 = "Please enter the first name of the customer:"
@@ -434,15 +434,15 @@ Partial Friend Class Form56
         MyCommand3.Parameters.AddWithValue("@specialssent", specialssent)
         MyCommand3.Parameters.AddWithValue("@customerid", Trim(Text4.Text))
         dbconn.Open()
-        ' A non-zero count means the WHERE clause matched a row, and only then does errorsent
+        ' A non-zero count means the WHERE clause matched a row, and only then does customerFound
         ' become True. When no row matches, the form stays open with a "Customer not Found!"
         ' message.
         Dim rowsUpdated As Integer = MyCommand3.ExecuteNonQuery()
         If rowsUpdated > 0 Then
-            errorsent = True
+            customerFound = True
         End If
         dbconn.Close()
-        If errorsent = False Then
+        If customerFound = False Then
             MsgBox("Customer not Found!", MsgBoxStyle.Critical, "Error")
         Else
             ' On success the order form opens with the updated customer, and both this form and
