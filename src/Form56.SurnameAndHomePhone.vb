@@ -12,15 +12,14 @@ Partial Friend Class Form56
     Private Sub Text2_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text2.Leave
         ' Completion is off while the fields are filled, so writing Text3 below does not start a
         ' home-phone completion query in Text3_TextChanged.
-        AutoComplete = 0
+        AutoComplete = False
         Dim charIndex As Short
         Dim startIndex As Short
         startIndex = 1
 
-        ' Button18.Visible = 0 holds only while Button18 is hidden, so this block runs only while
-        ' no record has been loaded. All three tests are always evaluated because And does not
-        ' short-circuit.
-        If Trim(Text1.Text) <> "" And Trim(Text2.Text) <> "" And Button18.Visible = 0 Then
+        ' Button18 is hidden only while no record has been loaded, so this block runs only then.
+        ' All three tests are always evaluated because And does not short-circuit.
+        If Trim(Text1.Text) <> "" And Trim(Text2.Text) <> "" And Button18.Visible = False Then
             ' OpenCustomer runs before SQLConnectionString is read on the next line.
             OpenCustomer()
             Dim cnnDB As New SQLite.SQLiteConnection(SQLConnectionString)
@@ -329,7 +328,7 @@ Partial Friend Class Form56
 
         ' Empty text, "(000)000-0000" and "none" are not looked up. As with the name lookup,
         ' nothing loads while Button18 is visible.
-        If Trim(Text3.Text) <> "" And Trim(Text3.Text) <> "(000)000-0000" And Trim(Text3.Text) <> "none" And Button18.Visible = 0 Then
+        If Trim(Text3.Text) <> "" And Trim(Text3.Text) <> "(000)000-0000" And Trim(Text3.Text) <> "none" And Button18.Visible = False Then
             OpenCustomer()
             Dim cnnDB As New SQLite.SQLiteConnection(SQLConnectionString)
             Dim cmdDB As New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE upper(home) = @Text3", cnnDB)
