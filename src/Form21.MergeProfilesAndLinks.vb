@@ -15,7 +15,7 @@ Partial Class Form21
         Button2.Top = Button2.Top - 1
         ' The first prompt fills customerid2 with the older id, and the second fills customerid1
         ' with the newer id, so the numbers run opposite to the prompt order.
-        Dim customerid1 As String, customerid2 As String, index3 As Integer
+        Dim customerid1 As String, customerid2 As String, emailStart As Integer
         Dim msg1 As String = "Are you sure you wish to merge two customer profiles into one?"
         Dim msg2 As String = "Yes"
         Dim msg3 As String = "No"
@@ -35,7 +35,7 @@ Partial Class Form21
                 ' Auto-complete is switched off for the first box filled below (each box's
                 ' TextChanged switches it back on when AutoCompleteSetting is True).
                 AutoComplete = False
-                index3 = 1
+                emailStart = 1
                 Dim merged As Boolean = False
                 ' SQLConnectionString, SqlCommandString and TableString are read right after
                 ' OpenCustomer(), so it must run before the connection and query are built.
@@ -77,8 +77,8 @@ Partial Class Form21
                         If Trim(rowv.Row("Email")) <> "none" Then
                             For z = 1 To Len(Trim(rowv.Row("Email")))
                                 If Mid(Trim(rowv.Row("Email")), z, 1) = ";" Then
-                                    Combo1.Items.Add(Mid(Trim(rowv.Row("Email")), index3, z - index3))
-                                    index3 = z + 1
+                                    Combo1.Items.Add(Mid(Trim(rowv.Row("Email")), emailStart, z - emailStart))
+                                    emailStart = z + 1
                                 End If
                             Next z
                             Combo1.Text = VB6.GetItemString(Combo1, 0)
@@ -95,9 +95,9 @@ Partial Class Form21
                         Exit For
                     End If
                 Next
-                ' index3 was advanced past the newer Email string, so it must go back to 1 before
-                ' the older string is scanned from its start.
-                index3 = 1
+                ' emailStart was advanced past the newer Email string, so it must go back to 1
+                ' before the older string is scanned from its start.
+                emailStart = 1
                 ' Second pass: finds the older row, builds its merged values from that row and
                 ' from the newer profile now in the form, and writes them with one UPDATE. It walks
                 ' the table read above: the boxes' autocomplete, back on after the first box the
@@ -116,8 +116,8 @@ Partial Class Form21
                         If Trim(rowv.Row("Email")) <> "none" Then
                             For z = 1 To Len(Trim(rowv.Row("Email")))
                                 If Mid(Trim(rowv.Row("Email")), z, 1) = ";" Then
-                                    Combo1.Items.Add(Mid(Trim(rowv.Row("Email")), index3, z - index3))
-                                    index3 = z + 1
+                                    Combo1.Items.Add(Mid(Trim(rowv.Row("Email")), emailStart, z - emailStart))
+                                    emailStart = z + 1
                                 End If
                             Next z
                             Combo1.Text = VB6.GetItemString(Combo1, 0)

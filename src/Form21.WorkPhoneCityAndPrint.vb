@@ -183,10 +183,10 @@ Partial Friend Class Form21
                 DBConnect.Open()
                 Dim DBReader As SQLiteDataReader
                 DBReader = DBCommand.ExecuteReader
-                Dim booksTable As New DataTable(TableString)
-                booksTable.Load(DBReader)
+                Dim citiesTable As New DataTable(TableString)
+                citiesTable.Load(DBReader)
 
-                BindingSource1.DataSource = booksTable
+                BindingSource1.DataSource = citiesTable
 
                 Dim drv As DataRowView
                 drv = BindingSource1.Current
@@ -237,7 +237,7 @@ Partial Friend Class Form21
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim Phones As String
+        Dim Emails As String
 
         Dim i As Short
         ' The button is moved down one pixel for Pause(0.04) and then back, which gives a pressed
@@ -272,13 +272,13 @@ Partial Friend Class Form21
         SharePrinter.Printer.Print(Trim(Text7.Text))
         SharePrinter.Printer.Print("")
         If Combo1.Items.Count > 0 Then
-            Phones = Trim(VB6.GetItemString(Combo1, 0)) & ";"
+            Emails = Trim(VB6.GetItemString(Combo1, 0)) & ";"
 
             For i = 1 To Combo1.Items.Count - 1
-                Phones = Phones & Trim(VB6.GetItemString(Combo1, i)) & ";"
+                Emails = Emails & Trim(VB6.GetItemString(Combo1, i)) & ";"
             Next
             SharePrinter.Printer.Print("e-mail(s):")
-            SharePrinter.Printer.Print(Trim(Phones))
+            SharePrinter.Printer.Print(Trim(Emails))
             SharePrinter.Printer.Print("")
         End If
         If Trim(Text16.Text) <> "" Then
