@@ -42,12 +42,10 @@ Partial Friend Class Form21
                 ' This assignment also sets the shared SQLConnectionString that Text2_Leave later
                 ' uses to open its own connection.
                 SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
-                Dim Sql As String
                 Dim Cnn As New SQLiteConnection(SQLConnectionString)
                 Dim reader As SQLiteDataReader
                 Dim Cmd As SQLiteCommand
-                Sql = "SELECT * FROM Customer WHERE zip LIKE @Text14 ORDER BY zip"
-                Cmd = New SQLiteCommand(Sql, Cnn)
+                Cmd = New SQLiteCommand("SELECT * FROM Customer WHERE zip LIKE @Text14 ORDER BY zip", Cnn)
                 ' The trailing % makes this a prefix match. SQLite's LIKE ignores case for ASCII
                 ' letters, so typing "ab" matches "AB12".
                 Cmd.Parameters.AddWithValue("@Text14", Text14.Text & "%")
@@ -105,12 +103,10 @@ Partial Friend Class Form21
             AutoComplete = False
             If Trim(Text15.Text) <> "" Then
                 SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
-                Dim Sql As String
                 Dim Cnn As New SQLiteConnection(SQLConnectionString)
                 Dim reader As SQLiteDataReader
                 Dim Cmd As SQLiteCommand
-                Sql = "SELECT * FROM Customer WHERE country LIKE @Text15 ORDER BY country"
-                Cmd = New SQLiteCommand(Sql, Cnn)
+                Cmd = New SQLiteCommand("SELECT * FROM Customer WHERE country LIKE @Text15 ORDER BY country", Cnn)
                 Cmd.Parameters.AddWithValue("@Text15", Text15.Text & "%")
                 Cnn.Open()
                 reader = Cmd.ExecuteReader()
@@ -173,15 +169,13 @@ Partial Friend Class Form21
             AutoComplete = False
             If Trim(Text2.Text) <> "" Then
                 SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
-                Dim Sql As String
                 Dim Cnn As New SQLiteConnection(SQLConnectionString)
                 Dim reader As SQLiteDataReader
                 Dim Cmd As SQLiteCommand
                 ' Rows whose Lname is the literal "none" are left out. Text2_Leave also treats
                 ' "none" as an empty value, so a placeholder surname is never offered as a
                 ' suggestion.
-                Sql = "SELECT * FROM Customer WHERE Lname LIKE @Text2 and LName <> @none ORDER BY Lname"
-                Cmd = New SQLiteCommand(Sql, Cnn)
+                Cmd = New SQLiteCommand("SELECT * FROM Customer WHERE Lname LIKE @Text2 and LName <> @none ORDER BY Lname", Cnn)
                 Cmd.Parameters.AddWithValue("@Text2", Text2.Text & "%")
                 Cmd.Parameters.AddWithValue("@none", "none")
                 Cnn.Open()
@@ -242,16 +236,12 @@ Partial Friend Class Form21
             OpenCustomer()
             Dim Cnn As New SQLiteConnection(SQLConnectionString)
             Dim Rst As SQLiteDataReader
-            Dim Sql As String
             ' Both names are compared upper-cased on each side, so the match ignores case and
             ' surrounding spaces. Rows with customerid 0 are never returned.
-            Sql = "SELECT * FROM Customer WHERE upper(Lname) = upper(@Text2) and upper(FName) = upper(@Text1) and customerid <> 0"
-            Dim Cmd = New SQLiteCommand(Sql, Cnn)
+            Dim Cmd = New SQLiteCommand("SELECT * FROM Customer WHERE upper(Lname) = upper(@Text2) and upper(FName) = upper(@Text1) and customerid <> 0", Cnn)
             Cmd.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
             Cmd.Parameters.AddWithValue("@Text2", Trim(Text2.Text))
-            Dim Sql1 As String
-            Sql1 = "SELECT COUNT(*) FROM Customer WHERE upper(Lname) = upper(@Text2) and upper(FName) = upper(@Text1) and customerid <> 0"
-            Dim Cmd1 = New SQLiteCommand(Sql1, Cnn)
+            Dim Cmd1 = New SQLiteCommand("SELECT COUNT(*) FROM Customer WHERE upper(Lname) = upper(@Text2) and upper(FName) = upper(@Text1) and customerid <> 0", Cnn)
             Cmd1.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
             Cmd1.Parameters.AddWithValue("@Text2", Trim(Text2.Text))
             ' One open connection serves both commands. The count runs first so the duplicate
@@ -462,12 +452,10 @@ Partial Friend Class Form21
             AutoComplete = False
             If Trim(Text3.Text) <> "" Then
                 SQLConnectionString = "Data Source=" & dbpath & ";Password=rm321"
-                Dim Sql As String
                 Dim Cnn As New SQLiteConnection(SQLConnectionString)
                 Dim reader As SQLiteDataReader
                 Dim Cmd As SQLiteCommand
-                Sql = "SELECT * FROM Customer WHERE home LIKE @Text3 ORDER BY home"
-                Cmd = New SQLiteCommand(Sql, Cnn)
+                Cmd = New SQLiteCommand("SELECT * FROM Customer WHERE home LIKE @Text3 ORDER BY home", Cnn)
                 Cmd.Parameters.AddWithValue("@Text3", Text3.Text & "%")
                 Cnn.Open()
                 reader = Cmd.ExecuteReader()
