@@ -174,6 +174,7 @@ Partial Class Form1
     Public Sub ShowChangeDueonPoleDisplay()
         SerialPort1.PortName = PolePORT
         SerialPort1.Open()
+        Try
 
         'ChangeDue
         Dim str1, str2, str3, str4 As String, i, j As Int16
@@ -214,7 +215,9 @@ Partial Class Form1
         End If
 
 
+        Finally
         SerialPort1.Close()
+        End Try
 
 
 
