@@ -280,8 +280,8 @@ Partial Class Form1
                         BindingSource1.DataSource = dt
                         view = BindingSource1.Current
 
-                        ' If the class has no Markup row, slots 8, 10 and 11 of array1 are not
-                        ' assigned here and carry whatever an earlier call left.
+                        ' If the class has no Markup row, slots 8 and 10 of array1 are set to 0
+                        ' (no tax) and slot 11 to "none" (no printer).
                         If Me.BindingSource1.Count > 0 Then
                             ' The print target is "K" for the kitchen only, "B" for the bar only,
                             ' and "KB" for both. The four tests are mutually exclusive, so exactly
@@ -317,6 +317,10 @@ Partial Class Form1
                             array1(10) = view.Row("tax2")
 
 
+                        Else
+                            array1(8) = 0
+                            array1(10) = 0
+                            array1(11) = "none"
                         End If
                         reader.Close()
                         sqlConnection2.Close()
@@ -1079,7 +1083,7 @@ Partial Class Form1
                         Call OpenMarkup()
                         sqlConnection2 = New SQLite.SQLiteConnection(SQLConnectionString)
                         ' The class lookup supplies the print routing and the rates. A class with
-                        ' no Markup row leaves array1 slots 8, 10 and 11 unchanged.
+                        ' no Markup row gets no tax and no printer.
                         cmd2 = New SQLite.SQLiteCommand("SELECT * FROM Markup WHERE Class = @Class", sqlConnection2)
                         cmd2.Parameters.AddWithValue("@Class", Trim(UCase(array1(2))))
                         sqlConnection2.Open()
@@ -1117,6 +1121,10 @@ Partial Class Form1
                             array1(10) = view.Row("tax2")
 
 
+                        Else
+                            array1(8) = 0
+                            array1(10) = 0
+                            array1(11) = "none"
                         End If
                         reader.Close()
                         sqlConnection2.Close()

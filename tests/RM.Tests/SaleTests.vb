@@ -331,6 +331,16 @@ Public Class SaleTests
         Assert.Equal("0.00", Main.Text4.Text)
     End Sub
 
+    ''' <summary>An item whose class has no Markup row, rung after a taxed item, is rung without tax.</summary>
+    <Fact>
+    Public Sub ItemWithoutAMarkupRow_AfterATaxedItem_IsRungWithoutTax()
+        Start("UPDATE Markup SET Tax2 = 2 WHERE Class = 'FOOD'",
+              "INSERT INTO Inventory (ItemID, ItemDescription, SupplyPrice, Class, SupplierID, markup, Stock, dtq) VALUES ('NAPK', 'Napkin', 1, 'PAPER', 'ACME', 0, 5, 0)")
+        Ring("APL1")
+        Ring("NAPK")
+        Assert.Equal({"APL1|8|2", "NAPK|0|0"}, SharedTestData.Rows("SELECT ItemID, tax, tax2 FROM SalesGrid ORDER BY ItemID"))
+    End Sub
+
     <Fact>
     Public Sub CheckPayment_StoresTheCheckNumber()
         Start()
