@@ -438,10 +438,11 @@ Partial Friend Class Form2
                         sqlCmdCnt.Parameters.AddWithValue("@class", UCase(NewClass))
                         Dim count As Integer
                         count = CInt(sqlCmdCnt.ExecuteScalar)
-                        ' If the markup table already has a row for the new name, the old class's
-                        ' row is dropped and the existing settings are kept. Otherwise the old row
+                        ' If the markup table already has a row for the new name, and the new name
+                        ' differs from the old one, the old class's row is dropped and the existing
+                        ' settings are kept. Otherwise (also a rename to the same name) the old row
                         ' is renamed, and the new name is added to Combo1 and put into its text.
-                        If count > 0 Then
+                        If count > 0 And UCase(NewClass) <> Trim(UCase(OldClass)) Then
                             sqliteCmd = New SQLiteCommand("DELETE FROM " & TableString & " WHERE upper(class) = @Class", consqlite)
                             sqliteCmd.Parameters.AddWithValue("@Class", Trim(UCase(OldClass)))
                             sqliteCmd.ExecuteNonQuery()

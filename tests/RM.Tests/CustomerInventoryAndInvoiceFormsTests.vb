@@ -215,6 +215,25 @@ Public Class CustomerInventoryAndInvoiceFormsTests
         Assert.Equal({"ACME"}, SharedTestData.Rows("SELECT SupplierID FROM Inventory"))
     End Sub
 
+    ''' <summary>
+    ''' Edit Class to its own name in other letters (FOOD to "food") keeps the class's Markup row
+    ''' and its tax.
+    ''' </summary>
+    <Fact>
+    Public Sub Form2_RenameAClassToItsOwnNameInOtherCase_KeepsItsMarkup()
+        FreshStart("INSERT INTO Markup (Class, Tax, Tax2) VALUES ('FOOD', 7, 0)")
+        RM.My.MyProject.Forms.Form1.FInv_Click(Nothing, EventArgs.Empty)
+        Dim f = RM.My.MyProject.Forms.Form2
+        f.Combo1.Text = "FOOD"
+        Using dialogs As New DialogsTests()
+            dialogs.Type(Of RM.Form43)("food")
+            dialogs.Press(Of RM.Form44)("Button9")
+            dialogs.Clock.Start()
+            SharedTestData.Click(f.Button3)
+        End Using
+        Assert.Equal({"FOOD|7"}, SharedTestData.Rows("SELECT Class, Tax FROM Markup"))
+    End Sub
+
     Private Shared ReadOnly Sale As String() = {
         "INSERT INTO Invoice (invoiceid, [Date], [Time], salesperson, register, locationorsource, payment) VALUES (5, '2024-03-04 00:00:00', '0001-01-01 13:14:15', '1', 'R1', 'NY', 'Cash')",
         "INSERT INTO Customer (customerid, FName, Lname, mi, Address, city, State, Zip, Country, home, Cell, [Work], Email, birthdate, Picture, Comments, comment2, comment3, specialssent, Carrier) VALUES (9, 'ANN', 'LEE', 'none', 'none', 'none', 'none', 'none', 'none', '555-0101', 'none', 'none', 'none', 'none', 'none', 'none', 'none', 'none', 0, 'none')",
