@@ -273,10 +273,11 @@ Partial Class Form64
 									Print(1, vbTab & RowView.Row.Item("Address") & vbTab & RowView.Row.Item("city") & vbTab & RowView.Row.Item("State") & vbTab & RowView.Row.Item("Zip") & vbTab & RowView.Row.Item("Country"))
 								End If
 								' Email holds addresses separated by semicolons; p marks where the
-								' current segment starts. Only segments followed by a semicolon
-								' are shown, each on its own line. Only the first of them (p = 1)
-								' goes to the file, so the email column stays one field. Example:
-								' "a@x;b@y;" shows both addresses and writes "a@x".
+								' current segment starts. Each segment, including any text after
+								' the last semicolon, is shown on its own line. Only the first of
+								' them goes to the file, so the email column stays one field; a
+								' value with no semicolon is written whole. Examples: "a@x;b@y;"
+								' shows both addresses and writes "a@x", "a@x" shows and writes "a@x".
 								If ImgChk6.Visible = True Then
 									
 									p = 1
@@ -290,6 +291,13 @@ Partial Class Form64
 											p = i + 1
 										End If
 									Next 
+									If p <= Len(Trim(RowView.Row.Item("Email"))) Then
+										Text12.Text = Text12.Text & vbCrLf
+										Text12.Text = Text12.Text & Mid(Trim(RowView.Row.Item("Email")), p)
+									End If
+									If p = 1 Then
+										Print(1, vbTab & Trim(RowView.Row.Item("Email")))
+									End If
 									
 								End If
 								

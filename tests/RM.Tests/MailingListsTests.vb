@@ -43,6 +43,23 @@ Public Class MailingListsTests
     End Sub
 
     ''' <summary>
+    ''' With the e-mail and phone boxes ticked, an address saved without a trailing semicolon is
+    ''' shown and written in the email column, with the phones after it.
+    ''' </summary>
+    <Fact>
+    Public Sub CreateList_WithEmailAndPhones_WritesASingleAddressInItsColumn()
+        SharedTestData.Run("UPDATE Customer SET Email = 'a@x.com', home = '555-1234' WHERE FName = 'John'")
+        Dim f = OpenFromMenu()
+        SharedTestData.Click(f.ImgUnChk6)
+        SharedTestData.Click(f.ImgUnChk7)
+        f.Button17.PerformClick()
+        Assert.Contains("USA" & vbCrLf & "a@x.com" & vbCrLf & "555-1234", f.Text12.Text)
+        Dim lines = File.ReadAllLines(Path.Combine(Application.StartupPath, "MMD.txt"))
+        Assert.EndsWith(vbTab & "Country" & vbTab & "email" & vbTab & "Phone1" & vbTab & "Phone2" & vbTab & "Phone3", lines(0))
+        Assert.Contains("John Smith" & vbTab & "1 Main St" & vbTab & "Springfield" & vbTab & "IL" & vbTab & "62701" & vbTab & "USA" & vbTab & "a@x.com" & vbTab & "555-1234" & vbTab & "none" & vbTab & "none", lines)
+    End Sub
+
+    ''' <summary>
     ''' One selection option at a time: choosing the state leaves "All customers"; a ticked exclusion
     ''' box leaves out the customers it names, and clicking it again takes the exclusion back.
     ''' </summary>
