@@ -396,6 +396,13 @@ Partial Class Form64
 														ss = True
 													End If
 												Next 
+												If p <= Len(Trim(RowView.Row.Item("Email"))) Then
+													Text12.Text = Text12.Text & vbCrLf
+													Text12.Text = Text12.Text & Mid(Trim(RowView.Row.Item("Email")), p)
+												End If
+												If p = 1 Then
+													Print(1, vbTab & Trim(RowView.Row.Item("Email")))
+												End If
 											End If
 											If ImgChk7.Visible = True Then
 												Text12.Text = Text12.Text & vbCrLf
@@ -452,6 +459,13 @@ Partial Class Form64
 															ss = True
 														End If
 													Next 
+													If p <= Len(Trim(RowView.Row.Item("Email"))) Then
+														Text12.Text = Text12.Text & vbCrLf
+														Text12.Text = Text12.Text & Mid(Trim(RowView.Row.Item("Email")), p)
+													End If
+													If p = 1 Then
+														Print(1, vbTab & Trim(RowView.Row.Item("Email")))
+													End If
 												End If
 												If ImgChk7.Visible = True Then
 													Text12.Text = Text12.Text & vbCrLf
@@ -506,6 +520,13 @@ Partial Class Form64
 														ss = True
 													End If
 												Next 
+												If p <= Len(Trim(RowView.Row.Item("Email"))) Then
+													Text12.Text = Text12.Text & vbCrLf
+													Text12.Text = Text12.Text & Mid(Trim(RowView.Row.Item("Email")), p)
+												End If
+												If p = 1 Then
+													Print(1, vbTab & Trim(RowView.Row.Item("Email")))
+												End If
 											End If
 											If ImgChk7.Visible = True Then
 												Text12.Text = Text12.Text & vbCrLf
@@ -560,6 +581,13 @@ Partial Class Form64
 														ss = True
 													End If
 												Next 
+												If p <= Len(Trim(RowView.Row.Item("Email"))) Then
+													Text12.Text = Text12.Text & vbCrLf
+													Text12.Text = Text12.Text & Mid(Trim(RowView.Row.Item("Email")), p)
+												End If
+												If p = 1 Then
+													Print(1, vbTab & Trim(RowView.Row.Item("Email")))
+												End If
 											End If
 											If ImgChk7.Visible = True Then
 												Text12.Text = Text12.Text & vbCrLf
@@ -613,6 +641,13 @@ Partial Class Form64
 														ss = True
 													End If
 												Next 
+												If p <= Len(Trim(RowView.Row.Item("Email"))) Then
+													Text12.Text = Text12.Text & vbCrLf
+													Text12.Text = Text12.Text & Mid(Trim(RowView.Row.Item("Email")), p)
+												End If
+												If p = 1 Then
+													Print(1, vbTab & Trim(RowView.Row.Item("Email")))
+												End If
 											End If
 											If ImgChk7.Visible = True Then
 												Text12.Text = Text12.Text & vbCrLf
@@ -699,8 +734,8 @@ Partial Class Form64
 											Print(1, vbTab & RowView.Row.Item("Address") & vbTab & RowView.Row.Item("city") & vbTab & RowView.Row.Item("State") & vbTab & RowView.Row.Item("Zip") & vbTab & RowView.Row.Item("Country"))
 											ss = True
 										End If
-										' Only the first semicolon-terminated address reaches the
-										' file, as in every other branch.
+										' Only the first address reaches the file, as in every other
+										' branch.
 										If ImgChk6.Visible = True Then
 											p = 1
 											For i = 1 To Len(Trim(RowView.Row.Item("Email")))
@@ -714,6 +749,13 @@ Partial Class Form64
 													ss = True
 												End If
 											Next 
+											If p <= Len(Trim(RowView.Row.Item("Email"))) Then
+												Text12.Text = Text12.Text & vbCrLf
+												Text12.Text = Text12.Text & Mid(Trim(RowView.Row.Item("Email")), p)
+											End If
+											If p = 1 Then
+												Print(1, vbTab & Trim(RowView.Row.Item("Email")))
+											End If
 										End If
 										If ImgChk7.Visible = True Then
 											Text12.Text = Text12.Text & vbCrLf
