@@ -469,9 +469,10 @@ Partial Class Form23
 
 
         ' Empties the SQLite Setup table after dbver has been saved, so the copied Access rows
-        ' replace the old settings.
+        ' replace the old settings. An emptied Access table, as a rerun finds it, leaves the
+        ' SQLite rows as they are.
         Dim command = New SQLiteCommand("DELETE FROM Setup", conn2)
-        command.ExecuteNonQuery()
+        If reader.HasRows Then command.ExecuteNonQuery()
 
         ' Each Access Setup row becomes one SQLite row with the same 39 columns. Every column
         ' except dbver takes its value from Access.
@@ -537,6 +538,7 @@ Partial Class Form23
 
         ' Empties Setup in rm.pos only after all its rows are in SQLite. An insert failure throws
         ' before this line and leaves Access untouched.
+        reader.Close()
         cmd2.ExecuteNonQuery()
 
         Finally
