@@ -27,10 +27,11 @@ Partial Friend Class Form23
 
 
         connection2.Open()
-        ' Clearing the SQLite table before inserting means a rerun replaces setup2 instead of
-        ' adding a second set of rows beside the first.
+        ' Clearing the SQLite table before inserting keeps the copied rows from landing beside
+        ' a first set; an emptied Access table, as a rerun finds it, leaves the SQLite rows as
+        ' they are.
         Dim cmd2 = New SQLite.SQLiteCommand("DELETE FROM setup2", connection2)
-        cmd2.ExecuteNonQuery()
+        If ReaderX.HasRows Then cmd2.ExecuteNonQuery()
 
         While ReaderX.Read()
             ' Lists 36 columns (menu, page, bp1 to bp17, Button1 to Button17); every placeholder
@@ -96,6 +97,7 @@ Partial Friend Class Form23
 
         ' Empties the Access setup2 table, so once a run has finished, running it again reads no
         ' rows from it.
+        ReaderX.Close()
         Deletecmd.ExecuteNonQuery()
         Finally
         If ReaderX IsNot Nothing Then ReaderX.Close()
@@ -132,9 +134,10 @@ Partial Friend Class Form23
 
 
         connection2.Open()
-        ' Clears the SQLite setup3 table first, so only the rows copied now remain in it.
+        ' Clears the SQLite setup3 table first, so only the rows copied now remain in it; an
+        ' emptied Access table, as a rerun finds it, leaves the SQLite rows as they are.
         Dim cmd2 = New SQLite.SQLiteCommand("DELETE FROM setup3", connection2)
-        cmd2.ExecuteNonQuery()
+        If ReaderX.HasRows Then cmd2.ExecuteNonQuery()
 
         While ReaderX.Read()
             ' 18 placeholders; each one is filled by an AddWithValue call below with the same
@@ -169,7 +172,8 @@ Partial Friend Class Form23
         End While
         Label11.Text = "Status: " & k & " records copied..."
 
-        ' Runs on the same OLE DB connection that the reader is still open on.
+        ' Runs on the same OLE DB connection, so the reader on it is closed first.
+        ReaderX.Close()
         Deletecmd.ExecuteNonQuery()
         Finally
         If ReaderX IsNot Nothing Then ReaderX.Close()
@@ -204,9 +208,10 @@ Partial Friend Class Form23
 
 
         connection2.Open()
-        ' A rerun leaves only this run's rows in the SQLite setup4 table.
+        ' Emptied only when Access has setup4 rows; an emptied Access table, as a rerun finds
+        ' it, leaves the SQLite rows as they are.
         Dim cmd2 = New SQLite.SQLiteCommand("DELETE FROM setup4", connection2)
-        cmd2.ExecuteNonQuery()
+        If ReaderX.HasRows Then cmd2.ExecuteNonQuery()
 
         While ReaderX.Read()
             ' 2 + 24 = 26 columns; adding a column means changing this list, the VALUES list and
@@ -249,6 +254,7 @@ Partial Friend Class Form23
         Label11.Text = "Status: " & k & " records copied..."
 
         ' Clears setup4 in the Access file once its rows are in RM.db3.
+        ReaderX.Close()
         Deletecmd.ExecuteNonQuery()
         Finally
         If ReaderX IsNot Nothing Then ReaderX.Close()
@@ -282,9 +288,10 @@ Partial Friend Class Form23
 
 
         connection2.Open()
-        ' The SQLite setup5 table is emptied before the copy.
+        ' The SQLite setup5 table is emptied before the copy when Access has setup5 rows; an
+        ' emptied Access table, as a rerun finds it, leaves the SQLite rows as they are.
         Dim cmd2 = New SQLite.SQLiteCommand("DELETE FROM setup5", connection2)
-        cmd2.ExecuteNonQuery()
+        If ReaderX.HasRows Then cmd2.ExecuteNonQuery()
 
         While ReaderX.Read()
             ' 10 placeholders: @menu, @page and @Bp17 to @Bp24, added below under the same names.
@@ -312,6 +319,7 @@ Partial Friend Class Form23
         Label11.Text = "Status: " & k & " records copied..."
 
         ' Deletes the copied rows from the Access setup5 table.
+        ReaderX.Close()
         Deletecmd.ExecuteNonQuery()
         Finally
         If ReaderX IsNot Nothing Then ReaderX.Close()
@@ -345,9 +353,10 @@ Partial Friend Class Form23
 
 
         connection2.Open()
-        ' Emptied first so the target ends up with only the rows read from Access.
+        ' Emptied first so the target ends up with only the rows read from Access; an emptied
+        ' Access table, as a rerun finds it, leaves the SQLite rows as they are.
         Dim cmd2 = New SQLite.SQLiteCommand("DELETE FROM setup6", connection2)
-        cmd2.ExecuteNonQuery()
+        If ReaderX.HasRows Then cmd2.ExecuteNonQuery()
 
         While ReaderX.Read()
             ' Unlike the menu tables, there is no menu or page column here; each of the 9 columns
@@ -376,6 +385,7 @@ Partial Friend Class Form23
         Label11.Text = "Status: " & k & " records copied..."
 
         ' Clears setup6 in rm.pos after the copy.
+        ReaderX.Close()
         Deletecmd.ExecuteNonQuery()
         Finally
         If ReaderX IsNot Nothing Then ReaderX.Close()
@@ -438,6 +448,7 @@ Partial Friend Class Form23
         Label11.Text = "Status: " & k & " records copied..."
 
         ' Once this runs, the waiting list exists only in RM.db3.
+        ReaderX.Close()
         Deletecmd.ExecuteNonQuery()
         Finally
         If ReaderX IsNot Nothing Then ReaderX.Close()
