@@ -21,7 +21,7 @@ Partial Friend Class Form23
 
         accessConn.Open()
         Try
-        ' The reader holds this Access connection until it is closed after the delete.
+        ' The reader holds this Access connection until it is closed just before the delete.
         reader = readerCmd.ExecuteReader()
 
         ' The Password keyword makes System.Data.SQLite open RM.db3 as an encrypted database, so
@@ -61,6 +61,7 @@ Partial Friend Class Form23
         Label11.Text = "Status: " & k & " records copied..."
         ' Empties the source table on the same Access connection. A later run of the chain
         ' therefore finds already-moved tables empty and copies nothing from them a second time.
+        reader.Close()
         deleteCmd.ExecuteNonQuery()
         Finally
         If reader IsNot Nothing Then reader.Close()
@@ -123,6 +124,7 @@ Partial Friend Class Form23
         tx.Commit()
         ' The total now includes the invoice rows as well as these inventory rows.
         Label11.Text = "Status: " & k & " records copied..."
+        reader.Close()
         deleteCmd.ExecuteNonQuery()
         Finally
         If reader IsNot Nothing Then reader.Close()
@@ -168,6 +170,7 @@ Partial Friend Class Form23
         End While
         tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
+        reader.Close()
         deleteCmd.ExecuteNonQuery()
         Finally
         If reader IsNot Nothing Then reader.Close()
@@ -211,6 +214,7 @@ Partial Friend Class Form23
         End While
         tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
+        reader.Close()
         deleteCmd.ExecuteNonQuery()
         Finally
         If reader IsNot Nothing Then reader.Close()
@@ -245,9 +249,10 @@ Partial Friend Class Form23
         sqliteConn.Open()
         ' Clears the SQLite Customer table so the result holds only what rm.pos supplies. For
         ' example, if RM.db3 already held 3 customers and rm.pos holds 50, the table ends with 50
-        ' rows, not 53.
+        ' rows, not 53. An emptied Access table, as a rerun finds it, leaves the SQLite rows as
+        ' they are.
         deleteCmd = New SQLiteCommand("DELETE FROM Customer", sqliteConn)
-        deleteCmd.ExecuteNonQuery()
+        If reader.HasRows Then deleteCmd.ExecuteNonQuery()
 
         While reader.Read() = True
             ' Work is bracketed to quote it as a column name. Picture is passed through unchanged,
@@ -281,6 +286,7 @@ Partial Friend Class Form23
         End While
         Label11.Text = "Status: " & k & " records copied..."
         ' Clears the source Customer table only after every row has been inserted.
+        reader.Close()
         deleteCmd1.ExecuteNonQuery()
         Finally
         If reader IsNot Nothing Then reader.Close()
@@ -329,6 +335,7 @@ Partial Friend Class Form23
         End While
         tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
+        reader.Close()
         deleteCmd.ExecuteNonQuery()
         Finally
         If reader IsNot Nothing Then reader.Close()
@@ -377,6 +384,7 @@ Partial Friend Class Form23
         Label11.Text = "Status: " & k & " records copied..."
         ' Runs even when no appointments were read, which leaves the source table empty either
         ' way.
+        reader.Close()
         deleteCmd.ExecuteNonQuery()
         Finally
         If reader IsNot Nothing Then reader.Close()
@@ -451,6 +459,7 @@ Partial Friend Class Form23
         tx.Commit()
         ' After this table the label shows the total for all tables copied so far in the chain.
         Label11.Text = "Status: " & k & " records copied..."
+        reader.Close()
         deleteCmd.ExecuteNonQuery()
         Finally
         If reader IsNot Nothing Then reader.Close()
