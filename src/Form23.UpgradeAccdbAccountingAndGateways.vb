@@ -66,6 +66,7 @@ Partial Friend Class Form23
         ' The Access rows are deleted only after all of them have been inserted and committed. If
         ' an insert throws, this line is never reached and the Access table keeps its rows, while
         ' the rows already inserted are rolled back when the SQLite connection is closed.
+        reader.Close()
         Delete.ExecuteNonQuery()
         Finally
         If reader IsNot Nothing Then reader.Close()
@@ -125,6 +126,7 @@ Partial Friend Class Form23
         Label11.Text = "Status: " & k & " records copied..."
         tx.Commit()
         ' As in every step, the source is emptied only once all of its rows have been inserted.
+        reader.Close()
         Delete.ExecuteNonQuery()
         Finally
         If reader IsNot Nothing Then reader.Close()
@@ -138,7 +140,8 @@ Partial Friend Class Form23
 
     ''' <summary>
     ''' Same copy pattern, but the SQLite cashbalance table is emptied before any insert, so after
-    ''' this step it holds exactly the rows read from Access rather than old rows plus new ones.
+    ''' this step it holds exactly the rows read from Access rather than old rows plus new ones. An
+    ''' emptied Access table, as a rerun finds it, leaves the SQLite rows as they are.
     ''' </summary>
     Private Sub cashbalanceACCDB()
         Dim access2 As New System.Data.OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=rm321;")
@@ -155,9 +158,10 @@ Partial Friend Class Form23
         SQLlite = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         SQLlite.Open()
         ' The clear runs after the reader is open but before the loop. If the Access table has no
-        ' rows, the loop body never runs and SQLite cashbalance ends up empty, with k unchanged.
+        ' rows, as a rerun finds it, the clear is skipped, the loop body never runs and SQLite
+        ' cashbalance keeps its rows, with k unchanged.
         deleteCmd = New SQLiteCommand("DELETE FROM cashbalance", SQLlite)
-        deleteCmd.ExecuteNonQuery()
+        If reader.HasRows Then deleteCmd.ExecuteNonQuery()
 
         Do While reader.Read
 
@@ -196,6 +200,7 @@ Partial Friend Class Form23
         Label11.Text = "Status: " & k & " records copied..."
         ' Unlike the target, which was cleared at the start, the Access table is cleared only at
         ' the end.
+        reader.Close()
         Delete.ExecuteNonQuery()
         Finally
         If reader IsNot Nothing Then reader.Close()
@@ -208,7 +213,8 @@ Partial Friend Class Form23
 
     ''' <summary>
     ''' Copies the eight button columns and, like cashbalanceACCDB, empties the SQLite table first,
-    ''' so this step replaces the target's contents instead of adding to them.
+    ''' so this step replaces the target's contents instead of adding to them. An emptied Access
+    ''' table, as a rerun finds it, leaves the SQLite rows as they are.
     ''' </summary>
     Private Sub mainsubmenubuttonsACCDB()
         Dim access2 As New System.Data.OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=rm321;")
@@ -225,9 +231,9 @@ Partial Friend Class Form23
         SQLlite = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         SQLlite.Open()
         ' Runs before the first insert. Without it, each run of this step would add the Access
-        ' rows on top of the rows already in the table.
+        ' rows on top of the rows already in the table. Skipped when the Access table is empty.
         deleteCmd = New SQLiteCommand("DELETE FROM mainsubmenubuttons", SQLlite)
-        deleteCmd.ExecuteNonQuery()
+        If reader.HasRows Then deleteCmd.ExecuteNonQuery()
 
         Do While reader.Read
 
@@ -250,6 +256,7 @@ Partial Friend Class Form23
         Loop
         ' k now also includes every row copied by the steps before this one.
         Label11.Text = "Status: " & k & " records copied..."
+        reader.Close()
         Delete.ExecuteNonQuery()
         Finally
         If reader IsNot Nothing Then reader.Close()
@@ -300,6 +307,7 @@ Partial Friend Class Form23
         Label11.Text = "Status: " & k & " records copied..."
         ' With an empty source table nothing is inserted, the delete removes nothing, and the step
         ' still reports success.
+        reader.Close()
         Delete.ExecuteNonQuery()
         Finally
         If reader IsNot Nothing Then reader.Close()
@@ -354,6 +362,7 @@ Partial Friend Class Form23
         tx.Commit()
         ' The same cumulative label update as in the other steps.
         Label11.Text = "Status: " & k & " records copied..."
+        reader.Close()
         Delete.ExecuteNonQuery()
         Finally
         If reader IsNot Nothing Then reader.Close()
@@ -401,6 +410,7 @@ Partial Friend Class Form23
         tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
         ' Refund rows leave the Access file only after all of them have been written to SQLite.
+        reader.Close()
         Delete.ExecuteNonQuery()
         Finally
         If reader IsNot Nothing Then reader.Close()
@@ -449,6 +459,7 @@ Partial Friend Class Form23
         Loop
         tx.Commit()
         Label11.Text = "Status: " & k & " records copied..."
+        reader.Close()
         Delete.ExecuteNonQuery()
         Finally
         If reader IsNot Nothing Then reader.Close()
