@@ -6,7 +6,8 @@ Partial Class Form23
 
     ''' <summary>
     ''' Copies the floor table. Unlike most of the methods below, it empties the SQLite table before
-    ''' inserting, so the result holds only the rows read from Access.
+    ''' inserting, so the result holds only the rows read from Access. An emptied Access table, as a
+    ''' rerun finds it, leaves the SQLite rows as they are.
     ''' </summary>
     Private Sub floorACCDB()
         ' Connects to rm.pos through the ACE OLE DB provider, with the file path built from the
@@ -24,7 +25,7 @@ Partial Class Form23
         Dim reader As cod.OleDbDataReader
         Try
         ' A forward-only reader that stays open on the Access connection for the whole loop below;
-        ' it is closed only near the end of the method.
+        ' it is closed just before the Access delete.
         reader = oledbcmd.ExecuteReader
 
         ' Each method opens its own connection to RM.db3 and closes it before chaining on, so no
@@ -33,9 +34,10 @@ Partial Class Form23
         sqlite.Open()
 
         ' Clears the destination before any rows arrive. Without this step, running the copy again
-        ' would leave every floor row in SQLite twice.
+        ' would leave every floor row in SQLite twice. Skipped when the Access table is empty, as
+        ' a rerun finds it, so the SQLite rows stay as they are.
         sqlitecmd = New SQL.SQLiteCommand("DELETE FROM floor", sqlite)
-        sqlitecmd.ExecuteNonQuery()
+        If reader.HasRows Then sqlitecmd.ExecuteNonQuery()
 
 
         ' Runs once per source row; an empty Access table skips the loop entirely, leaves k
@@ -129,7 +131,8 @@ Partial Class Form23
 
         Label11.Text = "Status: " & k & " records copied..."
         ' Clears the Access floor table only after all its rows reached SQLite; the reader opened
-        ' on the same connection is still open at this point.
+        ' on the same connection is closed first.
+        reader.Close()
         delete.ExecuteNonQuery()
 
         Finally
@@ -189,6 +192,7 @@ Partial Class Form23
         Label11.Text = "Status: " & k & " records copied..."
         ' Runs after the loop; if any insert threw, control never gets here and the Access rows
         ' stay in place.
+        reader.Close()
         delete.ExecuteNonQuery()
 
         Finally
@@ -235,6 +239,7 @@ Partial Class Form23
         Label11.Text = "Status: " & k & " records copied..."
         ' Deleting only after the loop means a failed run can be repeated against the same Access
         ' data.
+        reader.Close()
         delete.ExecuteNonQuery()
 
         Finally
@@ -247,8 +252,9 @@ Partial Class Form23
         submenubuttonsACCDB()
     End Sub
     ''' <summary>
-    ''' Copies submenubuttons. Like floorACCDB, it empties the SQLite table first, so running it
-    ''' again replaces the copied rows instead of adding to them.
+    ''' Copies submenubuttons. Like floorACCDB, it empties the SQLite table first, so the copied
+    ''' rows replace the old ones instead of adding to them. An emptied Access table, as a rerun
+    ''' finds it, leaves the SQLite rows as they are.
     ''' </summary>
     Private Sub submenubuttonsACCDB()
         Dim access As New cod.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "\rm.pos;Jet OLEDB:Database Password=rm321;")
@@ -269,7 +275,7 @@ Partial Class Form23
         ' The destination is cleared before the Access reader is read, so if the loop later
         ' throws, the SQLite table can be left holding only part of the rows.
         sqlitecmd = New SQL.SQLiteCommand("DELETE FROM submenubuttons", sqlite)
-        sqlitecmd.ExecuteNonQuery()
+        If reader.HasRows Then sqlitecmd.ExecuteNonQuery()
 
         Do While reader.Read = True
             ' Eight columns, Button1 to Button8.
@@ -289,6 +295,7 @@ Partial Class Form23
 
         Label11.Text = "Status: " & k & " records copied..."
         ' Source rows are removed only after all eight-column inserts have completed.
+        reader.Close()
         delete.ExecuteNonQuery()
 
         Finally
@@ -337,6 +344,7 @@ Partial Class Form23
 
         Label11.Text = "Status: " & k & " records copied..."
         ' After this runs, the setup rows exist only in the SQLite table.
+        reader.Close()
         delete.ExecuteNonQuery()
 
         Finally
@@ -384,6 +392,7 @@ Partial Class Form23
         ' The label shows the running total across all tables copied so far, not only the
         ' CouponClass rows.
         Label11.Text = "Status: " & k & " records copied..."
+        reader.Close()
         delete.ExecuteNonQuery()
 
         Finally
@@ -431,6 +440,7 @@ Partial Class Form23
 
         Label11.Text = "Status: " & k & " records copied..."
         ' The Access rows are removed once every date row has been inserted.
+        reader.Close()
         delete.ExecuteNonQuery()
 
         Finally
@@ -473,8 +483,9 @@ Partial Class Form23
         tx.Commit()
 
         Label11.Text = "Status: " & k & " records copied..."
-        ' As in the other methods, the delete runs while the reader on the same connection is
-        ' still open, and the reader is closed only afterwards.
+        ' As in the other methods, the reader on the same connection is closed before the delete
+        ' runs.
+        reader.Close()
         delete.ExecuteNonQuery()
 
         Finally
@@ -520,6 +531,7 @@ Partial Class Form23
         ' After the loop, k also includes the rows copied by every earlier method in the chain.
         Label11.Text = "Status: " & k & " records copied..."
         ' Clears CouponItem in Access once its rows are in SQLite.
+        reader.Close()
         delete.ExecuteNonQuery()
         Finally
         If reader IsNot Nothing Then reader.Close()
