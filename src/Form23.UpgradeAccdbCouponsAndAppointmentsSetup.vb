@@ -30,8 +30,8 @@ Partial Friend Class Form23
 
         myaccessconn4.Open()
         Try
-        ' The reader stays open for the whole copy and is closed only after the Access DELETE
-        ' below has run on the same connection.
+        ' The reader stays open for the whole copy and is closed just before the Access DELETE
+        ' below runs on the same connection.
         dr = mycmd.ExecuteReader()
         sqliteconn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\RM.db3;Password=rm321")
         sqliteconn.Open()
@@ -69,6 +69,7 @@ Partial Friend Class Form23
 
         ' The Access rows are deleted only after every row has been inserted. If an insert throws,
         ' this line is never reached and the old table keeps its data.
+        dr.Close()
         mycmd2.ExecuteNonQuery()
         Finally
         If dr IsNot Nothing Then dr.Close()
@@ -85,7 +86,9 @@ Partial Friend Class Form23
     End Sub
     ''' <summary>
     ''' Same copy-then-delete pattern as CouponLinesACCDB, except that the SQLite Coupons table is
-    ''' emptied first. A rerun therefore replaces the coupons instead of adding duplicate rows.
+    ''' emptied first when Access has coupon rows, so they replace the coupons instead of adding
+    ''' duplicate rows. An emptied Access table, as a rerun finds it, leaves the SQLite rows as they
+    ''' are.
     ''' </summary>
     Private Sub CouponsACCDB()
         Dim myaccessconn4 As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\rm.pos;Jet OLEDB:Database Password=rm321;")
@@ -102,9 +105,9 @@ Partial Friend Class Form23
         sqliteconn.Open()
         'Clean the Coupons table before pasting the contents
         sqlitecmd = New SQLiteCommand("DELETE FROM Coupons", sqliteconn)
-        ' Runs before the reader loop, so if the Access table is empty the SQLite Coupons table
-        ' ends up empty too.
-        sqlitecmd.ExecuteNonQuery()
+        ' Runs before the reader loop, and only when the Access table has rows, so an emptied
+        ' Access table, as a rerun finds it, leaves the SQLite rows as they are.
+        If dr.HasRows Then sqlitecmd.ExecuteNonQuery()
 
         While dr.Read
 
@@ -123,6 +126,7 @@ Partial Friend Class Form23
 
         Label11.Text = "Status: " & k & " records copied..."
 
+        dr.Close()
         mycmd2.ExecuteNonQuery()
         Finally
         If dr IsNot Nothing Then dr.Close()
@@ -166,6 +170,7 @@ Partial Friend Class Form23
 
         Label11.Text = "Status: " & k & " records copied..."
 
+        dr.Close()
         mycmd2.ExecuteNonQuery()
         Finally
         If dr IsNot Nothing Then dr.Close()
@@ -180,7 +185,8 @@ Partial Friend Class Form23
 
     ''' <summary>
     ''' Last table in the chain. It clears and refills the SQLite AppointmentsSetup table from
-    ''' Access, then empties the Access table. Instead of a per-table message it runs the two
+    ''' Access (an emptied Access table, as a rerun finds it, leaves the SQLite rows as they are),
+    ''' then empties the Access table. Instead of a per-table message it runs the two
     ''' upgrade routines, reports completion and restarts the application.
     ''' </summary>
     Private Sub AppointmentsSetupACCDB()
@@ -199,8 +205,8 @@ Partial Friend Class Form23
         'Clean the AppointmentsSetup table before pasting the contents
         sqlitecmd = New SQLiteCommand("DELETE FROM AppointmentsSetup", sqliteconn)
         ' Emptying the target first means only the copied TimeFrom and TimeTo rows remain
-        ' afterwards.
-        sqlitecmd.ExecuteNonQuery()
+        ' afterwards; skipped when the Access table is empty.
+        If dr.HasRows Then sqlitecmd.ExecuteNonQuery()
 
         While dr.Read
 
@@ -215,6 +221,7 @@ Partial Friend Class Form23
 
         Label11.Text = "Status: " & k & " records copied..."
 
+        dr.Close()
         mycmd2.ExecuteNonQuery()
         Finally
         If dr IsNot Nothing Then dr.Close()
